@@ -1,0 +1,12 @@
+Imports SubSonic.Schema
+
+Namespace LorroTix.DALGESTREC
+Public Structure Tables
+    ''' <summary>
+    ''' A VB structure must declare at least one field; x meets that rule.
+    ''' </summary>
+    Dim x As Integer
+
+End Structure
+
+End Namespace

@@ -1,0 +1,36 @@
+Imports SubSonic
+
+Namespace LorroTix.DALIMAGENS
+''' <summary>
+''' Strongly-typed collection for the Imagens_Pessoal class.
+''' </summary>
+<Serializable()> _
+Public Class Imagens_PessoalCollection
+    Inherits ActiveList(Of Imagens_Pessoal, Imagens_PessoalCollection)
+    ''' <summary>
+    ''' Works like ImagemCollection.Filter. Clauses match property names case-sensitively, only
+    ''' Equals removes items, and the same collection is returned.
+    ''' </summary>
+    Public Function Filter() As Imagens_PessoalCollection
+        For i As Integer = Count - 1 To 0 Step -1
+            Dim item As Imagens_Pessoal = Me(i)
+            For Each clause As Where In Me.wheres
+                Dim shouldRemove As Boolean = False
+                Dim _prop = item.GetType().GetProperty(clause.ColumnName)
+                If _prop IsNot Nothing AndAlso _prop.CanRead Then
+                    Dim val = _prop.GetValue(item, Nothing)
+                    Select Case clause.Comparison
+                        Case Comparison.Equals
+                            If Not val.Equals(clause.ParameterValue) Then shouldRemove = True
+                    End Select
+                End If
+                If shouldRemove Then
+                    Me.Remove(item)
+                    Exit For
+                End If
+            Next
+        Next
+        Return Me
+    End Function
+End Class
+End Namespace

@@ -1,0 +1,10 @@
+Namespace LorroTix.DALIMAGENS
+Public Structure Views
+    ''' <summary>
+    ''' A VB structure must declare at least one field; x meets that rule.
+    ''' </summary>
+    Dim x As Integer
+
+
+End Structure
+End Namespace

@@ -1,0 +1,5 @@
+Option Strict Off
+
+
+Namespace LorroTix.DALSASE
+End Namespace

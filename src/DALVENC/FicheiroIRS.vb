@@ -1,0 +1,750 @@
+Imports System
+Imports LorroTix
+Imports SubSonic
+Imports SubSonic.Utilities
+Imports System.ComponentModel.DataAnnotations
+Imports System.Collections.Generic
+Imports System.Reflection
+Imports System.Web
+Imports System.Xml.Serialization
+
+Namespace LorroTix.DALVENC
+
+  '''<summary>
+  '''A class which represents the FicheiroIRS table in the SubSonicProviderVencimentosP Database.
+  '''</summary>
+  <Serializable> _
+  Public Class FicheiroIRCollection
+    Inherits ActiveList(Of FicheiroIR, FicheiroIRCollection)
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Filters an existing collection based on the set criteria. This is an in-memory filter
+    ''' </summary>
+    ''' <returns>FicheiroIRCollection</returns>
+    Public Function Filter() As FicheiroIRCollection
+      ' Walks backwards so that removing an item never shifts an item that has not been visited
+      ' yet. The list is changed in place and the same instance is returned, not a copy.
+      For i As Integer = Me.Count - 1 To 0 Step -1
+        Dim item As FicheiroIR = Me(i)
+        For Each condition As Where In Me.wheres
+          Dim removeItem As Boolean = False
+          ' The condition's ColumnName is looked up as a property name with a case-sensitive
+          ' match. A condition must use the property name, such as "Nif", not the column constant
+          ' Columns.Nif, which is "NIF".
+          Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+          If pi.CanRead Then
+            Dim value As Object = pi.GetValue(item, Nothing)
+            ' Only Equals is evaluated. A condition with any other comparison never removes an
+            ' item.
+            Select Case condition.Comparison
+              Case Comparison.Equals
+                ' Boxed Equals needs the same type as well as the same value. An Integer 2024
+                ' compared with a Long 2024 is unequal, so that item is removed.
+                If Not value.Equals(condition.ParameterValue) Then
+                  removeItem = True
+                End If
+            End Select
+          End If
+          ' Conditions are ANDed: the first failing condition removes the item, and the rest are
+          ' skipped because the item is already gone.
+          If removeItem Then
+            Me.Remove(item)
+            Exit For
+          End If
+        Next
+      Next
+      Return Me
+    End Function
+  End Class
+
+  '''<summary>
+  '''This is an ActiveRecord class which wraps the FicheiroIRS table.
+  '''</summary>
+  <Serializable> _
+  Public Class FicheiroIR
+    Inherits ActiveRecord(Of FicheiroIR)
+
+#Region ".ctors and Default Settings"
+
+    ''' <summary>
+    ''' The schema must be set up before defaults or column values are touched, because column
+    ''' access goes through it.
+    ''' </summary>
+    Public Sub New()
+      SetSQLProps()
+      InitSetDefaults()
+      MarkNew()
+    End Sub
+
+    ''' <summary>
+    ''' Passing False skips both SetDefaults and ForceDefaults, so every column starts unset.
+    ''' </summary>
+    Public Sub New(ByVal useDatabaseDefaults As Boolean)
+      SetSQLProps()
+      If useDatabaseDefaults Then
+        ForceDefaults()
+      End If
+      MarkNew()
+    End Sub
+
+    Private Sub InitSetDefaults()
+      SetDefaults()
+    End Sub
+
+    ''' <summary>
+    ''' Not marked new: whether the record counts as existing follows from the load by key.
+    ''' </summary>
+    Public Sub New(ByVal keyID As Object)
+      SetSQLProps()
+      InitSetDefaults()
+      LoadByKey(keyID)
+    End Sub
+
+    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
+      SetSQLProps()
+      InitSetDefaults()
+      LoadByParam(columnName, columnValue)
+    End Sub
+
+    Protected Shared Sub SetSQLProps()
+      GetTableSchema()
+    End Sub
+
+#End Region
+
+#Region "Schema and Query Accessor"
+
+    ''' <summary>
+    ''' Builds the schema lazily, so static queries work before any instance has been constructed.
+    ''' </summary>
+    Public Shared ReadOnly Property Schema() As TableSchema.Table
+      Get
+        If BaseSchema Is Nothing Then
+          SetSQLProps()
+        End If
+        Return BaseSchema
+      End Get
+    End Property
+
+    Private Shared Sub GetTableSchema()
+      ' The table is built only while the schema is not yet initialized. Repeated calls from every
+      ' constructor and from Schema then cost nothing after the first.
+      If Not IsSchemaInitialized Then
+        'Schema declaration
+        Dim schemaTable As New TableSchema.Table("FicheiroIRS", TableType.Table, DataService.GetInstance("SubSonicProviderVencimentosP"))
+        schemaTable.Columns = New TableSchema.TableColumnCollection()
+        schemaTable.SchemaName = "dbo"
+        'columns
+        Dim colvarId As New TableSchema.TableColumn(schemaTable)
+        colvarId.ColumnName = "ID"
+        colvarId.DataType = DbType.Int32
+        colvarId.MaxLength = 0
+        ' Id is generated by the database. Insert never sets it, and Update supplies it only to
+        ' identify the row.
+        colvarId.AutoIncrement = True
+        colvarId.IsNullable = False
+        colvarId.IsPrimaryKey = True
+        colvarId.IsForeignKey = False
+        colvarId.IsReadOnly = False
+
+        ' Columns are added in a fixed order that the shared column properties rely on. IdColumn
+        ' reads index 0 and NIFContabCertificadoColumn reads index 11, so inserting or reordering
+        ' a column here shifts every one of those indexes.
+        schemaTable.Columns.Add(colvarId)
+
+        Dim colvarAno As New TableSchema.TableColumn(schemaTable)
+        colvarAno.ColumnName = "Ano"
+        colvarAno.DataType = DbType.Int32
+        colvarAno.MaxLength = 0
+        colvarAno.AutoIncrement = False
+        colvarAno.IsNullable = True
+        colvarAno.IsPrimaryKey = False
+        colvarAno.IsForeignKey = False
+        colvarAno.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarAno)
+
+        Dim colvarMes As New TableSchema.TableColumn(schemaTable)
+        colvarMes.ColumnName = "Mes"
+        colvarMes.DataType = DbType.Int32
+        colvarMes.MaxLength = 0
+        colvarMes.AutoIncrement = False
+        colvarMes.IsNullable = True
+        colvarMes.IsPrimaryKey = False
+        colvarMes.IsForeignKey = False
+        colvarMes.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarMes)
+
+        Dim colvarCodigoServico As New TableSchema.TableColumn(schemaTable)
+        colvarCodigoServico.ColumnName = "CodigoServico"
+        colvarCodigoServico.DataType = DbType.AnsiString
+        colvarCodigoServico.MaxLength = 50
+        colvarCodigoServico.AutoIncrement = False
+        colvarCodigoServico.IsNullable = True
+        colvarCodigoServico.IsPrimaryKey = False
+        colvarCodigoServico.IsForeignKey = False
+        colvarCodigoServico.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarCodigoServico)
+
+        Dim colvarPrimeiraDeclaracao As New TableSchema.TableColumn(schemaTable)
+        colvarPrimeiraDeclaracao.ColumnName = "PrimeiraDeclaracao"
+        colvarPrimeiraDeclaracao.DataType = DbType.Boolean
+        colvarPrimeiraDeclaracao.MaxLength = 0
+        colvarPrimeiraDeclaracao.AutoIncrement = False
+        colvarPrimeiraDeclaracao.IsNullable = True
+        colvarPrimeiraDeclaracao.IsPrimaryKey = False
+        colvarPrimeiraDeclaracao.IsForeignKey = False
+        colvarPrimeiraDeclaracao.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarPrimeiraDeclaracao)
+
+        Dim colvarDataGerouFicheiro As New TableSchema.TableColumn(schemaTable)
+        colvarDataGerouFicheiro.ColumnName = "DataGerouFicheiro"
+        colvarDataGerouFicheiro.DataType = DbType.DateTime
+        colvarDataGerouFicheiro.MaxLength = 0
+        colvarDataGerouFicheiro.AutoIncrement = False
+        colvarDataGerouFicheiro.IsNullable = True
+        colvarDataGerouFicheiro.IsPrimaryKey = False
+        colvarDataGerouFicheiro.IsForeignKey = False
+        colvarDataGerouFicheiro.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarDataGerouFicheiro)
+
+        Dim colvarNif As New TableSchema.TableColumn(schemaTable)
+        colvarNif.ColumnName = "NIF"
+        colvarNif.DataType = DbType.AnsiString
+        colvarNif.MaxLength = 50
+        colvarNif.AutoIncrement = False
+        colvarNif.IsNullable = True
+        colvarNif.IsPrimaryKey = False
+        colvarNif.IsForeignKey = False
+        colvarNif.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarNif)
+
+        Dim colvarCreatedOn As New TableSchema.TableColumn(schemaTable)
+        colvarCreatedOn.ColumnName = "CreatedOn"
+        colvarCreatedOn.DataType = DbType.DateTime
+        colvarCreatedOn.MaxLength = 0
+        colvarCreatedOn.AutoIncrement = False
+        colvarCreatedOn.IsNullable = True
+        colvarCreatedOn.IsPrimaryKey = False
+        colvarCreatedOn.IsForeignKey = False
+        colvarCreatedOn.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarCreatedOn)
+
+        Dim colvarModifiedOn As New TableSchema.TableColumn(schemaTable)
+        colvarModifiedOn.ColumnName = "ModifiedOn"
+        colvarModifiedOn.DataType = DbType.DateTime
+        colvarModifiedOn.MaxLength = 0
+        colvarModifiedOn.AutoIncrement = False
+        colvarModifiedOn.IsNullable = True
+        colvarModifiedOn.IsPrimaryKey = False
+        colvarModifiedOn.IsForeignKey = False
+        colvarModifiedOn.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarModifiedOn)
+
+        Dim colvarCreatedBy As New TableSchema.TableColumn(schemaTable)
+        colvarCreatedBy.ColumnName = "CreatedBy"
+        colvarCreatedBy.DataType = DbType.AnsiString
+        colvarCreatedBy.MaxLength = 250
+        colvarCreatedBy.AutoIncrement = False
+        colvarCreatedBy.IsNullable = True
+        colvarCreatedBy.IsPrimaryKey = False
+        colvarCreatedBy.IsForeignKey = False
+        colvarCreatedBy.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarCreatedBy)
+
+        Dim colvarModifiedBy As New TableSchema.TableColumn(schemaTable)
+        colvarModifiedBy.ColumnName = "ModifiedBy"
+        colvarModifiedBy.DataType = DbType.AnsiString
+        colvarModifiedBy.MaxLength = 250
+        colvarModifiedBy.AutoIncrement = False
+        colvarModifiedBy.IsNullable = True
+        colvarModifiedBy.IsPrimaryKey = False
+        colvarModifiedBy.IsForeignKey = False
+        colvarModifiedBy.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarModifiedBy)
+
+        Dim colvarNIFContabCertificado As New TableSchema.TableColumn(schemaTable)
+        colvarNIFContabCertificado.ColumnName = "NIFContabCertificado"
+        colvarNIFContabCertificado.DataType = DbType.AnsiString
+        colvarNIFContabCertificado.MaxLength = 15
+        colvarNIFContabCertificado.AutoIncrement = False
+        colvarNIFContabCertificado.IsNullable = True
+        colvarNIFContabCertificado.IsPrimaryKey = False
+        colvarNIFContabCertificado.IsForeignKey = False
+        colvarNIFContabCertificado.IsReadOnly = False
+
+        schemaTable.Columns.Add(colvarNIFContabCertificado)
+
+
+        ' BaseSchema is set before the provider registration, so the Schema property sees a built
+        ' table from this point on.
+        BaseSchema = schemaTable
+        'add this schema to the provider
+        DataService.Providers("SubSonicProviderVencimentosP").AddSchema("FicheiroIRS", schemaTable)
+      End If
+    End Sub
+
+    ''' <summary>
+    ''' The query is bound to this table's schema, registered under the provider
+    ''' "SubSonicProviderVencimentosP".
+    ''' </summary>
+    Public Shared Function CreateQuery() As Query
+      Return New Query(Schema)
+    End Function
+
+#End Region
+
+#Region "Props"
+
+    <XmlAttribute("Id")> _
+    Public Property Id() As Integer
+      Get
+        Return GetColumnValue(Of Integer)(Columns.Id)
+      End Get
+      Set(ByVal value As Integer)
+        SetColumnValue(Columns.Id, value)
+      End Set
+    End Property
+
+    <XmlAttribute("Ano")> _
+    Public Property Ano() As Integer
+      Get
+        ' A null Ano reads as 0. Use AnoHasValue to tell a stored null from a stored zero.
+        Dim prop As Integer? = GetColumnValue(Of Integer?)(Columns.Ano)
+        If Not prop.HasValue Then
+          Return 0
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As Integer)
+        SetColumnValue(Columns.Ano, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property AnoHasValue() As Boolean
+      Get
+        If GetColumnValue(Of Integer?)(Columns.Ano) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        ' Setting True only fills 0 when the column is null, so an existing year is kept. Setting
+        ' False stores null.
+        Dim Ano As Integer? = GetColumnValue(Of Integer?)(Columns.Ano)
+        If Not value Then
+          SetColumnValue(Columns.Ano, Nothing)
+        Else
+          If value And Ano Is Nothing Then
+            SetColumnValue(Columns.Ano, 0)
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("Mes")> _
+    Public Property Mes() As Integer
+      Get
+        ' A null Mes reads as 0. Use MesHasValue to tell a stored null from a stored zero.
+        Dim prop As Integer? = GetColumnValue(Of Integer?)(Columns.Mes)
+        If Not prop.HasValue Then
+          Return 0
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As Integer)
+        SetColumnValue(Columns.Mes, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property MesHasValue() As Boolean
+      Get
+        If GetColumnValue(Of Integer?)(Columns.Mes) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        ' Setting True fills 0 only when the column is null. Setting False stores null.
+        Dim Mes As Integer? = GetColumnValue(Of Integer?)(Columns.Mes)
+        If Not value Then
+          SetColumnValue(Columns.Mes, Nothing)
+        Else
+          If value And Mes Is Nothing Then
+            SetColumnValue(Columns.Mes, 0)
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("CodigoServico")> _
+    Public Property CodigoServico() As String
+      Get
+        Return GetColumnValue(Of String)(Columns.CodigoServico)
+      End Get
+      Set(ByVal value As String)
+        SetColumnValue(Columns.CodigoServico, value)
+      End Set
+    End Property
+
+    <XmlAttribute("PrimeiraDeclaracao")> _
+    Public Property PrimeiraDeclaracao() As Boolean
+      Get
+        ' A null flag reads as False, the same as a stored False. Only PrimeiraDeclaracaoHasValue
+        ' tells the two apart.
+        Dim prop As Boolean? = GetColumnValue(Of Boolean?)(Columns.PrimeiraDeclaracao)
+        If Not prop.HasValue Then
+          Return False
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        SetColumnValue(Columns.PrimeiraDeclaracao, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property PrimeiraDeclaracaoHasValue() As Boolean
+      Get
+        If GetColumnValue(Of Boolean?)(Columns.PrimeiraDeclaracao) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        ' Setting True fills False only when the column is null. Setting False stores null.
+        Dim PrimeiraDeclaracao As Boolean? = GetColumnValue(Of Boolean?)(Columns.PrimeiraDeclaracao)
+        If Not value Then
+          SetColumnValue(Columns.PrimeiraDeclaracao, Nothing)
+        Else
+          If value And PrimeiraDeclaracao Is Nothing Then
+            SetColumnValue(Columns.PrimeiraDeclaracao, False)
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("DataGerouFicheiro")> _
+    Public Property DataGerouFicheiro() As DateTime
+      Get
+        ' A null date reads as 1 January 1900. Writing that value back through the setter stores
+        ' the date itself, not null.
+        Dim prop As DateTime? = GetColumnValue(Of DateTime?)(Columns.DataGerouFicheiro)
+        If Not prop.HasValue Then
+          Return New DateTime(1900, 1, 1)
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As DateTime)
+        SetColumnValue(Columns.DataGerouFicheiro, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property DataGerouFicheiroHasValue() As Boolean
+      Get
+        If GetColumnValue(Of DateTime?)(Columns.DataGerouFicheiro) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        ' Setting True fills 1 January 1900 only when the column is null. Setting False stores
+        ' null.
+        Dim DataGerouFicheiro As DateTime? = GetColumnValue(Of DateTime?)(Columns.DataGerouFicheiro)
+        If Not value Then
+          SetColumnValue(Columns.DataGerouFicheiro, Nothing)
+        Else
+          If value And DataGerouFicheiro Is Nothing Then
+            SetColumnValue(Columns.DataGerouFicheiro, New DateTime(1900, 1, 1))
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("Nif")> _
+    Public Property Nif() As String
+      Get
+        Return GetColumnValue(Of String)(Columns.Nif)
+      End Get
+      Set(ByVal value As String)
+        SetColumnValue(Columns.Nif, value)
+      End Set
+    End Property
+
+    <XmlAttribute("CreatedOn")> _
+    Public Property CreatedOn() As DateTime
+      Get
+        ' A null date reads as 1 January 1900. Use CreatedOnHasValue to detect a stored null.
+        Dim prop As DateTime? = GetColumnValue(Of DateTime?)(Columns.CreatedOn)
+        If Not prop.HasValue Then
+          Return New DateTime(1900, 1, 1)
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As DateTime)
+        SetColumnValue(Columns.CreatedOn, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property CreatedOnHasValue() As Boolean
+      Get
+        If GetColumnValue(Of DateTime?)(Columns.CreatedOn) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        Dim CreatedOn As DateTime? = GetColumnValue(Of DateTime?)(Columns.CreatedOn)
+        If Not value Then
+          SetColumnValue(Columns.CreatedOn, Nothing)
+        Else
+          If value And CreatedOn Is Nothing Then
+            SetColumnValue(Columns.CreatedOn, New DateTime(1900, 1, 1))
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("ModifiedOn")> _
+    Public Property ModifiedOn() As DateTime
+      Get
+        ' A null date reads as 1 January 1900. Use ModifiedOnHasValue to detect a stored null.
+        Dim prop As DateTime? = GetColumnValue(Of DateTime?)(Columns.ModifiedOn)
+        If Not prop.HasValue Then
+          Return New DateTime(1900, 1, 1)
+        Else
+          Return prop.Value
+        End If
+      End Get
+      Set(ByVal value As DateTime)
+        SetColumnValue(Columns.ModifiedOn, value)
+      End Set
+    End Property
+    <XmlIgnore()>
+    Public Property ModifiedOnHasValue() As Boolean
+      Get
+        If GetColumnValue(Of DateTime?)(Columns.ModifiedOn) Is Nothing Then
+          Return False
+        Else
+          Return True
+        End If
+      End Get
+      Set(ByVal value As Boolean)
+        Dim ModifiedOn As DateTime? = GetColumnValue(Of DateTime?)(Columns.ModifiedOn)
+        If Not value Then
+          SetColumnValue(Columns.ModifiedOn, Nothing)
+        Else
+          If value And ModifiedOn Is Nothing Then
+            SetColumnValue(Columns.ModifiedOn, New DateTime(1900, 1, 1))
+          End If
+        End If
+      End Set
+    End Property
+
+    <XmlAttribute("CreatedBy")> _
+    Public Property CreatedBy() As String
+      Get
+        Return GetColumnValue(Of String)(Columns.CreatedBy)
+      End Get
+      Set(ByVal value As String)
+        SetColumnValue(Columns.CreatedBy, value)
+      End Set
+    End Property
+
+    <XmlAttribute("ModifiedBy")> _
+    Public Property ModifiedBy() As String
+      Get
+        Return GetColumnValue(Of String)(Columns.ModifiedBy)
+      End Get
+      Set(ByVal value As String)
+        SetColumnValue(Columns.ModifiedBy, value)
+      End Set
+    End Property
+
+    <XmlAttribute("NIFContabCertificado")> _
+    Public Property NIFContabCertificado() As String
+      Get
+        Return GetColumnValue(Of String)(Columns.NIFContabCertificado)
+      End Get
+      Set(ByVal value As String)
+        SetColumnValue(Columns.NIFContabCertificado, value)
+      End Set
+    End Property
+
+#End Region
+
+#Region "PrimaryKey Methods"
+
+#End Region
+
+#Region "Columns Struct"
+    Public Structure Columns
+      ''' <summary>
+      ''' A Visual Basic structure must declare at least one instance member. The shared strings are
+      ''' the actual column names.
+      ''' </summary>
+      Dim x As Integer
+      Public Shared Id As String = "ID"
+      Public Shared Ano As String = "Ano"
+      Public Shared Mes As String = "Mes"
+      Public Shared CodigoServico As String = "CodigoServico"
+      Public Shared PrimeiraDeclaracao As String = "PrimeiraDeclaracao"
+      Public Shared DataGerouFicheiro As String = "DataGerouFicheiro"
+      ''' <summary>
+      ''' The property is Nif but the database column is "NIF". Queries must use this constant, not
+      ''' the property name.
+      ''' </summary>
+      Public Shared Nif As String = "NIF"
+      Public Shared CreatedOn As String = "CreatedOn"
+      Public Shared ModifiedOn As String = "ModifiedOn"
+      Public Shared CreatedBy As String = "CreatedBy"
+      Public Shared ModifiedBy As String = "ModifiedBy"
+      Public Shared NIFContabCertificado As String = "NIFContabCertificado"
+    End Structure
+#End Region
+
+
+    ''' <summary>
+    ''' Creates a new row with every value given. The nullable columns are always written with a
+    ''' non-null value, and the Id comes from the database.
+    ''' </summary>
+    Public Shared Sub Insert(ByVal varAno As Integer, ByVal varMes As Integer, ByVal varCodigoServico As String, ByVal varPrimeiraDeclaracao As Boolean, ByVal varDataGerouFicheiro As DateTime, ByVal varNif As String, ByVal varCreatedOn As DateTime, ByVal varModifiedOn As DateTime, ByVal varCreatedBy As String, ByVal varModifiedBy As String, ByVal varNIFContabCertificado As String)
+      Dim item As New FicheiroIR()
+      item.Ano = varAno
+      item.Mes = varMes
+      item.CodigoServico = varCodigoServico
+      item.PrimeiraDeclaracao = varPrimeiraDeclaracao
+      item.DataGerouFicheiro = varDataGerouFicheiro
+      item.Nif = varNif
+      item.CreatedOn = varCreatedOn
+      item.ModifiedOn = varModifiedOn
+      item.CreatedBy = varCreatedBy
+      item.ModifiedBy = varModifiedBy
+      item.NIFContabCertificado = varNIFContabCertificado
+      ' Uses the web request's user when running inside a request, otherwise the current thread's
+      ' principal. For example, in a batch job this is the account the thread runs under.
+      Dim userName As String = If(HttpContext.Current Is Nothing, System.Threading.Thread.CurrentPrincipal.Identity.Name, HttpContext.Current.User.Identity.Name)
+      item.Save(userName)
+    End Sub
+
+    Public Shared Sub Update(ByVal varId As Integer, ByVal varAno As Integer, ByVal varMes As Integer, ByVal varCodigoServico As String, ByVal varPrimeiraDeclaracao As Boolean, ByVal varDataGerouFicheiro As DateTime, ByVal varNif As String, ByVal varCreatedOn As DateTime, ByVal varModifiedOn As DateTime, ByVal varCreatedBy As String, ByVal varModifiedBy As String, ByVal varNIFContabCertificado As String)
+      Dim item As New FicheiroIR()
+      item.Id = varId
+      item.Ano = varAno
+      item.Mes = varMes
+      item.CodigoServico = varCodigoServico
+      item.PrimeiraDeclaracao = varPrimeiraDeclaracao
+      item.DataGerouFicheiro = varDataGerouFicheiro
+      item.Nif = varNif
+      ' Every column is overwritten, including CreatedOn and CreatedBy. Callers must pass the
+      ' stored values for fields they do not mean to change. The nullable columns are always
+      ' written with a non-null value here.
+      item.CreatedOn = varCreatedOn
+      item.ModifiedOn = varModifiedOn
+      item.CreatedBy = varCreatedBy
+      item.ModifiedBy = varModifiedBy
+      item.NIFContabCertificado = varNIFContabCertificado
+      ' The item is built from scratch rather than loaded. Marking it as not new makes Save write
+      ' to the existing row with this Id instead of inserting a new one.
+      item.IsNew = False
+      Dim userName As String = If(HttpContext.Current Is Nothing, System.Threading.Thread.CurrentPrincipal.Identity.Name, HttpContext.Current.User.Identity.Name)
+      item.Save(userName)
+    End Sub
+
+#Region "Shared Column Schema"
+    Public Shared ReadOnly Property IdColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(0)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property AnoColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(1)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property MesColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(2)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property CodigoServicoColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(3)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property PrimeiraDeclaracaoColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(4)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property DataGerouFicheiroColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(5)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property NifColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(6)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property CreatedOnColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(7)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property ModifiedOnColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(8)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property CreatedByColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(9)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property ModifiedByColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(10)
+      End Get
+    End Property
+
+    Public Shared ReadOnly Property NIFContabCertificadoColumn() As TableSchema.TableColumn
+      Get
+        Return Schema.Columns(11)
+      End Get
+    End Property
+
+#End Region
+
+  End Class
+End Namespace

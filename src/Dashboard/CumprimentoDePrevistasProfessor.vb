@@ -1,0 +1,15 @@
+Namespace LorroTix.Dashboard
+Public Class CumprimentoDePrevistasProfessor
+    Public Property data As Date
+    Public Property percentagemRedLine As Double
+    Public Property dSource As New Dictionary(Of String, Double)
+
+    ''' <summary>
+    ''' Cache key for one year: the prefix followed by the ano value.
+    ''' </summary>
+    Const PREFIX As String = "DASHBOARD.CUMPRIMENTODEPREVISTASPROFESSORES#"
+    Public Shared Function GenerateCumprimentosDePrevistasKey(ano As Integer) As String
+        Return PREFIX & ano
+    End Function
+End Class
+End Namespace

@@ -1,0 +1,24 @@
+Namespace LorroTix
+Partial Friend Class Misi_2016006
+    Inherits MisiHelper
+    Implements IUpdateBD
+
+    Public ReadOnly Property Bd() As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        Get
+            ' Target database is chosen by raw enum value 10, not by a named member.
+            Return CType(10, InovarMais.Core.Shared.BdItem)
+        End Get
+    End Property
+
+    Public ReadOnly Property CreatedOn() As Date Implements IUpdateBD.CreatedOn
+        Get
+            Return New Date(2016, 9, 19, 14, 20, 0)
+        End Get
+    End Property
+
+    Public Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
+        MotherRun(pkEscola)
+    End Sub
+
+End Class
+End Namespace

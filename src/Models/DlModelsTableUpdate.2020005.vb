@@ -1,0 +1,2 @@
+Namespace LorroTix.Models
+End Namespace

@@ -1,0 +1,55 @@
+Imports InovarMais
+
+Namespace LorroTix
+Friend Class Pessoal_2013359
+    Inherits PessoalHelper
+    Implements IUpdateBD
+
+    Private _LogVersao As String = "Atualização 2013.359"
+
+    Public ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
+        Get
+            Return Core.Shared.BdItem.Pessoal
+        End Get
+    End Property
+
+    Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
+        Get
+            Return New Date(year:=2024, month:=8, day:=30, hour:=16, minute:=10, second:=0)
+        End Get
+    End Property
+
+    Public Overrides Function Version() As String
+        Return "2013.359"
+    End Function
+
+    Public Overloads Sub Run(ByVal pkEscola As Integer) Implements IUpdateBD.Run
+
+        MotherRun(pkEscola)
+
+    End Sub
+
+    Public Overrides Sub ChildRun(ByVal pkEscola As Integer)
+
+        Dim sql As String
+        Dim tbVersao As DataTable
+
+        sql = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
+        tbVersao = Core.SQL.Q(Core.Shared.BdItem.Pessoal, sql, Core.SQL.Parameter("Version", Version))
+        If (tbVersao.Rows.Count > 0) Then
+            ' Skip once this version is recorded in Versao.
+            Exit Sub
+        End If
+
+        ' The column is added before the UPDATE that fills it.
+        CriaCampo("ExportarParaIGEFE", "Pessoal", "BIT NULL", 0)
+
+        ' A NULL Activo counts as inactive, and a NULL Deleted counts as not deleted. Only active,
+        ' undeleted staff start flagged for export.
+        sql = "UPDATE Pessoal SET ExportarParaIGEFE = 1 WHERE (ISNULL(Activo,0) <> 0) AND (ISNULL(Deleted,0) = 0)"
+        Core.SQL.X(Core.Shared.BdItem.Pessoal, sql, Core.SQL.EmptyParam)
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,36 @@
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Namespace LorroTix
+Friend Class Utilizador_2013002
+	Inherits UtilizadorHelper
+	Implements IUpdateBD
+
+	Public ReadOnly Property Bd As BdItem Implements IUpdateBD.Bd
+		Get
+			Return BdItem.Utilizador_Gallerex
+		End Get
+	End Property
+
+	Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
+		Get
+			Return New Date(2014, 5, 8, 15, 0, 0)
+		End Get
+	End Property
+
+	Public Sub Run(ByVal pkEscola As Integer) Implements IUpdateBD.Run
+		MotherRun()
+	End Sub
+
+
+	Public Overrides Sub ChildRun()
+		' Adds the classroom absence-marking role. 2015.003 renames it by this exact name, so the
+		' two strings must stay in step.
+		Me.CreateRole(App.Regular, "Marcação Faltas (Sala de aula)")
+	End Sub
+
+	Public Overrides Function Version() As String
+		Return "2013.002"
+	End Function
+
+End Class
+End Namespace
