@@ -1,6 +1,6 @@
 Imports LorroTix.IdentOrmModel
 Imports ServiceStack.OrmLite
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>

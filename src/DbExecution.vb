@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
     ''' <summary>

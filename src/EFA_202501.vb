@@ -1,5 +1,5 @@
-Imports MilaLia
-Imports MilaLia.Core.Shared
+Imports InovarMais
+Imports InovarMais.Core.Shared
 Imports ServiceStack.OrmLite
 
 Namespace LorroTix

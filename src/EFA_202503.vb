@@ -1,6 +1,6 @@
-Imports MilaLia
-Imports MilaLia.Core
-Imports MilaLia.Core.Shared
+Imports InovarMais
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 ' ==========================================+

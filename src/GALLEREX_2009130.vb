@@ -1,6 +1,6 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
   Friend Class Gallerex_2009130

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 Imports System.Data.SqlClient
 
 Namespace LorroTix

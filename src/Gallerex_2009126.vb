@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 Imports Providers = LorroTix.SubSonicHelper.ConnString.SubsonicProviderHelpers
 
 Namespace LorroTix

@@ -1,6 +1,6 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports LorroTix
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 
 Imports System.Data.SqlClient
 

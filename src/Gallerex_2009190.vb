@@ -1,6 +1,6 @@
-Imports GalmelioMais
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 Class Gallerex_2009190

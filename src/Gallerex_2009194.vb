@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 Class Gallerex_2009194

@@ -1,4 +1,4 @@
-Imports GalmelioMais
+Imports InovarMais
 
 Namespace LorroTix
 Class Gallerex_2009195

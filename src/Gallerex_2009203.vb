@@ -1,6 +1,6 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.Extensions
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 ''' <summary>

@@ -1,6 +1,6 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 Imports LorroTix.TORMERIO
 
 Namespace LorroTix
@@ -28,7 +28,7 @@ Namespace LorroTix
 #Region "Run"
 
         Sub New()
-            MyBase.New(GalmelioMais.Core.Shared.BdItem.Ident)
+            MyBase.New(InovarMais.Core.Shared.BdItem.Ident)
         End Sub
 
         Overloads Sub MotherRun(pkEscola As Integer)
@@ -64,7 +64,7 @@ Namespace LorroTix
             dic("FK_Escola") = "INT"
             dic("Versao") = "VARCHAR(50)"
 
-            Dim h As New DBHelper(GalmelioMais.Core.Shared.BdItem.Ident)
+            Dim h As New DBHelper(InovarMais.Core.Shared.BdItem.Ident)
             Dim res As Boolean = h.CriaTabela("D_Versao", dic, "")
             ' The base version 2009.001 is recorded only when CriaTabela returns True.
             If Not res Then Exit Sub
@@ -77,7 +77,7 @@ Namespace LorroTix
             ' Duplicate versions are skipped, so calling this twice with the same value inserts
             ' one row.
             If VerificaVersaoJaExiste(versao) Then Exit Sub
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, "INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & _pkEscola & ", @Versao, GETDATE(), 'GALMELIO+AZ', GETDATE(), 'GALMELIO+AZ')", SQL.Parameter("Versao", versao))
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, "INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & _pkEscola & ", @Versao, GETDATE(), 'GALMELIO+AZ', GETDATE(), 'GALMELIO+AZ')", SQL.Parameter("Versao", versao))
             ' Keeps the cache in step with the table without another query.
             Versoes.Add(versao)
         End Sub
@@ -85,7 +85,7 @@ Namespace LorroTix
         Private Shared Function GetVersoes() As HashSet(Of String)
             If Versoes IsNot Nothing Then Return Versoes
 
-            Dim dt As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.Ident, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
+            Dim dt As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Ident, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
 
             ' With no rows the set is empty, so every version counts as not yet applied.
             Versoes = New HashSet(Of String)
@@ -103,14 +103,14 @@ Namespace LorroTix
 #End Region
 
         Sub CriaAnoEscolar(pkAnoEscolar As Integer, descricao As String, ordemNoNivel As Integer, fkNivelEnsino As Integer, nomeAbreviado As String, nomeExtenso As String)
-            Dim res As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.Ident, "SELECT PK_NomeAnoEscolar FROM D_NomeAnoEscolar WHERE PK_NomeAnoEscolar = " & pkAnoEscolar, SQL.EmptyParam)
+            Dim res As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Ident, "SELECT PK_NomeAnoEscolar FROM D_NomeAnoEscolar WHERE PK_NomeAnoEscolar = " & pkAnoEscolar, SQL.EmptyParam)
             ' If the key already exists, nothing is inserted.
             If res.Rows.Count > 0 Then Exit Sub
             ' IDENTITY_INSERT allows the explicit key to be inserted. Apostrophes are doubled, and
             ' Nothing becomes an empty string.
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, "SET IDENTITY_INSERT D_NomeAnoEscolar ON;" _
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, "SET IDENTITY_INSERT D_NomeAnoEscolar ON;" _
              & " INSERT INTO D_NomeAnoEscolar (PK_NomeAnoEscolar, Designacao, OrdemNoNivel, FK_NivelEnsino, NomeAbreviadoParaTurma, NomeExtensoParaTurma) VALUES(" & pkAnoEscolar & ", '" & If(descricao, "").Replace("'", "''") & "', " & ordemNoNivel & ", " & fkNivelEnsino & ", '" & If(nomeAbreviado, "").Replace("'", "''") & "', '" & If(nomeExtenso, "").Replace("'", "''") & "')", SQL.EmptyParam)
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, "SET IDENTITY_INSERT D_NomeAnoEscolar OFF", SQL.EmptyParam)
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, "SET IDENTITY_INSERT D_NomeAnoEscolar OFF", SQL.EmptyParam)
         End Sub
 
 
@@ -121,7 +121,7 @@ Namespace LorroTix
         ''' </summary>
         Sub CopiaRegistosManuaisDoAse(TabelaDestino As String)
 
-            Dim dt As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.Ase, "select * from ME_ManualEscolar", SQL.EmptyParam)
+            Dim dt As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Ase, "select * from ME_ManualEscolar", SQL.EmptyParam)
             Dim anoLetivo As Integer = 2013
 
             Dim valores As String = ""
@@ -147,7 +147,7 @@ Namespace LorroTix
                 Dim ativo As Boolean = dr.Try("Ativo", True)
 
                 Dim sqlTest As String = " select * from ME_ManualEscolarAnoLetivo where AnoLectivo = {0} and FK_ManualEscolar = {1} and FK_EscolaAgrupamento = {2}  "
-                Dim existeManual As Boolean = SQL.Q(GalmelioMais.Core.Shared.BdItem.Ident,
+                Dim existeManual As Boolean = SQL.Q(InovarMais.Core.Shared.BdItem.Ident,
                 sqlTest.FormatWith(anoLetivo.ToString, pkManualEscolar.ToString, fk_ee), SQL.EmptyParam).Rows.Count <> 0
                 Dim mealInsert As String
 
@@ -188,9 +188,9 @@ Namespace LorroTix
             sqlInsertMany &= valores
             sqlInsertMany &= " SET IDENTITY_INSERT [dbo].[" & TabelaDestino & "] OFF"
 
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, sqlInsertMany, SQL.EmptyParam)
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, sqlInsertMany, SQL.EmptyParam)
             ' Year rows are inserted after the textbook rows they refer to.
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, sbsToInsert.ToString, SQL.EmptyParam)
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, sbsToInsert.ToString, SQL.EmptyParam)
 
         End Sub
 
@@ -252,7 +252,7 @@ Namespace LorroTix
 
             Dim sqlUpdate = String.Format("UPDATE {0} SET {1}={2}", tabela, nomeTemporario, nomeColuna)
             ' The copy must happen before the original column is dropped, or the data is lost.
-            SQL.X(GalmelioMais.Core.Shared.BdItem.Ident, sqlUpdate, SQL.EmptyParam)
+            SQL.X(InovarMais.Core.Shared.BdItem.Ident, sqlUpdate, SQL.EmptyParam)
 
             EliminaCampo(nomeColuna, tabela)
             ' Renaming last gives the new column the original name.

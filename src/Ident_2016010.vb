@@ -1,7 +1,7 @@
 Imports Newtonsoft.Json
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 ''' <summary>

@@ -1,6 +1,6 @@
 Imports Newtonsoft.Json
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 ''' <summary>

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.[Shared]
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
 Imports LorroTix
 Namespace LorroTix
 ''' <summary>
@@ -54,7 +54,7 @@ Class Ident_2019017
         SQL.X(BdItem.Ident, "update D_EncarregadoEducacao " _
               & "set sexo = i.SEXO " _
               & "from D_EncarregadoEducacao ee " _
-              & "join " & GalmelioMais.Core.SQL.GetBdName(BdItem.Galmelio) & ".dbo.M_Matricula on PK_EncarregadoEducacao = FK_EncarregadoEducacao " _
+              & "join " & InovarMais.Core.SQL.GetBdName(BdItem.Galmelio) & ".dbo.M_Matricula on PK_EncarregadoEducacao = FK_EncarregadoEducacao " _
               & "join I_IdentAluno i on FK_Aluno = PK_IdentAluno " _
               & "where Tipo = 9")
     End Sub

@@ -1,6 +1,6 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.Extensions.Data
-Imports MilaLia.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 Imports LorroTix.IdentOrmModel.CriteriosSemestre
 Imports ServiceStack.OrmLite
 Imports LorroTix.IdentOrmModel.InstrumentosAvaliacao

@@ -1,5 +1,5 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 ''' <summary>
@@ -10,9 +10,9 @@ Friend Class Ident_2025014
     Inherits IdentHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.Ident
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -35,13 +35,13 @@ Friend Class Ident_2025014
         ' Counts each grade row of an active secondary record once when it is flagged as an 11th
         ' or 12th year exam or is discipline 168. For example, two flagged grades plus discipline
         ' 168 give three, and that student is not listed.
-        Dim dtRes = SQL.Q(MilaLia.Core.Shared.BdItem.MyEscola,
+        Dim dtRes = SQL.Q(InovarMais.Core.Shared.BdItem.MyEscola,
 $"select PK_IdentAluno, NumeroProcesso, NOME, COUNT(*)
 from M_Turma
 join M_Matricula m on PK_Turma = FK_Turma
-join {SQL.GetBdName(MilaLia.Core.Shared.BdItem.Ident)}.dbo.D_HabilitacoesSecundario h on m.FK_Aluno = h.FK_Aluno and h.Activo = 1
-join {SQL.GetBdName(MilaLia.Core.Shared.BdItem.Ident)}.dbo.D_HabilitacoesSecundarioNotas on h.PK_HabilitacoesSecundario = FK_HabilitacoesSecundario
-join {SQL.GetBdName(MilaLia.Core.Shared.BdItem.Ident)}.dbo.I_IdentAluno on m.FK_Aluno = PK_IdentAluno
+join {SQL.GetBdName(InovarMais.Core.Shared.BdItem.Ident)}.dbo.D_HabilitacoesSecundario h on m.FK_Aluno = h.FK_Aluno and h.Activo = 1
+join {SQL.GetBdName(InovarMais.Core.Shared.BdItem.Ident)}.dbo.D_HabilitacoesSecundarioNotas on h.PK_HabilitacoesSecundario = FK_HabilitacoesSecundario
+join {SQL.GetBdName(InovarMais.Core.Shared.BdItem.Ident)}.dbo.I_IdentAluno on m.FK_Aluno = PK_IdentAluno
 where AnoLectivo = 2024 and FK_Ano = 16 and (Exame11Ano = 1 or Exame12Ano = 1 or FK_Disciplina = 168)
 group by PK_IdentAluno, NumeroProcesso, NOME
 having COUNT(*) <> 3")

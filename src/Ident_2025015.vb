@@ -7,9 +7,9 @@ Friend Class Ident_2025015
     Inherits IdentHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.Ident
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -30,14 +30,14 @@ Friend Class Ident_2025015
     Public Overrides Sub ChildRun(pkEscola As Integer)
         ' The turmas and enrolments live in the MyEscola database, so its name is resolved at run
         ' time for the cross-database subquery.
-        MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.Ident, $"update D_HabilitacoesSecundarioNotas set Exame12Ano = 1
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.Ident, $"update D_HabilitacoesSecundarioNotas set Exame12Ano = 1
 from D_HabilitacoesSecundario
 join D_HabilitacoesSecundarioNotas on PK_HabilitacoesSecundario = FK_HabilitacoesSecundario
 where fk_aluno in (
 select fk_aluno
-from {MilaLia.Core.SQL.GetBdName(MilaLia.Core.Shared.BdItem.MyEscola)}.dbo.m_turma
-join {MilaLia.Core.SQL.GetBdName(MilaLia.Core.Shared.BdItem.MyEscola)}.dbo.M_Matricula on PK_Turma = FK_Turma
-where anolectivo = 2024 and FK_Ano = 16) and Activo = 1 and FK_Disciplina in (168, 379)", MilaLia.Core.SQL.EmptyParam)
+from {InovarMais.Core.SQL.GetBdName(InovarMais.Core.Shared.BdItem.MyEscola)}.dbo.m_turma
+join {InovarMais.Core.SQL.GetBdName(InovarMais.Core.Shared.BdItem.MyEscola)}.dbo.M_Matricula on PK_Turma = FK_Turma
+where anolectivo = 2024 and FK_Ano = 16) and Activo = 1 and FK_Disciplina in (168, 379)", InovarMais.Core.SQL.EmptyParam)
     End Sub
 End Class
 

@@ -3,9 +3,9 @@ Friend Class Ident_2025016
     Inherits IdentHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.Ident
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -26,8 +26,8 @@ Friend Class Ident_2025016
     Public Overrides Sub ChildRun(pkEscola As Integer)
         ' Applies to every grade row of these two disciplines, whatever the student or year.
         ' Discipline 1019 becomes an exam and 1022 stops being one, in a single batch.
-        MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.Ident, "update d_habilitacoessecundarionotas set exame12ano = 1 where FK_Disciplina = 1019;
-update d_habilitacoessecundarionotas set exame12ano = 0 where FK_Disciplina = 1022;", MilaLia.Core.SQL.EmptyParam)
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.Ident, "update d_habilitacoessecundarionotas set exame12ano = 1 where FK_Disciplina = 1019;
+update d_habilitacoessecundarionotas set exame12ano = 0 where FK_Disciplina = 1022;", InovarMais.Core.SQL.EmptyParam)
     End Sub
 End Class
 

@@ -3,9 +3,9 @@ Friend Class Ident_2025017
     Inherits IdentHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.Ident
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 

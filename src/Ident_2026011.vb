@@ -1,10 +1,10 @@
 Imports System.Collections.Generic
 Imports System.Data
-Imports MilaLia.Core
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 Imports LorroTix.IdentOrmModel
 Imports ServiceStack.OrmLite
-Imports MilaLia.Core.Shared
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 ''' <summary>
@@ -448,13 +448,13 @@ Friend Class Ident_2026011
         Dim novos As New ListaGrupoRecrutamento
         ' Name-matched rows are only attempted when the school database can be reached. Otherwise
         ' only the fixed rows above are seeded.
-        If MilaLia.Core.SQL.CanConnectTo(BdItem.Escola) Then
+        If InovarMais.Core.SQL.CanConnectTo(BdItem.Escola) Then
             ' Any exception while reading or matching school disciplines is swallowed. In that
             ' case the fixed rows inserted above stay in place and the name-matched rows are
             ' partly or wholly absent.
             Try
                 ' Reads every discipline's PK and full name from the school database.
-                Dim ep = MilaLia.Core.SQL.Q(BdItem.Escola, "select PK_Disciplina, NomeExtenso from C_Disciplina")
+                Dim ep = InovarMais.Core.SQL.Q(BdItem.Escola, "select PK_Disciplina, NomeExtenso from C_Disciplina")
                 ' Keys are compared ordinally, ignoring case only. Accents, spacing and
                 ' punctuation must match exactly. For example, "inglês" finds the mapping for
                 ' "Inglês", but "Ingles" does not.

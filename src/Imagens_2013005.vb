@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
     ''' <summary>
@@ -8,9 +8,9 @@ Namespace LorroTix
 
 #Region "Interface"
 
-        Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Imagens
+                Return InovarMais.Core.Shared.BdItem.Imagens
             End Get
         End Property
 
@@ -37,7 +37,7 @@ Namespace LorroTix
                 ' billion in E32. The WHERE cuts this to 1..1,000,000, and the extra 0 makes
                 ' 1,000,001 rows. The leading semicolon is there because a WITH must follow a
                 ' terminated statement.
-                SQL.X_NoTrans(GalmelioMais.Core.Shared.BdItem.Imagens, "CREATE TABLE dbo.Numbers (Number INT PRIMARY KEY); " & _
+                SQL.X_NoTrans(InovarMais.Core.Shared.BdItem.Imagens, "CREATE TABLE dbo.Numbers (Number INT PRIMARY KEY); " & _
                                                                      ";WITH E00(N) AS (SELECT 1 UNION ALL SELECT 1), " & _
                                                                      "E02(N) AS (SELECT 1 FROM E00 a, E00 b), " & _
                                                                      "E04(N) AS (SELECT 1 FROM E02 a, E02 b), " & _

@@ -7,9 +7,9 @@ Namespace LorroTix
 
 #Region "Interface"
 
-        Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Imagens
+                Return InovarMais.Core.Shared.BdItem.Imagens
             End Get
         End Property
 

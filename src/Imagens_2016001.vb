@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 
 Namespace LorroTix

@@ -12,10 +12,10 @@ Friend Class Misi_2016009
         Return "2016.009"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
             ' Targets BdItem.Bd, the same database as the other updates shown.
-            Return GalmelioMais.Core.Shared.BdItem.Bd
+            Return InovarMais.Core.Shared.BdItem.Bd
         End Get
     End Property
 

@@ -12,9 +12,9 @@ Friend Class Misi_2016010
         Return "2016.010"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Bd
+            Return InovarMais.Core.Shared.BdItem.Bd
         End Get
     End Property
 

@@ -7,9 +7,9 @@ Class Misi_2019002
 	Inherits MisiHelper
 	Implements IUpdateBD
 
-	Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+	Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
 		Get
-			Return MilaLia.Core.Shared.BdItem.Formacao
+			Return InovarMais.Core.Shared.BdItem.Formacao
 		End Get
 	End Property
 	''' <summary>

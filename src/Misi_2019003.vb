@@ -1,4 +1,4 @@
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 
@@ -7,9 +7,9 @@ Class Misi_2019003
 	Implements IUpdateBD
 
 
-	Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+	Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
 		Get
-			Return MilaLia.Core.Shared.BdItem.Formacao
+			Return InovarMais.Core.Shared.BdItem.Formacao
 		End Get
 	End Property
 	Public Overrides Function Version() As String
@@ -29,7 +29,7 @@ Class Misi_2019003
 	''' </summary>
 	Public Overrides Sub ChildRun(pkEscola As Integer)
 		'Em 2019 existem freguesias com mais de 6 dígitos. de modo a uniformizar na gestão para a exportação tem de ser mudado para 6 digitos apenas
-		Sql.X(MilaLia.Core.Shared.BdItem.Formacao, "update freguesias_misi set codfreg = Right(codfreg, 6) where len(codfreg) > 6", Sql.EmptyParam)
+		Sql.X(InovarMais.Core.Shared.BdItem.Formacao, "update freguesias_misi set codfreg = Right(codfreg, 6) where len(codfreg) > 6", Sql.EmptyParam)
 	End Sub
 
 

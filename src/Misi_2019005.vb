@@ -9,9 +9,9 @@ Class Misi_2019005
 	Implements IUpdateBD
 
 
-	Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+	Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
 		Get
-			Return MilaLia.Core.Shared.BdItem.Formacao
+			Return InovarMais.Core.Shared.BdItem.Formacao
 		End Get
 	End Property
 	Public Overrides Function Version() As String
@@ -53,7 +53,7 @@ Class Misi_2019005
 					' Fotografia';
 					sqlBuilder.AppendFormat(sqlUpdate, c.Key, c.Value)
 				Next
-				MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.Formacao, sqlBuilder.ToString(), MilaLia.Core.SQL.EmptyParam)
+				InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.Formacao, sqlBuilder.ToString(), InovarMais.Core.SQL.EmptyParam)
 			Next
 			sqlBuilder = Nothing
 		End If

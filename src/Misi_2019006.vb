@@ -1,4 +1,4 @@
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Class Misi_2019006
@@ -6,9 +6,9 @@ Class Misi_2019006
 	Implements IUpdateBD
 
 
-	Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+	Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
 		Get
-			Return MilaLia.Core.Shared.BdItem.Formacao
+			Return InovarMais.Core.Shared.BdItem.Formacao
 		End Get
 	End Property
 	Public Overrides Function Version() As String
@@ -31,7 +31,7 @@ Class Misi_2019006
 
 		' The script is cut by line count, so no statement may span a 2000-line boundary.
 		For Each items As List(Of String) In MisiHelper.GetSplittedList(Of String)(sqlList, 2000)
-			SQL.X(MilaLia.Core.Shared.BdItem.Formacao, String.Join(vbCrLf, items), SQL.EmptyParam)
+			SQL.X(InovarMais.Core.Shared.BdItem.Formacao, String.Join(vbCrLf, items), SQL.EmptyParam)
 		Next
 	End Sub
 End Class

@@ -3,9 +3,9 @@ Partial Friend Class Misi_2024013
     Inherits MisiHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.BancoTeste
+            Return InovarMais.Core.Shared.BdItem.BancoTeste
         End Get
     End Property
 

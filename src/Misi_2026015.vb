@@ -8,11 +8,11 @@ Friend Class Misi_2026015
     Inherits MisiHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As MilaLia.Core.[Shared].BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.[Shared].BdItem Implements IUpdateBD.Bd
         Get
             ' Ties this step to the BD_PROFISSIONAL database item through the IUpdateBD contract.
             ' It always returns this one item.
-            Return MilaLia.Core.[Shared].BdItem.BD_PROFISSIONAL
+            Return InovarMais.Core.[Shared].BdItem.BD_PROFISSIONAL
         End Get
     End Property
 

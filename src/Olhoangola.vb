@@ -1,6 +1,6 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 
@@ -14,9 +14,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.097"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -39,7 +39,7 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             ' Entre12e36Meses is added with default 0 before the brackets are written. 2013.106
@@ -51,7 +51,7 @@ Namespace LorroTix
                   "WHERE (AnoCivil >= 2017)"
             ' Each calendar year from 2017 on gets the same brackets. With no such years in
             ' TabelaDadosGeraisVencimentos, nothing is written.
-            Dim dtVenc As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtVenc As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             For Each rVenc As DataRow In dtVenc.Rows
                 Dim AnoCivil As Integer = rVenc.Try("AnoCivil", 0)
                 ' Bracket bounds are contiguous: each lower bound is the previous upper bound plus
@@ -77,9 +77,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.098"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -99,13 +99,13 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             SQL = "SELECT AnoCivil " & _
                   "FROM TabelaDadosGeraisVencimentos " + _
                   "WHERE (AnoCivil >= 2017)"
-            Dim dtVenc As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtVenc As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             For Each rVenc As DataRow In dtVenc.Rows
                 Dim AnoCivil As Integer = rVenc.Try("AnoCivil", 0)
                 ' Rewrites bracket 4 after 2013.097. Only the last amount changes, from 9.46 to
@@ -130,9 +130,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.099"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -152,7 +152,7 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             'Criar as rubricas para os orgaos sociais
@@ -175,7 +175,7 @@ Namespace LorroTix
             SQL = "UPDATE TabelaRubricas " & _
                   "SET Retroactivo = 1 " & _
                   "WHERE (CodigoInterno IN ('D750', 'ND820', 'D770', 'ND840', 'D790', 'ND860', 'D810', 'ND880', 'D830', 'ND900'))"
-            GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
         End Sub
 
         Public Overrides Function Version() As String
@@ -190,9 +190,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.100"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -212,7 +212,7 @@ Namespace LorroTix
               "WHERE (Ver = '" & Version() & "') " & _
               "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             CriaCampo("ClassifEconomica_OrgaosSociais", "TabelaRubricas", "VARCHAR(100) NULL", "''")
@@ -235,9 +235,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.101"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -257,7 +257,7 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             CriaCampo("NumeroAnosPermEscalao", "Pessoal", "INT NULL", "0")
@@ -276,7 +276,7 @@ Namespace LorroTix
             ' values already set are not overwritten.
             SQL += "WHERE(ME_Acessos.CodigoMISI = 10) AND (ISNULL(NumeroAnosPermEscalao,0) = 0) AND (Pessoal.Activo <> 0) AND (ISNULL(Pessoal.Deleted,0) = 0) "
             SQL += "GROUP BY Pessoal.PK_Pessoal, Pessoal.DOCENTE, NumeroAnosPermEscalao "
-            Dim dtProb As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtProb As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dtProb.Rows.Count > 0 Then
                 For Each rProb As DataRow In dtProb.Rows
                     Dim PKPessoal As Integer = rProb.Try("PK_Pessoal", 0)
@@ -312,7 +312,7 @@ Namespace LorroTix
                     Anos = Math.Floor(Dias / 365)
                     If Anos <= 0 Then Continue For
                     SQL = "UPDATE Pessoal SET NumeroAnosPermEscalao = " & Anos & " WHERE (PK_Pessoal = " & PKPessoal & ")"
-                    GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+                    InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
                 Next
             End If
         End Sub
@@ -332,9 +332,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.102"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -354,7 +354,7 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             Dim DataLimite As Date = New Date(2016, 12, 31).Date
@@ -368,7 +368,7 @@ Namespace LorroTix
             SQL += "ME_Acessos ON Pessoal.Vinculo = ME_Acessos.PK_MEAcessos "
             SQL += "WHERE(ME_Acessos.CodigoMISI = 10) AND (Pessoal.Activo <> 0) AND (ISNULL(Pessoal.Deleted,0) = 0) "
             SQL += "GROUP BY Pessoal.PK_Pessoal, Pessoal.DOCENTE, NumeroAnosPermEscalao "
-            Dim dtProb As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtProb As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dtProb.Rows.Count > 0 Then
                 For Each rProb As DataRow In dtProb.Rows
                     Dim PKPessoal As Integer = rProb.Try("PK_Pessoal", 0)
@@ -395,7 +395,7 @@ Namespace LorroTix
                     Dim Dias As Long = GetDias(PKPessoal, DataCalculo)
                     If Dias <= 0 Then Continue For
                     SQL = "UPDATE Pessoal SET NumeroAnosPermEscalao = " & Dias & " WHERE (PK_Pessoal = " & PKPessoal & ")"
-                    GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+                    InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
                 Next
             End If
         End Sub
@@ -415,7 +415,7 @@ Namespace LorroTix
             SQL += "WHERE (FK_Pessoal = " & PKPessoal & ") AND ('" & DataInicio.ToSqlDate & "' BETWEEN DataInicio AND DataFim) "
             SQL += "ORDER BY Progressao "
 
-            Dim dtEscalao As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtEscalao As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             Dim ProgressaoMaxima As Integer = 0
             For Each rEsc As DataRow In dtEscalao.Rows
                 Dim PKTempoServico As Integer = rEsc.Try("Pk_PessoalTempoServico", 0)
@@ -445,7 +445,7 @@ Namespace LorroTix
             ' DataFim was set.
             SQL += "WHERE (FK_Pessoal = " & PKPessoal & ") AND (PK_PessoalTempoServico NOT IN " & BuildIN(LstTempoServico, "-1") & ") "
             SQL += "AND (DataInicio  > '" & DataFim.ToSqlDate & "') "
-            dtEscalao = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            dtEscalao = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             ' SUM with no GROUP BY returns exactly one row. Total is NULL when no later periods
             ' match.
             If dtEscalao.Rows.Count > 0 Then
@@ -468,9 +468,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.103"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -490,7 +490,7 @@ Namespace LorroTix
                  "WHERE (Ver = '" & Version() & "') " & _
                  "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             CriaCampo("ProfessorTitular", "Pessoal", "BIT NULL", "0")
@@ -512,9 +512,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.104"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -534,13 +534,13 @@ Namespace LorroTix
                  "WHERE (Ver = '" & Version() & "') " & _
                  "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             SQL = "SELECT PK_GrupoDocencia, CodGrup, GrupoDocencia "
             SQL += "FROM ME_GrupoDocencia "
             SQL += "WHERE  (CodGrup = '997') "
-            dt = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            dt = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             ' Keeps the first row returned and deletes the others. The query has no ORDER BY, so
             ' which row survives is not fixed by this code. With fewer than two rows, nothing is
             ' deleted.
@@ -553,7 +553,7 @@ Namespace LorroTix
                     End If
                     Dim PK As Integer = row.Try("PK_GrupoDocencia", 0)
                     Dim DEL As String = "DELETE FROM ME_GrupoDocencia WHERE (PK_GrupoDocencia = " & PK & ")"
-                    GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, DEL, GalmelioMais.Core.SQL.EmptyParam)
+                    InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, DEL, InovarMais.Core.SQL.EmptyParam)
                     i += 1
                 Next
             End If
@@ -570,9 +570,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.105"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -592,7 +592,7 @@ Namespace LorroTix
                  "WHERE (Ver = '" & Version() & "') " &
                  "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             ' A result of 0 is treated as no matching absence type, and then nothing is changed.
@@ -617,9 +617,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.106"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -639,13 +639,13 @@ Namespace LorroTix
                   "WHERE (Ver = '" & Version() & "') " & _
                   "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             SQL = "SELECT AnoCivil " & _
                   "FROM TabelaDadosGeraisVencimentos " + _
                   "WHERE (AnoCivil >= 2017)"
-            Dim dtVenc As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dtVenc As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             For Each rVenc As DataRow In dtVenc.Rows
                 Dim AnoCivil As Integer = rVenc.Try("AnoCivil", 0)
                 ' Fills the Entre12e36Meses column added in 2013.097. Bracket 4 gets 18.91 in both
@@ -670,9 +670,9 @@ Namespace LorroTix
         Implements IUpdateBD
 
         Private _LogVersao As String = "Atualizacao 2013.107"
-        ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+        ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
             Get
-                Return GalmelioMais.Core.Shared.BdItem.Pessoal
+                Return InovarMais.Core.Shared.BdItem.Pessoal
             End Get
         End Property
 
@@ -692,7 +692,7 @@ Namespace LorroTix
                  "WHERE (Ver = '" & Version() & "') " &
                  "GROUP BY PK_Versao"
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
             If dt.Rows.Count > 0 Then Exit Sub
 
             ' Sets the meal allowance to 4.77 for every calendar year from 2017 on. ModifiedBy
@@ -701,7 +701,7 @@ Namespace LorroTix
                   "ModifiedOn = GETDATE(), " &
                   "ModifiedBy = '" & _LogVersao & "' " &
                   "WHERE (AnoCivil >= 2017)"
-            GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
 
 
         End Sub

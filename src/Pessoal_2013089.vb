@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>
@@ -15,9 +15,9 @@ Friend Class Pessoal_2013089 : Inherits PessoalHelper : Implements IUpdateBD
     ''' the Pessoal provider, so this property and those connection choices point at the same
     ''' database.
     ''' </summary>
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
     ''' <summary>
@@ -50,7 +50,7 @@ Friend Class Pessoal_2013089 : Inherits PessoalHelper : Implements IUpdateBD
         ' declares cannot drift apart. GROUP BY only collapses repeated rows for the same key; the
         ' check below needs only whether any row came back.
         sql = "SELECT PK_Versao FROM Versao WHERE (Ver = '" & Version() & "') GROUP BY PK_Versao"
-        Dim server As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        Dim server As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
         ' Any matching Versao row ends the run before a column is added or a value is overwritten.
         ' Rerunning this step against an already upgraded database therefore changes nothing here.
         If server.Rows.Count > 0 Then Exit Sub
@@ -317,7 +317,7 @@ Friend Class Pessoal_2013089 : Inherits PessoalHelper : Implements IUpdateBD
         sql &= "UPDATE TabelaRubricas Set Classificacao_POC = '252911802211' WHERE ClassificacaoEconomica = '040802 B0B0' OR ClassificacaoEconomica = '040802 B0B9' "
         ' The whole multi-statement batch goes out in one X call on the Pessoal provider with no
         ' parameters. Every value is a literal inside the SQL text.
-        GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
     End Sub
 
     ''' <summary>
@@ -365,7 +365,7 @@ Friend Class Pessoal_2013089 : Inherits PessoalHelper : Implements IUpdateBD
         sql &= "UPDATE Descontos Set Classificacao_POC_D = '245321111', Classificacao_POC_ND = '245321112' WHERE TipoDesconto = 80 "
         ' Runs the deduction batch as one call on the same Pessoal provider, after the pay-item
         ' batch has finished.
-        GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
     End Sub
 
     ''' <summary>

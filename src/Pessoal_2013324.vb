@@ -1,6 +1,6 @@
 Imports LorroTix.DALPESSOAL
 Imports LorroTix.SubSonicHelper
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Namespace LorroTix
 ''' <summary>
 ''' Upgrade step 2013.324 on the staff database. Its only change is one new bank record.
@@ -11,9 +11,9 @@ Friend Class Pessoal_2013324
 
     Private _LogVersao As String = "Atualização 2013.324"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.bd_pessoal
+            Return InovarMais.Core.Shared.BdItem.bd_pessoal
         End Get
     End Property
 

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports LorroTix.DALPESSOAL
 Imports LorroTix.SubSonicHelper
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 
@@ -16,9 +16,9 @@ Friend Class Pessoal_2013331
 
     Private _LogVersao As String = "Atualização 2013.331"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.bd_pessoal
+            Return InovarMais.Core.Shared.BdItem.bd_pessoal
         End Get
     End Property
 

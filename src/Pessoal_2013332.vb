@@ -1,7 +1,7 @@
 Imports LorroTix.DALPESSOAL
 Imports LorroTix.SubSonicHelper
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 Namespace LorroTix
 ''' <summary>
 ''' Upgrade step 2013.332. It loads the 2024 holidays, updates the family allowance and disability
@@ -14,9 +14,9 @@ Friend Class Pessoal_2013332
 
     Private _LogVersao As String = "Atualização 2013.332"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.bd_pessoal
+            Return InovarMais.Core.Shared.BdItem.bd_pessoal
         End Get
     End Property
 

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports Newtonsoft.Json
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 Imports i9.Services
 Imports LorroTix.SubSonicHelper
 Imports ServiceStack.DataAnnotations

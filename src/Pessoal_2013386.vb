@@ -1,8 +1,8 @@
 Imports LorroTix.Helpers
-Imports GalmelioMais
-Imports GalmelioMais.Core
+Imports InovarMais
+Imports InovarMais.Core
 Imports i9.Services.DataBase
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 ''' <summary>
@@ -14,7 +14,7 @@ Class Pessoal_2013386
 
     Dim _LogVersao As String = "Atualização 2013.386"
 
-    ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
             Return Core.Shared.BdItem.Pessoal
         End Get

@@ -1,8 +1,8 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.SQL
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.SQL
 Imports i9.Services
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 ''' <summary>

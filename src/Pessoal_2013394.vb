@@ -1,9 +1,9 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.SQL
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.SQL
 Imports i9.Services
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 
 Namespace LorroTix

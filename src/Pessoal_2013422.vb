@@ -1,5 +1,5 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.[Shared]
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
 
 Namespace LorroTix
 ''' <summary>
@@ -12,7 +12,7 @@ Friend Class Pessoal_2013422
 
     Dim _LogVersao As String = "Atualização 2013.422"
 
-    Public ReadOnly Property Bd As MilaLia.Core.[Shared].BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.[Shared].BdItem Implements IUpdateBD.Bd
         Get
             Return [Shared].BdItem.escola
         End Get

@@ -1,4 +1,4 @@
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>
@@ -11,7 +11,7 @@ Friend Class Pessoal_2013423
 
     Dim _LogVersao As String = "Atualização 2013.423"
 
-    Public ReadOnly Property Bd As MilaLia.Core.[Shared].BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.[Shared].BdItem Implements IUpdateBD.Bd
         Get
             Return [Shared].BdItem.escola
         End Get

@@ -1,6 +1,6 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.[Shared]
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 ''' <summary>
@@ -14,7 +14,7 @@ Friend Class Pessoal_2013424
 
     Dim _LogVersao As String = "Atualização 2013.424"
 
-    Public ReadOnly Property Bd As MilaLia.Core.[Shared].BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.[Shared].BdItem Implements IUpdateBD.Bd
         Get
             Return [Shared].BdItem.escola
         End Get

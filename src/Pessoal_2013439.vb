@@ -1,7 +1,7 @@
 Imports LorroTix.SubSonicHelper
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 Namespace LorroTix
 Friend Class Pessoal_2013439
     Inherits PessoalHelper

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 ''' <summary>

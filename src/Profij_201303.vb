@@ -1,5 +1,5 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.SQL
+Imports InovarMais.Core
+Imports InovarMais.Core.SQL
 
 Namespace LorroTix
 

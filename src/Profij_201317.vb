@@ -1,7 +1,7 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.SQL
-Imports MilaLia.Core.Extensions.StringExt
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.SQL
+Imports InovarMais.Core.Extensions.StringExt
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 

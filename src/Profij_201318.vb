@@ -1,6 +1,6 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.SQL
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.SQL
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 

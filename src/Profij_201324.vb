@@ -1,4 +1,4 @@
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 

@@ -188,9 +188,9 @@ Friend Class Regular_2012132
         Return "2012.132"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.regular
+            Return InovarMais.Core.Shared.BdItem.regular
         End Get
     End Property
 

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 ''' <summary>
@@ -38,9 +38,9 @@ Friend Class Regular_2012133
         Return "2012.133"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.regular
+            Return InovarMais.Core.Shared.BdItem.regular
         End Get
     End Property
 

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix
 Friend Class Regular_2012134
@@ -78,22 +78,22 @@ Friend Class Regular_2012134
         ' Copies AnoLectivoInicio into AnoLectivoFim for every course with FK_NivelEnsino 28 or 29
         ' and CursoOficial = 0, ending it in its starting school year. A rerun leaves the same
         ' years but refreshes ModifiedBy and ModifiedOn.
-        SQL.X(GalmelioMais.Core.Shared.BdItem.regular, "UPDATE C_Curso SET AnoLectivoFim = AnoLectivoInicio, ModifiedBy = '" & MyBase.By & "', ModifiedOn = GETDATE() WHERE FK_NivelEnsino IN (28, 29) AND CursoOficial = 0", SQL.EmptyParam)
+        SQL.X(InovarMais.Core.Shared.BdItem.regular, "UPDATE C_Curso SET AnoLectivoFim = AnoLectivoInicio, ModifiedBy = '" & MyBase.By & "', ModifiedOn = GETDATE() WHERE FK_NivelEnsino IN (28, 29) AND CursoOficial = 0", SQL.EmptyParam)
     End Sub
 
     Private Sub FillTipoAvaliacaoCEF()
         ' Only distribution rows whose FK_TipoAvaliacao is NULL or 0 take their course's value.
         ' Values already set are kept, and a rerun touches only rows still empty.
-        SQL.X(GalmelioMais.Core.Shared.BdItem.regular, "UPDATE C_DistribuicaoCurricular SET FK_TipoAvaliacao = C_Curso.FK_TipoAvaliacao, ModifiedBy = '" & MyBase.By & "', ModifiedOn = GETDATE() FROM C_Curso JOIN C_MatrizCurricular ON PK_Curso = FK_Curso JOIN C_DistribuicaoCurricular ON PK_MatrizCurricular = FK_MatrizCurricular WHERE ISNULL(C_DistribuicaoCurricular.FK_TipoAvaliacao, 0) = 0 AND FK_NivelEnsino IN (14, 15, 16, 17, 23, 24, 25, 27)", SQL.EmptyParam)
+        SQL.X(InovarMais.Core.Shared.BdItem.regular, "UPDATE C_DistribuicaoCurricular SET FK_TipoAvaliacao = C_Curso.FK_TipoAvaliacao, ModifiedBy = '" & MyBase.By & "', ModifiedOn = GETDATE() FROM C_Curso JOIN C_MatrizCurricular ON PK_Curso = FK_Curso JOIN C_DistribuicaoCurricular ON PK_MatrizCurricular = FK_MatrizCurricular WHERE ISNULL(C_DistribuicaoCurricular.FK_TipoAvaliacao, 0) = 0 AND FK_NivelEnsino IN (14, 15, 16, 17, 23, 24, 25, 27)", SQL.EmptyParam)
     End Sub
 
     Public Overrides Function Version() As String
         Return "2012.134"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.regular
+            Return InovarMais.Core.Shared.BdItem.regular
         End Get
     End Property
 

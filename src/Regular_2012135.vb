@@ -1,6 +1,6 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 ''' <summary>
@@ -29,7 +29,7 @@ Friend Class Regular_2012135
                                             "   PK_LinhaMatricula, " & _
                                             "   M_LinhaMatricula.TransitaAno "
 
-        Dim vlDtMatriculas As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.regular, vlsSQLGetMacriculas, SQL.EmptyParam)
+        Dim vlDtMatriculas As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.regular, vlsSQLGetMacriculas, SQL.EmptyParam)
 
         Dim vlPkList As List(Of Integer) = vlDtMatriculas.Distinct("PK_Matricula")
 
@@ -48,7 +48,7 @@ Friend Class Regular_2012135
                                                       "       PK_LinhaMatricula," & _
                                                       "       M_LinhaMatricula.TransitaAno "
 
-            Dim vldt As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.regular, vlsSQLGetMatLinesTransita, SQL.EmptyParam)
+            Dim vldt As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.regular, vlsSQLGetMatLinesTransita, SQL.EmptyParam)
             Dim vlaTransita() As DataRow = vldt.Select(" TransitaAno = 1 ")
             Dim vlValToPut As Integer = If(vlaTransita.Count = 0, 0, 1)
 
@@ -65,7 +65,7 @@ Friend Class Regular_2012135
                                                 " WHERE PK_LinhaMatricula = " & vlPkLinhaMatToUpdate &
                                                 " and TransitaAno is null "
 
-                SQL.X(GalmelioMais.Core.Shared.BdItem.regular, vlsSqlUpToLines, SQL.EmptyParam)
+                SQL.X(InovarMais.Core.Shared.BdItem.regular, vlsSqlUpToLines, SQL.EmptyParam)
             Next
 
         Next
@@ -76,9 +76,9 @@ Friend Class Regular_2012135
         Return "2012.135"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.regular
+            Return InovarMais.Core.Shared.BdItem.regular
         End Get
     End Property
 

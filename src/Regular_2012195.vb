@@ -1,6 +1,6 @@
 Imports System.Data
-Imports GalmelioMais
-Imports GalmelioMais.Core
+Imports InovarMais
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>

@@ -1,5 +1,5 @@
-Imports GalmelioMais
-Imports GalmelioMais.Core
+Imports InovarMais
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>

@@ -1,9 +1,9 @@
 Imports System.Data
-Imports GalmelioMais
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Collections
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Collections
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 ''' <summary>

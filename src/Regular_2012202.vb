@@ -1,5 +1,5 @@
-Imports MilaLia.Core
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 Namespace LorroTix
 Friend Class Regular_2012202
     Inherits RegularHelper

@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 ''' <summary>
@@ -22,7 +22,7 @@ Friend Class Regular_2012254
         Return "2012.254"
     End Function
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
             Return [Shared].BdItem.Galmelio
         End Get

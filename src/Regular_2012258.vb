@@ -19,9 +19,9 @@ Class Regular_2012258
         MotherRun(pkEscola)
     End Sub
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Galmelio
+            Return InovarMais.Core.Shared.BdItem.Galmelio
         End Get
     End Property
 

@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 ''' <summary>

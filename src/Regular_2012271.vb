@@ -6,22 +6,22 @@ Namespace LorroTix
 ''' </summary>
 Class Regular_2012271
     Inherits RegularHelper
-    Implements InovarMais.Core.Shared.IUpdateBD
+    Implements LorroTix.IUpdateBD
 
-    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements InovarMais.Core.Shared.IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements LorroTix.IUpdateBD.Bd
         Get
             Return BdItem.Colegio
         End Get
     End Property
 
-    Public ReadOnly Property CreatedOn As Date Implements InovarMais.Core.Shared.IUpdateBD.CreatedOn
+    Public ReadOnly Property CreatedOn As Date Implements LorroTix.IUpdateBD.CreatedOn
         Get
             Return New Date(2017, 1, 27, 17, 24, 00)
         End Get
     End Property
 
 
-    Public Sub Run(pkEscola As Integer) Implements InovarMais.Core.Shared.IUpdateBD.Run
+    Public Sub Run(pkEscola As Integer) Implements LorroTix.IUpdateBD.Run
         MotherRun(pkEscola)
     End Sub
 

@@ -1,13 +1,13 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Friend Class Regular_2012286
     Inherits LorroTix.RegularHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Secundario
+            Return InovarMais.Core.Shared.BdItem.Secundario
         End Get
     End Property
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn

@@ -1,14 +1,14 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 Friend Class Regular_2012287
     Inherits LorroTix.RegularHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Secundario
+            Return InovarMais.Core.Shared.BdItem.Secundario
         End Get
     End Property
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn

@@ -1,14 +1,14 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix
 Friend Class Regular_2012289
     Inherits LorroTix.RegularHelper
     Implements IUpdateBD
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Secundario
+            Return InovarMais.Core.Shared.BdItem.Secundario
         End Get
     End Property
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
@@ -23,18 +23,18 @@ Friend Class Regular_2012289
         ' Lists every vocational module year with hours above zero, in non-official courses
         ' starting 2016 or later. Soft-deleted modules and distributions are excluded.
         Dim Q As String = "select PK_MatrizCurricular, PK_MatrizModuloVocacional, FK_Ano from C_MatrizCurricular join V_MatrizModuloVocacional mv on PK_MatrizCurricular = FK_MatrizCurricular join C_Curso on FK_Curso = PK_Curso join V_DistribuicaoModuloVocacional dv on PK_MatrizModuloVocacional = FK_MatrizModuloVocacional where CursoOficial = 0 and AnoLectivoInicio >= 2016 and dv.CargaHoraria > 0 and mv.DeletedOn is null and dv.DeletedOn is null "
-        Dim dtModulos As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.Secundario, Q, SQL.EmptyParam)
+        Dim dtModulos As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Secundario, Q, SQL.EmptyParam)
         ' With no modules there is nothing to link, and an empty list would give an invalid IN ().
         If dtModulos.Rows.Count = 0 Then
             Exit Sub
         End If
 
-        Dim lMatriz As List(Of Integer) = GalmelioMais.Core.Extensions.Data.DataTables.Distinct(dtModulos, "PK_MatrizCurricular")
+        Dim lMatriz As List(Of Integer) = InovarMais.Core.Extensions.Data.DataTables.Distinct(dtModulos, "PK_MatrizCurricular")
 
         ' The left join keeps enrolment lines that have no module link yet. Those rows still
         ' supply PK_LinhaMatricula and FK_SituacaoMatricula.
         Q = "select FK_MatrizCurricular, PK_LinhaMatricula, PK_LinhaMatriculaModuloVocacional, FK_MatrizModuloVocacional, FK_SituacaoMatricula, FK_Nivel from M_OfertaCurricular join M_OfertaTurno on PK_OfertaCurricular = FK_OfertaCurricular join M_LinhaMatricula on PK_OfertaTurno = FK_OfertaTurno join M_Matricula on FK_Matricula = PK_Matricula left join V_LinhaMatriculaModuloVocacional on PK_LinhaMatricula = FK_LinhaMatricula where FK_MatrizCurricular in (" & String.Join(", ", lMatriz) & ")"
-        Dim dtLMat As DataTable = SQL.Q(GalmelioMais.Core.Shared.BdItem.Secundario, Q, SQL.EmptyParam)
+        Dim dtLMat As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Secundario, Q, SQL.EmptyParam)
 
         Dim lInsert As New List(Of String)
 
@@ -69,7 +69,7 @@ Friend Class Regular_2012289
             For c As Integer = 0 To lInsert.Count - 1 Step 200
                 Dim cmd As IEnumerable(Of String) = lInsert.Skip(c).Take(200)
 
-                SQL.X(GalmelioMais.Core.Shared.BdItem.Secundario, String.Join(";", cmd), SQL.EmptyParam)
+                SQL.X(InovarMais.Core.Shared.BdItem.Secundario, String.Join(";", cmd), SQL.EmptyParam)
             Next
         End If
 

@@ -8,25 +8,25 @@ Namespace LorroTix
 ''' </summary>
 Friend Class Regular_2012294
     Inherits RegularHelper
-    Implements InovarMais.Core.Shared.IUpdateBD
+    Implements LorroTix.IUpdateBD
 
     Public Overrides Function Version() As String
         Return "2012.294"
     End Function
 
-    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements InovarMais.Core.Shared.IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements LorroTix.IUpdateBD.Bd
         Get
             Return InovarMais.Core.Shared.BdItem.Inovar
         End Get
     End Property
 
-    Public ReadOnly Property CreatedOn As Date Implements InovarMais.Core.Shared.IUpdateBD.CreatedOn
+    Public ReadOnly Property CreatedOn As Date Implements LorroTix.IUpdateBD.CreatedOn
         Get
             Return New Date(2017, 10, 23, 16, 0, 0)
         End Get
     End Property
 
-    Public Overloads Sub Run(pkEscola As Integer) Implements InovarMais.Core.Shared.IUpdateBD.Run
+    Public Overloads Sub Run(pkEscola As Integer) Implements LorroTix.IUpdateBD.Run
         MotherRun(pkEscola)
     End Sub
 

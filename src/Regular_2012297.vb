@@ -1,25 +1,25 @@
 Namespace LorroTix
 Friend Class Regular_2012297
     Inherits RegularHelper
-    Implements InovarMais.Core.Shared.IUpdateBD
+    Implements LorroTix.IUpdateBD
 
     Public Overrides Function Version() As String
         Return "2012.297"
     End Function
 
-    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements InovarMais.Core.Shared.IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements LorroTix.IUpdateBD.Bd
         Get
             Return InovarMais.Core.Shared.BdItem.Inovar
         End Get
     End Property
 
-    Public ReadOnly Property CreatedOn As Date Implements InovarMais.Core.Shared.IUpdateBD.CreatedOn
+    Public ReadOnly Property CreatedOn As Date Implements LorroTix.IUpdateBD.CreatedOn
         Get
             Return New Date(2017, 11, 15, 16, 0, 0)
         End Get
     End Property
 
-    Public Overloads Sub Run(pkEscola As Integer) Implements InovarMais.Core.Shared.IUpdateBD.Run
+    Public Overloads Sub Run(pkEscola As Integer) Implements LorroTix.IUpdateBD.Run
         MotherRun(pkEscola)
     End Sub
 

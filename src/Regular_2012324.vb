@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 
 Namespace LorroTix

@@ -1,8 +1,8 @@
 Imports LorroTix.AlunosOrmModel
 Imports LorroTix.Utils
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 Imports ServiceStack.OrmLite
 
 Namespace LorroTix

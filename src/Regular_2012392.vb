@@ -1,7 +1,7 @@
 Imports LorroTix.Utils
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix
 Friend Class Regular_2012392

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Shared.Utility
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Shared.Utility
 Namespace LorroTix
 Friend Class Regular_2012418
     Inherits RegularHelper

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports MilaLia.Core.[Shared]
+Imports InovarMais.Core.[Shared]
 
 Namespace LorroTix
 Class Regular_2012429

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports MilaLia.Core
-Imports MilaLia.Core.[Shared]
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
 
 Namespace LorroTix
 Class Regular_2012430

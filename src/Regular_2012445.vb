@@ -1,7 +1,7 @@
 Imports i9.Services
 Imports System.Data.SqlClient
 Imports ServiceStack.OrmLite
-Imports MilaLia.Core.[Shared]
+Imports InovarMais.Core.[Shared]
 
 Namespace LorroTix
 Class Regular_2012445

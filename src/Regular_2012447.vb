@@ -1,9 +1,9 @@
 Imports i9.Services
 Imports System.Data.SqlClient
 Imports ServiceStack.OrmLite
-Imports MilaLia.Core
-Imports MilaLia.Core.[Shared]
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
+Imports InovarMais.Core.Extensions.Data
 Imports LorroTix.Utils
 
 Namespace LorroTix

@@ -1,5 +1,5 @@
 Imports ServiceStack.OrmLite
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 Imports LorroTix.AlunosOrmModel
 
 Namespace LorroTix

@@ -1,5 +1,5 @@
 Imports LorroTix
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Class Regular_2012488 'ex: Regular_2012204
@@ -7,9 +7,9 @@ Class Regular_2012488 'ex: Regular_2012204
     Implements IUpdateBD
 
 #Region "Propriedades"
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.BdRegular
+            Return InovarMais.Core.Shared.BdItem.BdRegular
         End Get
     End Property
 
@@ -33,11 +33,11 @@ Class Regular_2012488 'ex: Regular_2012204
         Try
             ' Only test teacher rows with aplicacaoOrigem 2, a null or 0 Fk_Ano and a matching
             ' class get that class's year, so a rerun changes nothing.
-            MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.BdRegular, "update t 
+            InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BdRegular, "update t 
                                 set Fk_Ano = m.FK_Ano
                                 FROM P_ProfessorTeste t
                                 inner join M_Turma m on fk_turma = pk_turma
-                                where aplicacaoOrigem = 2 AND isnull(t.fk_ano,0)= 0", MilaLia.Core.SQL.EmptyParam)
+                                where aplicacaoOrigem = 2 AND isnull(t.fk_ano,0)= 0", InovarMais.Core.SQL.EmptyParam)
         Catch
         End Try
     End Sub

@@ -1,5 +1,5 @@
 Imports LorroTix
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Class Regular_2012489 'ex: Regular_2012204
@@ -7,9 +7,9 @@ Class Regular_2012489 'ex: Regular_2012204
     Implements IUpdateBD
 
 #Region "Propriedades"
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.BdRegular
+            Return InovarMais.Core.Shared.BdItem.BdRegular
         End Get
     End Property
 

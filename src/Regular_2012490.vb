@@ -1,5 +1,5 @@
 Imports LorroTix
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Class Regular_2012490 'ex: Regular_2012204
@@ -7,9 +7,9 @@ Class Regular_2012490 'ex: Regular_2012204
     Implements IUpdateBD
 
 #Region "Propriedades"
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.BdRegular
+            Return InovarMais.Core.Shared.BdItem.BdRegular
         End Get
     End Property
 
@@ -35,10 +35,10 @@ Class Regular_2012490 'ex: Regular_2012204
 
         ' Deletes links whose FK_DisciplinaENES matches no C_DisciplinaENES row, including a null
         ' FK; matched links stay, so a second run removes nothing more.
-        MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.BdRegular, "delete lig
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BdRegular, "delete lig
                                 from dbo.M_LigacaoExameDisciplinaENES lig
                                 left join dbo.C_DisciplinaENES denes ON denes.PK_DisciplinaEnes = lig.FK_DisciplinaENES
-                                where denes.PK_DisciplinaEnes is null", MilaLia.Core.SQL.EmptyParam)
+                                where denes.PK_DisciplinaEnes is null", InovarMais.Core.SQL.EmptyParam)
 
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Imports LorroTix
-Imports MilaLia.Core
+Imports InovarMais.Core
 
 Namespace LorroTix
 Class Regular_2012491 'ex: Regular_2012204
@@ -7,9 +7,9 @@ Class Regular_2012491 'ex: Regular_2012204
     Implements IUpdateBD
 
 #Region "Propriedades"
-    Public ReadOnly Property Bd As MilaLia.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return MilaLia.Core.Shared.BdItem.BdRegular
+            Return InovarMais.Core.Shared.BdItem.BdRegular
         End Get
     End Property
 
@@ -36,14 +36,14 @@ Class Regular_2012491 'ex: Regular_2012204
         ' FK_Disciplina 1337, which the second statement then removes. In the other order those
         ' links would stay. The second statement drops every row for 1337, not only those tied to
         ' exam '724'.
-        MilaLia.Core.SQL.X(MilaLia.Core.Shared.BdItem.BdRegular, "delete M_LigacaoExameDisciplinaENES
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BdRegular, "delete M_LigacaoExameDisciplinaENES
 From M_LigacaoExameDisciplinaENES d
 Join C_DisciplinaENES de on  de.Pk_DisciplinaEnes = d.Fk_DisciplinaENES
 where CodExame = '724' and FK_Disciplina = 1337;
 
 delete C_DisciplinaENES
 From C_DisciplinaENES
-where FK_Disciplina = 1337;", MilaLia.Core.SQL.EmptyParam)
+where FK_Disciplina = 1337;", InovarMais.Core.SQL.EmptyParam)
 
     End Sub
 End Class

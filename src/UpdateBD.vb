@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core.Extensions.Data
 Imports ServiceStack.OrmLite
 
 Namespace LorroTix
@@ -14,9 +14,9 @@ Class Pessoal_2013467
     ''' </summary>
     Private _LogVersao As String = "Atualização 2013.467"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -36,13 +36,13 @@ Class Pessoal_2013467
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Dim sql As String = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Version", Version))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("Version", Version))
         ' Any Versao row holding this version means the update has already run, so every ChildRun
         ' here stops at this check.
         If dd.Rows.Count > 0 Then Exit Sub 'Já foram inseridos
 
         sql = "SELECT NC FROM Escola GROUP BY NC"
-        dd = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        dd = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
         If dd.Rows.Count > 0 Then
             ' Only the first NC row is checked; with several distinct NC values, which one comes
             ' first depends on the order SQL Server returns them. A NULL or missing NC falls back
@@ -59,7 +59,7 @@ Class Pessoal_2013467
                 ' never reached.
                 sql &= "where pessoal.docente = 'S' and isnull(pessoal.deleted,0) = 0 and isnull(pessoal.Activo,0) <> 0 and (idcategoria < 0)"
 
-                dd = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+                dd = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
                 For Each r As System.Data.DataRow In dd.Rows
                     Dim IDCategoria As Integer = r.Try("idcategoria", 0)
 
@@ -116,9 +116,9 @@ Class Pessoal_2013467
         sql &= "GrupoEscalao ON Escaloes.IDGrupoEscalao = GrupoEscalao.PK_GrupoEscalao "
         ' Rows already at NovoValor are skipped, so a rerun neither rewrites nor logs them again.
         sql &= "WHERE (GrupoEscalao.IDCategoria = @IDCategoria) AND (Escaloes.Indice = @Indice) AND (Escaloes.Vencimento <> @NovoValor) "
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("IDCategoria", IDCategoria),
-                                                    {GalmelioMais.Core.SQL.Parameter("Indice", Indice),
-                                                     GalmelioMais.Core.SQL.Parameter("NovoValor", CStr(NovoValor).Replace(",", "."))})
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("IDCategoria", IDCategoria),
+                                                    {InovarMais.Core.SQL.Parameter("Indice", Indice),
+                                                     InovarMais.Core.SQL.Parameter("NovoValor", CStr(NovoValor).Replace(",", "."))})
         ' An Integer used as a condition is True for any nonzero count.
         If dd.Rows.Count Then
             For Each r As System.Data.DataRow In dd.Rows
@@ -130,15 +130,15 @@ Class Pessoal_2013467
                 ' Para:1770.69".
                 sql = "INSERT INTO D_LOG (AnoEconomico, TipoLOG, RegistoLOG, AnexoLOG, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) "
                 sql &= "VALUES (@Ano, @AtualizaTabelaEscaloes, @Texto, NULL, GETDATE(), @UtilizadorLOG, GETDATE(), @UtilizadorLOG)"
-                GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Ano", Ano),
-                                           {GalmelioMais.Core.SQL.Parameter("AtualizaTabelaEscaloes", "ATUALIZACAO TABELA ESCALOES D " & Ano & ""),
-                                            GalmelioMais.Core.SQL.Parameter("Texto", registo),
-                                            GalmelioMais.Core.SQL.Parameter("UtilizadorLOG", UtilizadorLOG)})
+                InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.Parameter("Ano", Ano),
+                                           {InovarMais.Core.SQL.Parameter("AtualizaTabelaEscaloes", "ATUALIZACAO TABELA ESCALOES D " & Ano & ""),
+                                            InovarMais.Core.SQL.Parameter("Texto", registo),
+                                            InovarMais.Core.SQL.Parameter("UtilizadorLOG", UtilizadorLOG)})
                 ' Each row is updated in its own statement. A failure part-way leaves the earlier
                 ' rows already changed and logged.
                 sql = "UPDATE Escaloes SET Vencimento = @NovoValor WHERE (PK_Escaloes = @PK) "
-                GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("NovoValor", CStr(NovoValor).Replace(",", ".")),
-                                      {GalmelioMais.Core.SQL.Parameter("PK", PK_Escaloes)})
+                InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.Parameter("NovoValor", CStr(NovoValor).Replace(",", ".")),
+                                      {InovarMais.Core.SQL.Parameter("PK", PK_Escaloes)})
             Next
         End If
 
@@ -156,7 +156,7 @@ Class Pessoal_2013467
         ' is logged and overwritten even when already equal. Activo <> 0 also drops rows where
         ' Activo is NULL.
         Dim sql As String = "SELECT PK_Pessoal, RemuneracaoTransitoria FROM Pessoal WHERE (RemuneracaoTransitoria > 0) AND (Indice = @Indice) AND (Activo <> 0) AND (Docente = 'S') "
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Indice", Indice))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.Parameter("Indice", Indice))
         For Each r As System.Data.DataRow In dd.Rows
             Dim PK_Pessoal As Integer = r.Try("PK_Pessoal", 0)
             Dim RemuneracaoTransitoria As Double = r.Try(Of Double)("RemuneracaoTransitoria", 0)
@@ -166,14 +166,14 @@ Class Pessoal_2013467
             Dim registo As String = "PK:" & PK_Pessoal & ", Remun:" & RemuneracaoTransitoria & ""
             sql = "INSERT INTO D_LOG (AnoEconomico, TipoLOG, RegistoLOG, AnexoLOG, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) "
             sql &= "VALUES (@Ano, @AtualizaVBContratados, @Texto, NULL, GETDATE(), @UtilizadorLOG, GETDATE(), @UtilizadorLOG)"
-            GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Ano", Ano),
-                                       {GalmelioMais.Core.SQL.Parameter("AtualizaVBContratados", "ATUALIZACAO VENC BASE CONTRATADOS " & Indice & " - " & VencBase & " DOCENTES"),
-                                        GalmelioMais.Core.SQL.Parameter("Texto", registo),
-                                        GalmelioMais.Core.SQL.Parameter("UtilizadorLOG", UtilizadorLOG)})
+            InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.Parameter("Ano", Ano),
+                                       {InovarMais.Core.SQL.Parameter("AtualizaVBContratados", "ATUALIZACAO VENC BASE CONTRATADOS " & Indice & " - " & VencBase & " DOCENTES"),
+                                        InovarMais.Core.SQL.Parameter("Texto", registo),
+                                        InovarMais.Core.SQL.Parameter("UtilizadorLOG", UtilizadorLOG)})
 
             sql = "UPDATE Pessoal SET RemuneracaoTransitoria = @VencBase WHERE (PK_Pessoal = @PK)"
-            GalmelioMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("VencBase", CStr(VencBase).Replace(",", ".")),
-                                  {GalmelioMais.Core.SQL.Parameter("PK", PK_Pessoal)})
+            InovarMais.Core.SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.Parameter("VencBase", CStr(VencBase).Replace(",", ".")),
+                                  {InovarMais.Core.SQL.Parameter("PK", PK_Pessoal)})
         Next
 
     End Sub
@@ -189,9 +189,9 @@ Class Pessoal_2013468
 
     Private _LogVersao As String = "Atualização 2013.468"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -211,7 +211,7 @@ Class Pessoal_2013468
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Dim sql As String = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Version", Version))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("Version", Version))
         If dd.Rows.Count > 0 Then Exit Sub 'Já foram inseridos
 
         'A) Grupos Comunicação - grelha nova IDJustificacaoFaltas
@@ -253,9 +253,9 @@ Class Pessoal_2013469
 
     Private _LogVersao As String = "Atualização 2013.469"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -275,12 +275,12 @@ Class Pessoal_2013469
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Dim sql As String = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Version", Version))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("Version", Version))
         If dd.Rows.Count > 0 Then Exit Sub 'Já foram inseridos
         ' The WHERE matches only the old spelling, so once renamed, a repeat finds nothing to
         ' change. ModifiedBy is set to _LogVersao.
         sql = "UPDATE FreguesiasSIOE SET Freguesia = 'Póvoa de Santo Adrião e Olival de Basto', ModifiedOn = GETDATE(), ModifiedBy = '" & _LogVersao & "' WHERE (Freguesia = 'Póvoa de Santo Adrião e Olival Basto')"
-        GalmelioMais.Core.SQL.X(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
     End Sub
 End Class
 #End Region
@@ -292,9 +292,9 @@ Class Pessoal_2013470
 
     Private _LogVersao As String = "Atualização 2013.470"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -314,13 +314,13 @@ Class Pessoal_2013470
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Dim sql As String = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Version", Version))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("Version", Version))
         If dd.Rows.Count > 0 Then Exit Sub 'Já foram inseridos
         ' 7 = Não classificável
         sql = "UPDATE Pessoal SET IdMotivoEntradaEntidadeExercicioFuncoes = 7, ModifiedOn = GETDATE(), ModifiedBy = '" & _LogVersao & "' WHERE (IdMotivoEntradaEntidadeExercicioFuncoes = 3)"
         ' Every Pessoal row with 3 is moved to 7, active or not. After this, no row with 3 remains
         ' for a repeat to touch.
-        GalmelioMais.Core.SQL.X(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.EmptyParam)
+        InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
     End Sub
 
 End Class
@@ -333,9 +333,9 @@ Class Pessoal_2013471
 
     Private _LogVersao As String = "Atualização 2013.471"
 
-    Public ReadOnly Property Bd As GalmelioMais.Core.Shared.BdItem Implements IUpdateBD.Bd
+    Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return GalmelioMais.Core.Shared.BdItem.Pessoal
+            Return InovarMais.Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -355,7 +355,7 @@ Class Pessoal_2013471
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Dim sql As String = "SELECT PK_Versao FROM Versao WHERE (Ver = @Version) GROUP BY PK_Versao"
-        Dim dd As DataTable = GalmelioMais.Core.SQL.Q(GalmelioMais.Core.Shared.BdItem.Pessoal, sql, GalmelioMais.Core.SQL.Parameter("Version", Version))
+        Dim dd As DataTable = InovarMais.Core.SQL.Q(InovarMais.Core.Shared.BdItem.Pessoal, sql, InovarMais.Core.SQL.Parameter("Version", Version))
         If dd.Rows.Count > 0 Then Exit Sub 'Já foram inseridos
 
         '1 campo na tabela

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Avaliacoes
+Imports InovarMais.Core
+Imports InovarMais.Avaliacoes
 Imports LorroTix.DALENSINOBASICO.LogFileDALEB
 
 Imports SubSonic

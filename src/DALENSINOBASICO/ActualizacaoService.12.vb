@@ -1,7 +1,7 @@
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 Imports System.Net.Mail
-Imports GalmelioMais.Interfaces
+Imports InovarMais.Interfaces
 Imports System.ComponentModel.DataAnnotations
 Imports LorroTix.SubSonicHelper.ConnString
 

@@ -1,6 +1,6 @@
 Imports LorroTix.SubSonicHelper
 Imports LorroTix.Modelo
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Namespace LorroTix.DALENSINOBASICO
 Partial Public Class ActualizacaoService
 

@@ -1,4 +1,4 @@
-Imports MilaLia.Core
+Imports InovarMais.Core
 Imports LorroTix.SubSonicHelper
 
 Namespace LorroTix.DALENSINOBASICO

@@ -3,8 +3,8 @@ Imports System.Web.Configuration
 Imports System.Data.SqlClient
 Imports Newtonsoft.Json
 
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 Imports LorroTix.SubSonicHelper.ConnString
 Imports LorroTix.Io
 Imports LorroTix.UtilsValidacao

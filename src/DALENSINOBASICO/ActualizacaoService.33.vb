@@ -1,13 +1,13 @@
 Imports LorroTix.SubSonicHelper
 Imports LorroTix.SubSonicHelper.ConnString
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Imports System.Text.RegularExpressions
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core.DBHelpers
+Imports InovarMais.Core.DBHelpers
 Imports ServiceStack.OrmLite
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix.DALENSINOBASICO
     Partial Public Class ActualizacaoService

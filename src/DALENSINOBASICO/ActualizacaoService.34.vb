@@ -1,5 +1,5 @@
-Imports GalmelioMais.Avaliacoes
-Imports GalmelioMais.Core
+Imports InovarMais.Avaliacoes
+Imports InovarMais.Core
 Imports i9.Services
 Imports LorroTix.DALAvaliacoes.Dtos
 

@@ -19,7 +19,7 @@ Partial Public Class ActualizacaoService
             Next
             ' The six audit columns are always appended after the caller's columns.
             SQL = SQL & ", CreatedOn DATETIME NULL, CreatedBy VARCHAR(255) NULL, ModifiedOn DATETIME NULL, ModifiedBy VARCHAR(255) NULL, DeletedOn DATETIME NULL, DeletedBy VARCHAR(255) NULL)"
-            GalmelioMais.Core.SQL.X(SubsonicProviderHelpers.Basico, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            InovarMais.Core.SQL.X(SubsonicProviderHelpers.Basico, SQL, InovarMais.Core.SQL.EmptyParam)
             Return True
         End If
         Return False

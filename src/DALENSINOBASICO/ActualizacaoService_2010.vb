@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports SubSonic
-Imports MilaLia.Avaliacoes.Enumeradores
-Imports MilaLia.Core
+Imports InovarMais.Avaliacoes.Enumeradores
+Imports InovarMais.Core
 Imports LorroTix.EntidadesModelo
 Imports ServiceStack.OrmLite
 

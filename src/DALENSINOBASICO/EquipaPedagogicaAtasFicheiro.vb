@@ -10,7 +10,7 @@ Imports System.Web
 Imports System.Xml.Linq
 Imports System.Threading
 
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 #End Region
 

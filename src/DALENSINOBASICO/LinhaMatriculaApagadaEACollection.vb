@@ -1,5 +1,5 @@
-Imports MilaLia.Avaliacoes
-Imports MilaLia.Core
+Imports InovarMais.Avaliacoes
+Imports InovarMais.Core
 Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO

@@ -317,7 +317,7 @@ Partial Friend Class ActualizacaoService
         Query &= "WHERE (TABLE_TYPE = 'BASE TABLE') AND (TABLE_NAME = @NomeTabela) "
         Query &= "ORDER BY TABLE_TYPE "
 
-        Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, GalmelioMais.Core.SQL.Parameter(Of String)("NomeTabela", nomeTabela))
+        Dim dt As DataTable = InovarMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, InovarMais.Core.SQL.Parameter(Of String)("NomeTabela", nomeTabela))
 
         Return dt.Rows.Count <> 0
 
@@ -331,7 +331,7 @@ Partial Friend Class ActualizacaoService
     Private Function DaTipoColuna(tabela As String, coluna As String) As String
         Dim Query As String = "SELECT data_type 'Tipo', character_maximum_length 'Maximum Length' FROM information_schema.columns WHERE table_name = @Tabela AND column_name = @Coluna"
 
-        Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, GalmelioMais.Core.SQL.Parameter(Of String)("Tabela", tabela), GalmelioMais.Core.SQL.Parameter(Of String)("Coluna", coluna))
+        Dim dt As DataTable = InovarMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, InovarMais.Core.SQL.Parameter(Of String)("Tabela", tabela), InovarMais.Core.SQL.Parameter(Of String)("Coluna", coluna))
 
         If dt.Rows.Count = 0 Then Return ""
 
@@ -347,7 +347,7 @@ Partial Friend Class ActualizacaoService
         Query &= "WHERE (TABLE_NAME = @NomeTabela) AND (COLUMN_NAME = @Campo) "
         Try
 
-            Dim dt As DataTable = GalmelioMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, GalmelioMais.Core.SQL.Parameter(Of String)("NomeTabela", nomeTabela), GalmelioMais.Core.SQL.Parameter(Of String)("Campo", Campo))
+            Dim dt As DataTable = InovarMais.Core.SQL.Q(SubsonicProviderHelpers.Efa, Query, InovarMais.Core.SQL.Parameter(Of String)("NomeTabela", nomeTabela), InovarMais.Core.SQL.Parameter(Of String)("Campo", Campo))
 
             If dt.Rows.Count = 0 Then
                 Return False
@@ -391,7 +391,7 @@ Partial Friend Class ActualizacaoService
 
             If VerificaExisteCampoTabela(NomeTabela, NomeCampoAntigo) Then
                 Dim query As String = "EXEC sp_rename @ObjName, @NewName, 'COLUMN'"
-                GalmelioMais.Core.SQL.X(SubsonicProviderHelpers.Efa, query, GalmelioMais.Core.SQL.Parameter(Of String)("ObjName", NomeTabela & "." & NomeCampoAntigo), GalmelioMais.Core.SQL.Parameter(Of String)("NewName", NomeCampoNovo))
+                InovarMais.Core.SQL.X(SubsonicProviderHelpers.Efa, query, InovarMais.Core.SQL.Parameter(Of String)("ObjName", NomeTabela & "." & NomeCampoAntigo), InovarMais.Core.SQL.Parameter(Of String)("NewName", NomeCampoNovo))
             End If
 
         Catch ex As Exception

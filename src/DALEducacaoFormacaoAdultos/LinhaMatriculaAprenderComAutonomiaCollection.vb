@@ -1,13 +1,13 @@
 Imports System.ComponentModel.DataAnnotations
 Imports System.ComponentModel.DataAnnotations.Schema
 
-Imports GalmelioMais.Core.Enums
-Imports GalmelioMais.Avaliacoes.Archive.Classes
+Imports InovarMais.Core.Enums
+Imports InovarMais.Avaliacoes.Archive.Classes
 Imports Newtonsoft.Json
 Imports ServiceStack.DataAnnotations
 Imports ServiceStack.OrmLite
-Imports GalmelioMais.Core.Avaliacoes.Models
-Imports GalmelioMais.Avaliacoes.Layout.Classes
+Imports InovarMais.Core.Avaliacoes.Models
+Imports InovarMais.Avaliacoes.Layout.Classes
 
 
 Namespace LorroTix.DALEducacaoFormacaoAdultos

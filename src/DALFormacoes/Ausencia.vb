@@ -8,7 +8,7 @@ Imports System.ComponentModel
 Imports System.ComponentModel.DataAnnotations
 Imports System.ComponentModel.DataAnnotations.Schema
 Imports System.Xml.Serialization
-Imports GalmelioMais.Core.Resources
+Imports InovarMais.Core.Resources
 
 Namespace LorroTix.DALFormacoes
 ''' <summary>

@@ -6,7 +6,7 @@ Imports SubSonic
 Imports SubSonic.Utilities
 Imports System.ComponentModel.DataAnnotations
 Imports System.ComponentModel.DataAnnotations.Schema
-Imports GalmelioMais.Core.Resources
+Imports InovarMais.Core.Resources
 
 Namespace LorroTix.DALFormacoes
 ''' <summary>

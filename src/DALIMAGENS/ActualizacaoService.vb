@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix.DALIMAGENS
 ''' <summary>

@@ -2,7 +2,7 @@
 
 Imports LorroTix.SubSonicHelper.ConnString
 Imports SubSonic
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 #End Region
 

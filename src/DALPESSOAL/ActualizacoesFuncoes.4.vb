@@ -1,6 +1,6 @@
 Imports LorroTix.SubSonicHelper.ConnString
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix.DALPESSOAL
 Partial Public Class ActualizacoesFuncoes

@@ -1,7 +1,7 @@
 Imports LorroTix.SubSonicHelper
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 Namespace LorroTix.DALPESSOAL
     Partial Public Class ActualizacoesFuncoes
 
@@ -151,7 +151,7 @@ Namespace LorroTix.DALPESSOAL
             ' Duplicates are detected by year and date only. An existing holiday on the same date
             ' with another Descricao still stops the insert.
             SQL = "SELECT PK_TabFeriado FROM TabFeriados WHERE (AnoCivil = " & Ano & ") AND (DataFeriado = '" & dia.ToSqlDate & "') GROUP BY PK_TabFeriado"
-            DTResultado = GalmelioMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.EmptyParam)
+            DTResultado = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.EmptyParam)
 
             If DTResultado.Rows.Count > 0 Then Exit Sub
 
@@ -159,7 +159,7 @@ Namespace LorroTix.DALPESSOAL
             ' Ano is stored as AnoCivil as given and is not checked against the year of dia.
             SQL &= "VALUES ('" & dia.ToSqlDate & "', @Descricao, " & AnulaSab & ", " & AnulDom & ", " & Ano & ", " & FeriadoNacional & ", " & FeriadoMunicipal & ", " & FeriadoFixo & ", GETDATE() , @LogVersao, GETDATE() , @LogVersao) "
 
-            GalmelioMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Descricao", Descricao), GalmelioMais.Core.SQL.Parameter("LogVersao", LogVersao))
+            InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Descricao", Descricao), InovarMais.Core.SQL.Parameter("LogVersao", LogVersao))
         End Sub
 
         Public Shared Sub CorrigeFeriado(DiaErrado As Date, DiaCorreto As Date, Descricao As String, LogVersao As String)
@@ -168,13 +168,13 @@ Namespace LorroTix.DALPESSOAL
 
             'Verificar se daddo errado existe... Se não existir sai!
             SQL = "SELECT PK_TabFeriado FROM TabFeriados WHERE (Descricao = @Descricao) AND (DataFeriado = '" & DiaErrado.ToSqlDate & "') GROUP BY PK_TabFeriado"
-            DTResultado = GalmelioMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Descricao", Descricao))
+            DTResultado = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Descricao", Descricao))
 
             If DTResultado.Rows.Count = 0 Then Exit Sub
 
             '---------Se o dado correto já existir sai para evitar duplicações sem necessidade
             SQL = "SELECT PK_TabFeriado FROM TabFeriados WHERE (Descricao = @Descricao) AND (DataFeriado = '" & DiaCorreto.ToSqlDate & "') GROUP BY PK_TabFeriado"
-            DTResultado = GalmelioMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Descricao", Descricao))
+            DTResultado = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Descricao", Descricao))
 
             ' If the corrected date already exists, the wrong row is left as it is rather than
             ' duplicated.
@@ -185,7 +185,7 @@ Namespace LorroTix.DALPESSOAL
             SQL = "UPDATE TabFeriados SET DataFeriado = '" & DiaCorreto.ToSqlDate & "', ModifiedOn = GETDATE(), ModifiedBy = @LogVersao " & _
                   "WHERE (Descricao = @Descricao) AND (DataFeriado = '" & DiaErrado.ToSqlDate & "') "
 
-            GalmelioMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("LogVersao", LogVersao), GalmelioMais.Core.SQL.Parameter("Descricao", Descricao))
+            InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("LogVersao", LogVersao), InovarMais.Core.SQL.Parameter("Descricao", Descricao))
 
         End Sub
 
@@ -197,12 +197,12 @@ Namespace LorroTix.DALPESSOAL
             ' A row counts as existing only when both Tipo and Abreviatura match. The same
             ' abbreviation under another Tipo gets a new row.
             SQL = "SELECT PK_ClassificacaoFalta FROM D_ClassificacaoFalta WHERE (Tipo = " & Tipo & ") AND (Abreviatura = @Abreviatura) GROUP BY PK_ClassificacaoFalta"
-            DTResultado = GalmelioMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Abreviatura", Abreviatura))
+            DTResultado = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Abreviatura", Abreviatura))
 
             If DTResultado.Rows.Count = 0 Then
                 SQL = "INSERT INTO D_ClassificacaoFalta (Tipo, Abreviatura, Descricao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) "
                 SQL &= "VALUES (" & Tipo & ", @Abreviatura, @Descricao, GETDATE(), @Atualizacao, GETDATE(), @Atualizacao)"
-                GalmelioMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Abreviatura", Abreviatura), GalmelioMais.Core.SQL.Parameter("Descricao", Descricao), GalmelioMais.Core.SQL.Parameter("Atualizacao", Atualizacao))
+                InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Abreviatura", Abreviatura), InovarMais.Core.SQL.Parameter("Descricao", Descricao), InovarMais.Core.SQL.Parameter("Atualizacao", Atualizacao))
             End If
 
         End Sub
@@ -215,13 +215,13 @@ Namespace LorroTix.DALPESSOAL
             ' Both Codigo and Designacao must match. The same Codigo with a different Designacao
             ' inserts another row.
             SQL = "SELECT PK_BPBanco FROM BP_Bancos WHERE (Codigo = @Codigo) AND (Designacao = @Designacao) GROUP BY PK_BPBanco"
-            DTResultado = GalmelioMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Codigo", Codigo), GalmelioMais.Core.SQL.Parameter("Designacao", Designacao))
+            DTResultado = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Codigo", Codigo), InovarMais.Core.SQL.Parameter("Designacao", Designacao))
 
             If DTResultado.Rows.Count = 0 Then
                 SQL = "INSERT INTO BP_Bancos (NPC, Codigo, Designacao) "
                 ' NPC is always stored as an empty string.
                 SQL &= "VALUES ('', @Codigo, @Designacao)"
-                GalmelioMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, GalmelioMais.Core.SQL.Parameter("Codigo", Codigo), GalmelioMais.Core.SQL.Parameter("Designacao", Designacao))
+                InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Pessoal, SQL, InovarMais.Core.SQL.Parameter("Codigo", Codigo), InovarMais.Core.SQL.Parameter("Designacao", Designacao))
             End If
 
         End Sub

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Transactions
-Imports Cache = GalmelioMais.Core.Cache
-Imports GalmelioMais.Core
+Imports Cache = InovarMais.Core.Cache
+Imports InovarMais.Core
 Imports LorroTix.DALPESSOAL
 Imports LorroTix.SubSonicHelper
 Imports SubSonic

@@ -1,11 +1,11 @@
 Imports System.Data.SqlClient
 Imports ServiceStack.OrmLite
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports i9.Services
 Imports Newtonsoft.Json
 Imports LorroTix.DALPESSOAL
 Imports LorroTix.SubSonicHelper.ConnString
-Imports GalmelioMais.Avaliacoes
+Imports InovarMais.Avaliacoes
 
 Namespace LorroTix.DALPESSOAL
 Partial Friend Class ActualizacoesService

@@ -1,8 +1,8 @@
 #If (FULL) Then
-Imports GalmelioMais.Avaliacoes
+Imports InovarMais.Avaliacoes
 Imports ServiceStack.OrmLite
 Imports ServiceStack
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports System.Data.SqlClient
 Imports System.Web
 Imports LorroTix.DAL

@@ -7,7 +7,7 @@ Imports System.Web
 Imports System.Xml.Serialization
 Imports SubSonic
 Imports SubSonic.Utilities
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports ServiceStack.OrmLite
 Imports ServiceStack.Text
 

@@ -3,7 +3,7 @@ Option Explicit On
 
 
 Imports System
-Imports MilaLia.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Collections.Generic

@@ -3,7 +3,7 @@ Imports System
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Xml.Serialization
-Imports GalmelioMais.Avaliacoes
+Imports InovarMais.Avaliacoes
 Imports i9.Services
 Imports SubSonic
 Imports SubSonic.Utilities

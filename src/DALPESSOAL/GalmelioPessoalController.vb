@@ -11,7 +11,7 @@ Imports System.Reflection
 Imports System.Data
 Imports System.Linq
 Imports System.Linq.Expressions
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 #End Region
 
 

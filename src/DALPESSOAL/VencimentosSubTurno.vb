@@ -4,7 +4,7 @@ Imports System.Xml.Serialization
 
 Imports SubSonic
 Imports SubSonic.Utilities
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 
 Imports System.Web

@@ -3,7 +3,7 @@ Imports SubSonic
 Imports SubSonic.Utilities
 
 Imports System.Web
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix.DALPESSOAL
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports LorroTix.SubSonicHelper.ConnString
-Imports GalmelioMais
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix.DALSASE
 

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 Imports LorroTix.SubSonicHelper
 
 Namespace LorroTix.DALSASE

@@ -1,6 +1,6 @@
 Imports LorroTix.SubSonicHelper.ConnString
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions.Data
 
 Namespace LorroTix.DALSASE
     Partial Friend Class ActualizacaoService

@@ -1,8 +1,8 @@
-Imports GalmelioMais.Avaliacoes
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Avaliacoes
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 
 Namespace LorroTix.DALSASE
 

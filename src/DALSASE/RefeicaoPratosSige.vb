@@ -1,9 +1,9 @@
 Imports AvaliacoesBll
-Imports GalmelioMais.Dal.DALSASE
+Imports InovarMais.Dal.DALSASE
 Imports System.Data.SqlClient
 Imports System.Xml.Serialization
 Imports SubSonic
-Imports GalmelioMais.Dal
+Imports InovarMais.Dal
 
 Namespace LorroTix.DALSASE
 

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Collections.Generic
 
 Imports SubSonic
-Imports MilaLia.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports System.Linq
 Namespace LorroTix.DALVENC
 	#Region "Tab_Feriado"

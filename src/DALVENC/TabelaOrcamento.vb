@@ -4,7 +4,7 @@ Imports System.Collections.Generic
 Imports System.Xml.Serialization
 
 Imports SubSonic
-Imports MilaLia.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports System.ComponentModel.DataAnnotations
 Namespace LorroTix.DALVENC
 

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports Sistema.GestaoEscolar
 Imports LorroTix
 Imports System.Linq.Expressions

@@ -1,7 +1,7 @@
 Imports LorroTix.EFAOrmModel
 Imports ServiceStack.OrmLite
 Imports System.Collections.Generic
-Imports GalmelioMais.Core.Extensions.Dates
+Imports InovarMais.Core.Extensions.Dates
 Imports LorroTix.Helpers
 
 

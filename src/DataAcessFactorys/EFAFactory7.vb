@@ -1,9 +1,9 @@
 Imports LorroTix.DALMISI
 Imports LorroTix.DALEducacaoFormacaoAdultos
 Imports LorroTix.EFAOrmModel
-Imports GalmelioMais.Core.Extensions.Collections
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Extensions.Collections
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core.Shared
 Imports ServiceStack.OrmLite
 
 Namespace LorroTix.DataAcessFactorys
@@ -102,7 +102,7 @@ Partial Public Class EFAFactory
                 tuples.Add(Tuple.Create(0, "<Escolar>"))
                 Return tuples
             End If
-            Dim dt = GalmelioMais.Core.SQL.Q(BdItem.SIIE, "SELECT DISTINCT CodigoReferencia, Referencial FROM Cursos_UFCD WHERE CodigoUFCD IN (" & lUc.ToCsv & ") AND Nivel = " & idNivel, GalmelioMais.Core.SQL.EmptyParam)
+            Dim dt = InovarMais.Core.SQL.Q(BdItem.SIIE, "SELECT DISTINCT CodigoReferencia, Referencial FROM Cursos_UFCD WHERE CodigoUFCD IN (" & lUc.ToCsv & ") AND Nivel = " & idNivel, InovarMais.Core.SQL.EmptyParam)
             For Each r As DataRow In dt.Rows
                 tuples.Add(Tuple.Create(r.Try("CodigoReferencia", 0), r.Try("Referencial")))
             Next
@@ -177,7 +177,7 @@ Partial Public Class EFAFactory
         If Not lUc.Any Then Return 0
 
         Dim s = "SELECT SUM(CargaHorariaUnidade) FROM dbo.Cursos_UFCD WHERE PK_Curso_UFCD IN (" & lUc.ToCsv & ")"
-        Return CInt(GalmelioMais.Core.SQL.Q(BdItem.SIIE, s, GalmelioMais.Core.SQL.EmptyParam).FirstCell(Of Double)(0))
+        Return CInt(InovarMais.Core.SQL.Q(BdItem.SIIE, s, InovarMais.Core.SQL.EmptyParam).FirstCell(Of Double)(0))
     End Function
 
     Public Shared Function GetAreasDaTurma(idTurma As Integer) As List(Of Tuple(Of String, Integer, Integer))
@@ -567,7 +567,7 @@ Partial Public Class EFAFactory
         q &= "INNER JOIN " & LorroTix.DALEducacaoFormacaoAdultos.Tables.Disciplina & " ON " & LorroTix.DALEducacaoFormacaoAdultos.Modulo.Columns.Fk_Disciplina & " = " & LorroTix.DALEducacaoFormacaoAdultos.Disciplina.Columns.Pk_Disciplina & " "
         q &= "WHERE EFA_TurmaModulo.IdTurma = @IdTurma "
 
-        Dim dt = GalmelioMais.Core.SQL.Q(LorroTix.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, q, GalmelioMais.Core.SQL.Parameter("IdTurma", t.Id))
+        Dim dt = InovarMais.Core.SQL.Q(LorroTix.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, q, InovarMais.Core.SQL.Parameter("IdTurma", t.Id))
         Dim col As New LorroTix.DALEducacaoFormacaoAdultos.LigacaoDisciplinaCodigoMisiCollection
         For Each r As DataRow In dt.Rows
             Dim idDisciplina = CInt(r.Item(LorroTix.DALEducacaoFormacaoAdultos.Modulo.Columns.Fk_Disciplina))

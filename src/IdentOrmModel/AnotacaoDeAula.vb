@@ -6,7 +6,7 @@ Imports SubSonic.SqlGeneration.Schema
 Imports ServiceStack.OrmLite
 Imports ServiceStack.DataAnnotations
 
-Imports MilaLia.Avaliacoes.Utils.Elements
+Imports InovarMais.Avaliacoes.Utils.Elements
 
 Namespace LorroTix.IdentOrmModel
 <Schema("dbo")>

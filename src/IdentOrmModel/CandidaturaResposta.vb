@@ -5,7 +5,7 @@ Namespace LorroTix.IdentOrmModel
 
     <Schema("dbo")>
     Public Class CandidaturaResposta
-        Inherits GalmelioMais.Core.OrmBaseWithStatus
+        Inherits LorroTix.OrmBaseWithStatus
 
         Public Sub New()
         End Sub

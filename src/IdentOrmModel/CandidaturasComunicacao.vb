@@ -5,7 +5,7 @@ Namespace LorroTix.IdentOrmModel
 
     <Schema("dbo")>
     Public Class CandidaturasComunicacao
-        Inherits GalmelioMais.Core.OrmBaseWithStatus
+        Inherits LorroTix.OrmBaseWithStatus
 
         ''' <summary>
         ''' This parameterless constructor lets OrmLite build instances when it loads rows.

@@ -5,7 +5,7 @@ Namespace LorroTix.IdentOrmModel
 
     <Schema("dbo")>
     Public Class CandidaturasComunicacaoTemplate
-        Inherits GalmelioMais.Core.OrmBaseWithStatus
+        Inherits LorroTix.OrmBaseWithStatus
 
         ''' <summary>
         ''' This parameterless constructor lets OrmLite create instances when it loads rows.

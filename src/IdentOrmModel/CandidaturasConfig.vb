@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 Imports ServiceStack.OrmLite
 Imports System.ComponentModel.DataAnnotations
 

@@ -4,7 +4,7 @@ Imports System.ComponentModel.DataAnnotations
 Namespace LorroTix.IdentOrmModel
     <Schema("dbo")>
     Public Class CandidaturasConfigFormulario
-        Inherits GalmelioMais.Core.OrmBaseWithStatus
+        Inherits LorroTix.OrmBaseWithStatus
 
         Public Sub New()
         End Sub

@@ -283,7 +283,7 @@ Namespace LorroTix.IdentOrmModel
             Property IDCurso As Integer
             Property Curso As String
             Property FK_Modulo As Integer
-            Property AplicacaoOrigem As GalmelioMais.Core.Shared.AppItem
+            Property AplicacaoOrigem As InovarMais.Core.Shared.AppItem
         End Class
     End Class
 End Namespace

@@ -1,4 +1,4 @@
-Imports MilaLia.Avaliacoes.Entities.SettingsType
+Imports InovarMais.Avaliacoes.Entities.SettingsType
 Imports ServiceStack.OrmLite
 Imports Newtonsoft.Json
 Imports System.ComponentModel.DataAnnotations

@@ -1,7 +1,7 @@
 Imports System.ComponentModel.DataAnnotations
 Imports ServiceStack.DataAnnotations
 Imports ServiceStack.OrmLite
-Imports MilaLia.Core.Extensions
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix.IdentOrmModel
 

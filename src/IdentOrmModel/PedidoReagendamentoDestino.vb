@@ -1,6 +1,6 @@
 Imports System.ComponentModel.DataAnnotations
 Imports System.Runtime.CompilerServices
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix.IdentOrmModel
 

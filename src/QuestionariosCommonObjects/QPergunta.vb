@@ -1,6 +1,6 @@
 Imports ServiceStack.DataAnnotations
 
-Imports GalmelioMais.Core.GalmelioMaisException
+Imports InovarMais.Core.GalmelioMaisException
 
 Namespace LorroTix.QuestionariosCommonObjects
 Public Class QPergunta

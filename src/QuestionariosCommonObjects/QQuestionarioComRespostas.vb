@@ -1,6 +1,6 @@
 Imports Newtonsoft.Json
 Imports System.ComponentModel.DataAnnotations
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Namespace LorroTix.QuestionariosCommonObjects
 
 ''' <summary>

@@ -406,7 +406,7 @@ Partial Friend Class ActualizacaoService
             Using dt As DataTable = Q(SubsonicProviderHelpers.Ident, "SELECT PK_AnoLectivo FROM D_AnoLectivo WHERE Ano = 2010", EmptyParam)
 
                 If dt.Rows.Count > 0 Then
-                    X(SubsonicProviderHelpers.Ident, "INSERT INTO D_CoordenadorEscolaAgrupamento (FK_Professor, FK_EscolaAgrupamento, FK_AnoLectivo, CreatedOn) " & _
+                    InovarMais.Core.SQL.X(SubsonicProviderHelpers.Ident, "INSERT INTO D_CoordenadorEscolaAgrupamento (FK_Professor, FK_EscolaAgrupamento, FK_AnoLectivo, CreatedOn) " & _
                                                      "SELECT FK_Professor, PK_EscolaAgrupamento, " & dt.Rows(0)("PK_AnoLectivo") & ", GETDATE() " & _
                                                      "FROM D_EscolasAgrupamento " & _
                                                      "WHERE FK_Professor IS NOT NULL", EmptyParam)

@@ -1,9 +1,9 @@
 Imports System.Data.SqlClient
 Imports LorroTix.SubSonicHelper
 Imports LorroTix.SubSonicHelper.Models
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Language
-Imports GalmelioMais.Core.Logging
+Imports InovarMais.Core
+Imports InovarMais.Core.Language
+Imports InovarMais.Core.Logging
 
 Namespace LorroTix.TORMERIO
     Partial Class ActualizacaoService

@@ -1,9 +1,9 @@
-Imports GalmelioMais.Avaliacoes
+Imports InovarMais.Avaliacoes
 Imports LorroTix.SubSonicHelper.ConnString
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
 Imports System.Web
 
 Namespace LorroTix.TORMERIO

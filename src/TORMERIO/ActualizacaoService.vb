@@ -1,6 +1,6 @@
 Imports LorroTix.TORMERIO
 Imports LorroTix.Utils._loginDB
-Imports MilaLia.Utils
+Imports InovarMais.Utils
 Imports SubSonic
 Imports ServiceStack.OrmLite
 Imports ServiceStack.DataAnnotations
@@ -9,9 +9,9 @@ Imports ServiceStack.Common
 
 Imports System.Net.Mail
 Imports System.Web
-Imports MilaLia.Integracao
+Imports InovarMais.Integracao
 
-Imports MilaLia.Core.Classes.Avaliacoes
+Imports InovarMais.Core.Classes.Avaliacoes
 Imports Newtonsoft.Json
 Imports System.Security.Cryptography
 

@@ -5,7 +5,7 @@ Imports System.Xml.Serialization
 Imports SubSonic
 Imports SubSonic.Utilities
 Imports System.ComponentModel.DataAnnotations
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Namespace LorroTix.TORMERIO
     ''' <summary>

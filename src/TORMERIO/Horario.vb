@@ -1,5 +1,5 @@
 #Region "Imports"
-Imports GalmelioMais.Core.ExtensionMethods
+Imports InovarMais.Core.ExtensionMethods
 Imports System
 Imports System.Data
 Imports System.Web

@@ -1,5 +1,5 @@
 Imports SubSonic
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 
 Namespace LorroTix.Utils
 Public Class UtilService

@@ -1,0 +1,149 @@
+' Stand-in for the maker's core library (InovarMais.Core), written from this project's callers:
+' the database and application enums. A class rather than a namespace, so that SQL.BdItem (SQL
+' inherits it) names the same type as Shared.BdItem.
+Imports System.ComponentModel
+
+Namespace InovarMais.Core
+    Public MustInherit Class [Shared]
+        ''' <summary>A database: each member's connection string is the configured one of the same name
+        ''' (see SQL.GetConnectionString). Callers use the numbers 2, 3 and 9 for Regular, Pessoal and Ident.</summary>
+        Public Enum BdItem
+            <Description("Regular")> Regular = 2
+            <Description("Pessoal")> Pessoal = 3
+            <Description("Ident")> Ident = 9
+            <Description("9_AlfaBetaTango")> _9_AlfaBetaTango
+            <Description("Ehcoll")> _Ehcoll
+            <Description("Administrativa")> Administrativa
+            <Description("AGR")> AGR
+            <Description("Aluno")> Aluno
+            <Description("Alunos")> Alunos
+            <Description("Anterior2015")> Anterior2015
+            <Description("ApiGestao")> ApiGestao
+            <Description("Apps")> Apps
+            <Description("ASE")> ASE
+            <Description("Avaliacoes")> Avaliacoes
+            <Description("BancoTeste")> BancoTeste
+            <Description("Base")> Base
+            <Description("BasedeDados")> BasedeDados
+            <Description("BASICO")> BASICO
+            <Description("Bd")> Bd
+            <Description("BD_10")> BD_10
+            <Description("BD_2")> BD_2
+            <Description("BD_Escola")> BD_Escola
+            <Description("bd_pessoal")> bd_pessoal
+            <Description("BD_PROFISSIONAL")> BD_PROFISSIONAL
+            <Description("BdGiae")> BdGiae
+            <Description("BdRegular")> BdRegular
+            <Description("BI")> BI
+            <Description("C")> C
+            <Description("CARLOS")> CARLOS
+            <Description("Chamada")> Chamada
+            <Description("Cof")> Cof
+            <Description("Colegio")> Colegio
+            <Description("Comum")> Comum
+            <Description("Configuracies")> Configuracies
+            <Description("Core")> Core
+            <Description("CP")> CP
+            <Description("D")> D
+            <Description("DadosEscola")> DadosEscola
+            <Description("Data")> Data
+            <Description("Default")> [Default]
+            <Description("DefaultPessoal")> DefaultPessoal
+            <Description("DeGlobal")> DeGlobal
+            <Description("Docentes")> Docentes
+            <Description("E")> E
+            <Description("Ed")> Ed
+            <Description("Educacao_Formacao_Adultos")> Educacao_Formacao_Adultos
+            <Description("EducacaoAdultos")> EducacaoAdultos
+            <Description("EduInfoMaster")> EduInfoMaster
+            <Description("EFA")> EFA
+            <Description("Ensino")> Ensino
+            <Description("Ensino_Basico")> Ensino_Basico
+            <Description("EnsinoBasico")> EnsinoBasico
+            <Description("ENSINOSECUNDARIO")> ENSINOSECUNDARIO
+            <Description("Escola")> Escola
+            <Description("Escolas_V5")> Escolas_V5
+            <Description("Especifica")> Especifica
+            <Description("Estatistica")> Estatistica
+            <Description("FicheiroAlunos")> FicheiroAlunos
+            <Description("Formacao")> Formacao
+            <Description("Formacoes")> Formacoes
+            <Description("Gallerex")> Gallerex
+            <Description("GallerexComum")> GallerexComum
+            <Description("Galmelio")> Galmelio
+            <Description("Galmelio2000b")> Galmelio2000b
+            <Description("Galmelio2000c")> Galmelio2000c
+            <Description("GalmelioEscola")> GalmelioEscola
+            <Description("GalmelioGest")> GalmelioGest
+            <Description("GalmelioMais")> GalmelioMais
+            <Description("Geral")> Geral
+            <Description("GEST")> GEST
+            <Description("GESTAO")> GESTAO
+            <Description("GIAF_PRINCIPAL")> GIAF_PRINCIPAL
+            <Description("GPV_MF")> GPV_MF
+            <Description("Historico")> Historico
+            <Description("Horarios")> Horarios
+            <Description("Hub")> Hub
+            <Description("Identidade")> Identidade
+            <Description("Identificacao")> Identificacao
+            <Description("IdentYear")> IdentYear
+            <Description("Igefe")> Igefe
+            <Description("Imagens")> Imagens
+            <Description("ImportacaoConfiguracao")> ImportacaoConfiguracao
+            <Description("Inovar")> Inovar
+            <Description("iNovar_Ident")> iNovar_Ident
+            <Description("INOVAR_MAIS")> INOVAR_MAIS
+            <Description("InovarAlunos")> InovarAlunos
+            <Description("InovarComum")> InovarComum
+            <Description("InovarDb")> InovarDb
+            <Description("InovarMais")> InovarMais
+            <Description("InovarPlus")> InovarPlus
+            <Description("INOVARTOOLS")> INOVARTOOLS
+            <Description("KPI")> KPI
+            <Description("Legacy")> Legacy
+            <Description("Local")> Local
+            <Description("Logs")> Logs
+            <Description("Master")> Master
+            <Description("Matriculas")> Matriculas
+            <Description("Mega")> Mega
+            <Description("MISI")> MISI
+            <Description("ModuloInscricoes")> ModuloInscricoes
+            <Description("Moodle")> Moodle
+            <Description("MSSQL")> MSSQL
+            <Description("MunicipioPrincipal")> MunicipioPrincipal
+            <Description("MyEscola")> MyEscola
+            <Description("MySql")> MySql
+            <Description("NAV")> NAV
+            <Description("NetGlobal")> NetGlobal
+            <Description("PassNet")> PassNet
+            <Description("Planeamento")> Planeamento
+            <Description("Principal")> Principal
+            <Description("Profij")> Profij
+            <Description("Profissional")> Profissional
+            <Description("Proinfante")> Proinfante
+            <Description("QXP")> QXP
+            <Description("R")> R
+            <Description("REPORTS")> REPORTS
+            <Description("Schema")> Schema
+            <Description("Sdic")> Sdic
+            <Description("SecEdu")> SecEdu
+            <Description("Secundario")> Secundario
+            <Description("Secundário")> Secundário
+            <Description("Service")> Service
+            <Description("SIIE")> SIIE
+            <Description("Sumarios")> Sumarios
+            <Description("User")> User
+            <Description("Utilizador")> Utilizador
+            <Description("Utilizador_Gallerex")> Utilizador_Gallerex
+            <Description("Utilizadores")> Utilizadores
+            <Description("V2_GIAE_Dados")> V2_GIAE_Dados
+            <Description("V9_GIAE_Nucleo")> V9_GIAE_Nucleo
+        End Enum
+
+        Public Enum AppItem
+            <Description("Erasmus")> Erasmus
+            <Description("Avaliacao")> Avaliacao
+            <Description("Avaliacao_Infantil")> Avaliacao_Infantil
+        End Enum
+    End Class
+End Namespace
