@@ -14,7 +14,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
     ''' listed in ascending order, from 0110 to 9999. The new codes are not distinct, because
     ''' several old occupations were merged into one new one. The mapping therefore runs from old to
     ''' new only; going from a new code back to an old one is ambiguous. The caller needs a
-    ''' reachable BdItem.Inovar database and the right to drop and create tables in the dbo schema.
+    ''' reachable BdItem.MISI database and the right to drop and create tables in the dbo schema.
     ''' </summary>
     Public Shared Sub CriaTabelaRelacaoProfissoes()
 
@@ -34,7 +34,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         ' error.
         If ExisteTabela Then
             query = "DROP TABLE Tmp_RelacaoProfissoes "
-            SQL.X(BdItem.Inovar, query, SQL.EmptyParam)
+            SQL.X(BdItem.MISI, query, SQL.EmptyParam)
         End If
 
         ' The table has no primary key, no unique index and no NOT NULL column, so the database
@@ -48,7 +48,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         query = "CREATE TABLE [dbo].Tmp_RelacaoProfissoes (CodProfAntigo VARCHAR(50) NULL, NomeProfAntigo VARCHAR(255) NULL, CodProfNovo VARCHAR(50) NULL, NomeProfNovo VARCHAR(255) NULL) "
         ' The table must exist before the first INSERT batch is sent, so this CREATE runs as its
         ' own command, ahead of all of them.
-        SQL.X(BdItem.Inovar, query, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, query, SQL.EmptyParam)
 
         ' Each row is its own INSERT statement, and all the rows of one batch are joined into one
         ' command string. Every fragment ends in "; " so that the next INSERT starts after a
@@ -118,7 +118,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         ' and a final one of 41 (8 × 40 + 41 = 361). This method opens no transaction spanning the
         ' calls, so nothing here rolls back earlier batches when a later one fails. Running the
         ' whole method again is the recovery, since it drops and recreates the table first.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
 
         ' Replacing the StringBuilder after each send keeps the batches disjoint. Reusing the old
         ' one would send every earlier INSERT again, and with no key on the table those rows would
@@ -176,7 +176,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'2471', N'Técnicos da Administração Pública Não Classificados em Outra Parte', N'3359', N'Outros agentes de nível intermédio da Administração Pública, para aplicação da lei e similares') ")
 
         ' Sends the second batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Third batch, old codes 3111 to 3412, 40 rows.
@@ -231,7 +231,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'3412', N'Agentes de Seguros', N'3321', N'Agente de seguros') ")
 
         ' Sends the third batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Fourth batch, old codes 3413 to 4213, 40 rows. This old 3413 is unrelated to the new
@@ -284,7 +284,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'4213', N'Empregados da Banca de Casinos e Similares', N'4212', N'Empregado de banca nos casinos e outros empregados de apostas') ")
 
         ' Sends the fourth batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Fifth batch, old codes 4214 to 7111, 40 rows.
@@ -334,7 +334,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'7111', N'Mineiros, Trabalhadores de Pedreiras e Trabalhadores Similares', N'8111', N'Mineiros e trabalhadores das pedreiras') ")
 
         ' Sends the fifth batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Sixth batch, old codes 7112 to 7322, 40 rows.
@@ -383,7 +383,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'7322', N'Vidreiros, Moldadores, Cortadores, Polidores de Vidro e Trabalhadores Similares', N'7315', N'Sopradores, cortadores, polidores e acabadores, de vidro') ")
 
         ' Sends the sixth batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Seventh batch, old codes 7323 to 8142, 40 rows. Old 7323 and 7324 both map to new 7316.
@@ -439,7 +439,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'8142', N'Operadores de Instalações do Fabrico de Pasta para Papel', N'8171', N'Operador de instalações para o fabrico de pasta de papel e de papel') ")
 
         ' Sends the seventh batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Eighth batch, old codes 8143 to 8278, 40 rows.
@@ -493,7 +493,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         str.Append("INSERT INTO [dbo].[Tmp_RelacaoProfissoes] ([CodProfAntigo], [NomeProfAntigo], [CodProfNovo], [NomeProfNovo]) VALUES (N'8278', N'Cervejeiros e Operadores de Máquinas da Preparação de Vinhos e de Outras Bebidas', N'8160', N'Operadores de máquinas do fabrico de produtos alimentares e similares') ")
 
         ' Sends the eighth batch, 40 rows.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
         str = New StringBuilder
 
         ' Ninth and last batch, old codes 8279 to 9999, 41 rows. This new 8160 name ends in two
@@ -547,7 +547,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
 
         ' Sends the last batch, 41 rows. After it the table holds 361 rows, one for each old code
         ' from 0110 to 9999.
-        SQL.X(BdItem.Inovar, str.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, str.ToString, SQL.EmptyParam)
 
     End Sub
 

@@ -31,7 +31,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
             ' The CREATE below fails if a table of this name still exists. This drop must
             ' therefore be sent before it whenever the check is True.
             Q = "DROP TABLE Tmp_Profissoes "
-            SQL.X(BdItem.InovarMais, Q, SQL.EmptyParam)
+            SQL.X(BdItem.MISI, Q, SQL.EmptyParam)
         End If
 
         ' The table gets no primary key, unique constraint or index. A code inserted twice is kept
@@ -45,7 +45,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
 
         ' The create must come before every insert. The inserts name CodProf and NomeProf
         ' explicitly, so renaming either column here means changing all 444 statements.
-        SQL.X(BdItem.InovarMais, Q, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, Q, SQL.EmptyParam)
 
         ' Each fragment is one complete INSERT ending in "; ". Fragments can therefore be added,
         ' removed or reordered within a batch without touching their neighbours. Names sit inside
@@ -104,7 +104,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         ' Sends the first 40 inserts, codes 3111 to 3256, to SQL.X as one string, against the same
         ' database item as the drop and create. The values are literals inside the text, which is
         ' why SQL.EmptyParam is passed and no parameters are built.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
 
         ' A fresh builder is required before each new batch. Reusing the old one would put the
         ' first 40 inserts into the next batch's text a second time, and the table has no key that
@@ -153,7 +153,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'3512', N'Técnico de apoio aos utilizadores das tecnologias da informação e comunicação (TIC)') ")
 
         ' Second batch, codes 3257 to 3512, sent to the same database item as the first.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
 
         strSql = New StringBuilder
 
@@ -200,7 +200,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
 
         ' Third batch, codes 3513 to 5141. It crosses from the 3xxx into the 5xxx codes, so batch
         ' boundaries do not follow the first digit.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'5142', N'Esteticistas e trabalhadores similares '); ")
@@ -245,7 +245,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'6123', N'Apicultor e sericicultor') ")
 
         ' Fourth batch, codes 5142 to 6123.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'6129', N'Outros produtores e trabalhadores qualificados da criação animal'); ")
@@ -290,7 +290,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'7234', N'Reparador de bicicletas e similares') ")
 
         ' Fifth batch, codes 6129 to 7234.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'7311', N'Trabalhador qualificado do fabrico e reparação de instrumentos de precisão'); ")
@@ -338,7 +338,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'8113', N'Perfurador de poços, sondador e similares') ")
 
         ' Sixth batch, codes 7311 to 8113.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'8114', N'Operadores de máquinas para trabalhar cimento, pedra e outros minerais'); ")
@@ -383,7 +383,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'9121', N'Lavadeiro e engomador de roupa') ")
 
         ' Seventh batch, codes 8114 to 9121.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
 
         strSql = New StringBuilder
 
@@ -439,7 +439,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'0312', N'Praças do Exército (NE)') ")
 
         ' Eighth batch: codes 9122 to 9999, then 0111 to 0312.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'0313', N'Praças da Força Aérea (NE)'); ")
@@ -487,7 +487,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'2133', N'Especialista da protecção do ambiente') ")
 
         ' Ninth batch: codes 0313 to 2133, the first of the 1xxx and 2xxx codes.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'2141', N'Engenheiro industrial e de produção'); ")
@@ -534,7 +534,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'2354', N'Outros professores de música') ")
 
         ' Tenth batch, codes 2141 to 2354.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'2355', N'Outros professores de arte '); ")
@@ -581,7 +581,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
         strSql.Append("INSERT INTO [dbo].[Tmp_Profissoes] ([CodProf], [NomeProf]) VALUES (N'2653', N'Bailarinos e coreógrafos') ")
 
         ' Eleventh batch, codes 2355 to 2653, including the rows around the blank lines above.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
         strSql = New StringBuilder
 
         ' The final batch holds only the 4 remaining codes, 2654 to 2659. A new row can go here or
@@ -593,7 +593,7 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
 
         ' After this last call, the twelve batches have passed 444 INSERT statements in total. As
         ' a Sub, the method reports no count or result to its caller.
-        SQL.X(BdItem.InovarMais, strSql.ToString, SQL.EmptyParam)
+        SQL.X(BdItem.MISI, strSql.ToString, SQL.EmptyParam)
 
     End Sub
 

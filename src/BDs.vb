@@ -10,6 +10,14 @@ Friend Class BDs
     ''' trigger already created under the old name untouched.
     ''' </summary>
     Private Shared _TrigName As String = "Trig_PDT"
+    ''' <summary>The Ident database, under the names its update steps use.</summary>
+    Public Const Ident As Core.Shared.BdItem = Core.Shared.BdItem.Ident
+    Public Const BdProprio As Core.Shared.BdItem = Core.Shared.BdItem.Ident
+    ''' <summary>The EnsinoBasico database, under the names its update steps use.</summary>
+    Public Const BDEscolaID As Core.Shared.BdItem = Core.Shared.BdItem.EnsinoBasico
+    Public Const BD_CoreSISO As Core.Shared.BdItem = Core.Shared.BdItem.EnsinoBasico
+    ''' <summary>The MISI database, under the name Misi_2026014 uses.</summary>
+    Public Const Bd As Core.Shared.BdItem = Core.Shared.BdItem.MISI
     ''' <summary>
     ''' Each Description is the SQL type text that BuildAlterColumn sends, so a new member needs a
     ''' Description that is a valid column type.
@@ -47,6 +55,17 @@ Friend Class BDs
         VARCHAR_MAX
         <System.ComponentModel.Description("DATETIME")> _
         DATETIME
+    End Enum
+
+    ''' <summary>Named values that step 2012.279 passes to the curriculum helpers, where other steps pass 1, 1 and 0.</summary>
+    Enum tipoDisciplina
+        Tecnologica = 1
+    End Enum
+    Enum codTipoOpcao
+        Nacional = 1
+    End Enum
+    Enum gerarOpcaoDisciplinar
+        Falso = 0
     End Enum
 
     ''' <summary>

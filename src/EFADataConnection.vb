@@ -15,6 +15,10 @@ Public Class EFADataConnection
     ''' </summary>
     Public Shared DBFactory As OrmLiteConnectionFactory = New OrmLiteConnectionFactory(SQL.GetConnectionString([Shared].BdItem.Efa), SqlServerDialect.Provider)
 
+    Public Shared Function OpenDbConnection() As IDbConnection
+        Return DBFactory.OpenDbConnection
+    End Function
+
     ''' <summary>
     ''' Returns the default of T when no row matches, which is Nothing for classes.
     ''' </summary>

@@ -11,6 +11,8 @@ Namespace LorroTix
 	''' </summary>
 	Friend MustInherit Class GallerexHelper
 		Private Shared _pkEscola As Integer
+		Protected Const BD_GALLEREX As BdItem = BdItem.Gallerex
+		Protected Const BD_SAS As BdItem = BdItem.Gallerex
 		''' <summary>
 		''' The cache is shared by every subclass. It is filled once, on the first version lookup,
 		''' for the school key current at that moment, and is never reloaded.
@@ -59,7 +61,7 @@ Namespace LorroTix
 			Next
 
 			query &= ", CreatedOn DATETIME NULL, CreatedBy VARCHAR(250) NULL, ModifiedOn DATETIME NULL, ModifiedBy VARCHAR(250) NULL, DeletedOn DATETIME NULL, DeletedBy VARCHAR(250) NULL)"
-			SQL.X(BdItem.Utilizador, query, SQL.EmptyParam)
+			SQL.X(BD_GALLEREX, query, SQL.EmptyParam)
 			Return True
 		End Function
 
@@ -68,14 +70,14 @@ Namespace LorroTix
 		''' </summary>
 		Public Shared Function VerificaExisteTabela(ByVal table As String) As Boolean
 			Dim query As String = "SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE (TABLE_TYPE = 'BASE TABLE') AND (TABLE_NAME = @table)"
-			Return SQL.Q(BdItem.Utilizador, query, SQL.Parameter("table", table)).Rows.Count > 0
+			Return SQL.Q(BD_GALLEREX, query, SQL.Parameter("table", table)).Rows.Count > 0
 		End Function
 
 		Public Sub AlteraNomeTabela(ByVal tabela As String, ByVal novoNome As String)
 			' Does nothing when the source is missing or the target name is taken, so a rerun is
 			' harmless.
 			If Not VerificaExisteTabela(tabela) OrElse VerificaExisteTabela(novoNome) Then Return
-			SQL.X(BdItem.Utilizador, "EXEC sp_rename @tabela, @novoNome", SQL.Parameter("tabela", tabela), SQL.Parameter("novoNome", novoNome))
+			SQL.X(BD_GALLEREX, "EXEC sp_rename @tabela, @novoNome", SQL.Parameter("tabela", tabela), SQL.Parameter("novoNome", novoNome))
 
 		End Sub
 
@@ -98,14 +100,14 @@ Namespace LorroTix
 		''' </summary>
 		Private Shared Sub GravaVersao(ByVal versao As String)
 			If VerificaVersaoJaExiste(versao) Then Return
-			SQL.X(BdItem.Utilizador, "INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & _pkEscola & ", @versao, GETDATE(), 'INOVAR+AZ', GETDATE(), 'INOVAR+AZ')", SQL.Parameter("versao", versao))
+			SQL.X(BD_GALLEREX, "INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & _pkEscola & ", @versao, GETDATE(), 'INOVAR+AZ', GETDATE(), 'INOVAR+AZ')", SQL.Parameter("versao", versao))
 			Versoes.Add(versao)
 		End Sub
 
 		Private Shared Function GetVersoes() As HashSet(Of String)
 			If Versoes IsNot Nothing Then Return Versoes
 
-			Dim versoes_DB As DataTable = SQL.Q(BdItem.Utilizador, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
+			Dim versoes_DB As DataTable = SQL.Q(BD_GALLEREX, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
 			Versoes = New HashSet(Of String)
 
 			For Each row As DataRow In versoes_DB.Rows
@@ -123,14 +125,14 @@ Namespace LorroTix
 			' Does nothing when the old column is missing or the new name already exists.
 			If VerificaExisteCampoTabela(tabela, campoAntigo) = False OrElse VerificaExisteCampoTabela(tabela, campoNovo) = True Then Return
 			Dim columnName As String = tabela & "." & campoAntigo
-			SQL.X(BdItem.Utilizador, "EXEC sp_rename @objName, @campoNovo, 'COLUMN'", SQL.Parameter("objName", columnName), SQL.Parameter("campoNovo", campoNovo))
+			SQL.X(BD_GALLEREX, "EXEC sp_rename @objName, @campoNovo, 'COLUMN'", SQL.Parameter("objName", columnName), SQL.Parameter("campoNovo", campoNovo))
 		End Sub
 
 		Public Function VerificaExisteCampoTabela(ByVal nomeTabela As String, ByVal campo As String) As Boolean
 			If VerificaExisteTabela(nomeTabela) = False Then Return False
 
 			Const existeCampo As String = "SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE (TABLE_NAME = @nomeTabela) AND (COLUMN_NAME = @campo)"
-			Using dt As DataTable = SQL.Q(BdItem.Utilizador, existeCampo, SQL.Parameter("nomeTabela", nomeTabela), SQL.Parameter("campo", campo))
+			Using dt As DataTable = SQL.Q(BD_GALLEREX, existeCampo, SQL.Parameter("nomeTabela", nomeTabela), SQL.Parameter("campo", campo))
 				Return dt.Rows.Count > 0
 			End Using
 		End Function
@@ -142,12 +144,12 @@ Namespace LorroTix
 		''' </summary>
 		Public Function CriaCampo(ByVal campo As String, ByVal tabela As String, ByVal tipo As String, Optional ByVal defaultValue As Object = Nothing) As Boolean
 			If VerificaExisteCampoTabela(tabela, campo) Then Return False
-			SQL.X(BdItem.Utilizador, "ALTER TABLE " & tabela & " ADD " & campo & " " & tipo, SQL.EmptyParam)
+			SQL.X(BD_GALLEREX, "ALTER TABLE " & tabela & " ADD " & campo & " " & tipo, SQL.EmptyParam)
 
 			If defaultValue Is Nothing Then Return True
 
 			Dim updateQuery As String = "UPDATE {0} SET {1} = {2} WHERE {1} IS NULL"
-			SQL.X(BdItem.Utilizador, updateQuery.FormatWith(tabela, campo, defaultValue), 120, New List(Of SqlParameter))
+			SQL.X(BD_GALLEREX, updateQuery.FormatWith(tabela, campo, defaultValue), 120, New List(Of SqlParameter))
 
 			Return True
 		End Function
@@ -163,7 +165,7 @@ Namespace LorroTix
 			End Select
 
 			Dim query As String = "ALTER TABLE " & nomeTabela & " ALTER COLUMN " & nomeCampo & " " & tamanho
-			SQL.X(BdItem.Utilizador, query, 60, New List(Of SqlParameter))
+			SQL.X(BD_GALLEREX, query, 60, New List(Of SqlParameter))
 		End Sub
 
 		''' <summary>
@@ -177,7 +179,7 @@ Namespace LorroTix
 			Dim resultado As Object = ""
 
 			Const query As String = "SELECT data_type 'Tipo', character_maximum_length 'Maximum Length' FROM information_schema.columns WHERE table_name = @tabela AND column_name = @coluna"
-			Using dt As DataTable = SQL.Q(BdItem.Utilizador, query, SQL.Parameter("tabela", tabela), SQL.Parameter("coluna", coluna))
+			Using dt As DataTable = SQL.Q(BD_GALLEREX, query, SQL.Parameter("tabela", tabela), SQL.Parameter("coluna", coluna))
 				If dt.Rows.Count = 0 Then Return ""
 
 				Dim row As DataRow = dt.Rows(0)
@@ -192,7 +194,7 @@ Namespace LorroTix
 		Public Sub EliminaCampo(ByVal campo As String, ByVal tabela As String)
 			If VerificaExisteCampoTabela(tabela, campo) = False Then Return
 			Dim removeField As String = "ALTER TABLE " & tabela & " DROP COLUMN " & campo
-			SQL.X(BdItem.Utilizador, removeField, SQL.EmptyParam)
+			SQL.X(BD_GALLEREX, removeField, SQL.EmptyParam)
 		End Sub
 
 		''' <summary>

@@ -22,7 +22,8 @@ Namespace LorroTix
         ''' </summary>
         Private Shared Versoes As HashSet(Of String)
 
-        MustOverride Overloads Sub ChildRun(pkEscola As Integer)
+        Overridable Overloads Sub ChildRun(pkEscola As Integer)
+        End Sub
         MustOverride Function Version() As String
 
 #Region "Run"
@@ -200,7 +201,7 @@ Namespace LorroTix
         ''' </summary>
         Function BuildIN(values As IEnumerable, Optional valuesToInclude As String = "") As String
             Dim result As String = ""
-            For Each val In values
+            For Each val As Object In values
                 result &= ", " & val
             Next
 

@@ -113,7 +113,7 @@ Friend Class Regular_2012172
                     Dim totalAnosNoNivel = rNumeroAnosNivel.FirstCell(Of Integer)(1)
                     ' There is one entry per year of the level, with 70 on the last: three years
                     ' give {0, 0, 70}. A count of zero leaves the list empty.
-                    For i = 1 To totalAnosNoNivel
+                    For i As Integer = 1 To totalAnosNoNivel
                         theMatrix.Add(If(i = totalAnosNoNivel, 70, 0))
                     Next
                 End Using

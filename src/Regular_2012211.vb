@@ -3,7 +3,7 @@ Imports InovarMais.Core
 
 Namespace LorroTix
 Class Regular_2012211
-    Inherits Updates_Regular.RegularHelper
+    Inherits RegularHelper
     Implements IUpdateBD
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd

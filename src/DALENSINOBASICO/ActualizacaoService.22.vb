@@ -1,5 +1,4 @@
 Imports LorroTix.SubSonicHelper.ConnString
-Imports InovarMais.Core.Extensions
 
 Namespace LorroTix.DALENSINOBASICO
 Partial Public Class ActualizacaoService

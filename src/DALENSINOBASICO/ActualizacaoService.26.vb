@@ -5,7 +5,6 @@ Imports Newtonsoft.Json
 
 Namespace LorroTix.DALENSINOBASICO
     Partial Public Class ActualizacaoService
-        Inherits ServiceBase
 
 #Region "Actualizações 2012"
 

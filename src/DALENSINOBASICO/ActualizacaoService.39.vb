@@ -7,7 +7,6 @@ Imports InovarMais.DAL
 
 Namespace LorroTix.DALENSINOBASICO
 Partial Public Class ActualizacaoService
-    Inherits OrmLiteServices
 
 
 #Region "Cursos Artísticos"

@@ -411,7 +411,7 @@ Partial Public Class ActualizacaoService
     ''' </summary>
     Private Function ForXtoY(ByVal x As Integer, ByVal y As Integer) As List(Of Integer)
         Dim lista = New List(Of Integer)
-        For i = x To y
+        For i As Integer = x To y
             lista.Add(i)
         Next
         Return lista

@@ -5,12 +5,11 @@ Imports LorroTix.Utils
 Imports LorroTix.SubSonicHelper
 Imports System.Web
 Imports InovarMais.Core.Extensions
-Imports LorroTix.BasicoGeral
+Imports LorroTix.SubSonicHelper.ConnString
 
 Namespace LorroTix.DALENSINOBASICO
 
     Partial Public Class ActualizacaoService
-        Inherits BaseDAL
 
 
 #Region "Procedimentos especificos da Actualizacao da base de dados para uma nova versao"

@@ -537,7 +537,7 @@ Public Class AvaliacaoMatriculaCollection
         Do Until (i < 0)
             Dim item = Me(i)
 
-            For Each where In wheres
+            For Each where As Where In wheres
                 Dim u = False
                 ' The where column name is looked up as a property name of the record, so it must
                 ' match that property's spelling exactly, including case.

@@ -706,7 +706,7 @@ Partial Public Class SumarioMotivoNaoNumeradoCollection
                 End If
 
                 If remove Then
-                    Remove(o)
+                    Me.Remove(o)
                     ' The item is already gone, so stop testing it against the remaining
                     ' conditions and move to the next index.
                     Exit For

@@ -14,7 +14,6 @@ Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
     ''' Strongly-typed collection for the ReuniaoEncarregadoEducacao class.
     ''' </summary>
-    <Serializable()> _
     Partial Public Class ReuniaoEncarregadoEducacaoCollection
         Inherits ActiveList(Of ReuniaoEncarregadoEducacao, ReuniaoEncarregadoEducacaoCollection)
         

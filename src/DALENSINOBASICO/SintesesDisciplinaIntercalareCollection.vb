@@ -48,7 +48,7 @@ Namespace LorroTix.DALENSINOBASICO
 					End If
 
 					If remove Then
-						Remove(u)
+						Me.Remove(u)
 						Exit For
 					End If
 				Next

@@ -51,7 +51,7 @@ Public Class SumarioCargoCollection
                 End If
 
                 If remove Then
-                    Remove(obj)
+                    Me.Remove(obj)
                     ' One failed condition is enough; leaving the loop stops further checks on an
                     ' item already removed.
                     Exit For

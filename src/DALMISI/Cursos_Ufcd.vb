@@ -4,22 +4,22 @@ Imports SubSonic
 
 Namespace LorroTix.DALMISI
 ''' <summary>
-''' Strongly-typed collection for the CursoWinGA class.
+''' Strongly-typed collection for the Cursos_Ufcd class.
 ''' </summary>
 <Serializable()> _
-Public Class CursoWinGACollection
-    Inherits ActiveList(Of CursoWinGA, CursoWinGACollection)
+Public Class Cursos_UfcdCollection
+    Inherits ActiveList(Of Cursos_Ufcd, Cursos_UfcdCollection)
 
     ''' <summary>
     ''' Removes in place the items that fail any equality condition in Wheres and returns this same
     ''' collection, not a copy. Only Comparison.Equals can remove an item; items under any other
     ''' comparison are kept.
     ''' </summary>
-    Public Function Filter() As CursoWinGACollection
+    Public Function Filter() As Cursos_UfcdCollection
         ' Runs from the last index down so that removing an item does not shift the indexes still
         ' to be visited.
         For i As Integer = Me.Count - 1 To 0 Step -1
-            Dim obj As CursoWinGA = Me(i)
+            Dim obj As Cursos_Ufcd = Me(i)
             For Each whereClause As SubSonic.Where In Me.wheres
                 Dim removeItem As Boolean = False
                 ' Each where column name must match a public property of the item exactly, because
@@ -384,7 +384,7 @@ Public Class Cursos_Ufcd
     <XmlAttribute("Pk_Curso_Ufcd")> _
     Public Property [Pk_Curso_Ufcd]() As Integer
         Get
-            Return GetColumnValue(Of [Integer])(Columns.Pk_Curso_Ufcd)
+            Return GetColumnValue(Of Integer)(Columns.Pk_Curso_Ufcd)
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Pk_Curso_Ufcd, value)
@@ -464,7 +464,7 @@ Public Class Cursos_Ufcd
     <XmlAttribute("Nivel")> _
     Public Property [Nivel]() As Integer
         Get
-            Return GetColumnValue(Of [Integer])(Columns.Nivel)
+            Return GetColumnValue(Of Integer)(Columns.Nivel)
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Nivel, value)

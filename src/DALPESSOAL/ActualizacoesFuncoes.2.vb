@@ -18,7 +18,7 @@ Namespace LorroTix.DALPESSOAL
             _sql += "SELECT 1 AS FK_Escola, PK_TabelaRubrica AS FK_Rubrica, 0 AS IRS, 0 AS CGA, 0 AS SegSocial, 0 ADSE, GETDATE() AS CreatedOn, 'INOVAR-TRUNCATURA' AS CreatedBy, GETDATE() AS ModifiedOn, 'INOVAR-TRUNCATURA' AS ModifiedBy "
             ' Rows with any other Entidade value get no entry here.
             _sql += "FROM TabelaRubricas WHERE (Entidade = 0) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
         End Sub
 
         ''' <summary>
@@ -46,7 +46,7 @@ Namespace LorroTix.DALPESSOAL
             ' 2010 differs from 2009 only in ValorAbonoFalhas, 2.84, the first non-zero value for
             ' that column.
             _sql += "INSERT INTO TabelaDadosGeraisVencimentos (FK_Escola, AnoCivil, SubsidioRefeicao, Indice100Docentes, Indice100NDocentes, Indice100HorasExtras, ValorAbonoFalhas, Coef_D_1Diurno, Coef_D_2Diurno, Coef_D_1Noct, Coef_D_2Noct, Coef_ND_1Diurno, Coef_ND_2Diurno, Coef_ND_1Noct, Coef_ND_2Noct, HorarioDocente, FamiliasMonoparentais, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2010, 4.27, 909.36, 343.28, 882.68, 2.84, 1.25, 1.5, 1.56, 1.875, 1.25, 1.5, 1.6, 1.9, 0, 20, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
         End Sub
 
         ''' <summary>
@@ -60,19 +60,19 @@ Namespace LorroTix.DALPESSOAL
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2004, 14, 17, 'Dos 14 aos 18 anos', 74.36, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2004, 17, 23, 'Dos 18 aos 24 anos', 99.55, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2004, 24, 150, 'Mais do que 24 anos', 149.55, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2005, 0, 13, 'Até aos 14 anos', 52.34, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2005, 14, 17, 'Dos 14 aos 18 anos', 76.22, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2005, 17, 23, 'Dos 18 aos 24 anos', 102.04, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2005, 24, 150, 'Mais do que 24 anos', 155.53, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2006, 0, 13, 'Até aos 14 anos', 53.91, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2006, 14, 17, 'Dos 14 aos 18 anos', 78.51, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2006, 17, 23, 'Dos 18 aos 24 anos', 105.1, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2006, 24, 150, 'Mais do que 24 anos', 160.2, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2007, 0, 13, 'Até aos 14 anos', 55.88, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2007, 14, 17, 'Dos 14 aos 18 anos', 80.94, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
@@ -81,26 +81,26 @@ Namespace LorroTix.DALPESSOAL
             ' Descricao, and 150 closes the bracket labelled "Mais do que 24 anos".
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2007, 18, 23, 'Dos 18 aos 24 anos', 108.36, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2007, 24, 150, 'Mais do que 24 anos', 165.17, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2008, 0, 13, 'Até aos 14 anos', 57.8, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2008, 14, 17, 'Dos 14 aos 18 anos', 84.14, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2008, 18, 23, 'Dos 18 aos 24 anos', 112.69, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2008, 24, 150, 'Mais do que 24 anos', 171.78, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2009, 0, 13, 'Até aos 14 anos', 59.48, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2009, 14, 17, 'Dos 14 aos 18 anos', 86.62, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2009, 18, 23, 'Dos 18 aos 24 anos', 115.96, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2009, 24, 150, 'Mais do que 24 anos', 176.76, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             ' 2010 reuses the 2009 amounts unchanged.
             _sql = "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2010, 0, 13, 'Até aos 14 anos', 59.48, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2010, 14, 17, 'Dos 14 aos 18 anos', 86.62, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2010, 18, 23, 'Dos 18 aos 24 anos', 115.96, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
             _sql += "INSERT INTO TabelaBonificacoesDeficiencia (FK_Escola, AnoCivil, LimiteInferior, LimiteSuperior, Descricao, Valor, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (1, 2010, 24, 150, 'Mais do que 24 anos', 176.76, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
         End Sub
 
@@ -142,7 +142,7 @@ Namespace LorroTix.DALPESSOAL
                 _sql &= "INSERT INTO TabelaAvaliacaoDesempenho (AnoCivil, AnoLectivo, Docente, Nota, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & i & ", '" & _anoLectivo & "', 0, 'Excelente', GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA') "
 
                 ' Each school year is sent as its own batch of fourteen statements.
-                ExecuteSQL(Pessoal, _sql)
+                ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
             Next
 
 
@@ -159,37 +159,37 @@ Namespace LorroTix.DALPESSOAL
 
             ' Each key is updated in its own call rather than in one batch.
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'QND' WHERE (PK_MEAcessos = 1) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'QNP' WHERE (PK_MEAcessos = 2) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'CTI' WHERE (PK_MEAcessos = 3) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'CTC' WHERE (PK_MEAcessos = 4) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'OUTRO' WHERE (PK_MEAcessos = 5) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'LIMP' WHERE (PK_MEAcessos = 6) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'PENS' WHERE (PK_MEAcessos = 7) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'CTR' WHERE (PK_MEAcessos = 8) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'QRE' WHERE (PK_MEAcessos = 9) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'CPS' WHERE (PK_MEAcessos = 10) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
             _sql = "UPDATE ME_Acessos SET Abreviatura = 'QNT' WHERE (PK_MEAcessos = 11) "
-            ExecuteSQL(Pessoal, _sql)
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, _sql)
 
         End Sub
 

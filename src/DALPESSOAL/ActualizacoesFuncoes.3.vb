@@ -325,7 +325,7 @@ Namespace LorroTix.DALPESSOAL
             & "WHERE (FK_Falta = " & GetPKFalta(9, "DOENÇA DECORRENTE DE DEFICIÊNCIA DE FUNCIONÁRIO") & ") "
 
             ' The whole batch goes to the database in one call on the Pessoal connection.
-            ExecuteSQL(Pessoal, sql)
+            ExecuteSQL(SubsonicProviderHelpers.Pessoal, sql)
 
         End Sub
 
@@ -356,7 +356,7 @@ Namespace LorroTix.DALPESSOAL
             & ", RC_ParentalidadeTipoTaxa = " & RCParentalidadeTipoTaxa _
             & " WHERE (FK_Falta = " & FKFalta & "); "
 
-            ExecuteSQL(Pessoal, sql)
+            ExecuteSQL(SubsonicProviderHelpers.Pessoal, sql)
         End Sub
 
         ''' <summary>
@@ -374,7 +374,7 @@ Namespace LorroTix.DALPESSOAL
             & ", ModifiedBy = @Versao" _
             & " WHERE (FK_Falta = " & FKFalta & "); "
 
-            SQL.X(Pessoal, strSql, SQL.Parameter("Versao", Versao))
+            SQL.X(SubsonicProviderHelpers.Pessoal, strSql, SQL.Parameter("Versao", Versao))
         End Sub
 
 #End Region
@@ -468,7 +468,7 @@ Namespace LorroTix.DALPESSOAL
             "WHERE (FK_Falta = " & GetPKFalta(70, "Deslocação pelo Enc. Edu. ao Estabelcimento de Ensino") & ") "
 
             ' The whole batch goes to the database in one call on the Pessoal connection.
-            ExecuteSQL(Pessoal, sql)
+            ExecuteSQL(SubsonicProviderHelpers.Pessoal, sql)
         End Sub
 #End Region
 

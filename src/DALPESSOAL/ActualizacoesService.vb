@@ -10,8 +10,6 @@ Imports SubSonic
 Namespace LorroTix.DALPESSOAL
 Partial Friend Class ActualizacoesService
 
-    Private Shared ListaErrosActualizacaoWeb As New List(Of String)
-    Private Shared VersaoParaFicheiroErro As String = ""
 
     Private _Datas As New List(Of DateTime)
     ''' <summary>

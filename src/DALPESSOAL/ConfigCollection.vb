@@ -13,13 +13,13 @@ Imports SubSonic.Utilities
 Namespace LorroTix.DALPESSOAL
     <Serializable()> _
     Public Class ConfigCollection
-        Inherits ActiveList(Of Config, ConfigCollection)
+        Inherits ActiveList(Of DALVENC.Config, ConfigCollection)
         Public Sub New()
         End Sub
         Public Function Filter() As ConfigCollection
           ' Walks backwards so that removing an item does not shift the ones not yet checked.
           For i As Integer = Me.Count - 1 To 0 Step -1
-                Dim item As Config = Me(i)
+                Dim item As DALVENC.Config = Me(i)
                 ' An item is removed on its first failing Equals condition. Other comparison kinds
                 ' never remove anything.
                 For Each wt As Where In wheres

@@ -4,7 +4,7 @@ Namespace LorroTix.DALPESSOAL
 
 	<Serializable()> _
 	Public Class PessoalHabilitacoCollection
-		Inherits ActiveList(Of PessoalHabilitaco, PessoalHabilitacoCollection)
+		Inherits ActiveList(Of DALVENC.PessoalHabilitaco, PessoalHabilitacoCollection)
 
 		Public Sub New()
 		End Sub
@@ -17,7 +17,7 @@ Namespace LorroTix.DALPESSOAL
 			' Walks backwards, so removing an item does not shift the positions still to be
 			' visited.
 			For i As Integer = Me.Count - 1 To 0 Step -1
-				Dim item As PessoalHabilitaco = Me(i)
+				Dim item As DALVENC.PessoalHabilitaco = Me(i)
 				' Conditions are combined as AND. Only Equals is evaluated, and other comparisons
 				' keep the item.
 				For Each condition As Where In wheres

@@ -10,7 +10,7 @@ Namespace LorroTix.DALPESSOAL
     ''' </summary>
 	<Serializable()> _
     Public Class RequisicaoFundoCollection
-        Inherits ActiveList(Of RequisicaoFundo, RequisicaoFundoCollection)
+        Inherits ActiveList(Of DALVENC.RequisicaoFundo, RequisicaoFundoCollection)
         Public Sub New()
         End Sub
 
@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
         Public Function Filter() As RequisicaoFundoCollection
             ' Walks backward so removing an item keeps the indexes still to visit valid.
             For i As Integer = Me.Count - 1 To 0 Step -1
-                Dim item As RequisicaoFundo = Me(i)
+                Dim item As DALVENC.RequisicaoFundo = Me(i)
                 For Each where__1 As Where In Me.wheres
                     Dim isMatch As Boolean = False
                     Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where__1.ColumnName)

@@ -7,7 +7,7 @@ Namespace LorroTix.DALPESSOAL
     ''' </summary>
     <Serializable()>
     Public Class TabelaIRCollection
-        Inherits ActiveList(Of TabelaIR, TabelaIRCollection)
+        Inherits ActiveList(Of DALVENC.TabelaIR, TabelaIRCollection)
 
         Public Function Filter() As TabelaIRCollection
 
@@ -15,7 +15,7 @@ Namespace LorroTix.DALPESSOAL
             ' Walks from the end so that removing a row never shifts the indices still to be
             ' visited.
             For i As Integer = (Me.Count - 1) To 0 Step -1
-                Dim obj As TabelaIR = Me(i)
+                Dim obj As DALVENC.TabelaIR = Me(i)
                 For Each item As [Where] In wheres
 
                     Dim remove As Boolean = False

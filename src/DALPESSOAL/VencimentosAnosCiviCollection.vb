@@ -3,12 +3,12 @@ Imports SubSonic
 Namespace LorroTix.DALPESSOAL
 <Serializable>
 Public Class VencimentosAnosCiviCollection
-    Inherits ActiveList(Of VencimentosAnosCivi, VencimentosAnosCiviCollection)
+    Inherits ActiveList(Of DALVENC.VencimentosAnosCivi, VencimentosAnosCiviCollection)
 
     Public Function Filter() As VencimentosAnosCiviCollection
         ' Walks backwards so that removing an item never shifts the indexes still to be visited.
         For i As Integer = Me.Count - 1 To 0 Step -1
-            Dim item As VencimentosAnosCivi = Me(i)
+            Dim item As DALVENC.VencimentosAnosCivi = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim remove As Boolean = False
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)

@@ -5,7 +5,6 @@ Namespace LorroTix.DALPESSOAL
     ''' <summary>
     ''' Strongly-typed collection for the VencimentosSubsidioDesemprego class.
     ''' </summary>
-    <Serializable()> _
     Partial Public Class VencimentosSubsidioDesempregoCollection
         Inherits ActiveList(Of VencimentosSubsidioDesemprego, VencimentosSubsidioDesempregoCollection)
         ''' <summary>

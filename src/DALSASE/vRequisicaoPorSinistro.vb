@@ -6,7 +6,6 @@ Namespace LorroTix.DALSASE
 ''' <summary>
 ''' Strongly-typed collection for the RequisicaoPorSinistro class.
 ''' </summary>
-<Serializable()> _
 Partial Public Class RequisicaoPorSinistroCollection
     Inherits ActiveList(Of RequisicaoPorSinistro, RequisicaoPorSinistroCollection)
     Public Sub New()

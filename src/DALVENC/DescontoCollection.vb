@@ -7,7 +7,7 @@ Namespace LorroTix.DALVENC
     ''' </summary>
     <Serializable()> _
     Public Class DescontoCollection
-        Inherits ActiveList(Of Desconto, DescontoCollection)
+        Inherits ActiveList(Of DALPESSOAL.Desconto, DescontoCollection)
 
         Public Sub New()
         End Sub
@@ -20,7 +20,7 @@ Namespace LorroTix.DALVENC
             ' Walks from the end so that removing an item never shifts the index of an item not
             ' yet visited.
             For i As Integer = Me.Count - 1 To 0 Step -1
-                Dim item As Desconto = Me(i)
+                Dim item As DALPESSOAL.Desconto = Me(i)
                 For Each w As Where In wheres
                     Dim removeItem As Boolean = False
                     Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)

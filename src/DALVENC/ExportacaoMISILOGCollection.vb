@@ -15,7 +15,7 @@ Namespace LorroTix.DALVENC
     ''' </summary>
     <Serializable()> _
     Partial Public Class ExportacaoMISILOGCollection
-        Inherits ActiveList(Of ExportacaoMISILOG, ExportacaoMISILOGCollection)
+        Inherits ActiveList(Of DALPESSOAL.ExportacaoMISILOG, ExportacaoMISILOGCollection)
         Public Sub New()
 
         End Sub
@@ -28,7 +28,7 @@ Namespace LorroTix.DALVENC
             ' Walks backwards so that removing an item never shifts the indexes still to be
             ' visited.
             For i As Integer = Me.Count() To 1 Step -1
-                Dim item As ExportacaoMISILOG = Me(i - 1)
+                Dim item As DALPESSOAL.ExportacaoMISILOG = Me(i - 1)
                 For Each wh As Where In wheres
                     Dim bln As Boolean = False
                     ' Each criterion is matched to a property that has the criterion's column

@@ -18,7 +18,7 @@ Namespace LorroTix.DALVENC
 ''' </summary>
 <Serializable()> _
     Public Class GrupoEscalaoCollection
-        Inherits ActiveList(Of GrupoEscalao, GrupoEscalaoCollection)
+        Inherits ActiveList(Of DALPESSOAL.GrupoEscalao, GrupoEscalaoCollection)
 
 #Region "Constructs & clean up"
         Public Sub New()
@@ -33,7 +33,7 @@ Namespace LorroTix.DALVENC
         Public Function Filter() As GrupoEscalaoCollection
             ' Walking backwards lets items be removed without skipping the next one.
             For i As Integer = Me.Count - 1 To 0 Step -1
-                Dim item As GrupoEscalao = Me(i)
+                Dim item As DALPESSOAL.GrupoEscalao = Me(i)
                 For Each where As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
                     Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)

@@ -8,7 +8,7 @@ Namespace LorroTix.DALVENC
     ''' </summary>
     <Serializable()> _
     Public Class OrgaoCollection
-        Inherits ActiveList(Of Orgao, OrgaoCollection)
+        Inherits ActiveList(Of DALPESSOAL.Orgao, OrgaoCollection)
 
         Public Sub New()
             MyBase.New()
@@ -22,7 +22,7 @@ Namespace LorroTix.DALVENC
             ' Walks from the end so that removing an item does not shift the indexes still to be
             ' visited.
             For i As Integer = Me.Count - 1 To 0 Step -1
-                Dim record As Orgao = Me(i)
+                Dim record As DALPESSOAL.Orgao = Me(i)
 
                 ' Every condition must pass for an item to stay. With no conditions set, nothing
                 ' is removed.

@@ -1,6 +1,8 @@
 Imports LorroTix.DALMISI
 Imports LorroTix.DALEducacaoFormacaoAdultos
 Imports LorroTix.EFAOrmModel
+Imports Turma = LorroTix.EFAOrmModel.Turma
+Imports Matricula = LorroTix.EFAOrmModel.Matricula
 Imports InovarMais.Core.Extensions.Collections
 Imports InovarMais.Core.Extensions.Data
 Imports InovarMais.Core.Shared

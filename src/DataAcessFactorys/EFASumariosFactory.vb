@@ -1,4 +1,6 @@
 Imports LorroTix.EFAOrmModel
+Imports Sumario = LorroTix.EFAOrmModel.Sumario
+Imports Matricula = LorroTix.EFAOrmModel.Matricula
 Imports ServiceStack.OrmLite
 Imports LorroTix.DataAcessFactorys
 Imports LorroTix.DALMISI

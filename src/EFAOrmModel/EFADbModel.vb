@@ -15,7 +15,7 @@ Public Class Sumario
     Public Property Data As Date
     Public Property Inicio As Date
     Public Property Fim As Date
-    Public Property cwe As String
+    Public Property Sumario As String
     ''' <summary>
     ''' Caps Professor at 500 characters. OrmLite uses this length for the column when it creates
     ''' the table.

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
 Imports LorroTix.DALCore
-Imports LorroTix.SubSonicHelper
+Imports LorroTix.SubSonicHelper.ConnString
 Imports InovarMais.Core.Extensions
 Namespace LorroTix.TORMERIO
     Partial Friend Class ActualizacaoService

@@ -41,7 +41,7 @@ Public Class PessoalNaoExportaSIGACollection
                     End Select
                 End If
                 If remove Then
-                    Remove(item)
+                    Me.Remove(item)
                     ' One failing condition is enough; leaving the inner loop stops Remove from
                     ' being called again for an item already taken out.
                     Exit For

@@ -27,7 +27,7 @@ Namespace InovarMais.Core.Extensions.Data
         End Function
 
         ''' <summary>The column's value as T; defaultValue when the column is missing, null or does not convert.</summary>
-        <Extension> Public Function [Try](Of T)(row As DataRow, column As String, defaultValue As T) As T
+        <Extension> Public Function [Try](Of T)(row As DataRow, column As String, Optional defaultValue As T = Nothing) As T
             If row Is Nothing OrElse Not row.Table.Columns.Contains(column) Then Return defaultValue
             Return Conv(row(column), defaultValue)
         End Function

@@ -11,6 +11,22 @@ Namespace InovarMais.Core.Extensions
         <Extension> Public Function FormatWith(format As String, ParamArray args As Object()) As String
             Return String.Format(format, args)
         End Function
+        ' Fixed-count forms, preferred over ServiceStack's own ParamArray FormatWith where both are imported.
+        <Extension> Public Function FormatWith(format As String, arg0 As Object) As String
+            Return String.Format(format, arg0)
+        End Function
+
+        <Extension> Public Function FormatWith(format As String, arg0 As Object, arg1 As Object) As String
+            Return String.Format(format, arg0, arg1)
+        End Function
+
+        <Extension> Public Function FormatWith(format As String, arg0 As Object, arg1 As Object, arg2 As Object) As String
+            Return String.Format(format, arg0, arg1, arg2)
+        End Function
+
+        <Extension> Public Function FormatWith(format As String, arg0 As Object, arg1 As Object, arg2 As Object, arg3 As Object, Optional arg4 As Object = Nothing, Optional arg5 As Object = Nothing) As String
+            Return String.Format(format, arg0, arg1, arg2, arg3, arg4, arg5)
+        End Function
 
         ''' <summary>Doubles single quotes, for text placed inside a SQL string literal.</summary>
         <Extension> Public Function EscapeToSql(text As String) As String

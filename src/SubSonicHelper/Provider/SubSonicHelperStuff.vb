@@ -20,6 +20,7 @@ Namespace LorroTix.SubSonicHelper.Provider
         Public ReadOnly ProfissionalOld As DataProvider = DataService.GetInstance("SubSonicProvider")
         Public ReadOnly WinGA As DataProvider = DataService.GetInstance("SubSonicProviderTruncaturaWinga")
         Public ReadOnly Recorrente As DataProvider = DataService.GetInstance("SubSonicProviderInovarRecorrente")
+        Public ReadOnly VencimentosP As DataProvider = DataService.GetInstance("SubSonicProviderVencimentosP")
     End Module
 End Namespace
 
@@ -38,6 +39,7 @@ Namespace LorroTix.SubSonicHelper.ConnString
         Public ReadOnly ProfissionalOld As String = BuildConnection(Provider.SubsonicProviderHelpers.ProfissionalOld.DefaultConnectionString, Provider.SubsonicProviderHelpers.ProfissionalOld)
         Public ReadOnly WinGA As String = BuildConnection(Provider.SubsonicProviderHelpers.WinGA.DefaultConnectionString, Provider.SubsonicProviderHelpers.WinGA)
         Public ReadOnly Recorrente As String = BuildConnection(Provider.SubsonicProviderHelpers.Recorrente.DefaultConnectionString, Provider.SubsonicProviderHelpers.Recorrente)
+        Public ReadOnly VencimentosP As String = BuildConnection(Provider.SubsonicProviderHelpers.VencimentosP.DefaultConnectionString, Provider.SubsonicProviderHelpers.VencimentosP)
 
         Private Function BuildConnection(Cnn As String, Prov As DataProvider) As String
             Dim s As String = Replace(Cnn, "cnninovaraz",

@@ -1,0 +1,56 @@
+Imports System.Xml.Serialization
+Imports SubSonic
+
+Namespace LorroTix.DALMISI
+    ''' <summary>
+    ''' This is an ActiveRecord class which wraps the D_Versao table; it holds the columns that this
+    ''' project's code reads.
+    ''' </summary>
+    <Serializable()> _
+    Public Class D_Versao
+        Inherits ActiveRecord(Of D_Versao)
+
+        Public Sub New()
+            SetSQLProps()
+            SetDefaults()
+            MarkNew()
+        End Sub
+
+        Public Sub New(ByVal keyID As Object)
+            SetSQLProps()
+            LoadByKey(keyID)
+        End Sub
+
+        Protected Shared Sub SetSQLProps()
+            If Not IsSchemaInitialized Then
+                Dim schema As New TableSchema.Table("D_Versao", TableType.Table, DataService.GetInstance("SubSonicProviderMISI"))
+                schema.SchemaName = "dbo"
+                schema.Columns.Add(New TableSchema.TableColumn(schema) With {.ColumnName = "PK_Versao", .DataType = DbType.Int32, .AutoIncrement = True, .IsPrimaryKey = True})
+                BaseSchema = schema
+                DataService.Providers("SubSonicProviderMISI").AddSchema("D_Versao", schema)
+            End If
+        End Sub
+
+        Public Shared ReadOnly Property Schema() As TableSchema.Table
+            Get
+                SetSQLProps()
+                Return BaseSchema
+            End Get
+        End Property
+
+        <XmlAttribute("Pk_Versao")> _
+        Public Property Pk_Versao As Integer
+            Get
+                Return GetColumnValue(Of Integer)(Columns.Pk_Versao)
+            End Get
+            Set(ByVal value As Integer)
+                SetColumnValue(Columns.Pk_Versao, value)
+            End Set
+        End Property
+
+        Public Structure Columns
+            Public x As Integer
+            Shared Pk_Versao As String = "PK_Versao"
+        End Structure
+    End Class
+End Namespace

@@ -1,0 +1,56 @@
+Imports System.Xml.Serialization
+Imports SubSonic
+
+Namespace LorroTix.DALENSINOBASICO
+    ''' <summary>
+    ''' This is an ActiveRecord class which wraps the M_MatriculaAlunoPAFJuriActa table; it holds the columns that this
+    ''' project's code reads.
+    ''' </summary>
+    <Serializable()> _
+    Public Class MatriculaAlunoPAFJuriActum
+        Inherits ActiveRecord(Of MatriculaAlunoPAFJuriActum)
+
+        Public Sub New()
+            SetSQLProps()
+            SetDefaults()
+            MarkNew()
+        End Sub
+
+        Public Sub New(ByVal keyID As Object)
+            SetSQLProps()
+            LoadByKey(keyID)
+        End Sub
+
+        Protected Shared Sub SetSQLProps()
+            If Not IsSchemaInitialized Then
+                Dim schema As New TableSchema.Table("M_MatriculaAlunoPAFJuriActa", TableType.Table, DataService.GetInstance("SubSonicProviderEnsinoBasico"))
+                schema.SchemaName = "dbo"
+                schema.Columns.Add(New TableSchema.TableColumn(schema) With {.ColumnName = "PK_MatriculaAlunoPAFJuriActa", .DataType = DbType.Int32, .AutoIncrement = True, .IsPrimaryKey = True})
+                BaseSchema = schema
+                DataService.Providers("SubSonicProviderEnsinoBasico").AddSchema("M_MatriculaAlunoPAFJuriActa", schema)
+            End If
+        End Sub
+
+        Public Shared ReadOnly Property Schema() As TableSchema.Table
+            Get
+                SetSQLProps()
+                Return BaseSchema
+            End Get
+        End Property
+
+        <XmlAttribute("Pk_MatriculaAlunoPAFJuriActa")> _
+        Public Property Pk_MatriculaAlunoPAFJuriActa As Integer
+            Get
+                Return GetColumnValue(Of Integer)(Columns.Pk_MatriculaAlunoPAFJuriActa)
+            End Get
+            Set(ByVal value As Integer)
+                SetColumnValue(Columns.Pk_MatriculaAlunoPAFJuriActa, value)
+            End Set
+        End Property
+
+        Public Structure Columns
+            Public x As Integer
+            Shared Pk_MatriculaAlunoPAFJuriActa As String = "PK_MatriculaAlunoPAFJuriActa"
+        End Structure
+    End Class
+End Namespace

@@ -1,0 +1,56 @@
+Imports System.Xml.Serialization
+Imports SubSonic
+
+Namespace LorroTix.DALENSINOBASICO
+    ''' <summary>
+    ''' This is an ActiveRecord class which wraps the D_MonitorEmpresa table; it holds the columns that this
+    ''' project's code reads.
+    ''' </summary>
+    <Serializable()> _
+    Public Class MonitorEmpresa
+        Inherits ActiveRecord(Of MonitorEmpresa)
+
+        Public Sub New()
+            SetSQLProps()
+            SetDefaults()
+            MarkNew()
+        End Sub
+
+        Public Sub New(ByVal keyID As Object)
+            SetSQLProps()
+            LoadByKey(keyID)
+        End Sub
+
+        Protected Shared Sub SetSQLProps()
+            If Not IsSchemaInitialized Then
+                Dim schema As New TableSchema.Table("D_MonitorEmpresa", TableType.Table, DataService.GetInstance("SubSonicProviderEnsinoBasico"))
+                schema.SchemaName = "dbo"
+                schema.Columns.Add(New TableSchema.TableColumn(schema) With {.ColumnName = "PK_MonitorEmpresa", .DataType = DbType.Int32, .AutoIncrement = True, .IsPrimaryKey = True})
+                BaseSchema = schema
+                DataService.Providers("SubSonicProviderEnsinoBasico").AddSchema("D_MonitorEmpresa", schema)
+            End If
+        End Sub
+
+        Public Shared ReadOnly Property Schema() As TableSchema.Table
+            Get
+                SetSQLProps()
+                Return BaseSchema
+            End Get
+        End Property
+
+        <XmlAttribute("Pk_MonitorEmpresa")> _
+        Public Property Pk_MonitorEmpresa As Integer
+            Get
+                Return GetColumnValue(Of Integer)(Columns.Pk_MonitorEmpresa)
+            End Get
+            Set(ByVal value As Integer)
+                SetColumnValue(Columns.Pk_MonitorEmpresa, value)
+            End Set
+        End Property
+
+        Public Structure Columns
+            Public x As Integer
+            Shared Pk_MonitorEmpresa As String = "PK_MonitorEmpresa"
+        End Structure
+    End Class
+End Namespace

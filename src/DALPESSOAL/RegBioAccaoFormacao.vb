@@ -1,0 +1,43 @@
+Imports SubSonic
+
+Namespace LorroTix.DALPESSOAL
+    ''' <summary>
+    ''' This is an ActiveRecord class which wraps the RegBioAccaoFormacao table. It holds the key, the only column
+    ''' that this project's code uses (written for RegBioAccaoFormacaoCollection).
+    ''' </summary>
+    <Serializable()> _
+    Public Class RegBioAccaoFormacao
+        Inherits ActiveRecord(Of RegBioAccaoFormacao)
+
+        Public Sub New()
+            SetSQLProps()
+            SetDefaults()
+            MarkNew()
+        End Sub
+
+        Protected Shared Sub SetSQLProps()
+            If IsSchemaInitialized Then Return
+            Dim schema As New TableSchema.Table("RegBioAccaoFormacao", TableType.Table, DataService.GetInstance("SubSonicProviderGalmelioPessoal"))
+            schema.SchemaName = "dbo"
+            schema.Columns.Add(New TableSchema.TableColumn(schema) With {.ColumnName = "PK_RegBioAccaoFormacao", .DataType = DbType.Int32, .AutoIncrement = True, .IsPrimaryKey = True})
+            BaseSchema = schema
+            DataService.Providers("SubSonicProviderGalmelioPessoal").AddSchema("RegBioAccaoFormacao", schema)
+        End Sub
+
+        Public Shared ReadOnly Property Schema() As TableSchema.Table
+            Get
+                SetSQLProps()
+                Return BaseSchema
+            End Get
+        End Property
+
+        Public Property Pk_RegBioAccaoFormacao As Integer
+            Get
+                Return GetColumnValue(Of Integer)("PK_RegBioAccaoFormacao")
+            End Get
+            Set(ByVal value As Integer)
+                SetColumnValue("PK_RegBioAccaoFormacao", value)
+            End Set
+        End Property
+    End Class
+End Namespace
