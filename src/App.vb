@@ -12,5 +12,6 @@ Friend Enum App
     <Description("GalmelioGallerex")> GalmelioGallerex
     <Description("Fundo Social Europeu")> FSE
     <Description("GalmelioContabilidade")> Contabilidade
+    <Description("Portalone")> Portalone
 End Enum
 End Namespace

@@ -20,8 +20,6 @@ Namespace LorroTix
         End Sub
 
         Sub MotherRun(pkEscola As Integer)
-            ' The cache belongs to one school; another school reads its own versions.
-            If pkEscola <> _pkEscola Then Versoes = Nothing
             _pkEscola = pkEscola
             If VerificaVersaoJaExiste(Version()) Then Exit Sub
             ChildRun(pkEscola)

@@ -59,13 +59,13 @@ Friend Class Imagens_2026001
             ' of that evaluation.
             Dim ListaPA As List(Of Integer) = dtDadosPA.Distinct("FK_AvaliacaoDesempenho").ToList
             query = "SELECT * FROM PessoalAvaliacaoDesempenho WHERE (PK_PessoalAvalDesempenho IN " & BuildIN(ListaPA, "-1") & ")"
-            Dim dtPA As DataTable = SQL.Q(BDs.BdItem.Pessoal, query, SQL.EmptyParam)
+            Dim dtPA As DataTable = SQL.Q([Shared].BdItem.Pessoal, query, SQL.EmptyParam)
 
             query = "SELECT * FROM PessoalAvalDesempenhoMobilizaEsc "
             ' Only mobility rows created under 'Atualização 2013.454' that are not deleted can be
             ' linked.
             query &= "WHERE (Fk_PessoalAvalDesempenho IN " & BuildIN(ListaPA, "-1") & ") AND (CreatedBy = 'Atualização 2013.454') AND (DeletedON IS NULL)"
-            Dim dtAvaliacaoEsc As DataTable = SQL.Q(BDs.BdItem.Pessoal, query, SQL.EmptyParam)
+            Dim dtAvaliacaoEsc As DataTable = SQL.Q([Shared].BdItem.Pessoal, query, SQL.EmptyParam)
 
             Dim ListaOfCommands As New List(Of String)
 

@@ -16,7 +16,7 @@ Friend MustInherit Class RegularHelper : Inherits DBHelper
     End Enum
 
     Private Const BdRegular As BdItem = BdItem.Regular
-    ''' <summary>Set by MotherRun; the school of D_Versao and of the rows these helpers write.</summary>
+    ''' <summary>Set by MotherRun; the school of D_Versao and of most rows these helpers write.</summary>
     Private Shared _pkEscola As Integer
     ''' <summary>Recorded versions, read once from D_Versao and kept in step by GravaVersao.</summary>
     Private Shared Versoes As HashSet(Of String)
@@ -42,7 +42,7 @@ Friend MustInherit Class RegularHelper : Inherits DBHelper
         Return "INOVAR+AZ {0}".FormatWith(Version())
     End Function
 
-    Shared Function VerificaVersaoJaExiste(versao As String) As Boolean
+    Private Shared Function VerificaVersaoJaExiste(versao As String) As Boolean
         If Versoes Is Nothing Then
             Versoes = New HashSet(Of String)(SQL.Q(BdRegular, "SELECT Versao FROM D_Versao WHERE FK_Escola = @escola", SQL.Parameter("escola", _pkEscola)).ColumnAsList(Of String)())
         End If

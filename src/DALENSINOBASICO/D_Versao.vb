@@ -1,10 +1,9 @@
-Imports System.Xml.Serialization
 Imports SubSonic
 
 Namespace LorroTix.DALMISI
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the D_Versao table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the D_Versao table;
+    ''' it holds only the key, as nothing in this project reads its columns.
     ''' </summary>
     <Serializable()> _
     Public Class D_Versao
@@ -37,20 +36,5 @@ Namespace LorroTix.DALMISI
                 Return BaseSchema
             End Get
         End Property
-
-        <XmlAttribute("Pk_Versao")> _
-        Public Property Pk_Versao As Integer
-            Get
-                Return GetColumnValue(Of Integer)(Columns.Pk_Versao)
-            End Get
-            Set(ByVal value As Integer)
-                SetColumnValue(Columns.Pk_Versao, value)
-            End Set
-        End Property
-
-        Public Structure Columns
-            Public x As Integer
-            Shared Pk_Versao As String = "PK_Versao"
-        End Structure
     End Class
 End Namespace

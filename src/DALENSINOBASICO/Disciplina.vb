@@ -3,8 +3,8 @@ Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the C_Disciplina table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the C_Disciplina table;
+    ''' it holds the columns that this project's code reads.
     ''' </summary>
     <Serializable()> _
     Public Class Disciplina
@@ -68,12 +68,6 @@ Namespace LorroTix.DALENSINOBASICO
         Public Shared ReadOnly Property Pk_DisciplinaColumn() As TableSchema.TableColumn
             Get
                 Return Schema.Columns(0)
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property NomeExtensoColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(1)
             End Get
         End Property
     End Class

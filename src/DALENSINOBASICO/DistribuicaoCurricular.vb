@@ -3,8 +3,8 @@ Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the C_DistribuicaoCurricular table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the C_DistribuicaoCurricular table;
+    ''' it holds the columns that this project's code reads.
     ''' </summary>
     <Serializable()> _
     Public Class DistribuicaoCurricular
@@ -64,12 +64,6 @@ Namespace LorroTix.DALENSINOBASICO
             Shared Pk_DistribuicaoCurricular As String = "PK_DistribuicaoCurricular"
             Shared Fk_MatrizCurricular As String = "FK_MatrizCurricular"
         End Structure
-
-        Public Shared ReadOnly Property Pk_DistribuicaoCurricularColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(0)
-            End Get
-        End Property
 
         Public Shared ReadOnly Property Fk_MatrizCurricularColumn() As TableSchema.TableColumn
             Get

@@ -3,8 +3,8 @@ Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the M_EstatutoAlunoProvasRecuperacao table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the M_EstatutoAlunoProvasRecuperacao table;
+    ''' it holds the columns that this project's code reads.
     ''' </summary>
     <Serializable()> _
     Public Class EstatutoAlunoProvasRecuperacao
@@ -76,23 +76,5 @@ Namespace LorroTix.DALENSINOBASICO
             Shared Modalidade As String = "Modalidade"
             Shared Avaliacao As String = "Avaliacao"
         End Structure
-
-        Public Shared ReadOnly Property Pk_EstatutoAlunoProvasRecuperacaoColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(0)
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property ModalidadeColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(1)
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property AvaliacaoColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(2)
-            End Get
-        End Property
     End Class
 End Namespace

@@ -3,8 +3,8 @@ Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the A_FichaApoio table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the A_FichaApoio table;
+    ''' it holds the columns that this project's code reads.
     ''' </summary>
     <Serializable()> _
     Public Class FichaApoio
@@ -64,17 +64,5 @@ Namespace LorroTix.DALENSINOBASICO
             Shared Pk_FichaApoio As String = "PK_FichaApoio"
             Shared AceiteEm As String = "AceiteEm"
         End Structure
-
-        Public Shared ReadOnly Property Pk_FichaApoioColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(0)
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property AceiteEmColumn() As TableSchema.TableColumn
-            Get
-                Return Schema.Columns(1)
-            End Get
-        End Property
     End Class
 End Namespace

@@ -1,10 +1,9 @@
-Imports System.Xml.Serialization
 Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the M_LinhaMatriculaApagadaEA table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the M_LinhaMatriculaApagadaEA table;
+    ''' it holds only the key, as nothing in this project reads its columns.
     ''' </summary>
     <Serializable()> _
     Public Class LinhaMatriculaApagadaEA
@@ -37,20 +36,5 @@ Namespace LorroTix.DALENSINOBASICO
                 Return BaseSchema
             End Get
         End Property
-
-        <XmlAttribute("Pk_LinhaMatriculaApagadaAE")> _
-        Public Property Pk_LinhaMatriculaApagadaAE As Integer
-            Get
-                Return GetColumnValue(Of Integer)(Columns.Pk_LinhaMatriculaApagadaAE)
-            End Get
-            Set(ByVal value As Integer)
-                SetColumnValue(Columns.Pk_LinhaMatriculaApagadaAE, value)
-            End Set
-        End Property
-
-        Public Structure Columns
-            Public x As Integer
-            Shared Pk_LinhaMatriculaApagadaAE As String = "PK_LinhaMatriculaApagadaAE"
-        End Structure
     End Class
 End Namespace

@@ -1,10 +1,9 @@
-Imports System.Xml.Serialization
 Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the M_ProfessorAulasApoio table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the M_ProfessorAulasApoio table;
+    ''' it holds only the key, as nothing in this project reads its columns.
     ''' </summary>
     <Serializable()> _
     Public Class ProfessorAulasApoio
@@ -37,20 +36,5 @@ Namespace LorroTix.DALENSINOBASICO
                 Return BaseSchema
             End Get
         End Property
-
-        <XmlAttribute("Pk_ProfessorAulasApoio")> _
-        Public Property Pk_ProfessorAulasApoio As Integer
-            Get
-                Return GetColumnValue(Of Integer)(Columns.Pk_ProfessorAulasApoio)
-            End Get
-            Set(ByVal value As Integer)
-                SetColumnValue(Columns.Pk_ProfessorAulasApoio, value)
-            End Set
-        End Property
-
-        Public Structure Columns
-            Public x As Integer
-            Shared Pk_ProfessorAulasApoio As String = "PK_ProfessorAulasApoio"
-        End Structure
     End Class
 End Namespace

@@ -1,10 +1,9 @@
-Imports System.Xml.Serialization
 Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is a ReadOnlyRecord class which wraps the vwMapasQNE view; it holds the columns that this
-    ''' project's code reads.
+    ''' This is a ReadOnlyRecord class which wraps the vwMapasQNE view;
+    ''' it holds no column, as nothing in this project reads them.
     ''' </summary>
     <Serializable()> _
     Public Class VwMapasQNE

@@ -1,10 +1,9 @@
-Imports System.Xml.Serialization
 Imports SubSonic
 
 Namespace LorroTix.DALENSINOBASICO
     ''' <summary>
-    ''' This is an ActiveRecord class which wraps the Z_TipoIdentificacao table; it holds the columns that this
-    ''' project's code reads.
+    ''' This is an ActiveRecord class which wraps the Z_TipoIdentificacao table;
+    ''' it holds only the key, as nothing in this project reads its columns.
     ''' </summary>
     <Serializable()> _
     Public Class Z_TipoIdentificacao
@@ -37,20 +36,5 @@ Namespace LorroTix.DALENSINOBASICO
                 Return BaseSchema
             End Get
         End Property
-
-        <XmlAttribute("Pk_TipoIdentificacao")> _
-        Public Property Pk_TipoIdentificacao As Integer
-            Get
-                Return GetColumnValue(Of Integer)(Columns.Pk_TipoIdentificacao)
-            End Get
-            Set(ByVal value As Integer)
-                SetColumnValue(Columns.Pk_TipoIdentificacao, value)
-            End Set
-        End Property
-
-        Public Structure Columns
-            Public x As Integer
-            Shared Pk_TipoIdentificacao As String = "PK_TipoIdentificacao"
-        End Structure
     End Class
 End Namespace

@@ -1,4 +1,3 @@
-#If (FULL) Then
 Imports InovarMais.Avaliacoes
 Imports ServiceStack.OrmLite
 Imports ServiceStack
@@ -75,4 +74,3 @@ Partial Class ActualizacoesService
 End Class
 
 End Namespace
-#End If

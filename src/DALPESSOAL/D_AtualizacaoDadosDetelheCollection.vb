@@ -17,7 +17,7 @@ Public Class D_AtualizacaoDadosDetelheCollection
         For i As Integer = Me.Count - 1 To 0 Step -1
             Dim item = Me(i)
 
-            For Each where In Me.wheres
+            For Each where As SubSonic.Where In Me.wheres
 
                 Dim remove As Boolean = False
 

@@ -1,3 +1,4 @@
+Option Infer Off
 Imports SubSonic
 Imports System.Xml.Serialization
 

@@ -55,7 +55,7 @@ Namespace LorroTix.DALPESSOAL
                     End Select
                     
                     If remove Then
-                        Remove(item)
+                        Me.Remove(item)
                         ' Stop checking this item once it fails one condition, so it is not
                         ' removed a second time.
                         Exit For
@@ -692,7 +692,7 @@ Namespace LorroTix.DALPESSOAL
                     End Select
                     
                     If remove Then
-                        Remove(item)
+                        Me.Remove(item)
                         Exit For
                     End If
                     

@@ -111,7 +111,7 @@ Namespace LorroTix.DALVENC
             If (Not IsSchemaInitialized)Then
                 ' The same provider name is used for AddSchema below, so both must name one
                 ' configured SubSonic provider.
-                Dim dataprovider as DataService = DataService.GetInstance("SubSonicProviderVencimentosP")
+                Dim dataprovider as DataProvider = DataService.GetInstance("SubSonicProviderVencimentosP")
                 'Schema declaration
                 Dim schema As New TableSchema.Table("VencFeriasNaoGozadas", TableType.Table,dataprovider)
                 schema.Columns = New TableSchema.TableColumnCollection()

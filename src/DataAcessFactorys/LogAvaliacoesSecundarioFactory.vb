@@ -24,6 +24,14 @@ Public Class LogAvaliacoesSecundarioFactory
         Return GetAll(New String() {tipo}.ToList)
     End Function
 
+    Public Shared Function GetAll(ByVal tipos As List(Of String)) As List(Of LogAvaliacoesSecundario)
+        Using db As IDbConnection = LorroTix.ImagensDataConnection.DBFactory.OpenDbConnection
+            Dim l = db.Select(Of LogAvaliacoesSecundario)(Function(x) tipos.Contains(x.TipoLog))
+            l.RemoveAll(Function(x) x.CreatedBy.ToUpper.Contains("I9_"))
+            Return l
+        End Using
+    End Function
+
     Public Shared Sub Save(ByVal org As LogAvaliacoesSecundario)
         Using db As IDbConnection = LorroTix.ImagensDataConnection.DBFactory.OpenDbConnection
             db.Save(Of LogAvaliacoesSecundario)(org)

@@ -1,0 +1,13 @@
+IF OBJECT_ID('{0}', 'P') IS NOT NULL DROP PROCEDURE {0}
+GO
+CREATE PROCEDURE {0}
+AS
+BEGIN
+    SET NOCOUNT ON
+    SET XACT_ABORT ON
+    BEGIN TRAN
+    UPDATE dbo.S_Sumario SET NomeProfessor = NULL
+    UPDATE dbo.M_Matricula SET InformacoesComInteresse = NULL
+    COMMIT
+END
+GO

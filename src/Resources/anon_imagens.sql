@@ -1,0 +1,14 @@
+IF OBJECT_ID('{0}', 'P') IS NOT NULL DROP PROCEDURE {0}
+GO
+CREATE PROCEDURE {0}
+AS
+BEGIN
+    SET NOCOUNT ON
+    SET XACT_ABORT ON
+    BEGIN TRAN
+    UPDATE dbo.Imagem SET Imagem = NULL
+    UPDATE dbo.Imagens_Pessoal SET Imagem = NULL
+    UPDATE dbo.ControloAcessos SET EnderecoIP = NULL
+    COMMIT
+END
+GO

@@ -1,0 +1,13 @@
+IF OBJECT_ID('{0}', 'P') IS NOT NULL DROP PROCEDURE {0}
+GO
+CREATE PROCEDURE {0}
+AS
+BEGIN
+    SET NOCOUNT ON
+    SET XACT_ABORT ON
+    BEGIN TRAN
+    IF OBJECT_ID('dbo.UtilizadorMfaLog', 'U') IS NOT NULL
+        UPDATE dbo.UtilizadorMfaLog SET IpAddress = NULL, UserAgent = NULL
+    COMMIT
+END
+GO
