@@ -2,7 +2,7 @@ Imports System.ComponentModel
 
 Namespace LorroTix
 ''' <summary>
-''' Values run from 0 to 6 in declaration order. Inserting a member renumbers the ones after it.
+''' Values run from 0 to 7 in declaration order. Inserting a member renumbers the ones after it.
 ''' </summary>
 Friend Enum App
     <Description("Legis")> Legis

@@ -15,7 +15,7 @@ Public Class EmailService
 
     Public Sub Send(assunto As String, mensagem As String, destinatarios As String())
         Using smtp As New System.Net.Mail.SmtpClient()
-            smtp.Send(Mensagem(assunto, mensagem, destinatarios, Nothing))
+            smtp.Send(CriaMensagem(assunto, mensagem, destinatarios, Nothing))
         End Using
     End Sub
 
@@ -25,11 +25,11 @@ Public Class EmailService
         Using smtp As New System.Net.Mail.SmtpClient(servidor, porta)
             smtp.EnableSsl = ssl
             If Not String.IsNullOrEmpty(login) Then smtp.Credentials = New System.Net.NetworkCredential(login, password)
-            smtp.Send(Mensagem(assunto, mensagem, {destinatario}, remetente))
+            smtp.Send(CriaMensagem(assunto, mensagem, {destinatario}, remetente))
         End Using
     End Sub
 
-    Private Shared Function Mensagem(assunto As String, texto As String, destinatarios As String(), remetente As String) As System.Net.Mail.MailMessage
+    Private Shared Function CriaMensagem(assunto As String, texto As String, destinatarios As String(), remetente As String) As System.Net.Mail.MailMessage
         Dim mail As New System.Net.Mail.MailMessage() With {.Subject = assunto, .Body = texto}
         If Not String.IsNullOrEmpty(remetente) Then mail.From = New System.Net.Mail.MailAddress(remetente)
         For Each d In destinatarios

@@ -241,21 +241,14 @@ Namespace SubSonic
         End Sub
     End Class
 
-    ''' <summary>Returned by the DB facades; the project runs no statement through it.</summary>
+    ''' <summary>Returned by the DB facades; the project runs no statement through Insert or InlineQuery.</summary>
     Public Class Insert
-        Friend ReadOnly Provider As DataProvider
-
-        Friend Sub New(provider As DataProvider)
-            Me.Provider = provider
+        Friend Sub New()
         End Sub
     End Class
 
-    ''' <summary>Returned by the DB facades; the project runs no statement through it.</summary>
     Public Class InlineQuery
-        Friend ReadOnly Provider As DataProvider
-
-        Friend Sub New(provider As DataProvider)
-            Me.Provider = provider
+        Friend Sub New()
         End Sub
     End Class
 
@@ -320,7 +313,7 @@ Namespace SubSonic
         End Function
 
         Public Function Insert() As Insert Implements ISubSonicRepository.Insert
-            Return New Insert(_provider)
+            Return New Insert()
         End Function
 
         Public Function Delete() As Delete Implements ISubSonicRepository.Delete
@@ -328,7 +321,7 @@ Namespace SubSonic
         End Function
 
         Public Function Query() As InlineQuery Implements ISubSonicRepository.Query
-            Return New InlineQuery(_provider)
+            Return New InlineQuery()
         End Function
     End Class
 
