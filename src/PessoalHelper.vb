@@ -1,6 +1,3 @@
-Imports InovarMais.Core
-Imports InovarMais.Core.Shared
-
 Namespace LorroTix
 
     ''' <summary>

@@ -9,7 +9,7 @@ Namespace LorroTix.Tests
 
         ' The old service reads a module field filled once per process; the OrmLite factory keeps the
         ' connection string it got first. Each test points them, the SQL helpers and the provider at its server.
-        Private Shared Sub PointImagensAt(server As SqlServerStandIn)
+        Friend Shared Sub PointImagensAt(server As SqlServerStandIn)
             Dim cs = server.ConnectionString("Imagens")
             SQL.SetConnectionString(BdItem.Imagens, cs)
             GetType(SubSonicHelper.ConnString.SubsonicProviderHelpers).GetField("Imagens").SetValue(Nothing, cs)

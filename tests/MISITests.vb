@@ -9,7 +9,7 @@ Namespace LorroTix.Tests
 
         ' Points the SQL helpers, the SubSonic provider and the OrmLite factory of the MISI database at the
         ' server, and empties MisiHelper's cache of recorded versions.
-        Private Shared Sub UseMisi(server As SqlServerStandIn)
+        Friend Shared Sub UseMisi(server As SqlServerStandIn)
             Dim cs = server.ConnectionString("MISI")
             SQL.SetConnectionString(BdItem.MISI, cs)
             SubSonic.DataService.GetInstance("SubSonicProviderMISI").SetDefaultConnectionString(cs)

@@ -16,29 +16,34 @@ Namespace LorroTix.Tests
             Next
             GetType(SubSonicHelper.ConnString.SubsonicProviderHelpers).GetField("Pessoal").SetValue(Nothing, cs)
             GetType(SubSonicHelper.ConnString.SubsonicProviderHelpers).GetField("VencimentosP").SetValue(Nothing, If(vencimentosP, server.ConnectionString("VencimentosP")))
-            For Each provider In {"SubSonicProviderInovarPessoal", "SubSonicProviderGalmelioPessoal", "SubSonicProviderVencimentosP"}
+            For Each provider In {"SubSonicProviderInovarPessoal", "SubSonicProviderGalmelioPessoal", "SubSonicProviderFenneZa", "SubSonicProviderVencimentosP"}
                 SubSonic.DataService.GetInstance(provider).SetDefaultConnectionString(cs)
             Next
             PessoalDataConnection.DBFactory.ConnectionString = cs
         End Sub
 
-        ' The first half of BDsUpdater.Run for Pessoal: New(forcar), Datas, then Actualiza by date.
+        ' BDsUpdater.Run for Pessoal: the old service date by date, then every IUpdateBD class of Pessoal by
+        ' CreatedOn, stopping at the first that throws. The stand-in answers the SELECT COUNT(*) of
+        ' Pessoal_2013472 with no row, so the run stops there and that step records nothing.
         <Fact>
-        Public Sub OldServiceAppliesTheStepOfADateAndRecordsItsVersion()
+        Public Sub BDsUpdaterRunsTheOldPessoalStepsThenTheUpdatesUntilOneFails()
             Using server As New SqlServerStandIn()
                 PointPessoalAt(server)
-                Dim service As New ActualizacoesService(False)
-                Assert.Equal(116, service.Datas.Count) ' BDsUpdater refuses more than 116
-                Assert.Empty(service.Actualiza(7, New Date(2013, 7, 30), 0, False))
+                Dim updater As New BDsUpdater(7, {BdItem.Pessoal})
+                Assert.False(updater.Run(0, False))
+                Assert.StartsWith("Pessoal - 07-10-2026 12:00:00 - System.IndexOutOfRangeException", updater.Erro)
                 Dim sent = server.Statements()
-                Assert.StartsWith("SELECT CASE WHEN (MAX(Ver) IS NULL)", sent(0).Text)
-                Assert.Equal("2009.129", sent(1).Params("@Versao"))
-                Dim update = sent.Single(Function(e) e.Text.StartsWith("UPDATE PessoalDescontos"))
+                Dim old = sent.Where(Function(e) e.Text.StartsWith("INSERT INTO [dbo].[Versao]")).Select(Function(e) e.Params.Values.Single(Function(v) v.StartsWith("2009."))).ToList()
+                Assert.Equal(Enumerable.Range(16, 15).Concat(Enumerable.Range(128, 4)).Select(Function(n) "2009." & n.ToString("000")), old)
+                Dim update = sent.Single(Function(e) e.Params.ContainsKey("@Log") AndAlso e.Params("@Log") = "ATUALIZACAO 2013.007")
                 Assert.Contains("WHERE (FK_Desconto IN (@d0, @d1))", update.Text)
-                Assert.Equal({"3", "33", "2.25", "ATUALIZACAO 2013.007"}, {update.Params("@d0"), update.Params("@d1"), update.Params("@Valor"), update.Params("@Log")})
-                Dim insert = sent.Last()
-                Assert.StartsWith("INSERT INTO [dbo].[Versao]", insert.Text)
-                Assert.Contains("2009.129", insert.Params.Values)
+                Assert.Equal({"3", "33", "2.25"}, {update.Params("@d0"), update.Params("@d1"), update.Params("@Valor")})
+                Dim expected = GetType(IUpdateBD).Assembly.GetTypes().Where(Function(t) GetType(PessoalHelper).IsAssignableFrom(t) AndAlso Not t.IsAbstract).
+                    Select(Function(t) DirectCast(Activator.CreateInstance(t), PessoalHelper)).Where(Function(u) DirectCast(u, IUpdateBD).Bd = BdItem.Pessoal AndAlso DirectCast(u, IUpdateBD).CreatedOn < New Date(2026, 10, 7, 12, 0, 0)).
+                    OrderBy(Function(u) DirectCast(u, IUpdateBD).CreatedOn).Select(Function(u) u.Version())
+                Dim recorded = sent.Where(Function(e) e.Text.StartsWith("INSERT INTO Versao (Ver, Data, Hora)")).Select(Function(e) e.Params("@Versao"))
+                Assert.Equal(expected, recorded)
+                Assert.Contains(sent, Function(e) e.Text.StartsWith("UPDATE RubricasDescontaDescontos SET IRS = @IRS") AndAlso e.Params("@ADSE") = "0")
             End Using
         End Sub
 
@@ -64,35 +69,6 @@ Namespace LorroTix.Tests
                 Assert.Single(erros)
                 Assert.Contains("PESSOAL (2009.017) - Criar Tabela 'ComunicacaoFaltasDocentesTempos'", erros(0))
                 Assert.Contains(server.Statements(), Function(e) e.Text.StartsWith("CREATE TABLE [dbo].[ComunicacaoFaltasDocentesTempos]"))
-            End Using
-        End Sub
-
-        ' The second half of BDsUpdater.Run for Pessoal: every IUpdateBD class of it, by CreatedOn, stopping
-        ' at the first that throws. The stand-in answers the SELECT COUNT(*) of Pessoal_2013472 with no row,
-        ' so that step fails there and records nothing.
-        <Fact>
-        Public Sub PessoalUpdatesRunByDateAndRecordTheirVersionsUntilOneFails()
-            Using server As New SqlServerStandIn()
-                PointPessoalAt(server)
-                Dim updates = GetType(IUpdateBD).Assembly.GetTypes().
-                    Where(Function(t) GetType(PessoalHelper).IsAssignableFrom(t) AndAlso Not t.IsAbstract).
-                    Select(Function(t) DirectCast(Activator.CreateInstance(t), IUpdateBD)).
-                    Where(Function(u) u.Bd = BdItem.Pessoal).OrderBy(Function(u) u.CreatedOn).ToList()
-                Dim ran As New List(Of String), failed As IUpdateBD = Nothing
-                For Each u In updates
-                    Try
-                        u.Run(7)
-                        ran.Add(DirectCast(u, PessoalHelper).Version())
-                    Catch ex As IndexOutOfRangeException
-                        failed = u
-                        Exit For
-                    End Try
-                Next
-                Assert.Equal("Pessoal_2013472", failed.GetType().Name)
-                Assert.True(ran.Count > 200)
-                Dim recorded = server.Statements().Where(Function(e) e.Text.StartsWith("INSERT INTO Versao (Ver, Data, Hora)")).Select(Function(e) e.Params("@Versao"))
-                Assert.Equal(ran, recorded)
-                Assert.Contains(server.Statements(), Function(e) e.Text.StartsWith("UPDATE RubricasDescontaDescontos SET IRS = @IRS") AndAlso e.Params("@ADSE") = "0")
             End Using
         End Sub
 

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports InovarMais.Core
 
 Namespace LorroTix.DALPESSOAL
     ''' <summary>
