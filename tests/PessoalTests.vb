@@ -7,7 +7,7 @@ Namespace LorroTix.Tests
     Public Class PessoalTests
 
         ' The old service and ActualizacoesFuncoes read module fields filled once per process, and the
-        ' generated classes use three provider names; each test points them all at its server.
+        ' generated classes use four provider names; each test points them all at its server.
         Private Shared Sub PointPessoalAt(server As SqlServerStandIn, Optional vencimentosP As String = Nothing)
             Dim cs = server.ConnectionString("Pessoal")
             SQL.SetConnectionString(BdItem.Pessoal, cs)

@@ -1,4 +1,3 @@
-Option Infer Off
 Imports SubSonic
 Imports System.Xml.Serialization
 
@@ -704,7 +703,7 @@ Public Class FicheiroINSSValoresLog
             ' The value is requested as Nullable(Of Integer) so that a NULL arrives as Nothing and
             ' can be mapped to 0.
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Fk_Escola)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Fk_Escola, value)
@@ -745,7 +744,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Ano() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Ano)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Ano, value)
@@ -775,7 +774,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Mes() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Mes)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Mes, value)
@@ -809,7 +808,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Fk_FicheiroINSS() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Fk_FicheiroINSS)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Fk_FicheiroINSS, value)
@@ -839,7 +838,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Fk_FicheiroINSSValores() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Fk_FicheiroINSSValores)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Fk_FicheiroINSSValores, value)
@@ -869,7 +868,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Fk_Vencimento() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Fk_Vencimento)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Fk_Vencimento, value)
@@ -903,7 +902,7 @@ Public Class FicheiroINSSValoresLog
     Public Property Fk_Pessoal() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.Fk_Pessoal)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.Fk_Pessoal, value)
@@ -946,7 +945,7 @@ Public Class FicheiroINSSValoresLog
     Public Property NumeroProcesso() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.NumeroProcesso)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.NumeroProcesso, value)
@@ -988,7 +987,7 @@ Public Class FicheiroINSSValoresLog
     Public Property NumeroDiasInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.NumeroDiasInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.NumeroDiasInicial, value)
@@ -1027,7 +1026,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorRemuneracaoInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorRemuneracaoInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorRemuneracaoInicial, value)
@@ -1057,7 +1056,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorComisaoBonusInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorComisaoBonusInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorComisaoBonusInicial, value)
@@ -1087,7 +1086,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorSubFeriasInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorSubFeriasInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorSubFeriasInicial, value)
@@ -1121,7 +1120,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TipoEventoInicial() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.TipoEventoInicial)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.TipoEventoInicial, value)
@@ -1156,7 +1155,7 @@ Public Class FicheiroINSSValoresLog
     Public Property DataEventoInicial() As Date
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Date))(Columns.DataEventoInicial)
-            Return If(columnValue Is Nothing, New Date(1900, 1, 1), DirectCast(columnValue, Date))
+            Return If(columnValue Is Nothing, New Date(1900, 1, 1), CType(columnValue, Date))
         End Get
         Set(ByVal value As Date)
             SetColumnValue(Columns.DataEventoInicial, value)
@@ -1198,7 +1197,7 @@ Public Class FicheiroINSSValoresLog
     Public Property NumeroDias() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.NumeroDias)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.NumeroDias, value)
@@ -1228,7 +1227,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorRemuneracao() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorRemuneracao)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorRemuneracao, value)
@@ -1258,7 +1257,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorComisaoBonus() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorComisaoBonus)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorComisaoBonus, value)
@@ -1288,7 +1287,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorSubFerias() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorSubFerias)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorSubFerias, value)
@@ -1318,7 +1317,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TipoEvento() As Integer
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Integer))(Columns.TipoEvento)
-            Return If(columnValue Is Nothing, 0, DirectCast(columnValue, Integer))
+            Return If(columnValue Is Nothing, 0, CType(columnValue, Integer))
         End Get
         Set(ByVal value As Integer)
             SetColumnValue(Columns.TipoEvento, value)
@@ -1352,7 +1351,7 @@ Public Class FicheiroINSSValoresLog
     Public Property DataEvento() As Date
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Date))(Columns.DataEvento)
-            Return If(columnValue Is Nothing, New Date(1900, 1, 1), DirectCast(columnValue, Date))
+            Return If(columnValue Is Nothing, New Date(1900, 1, 1), CType(columnValue, Date))
         End Get
         Set(ByVal value As Date)
             SetColumnValue(Columns.DataEvento, value)
@@ -1395,7 +1394,7 @@ Public Class FicheiroINSSValoresLog
     Public Property CreatedOn() As Date
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Date))(Columns.CreatedOn)
-            Return If(columnValue Is Nothing, New Date(1900, 1, 1), DirectCast(columnValue, Date))
+            Return If(columnValue Is Nothing, New Date(1900, 1, 1), CType(columnValue, Date))
         End Get
         Set(ByVal value As Date)
             SetColumnValue(Columns.CreatedOn, value)
@@ -1434,7 +1433,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ModifiedOn() As Date
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Date))(Columns.ModifiedOn)
-            Return If(columnValue Is Nothing, New Date(1900, 1, 1), DirectCast(columnValue, Date))
+            Return If(columnValue Is Nothing, New Date(1900, 1, 1), CType(columnValue, Date))
         End Get
         Set(ByVal value As Date)
             SetColumnValue(Columns.ModifiedOn, value)
@@ -1478,7 +1477,7 @@ Public Class FicheiroINSSValoresLog
     Public Property DeletedOn() As Date
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Date))(Columns.DeletedOn)
-            Return If(columnValue Is Nothing, New Date(1900, 1, 1), DirectCast(columnValue, Date))
+            Return If(columnValue Is Nothing, New Date(1900, 1, 1), CType(columnValue, Date))
         End Get
         Set(ByVal value As Date)
             SetColumnValue(Columns.DeletedOn, value)
@@ -1533,7 +1532,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TaxaFuncionarioInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.TaxaFuncionarioInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.TaxaFuncionarioInicial, value)
@@ -1563,7 +1562,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TaxaEntidadeInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.TaxaEntidadeInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.TaxaEntidadeInicial, value)
@@ -1593,7 +1592,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorDescontoFuncInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorDescontoFuncInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorDescontoFuncInicial, value)
@@ -1623,7 +1622,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorDescontoEntInicial() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorDescontoEntInicial)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorDescontoEntInicial, value)
@@ -1666,7 +1665,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TaxaFuncionario() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.TaxaFuncionario)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.TaxaFuncionario, value)
@@ -1696,7 +1695,7 @@ Public Class FicheiroINSSValoresLog
     Public Property TaxaEntidade() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.TaxaEntidade)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.TaxaEntidade, value)
@@ -1726,7 +1725,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorDescontoFuncionario() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorDescontoFuncionario)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorDescontoFuncionario, value)
@@ -1756,7 +1755,7 @@ Public Class FicheiroINSSValoresLog
     Public Property ValorDescontoEntidade() As Double
         Get
             Dim columnValue = GetColumnValue(Of Nullable(Of Double))(Columns.ValorDescontoEntidade)
-            Return If(columnValue Is Nothing, CDbl(0), DirectCast(columnValue, Double))
+            Return If(columnValue Is Nothing, CDbl(0), CType(columnValue, Double))
         End Get
         Set(ByVal value As Double)
             SetColumnValue(Columns.ValorDescontoEntidade, value)
