@@ -36,6 +36,30 @@ Namespace LorroTix.Tests
         End Sub
 
         <Fact>
+        Public Sub Step2016012RunsItsSubStepsInOrderThenRecordsItsVersion()
+            Using server As New SqlServerStandIn()
+                UseIdent(server)
+                SQL.SetConnectionString(BdItem.EnsinoBasico, server.ConnectionString("EnsinoBasico"))
+                Dim up As IUpdateBD = New Ident_2016012()
+                up.Run(7)
+                Dim sent = server.Statements()
+                Dim pos = Function(start As String) sent.FindIndex(Function(s) s.Text.StartsWith(start))
+                ' Mensagens, AccoesDisciplinares (its last look at EnsinoBasico), Parentescos,
+                ' CamposHorarioAtividadesNaoLetivas, ConfiguracaoFeriados, then the version.
+                Dim order = {pos("CREATE TABLE [dbo].[D_Mensagens] (PK_Mensagem INT IDENTITY PRIMARY KEY, Remetente VARCHAR(255)"),
+                    sent.FindIndex(Function(s) s.Database = "EnsinoBasico" AndAlso s.Params.ContainsKey("@table") AndAlso s.Params("@table") = "M_FicheiroRegistoDisciplinar"),
+                    pos("CREATE TABLE [dbo].[U_Parentesco] (PK_Parentesco INT IDENTITY PRIMARY KEY, Descricao VARCHAR(255)"),
+                    pos("ALTER TABLE H_Horario ADD AtividadeAberta BIT"),
+                    pos("CREATE TABLE [dbo].[D_FeriadosAnoLetivo]"),
+                    pos("INSERT INTO D_Versao")}
+                Assert.DoesNotContain(-1, order)
+                Assert.Equal(order.OrderBy(Function(i) i), order)
+                Assert.Equal(sent.Count - 1, order.Last())
+                Assert.Equal("2016.012", sent.Last().Params("@Versao"))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub FailingStepRecordsNoVersion()
             Using server As New SqlServerStandIn()
                 UseIdent(server)
