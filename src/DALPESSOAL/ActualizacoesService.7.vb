@@ -1,3 +1,4 @@
+#If (FULL) Then
 Imports InovarMais.Avaliacoes
 Imports ServiceStack.OrmLite
 Imports ServiceStack
@@ -74,3 +75,4 @@ Partial Class ActualizacoesService
 End Class
 
 End Namespace
+#End If
