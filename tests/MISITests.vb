@@ -38,7 +38,7 @@ Namespace LorroTix.Tests
                 Assert.Equal("SELECT Versao FROM D_Versao WHERE FK_Escola = @FK_Escola", sent(0).Text)
                 Dim versoes = sent.Where(Function(s) s.Text.StartsWith("INSERT INTO D_Versao")).Select(Function(s) s.Params("@Versao")).ToList()
                 Assert.Equal(passos.Select(Function(p) CType(p, MisiHelper).Version()), versoes)
-                Assert.Equal({"2017.001", "2026.024"}, {versoes.First(), versoes.Last()})
+                Assert.Equal({"2016.006", "2026.024"}, {versoes.First(), versoes.Last()})
 
                 ' Both forms of CriaUFCD: the credit columns only where the step gives them (2026.013 adds them).
                 Dim ufcd6923 = sent.Single(Function(s) s.Text.Contains("INSERT INTO Cursos_UFCD") AndAlso s.Params("@CodigoUFCD") = "6923")

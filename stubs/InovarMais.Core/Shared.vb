@@ -11,6 +11,7 @@ Namespace InovarMais.Core
             <Description("Regular")> Regular = 2
             <Description("Pessoal")> Pessoal = 3
             <Description("Ident")> Ident = 9
+            <Description("MISI")> MISI ' 10: Misi_2016006 names its database by that value
             <Description("9_AlfaBetaTango")> _9_AlfaBetaTango
             <Description("Ehcoll")> _Ehcoll
             <Description("Administrativa")> Administrativa
@@ -106,7 +107,6 @@ Namespace InovarMais.Core
             <Description("Master")> Master
             <Description("Matriculas")> Matriculas
             <Description("Mega")> Mega
-            <Description("MISI")> MISI
             <Description("ModuloInscricoes")> ModuloInscricoes
             <Description("Moodle")> Moodle
             <Description("MSSQL")> MSSQL
