@@ -134,6 +134,8 @@ Namespace InovarMais.Core
         End Sub
 
         Public Shared Sub X(bd As Object, strSQL As String, timeout As Integer, ps As IEnumerable(Of SqlParameter))
+            ' Callers gather statements in a loop over rows and run the batch even when it stayed empty.
+            If String.IsNullOrWhiteSpace(strSQL) Then Return
             Run(bd, strSQL, timeout, ps,
                 Function(cmd)
                     Using tr = cmd.Connection.BeginTransaction()
