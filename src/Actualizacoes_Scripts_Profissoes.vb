@@ -160,8 +160,8 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
 
         'Ir buscar dados da Tabela original
         SQL = "SELECT PK_ProfissaoMISI, CodProf, Profissao, Classe_id, IDWingaN, IDWingaT FROM Profissao_MISI "
-        ' This snapshot is taken before the update loop changes codes. The insert check below
-        ' therefore compares against the old codes, not the ones written by the updates.
+        ' This snapshot is taken before the update loop changes codes. It is read again before
+        ' the insert check below, so that codes written by the updates are found.
         Dim tblClassesProf As DataTable = InovarMais.Core.SQL.Q(BdItem.MISI, SQL, InovarMais.Core.SQL.EmptyParam)
 
         'Ir buscar dados da Tabela auxiliar
@@ -188,6 +188,10 @@ Partial Public Class Actualizacoes_Scripts_Profissoes
                 InovarMais.Core.SQL.X(BdItem.MISI, SQL, InovarMais.Core.SQL.EmptyParam)
             Next
         Next
+
+        'Ir buscar novamente dados da Tabela original
+        SQL = "SELECT PK_ProfissaoMISI, CodProf, Profissao, Classe_id, IDWingaN, IDWingaT FROM Profissao_MISI "
+        tblClassesProf = InovarMais.Core.SQL.Q(BdItem.MISI, SQL, InovarMais.Core.SQL.EmptyParam)
 
         For Each row As DataRow In tblTmpProf.Rows
             Dim newRows As DataRow() = tblClassesProf.Select("CodProf = '" & CStr(row.Item("CodProf")) & "'")
