@@ -129,6 +129,7 @@ Namespace LorroTix
                     End If
                 Next
             Catch ex As Exception
+                Throw
 
             End Try
 
