@@ -164,6 +164,7 @@ Namespace LorroTix
                 Dim dt2 = SQL.Q(BdItem.ENSINOSECUNDARIO, "SELECT PK_Turma, DadosExtra FROM M_Turma where AnoLectivo In (2024,2025)", SQL.EmptyParam)
                 UpdateDadosExtra(BdItem.ENSINOSECUNDARIO, dt2)
             Catch
+                Throw
             End Try
         End Sub
 
@@ -316,12 +317,12 @@ Namespace LorroTix
         End Sub
 
         Public Overrides Sub ChildRun(pkEscola As Integer)
-            ' Any exception stops the remaining courses, and nothing is reported.
+            ' Any exception stops the remaining courses and is passed on to the caller.
             Try
                 CriaCursosCEF()
 
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
 
@@ -524,6 +525,7 @@ Namespace LorroTix
         End Sub
 
         Public Overrides Sub ChildRun(pkEscola As Integer)
+            Dim erro As Exception = Nothing
             Try
                 ' For each group of parameter, interim line and period within school year 2025
                 ' that has AppItem null, the row with the highest PK is kept and the rest are
@@ -564,7 +566,7 @@ Namespace LorroTix
                 ' The AppItem column this filters on is added by step 2012.483.
                 SQL.X(BdItem.BASICO, deleteQuery, SQL.Parameter(Of Integer)("anoLectivo", 2025))
             Catch e As Exception
-
+                erro = e
             End Try
 
             ' This is a separate Try, so a failure on the subject summaries does not stop the
@@ -602,7 +604,9 @@ Namespace LorroTix
 
                 SQL.X(BdItem.BASICO, deleteQuery, SQL.Parameter(Of Integer)("anoLectivo", 2025))
             Catch ex As Exception
+                Throw
             End Try
+            If erro IsNot Nothing Then System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erro).Throw()
         End Sub
     End Class
 #End Region
