@@ -158,6 +158,8 @@ Partial Class ActualizacaoService
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
 
     End Function
@@ -208,7 +210,7 @@ Partial Class ActualizacaoService
 
         ' Validar se a versão já foi inserida
         Dim strSql As String
-        strSql = "SELECT Versao FROM D_VersaoCaderneta WHERE Versao = '" & Versao & "'"
+        strSql = "SELECT Versao FROM D_VersaoCaderneta WHERE FK_Escola = " & fkEscola & " AND Versao = '" & Versao & "'"
         Dim ds As DataSet = GetDataSet(strSql)
         If ds.Tables(0).Rows.Count > 0 Then Return False
 
