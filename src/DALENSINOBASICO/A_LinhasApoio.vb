@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' item. The Columns struct holds database names, and some of these differ in
                     ' case from the property names, for example PK_LinhasApoio against
                     ' Pk_LinhasApoio.
-                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance)
                     If propertyInfo.CanRead Then
                         Dim value As Object = propertyInfo.GetValue(item, Nothing)
                         ' Only Equals is acted on. Any other comparison leaves the item in place.
@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals on boxed values also compares type, so an Int32
                                 ' property does not match an Int64 parameter of the same number.
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     remove = True
                                 End If
 
