@@ -40,9 +40,9 @@ Partial Public Class ActualizacaoService
             Dim ds As DataSet = GetDataSet(SubsonicProviderHelpers.Basico, sqlStr)
             Dim dt As DataTable = ds.Tables(0)
 
-            ' With no old summaries, nothing is deleted and the MateriaDaDisciplina updates below
-            ' are skipped too.
-            If dt.Rows.Count = 0 Then Return True
+            ' With no old summaries, nothing is inserted or deleted, but the MateriaDaDisciplina
+            ' updates below still run.
+            If dt.Rows.Count > 0 Then
 
             ' Inserir os dados em P_SumariosNaoIntegrados 
             Dim sumariosDaTurma As New Dictionary(Of Integer, Integer)
@@ -99,6 +99,7 @@ Partial Public Class ActualizacaoService
             ' A failing insert batch jumps to the Catch, so the old rows are only deleted after
             ' every insert has run.
             ExecuteSQL(SubsonicProviderHelpers.Basico, sqlStr, 0)
+            End If
 
             ' Actualiza a MateriaDaDisciplina 
             sqlStr = "UPDATE P_ProfessorSumario SET MateriaDaDisciplina = {0} WHERE FK_Disciplina {1} FK_DisciplinaQueFoiSubstituida AND FK_DisciplinaQueFoiSubstituida <> 0"
