@@ -345,9 +345,10 @@ Partial Public Class ActualizacaoService
             CriaCampo("Periodo", "P_ProfessorSintesesAvaliacao", "INT")
             CriaCampo("FK_LinhaMatriculaNota", "P_ProfessorSintesesDominiosAvaliacao", "INT")
             CriaCampo("Periodo", "P_ProfessorSintesesDominiosAvaliacao", "INT")
-            ' The class list comes only from P_ProfessorSintesesAvaliacao. Domain rows in a class
-            ' with no evaluation rows are not updated.
-            query = "SELECT DISTINCT FK_Turma FROM P_ProfessorSintesesAvaliacao INNER JOIN P_ProfessorSintesesPreEscolar ON FK_ProfessorSintesePreEscolar = PK_ProfessorSintesePreEscolar"
+            ' The class list comes from both P_ProfessorSintesesAvaliacao and
+            ' P_ProfessorSintesesDominiosAvaliacao.
+            query = "SELECT DISTINCT FK_Turma FROM P_ProfessorSintesesAvaliacao INNER JOIN P_ProfessorSintesesPreEscolar ON FK_ProfessorSintesePreEscolar = PK_ProfessorSintesePreEscolar " & _
+                "UNION SELECT FK_Turma FROM P_ProfessorSintesesDominiosAvaliacao INNER JOIN P_ProfessorSintesesPreEscolar ON FK_ProfessorSintesePreEscolar = PK_ProfessorSintesePreEscolar"
             Dim d_table_turmas As DataTable = GetDataSet(SubsonicProviderHelpers.Basico, query).Tables(0)
             For Each row As DataRow In d_table_turmas.Rows
 
