@@ -313,7 +313,7 @@ Partial Public Class ActualizacaoService
                     Else
 
                         'Se só tiver um com apreciação global diferente de nulo então apaga os outros
-                        Dim dataRows As IEnumerable(Of DataRow) = From x As DataRow In dados Where x("ApreciacaoGlobal") = ""
+                        Dim dataRows As IEnumerable(Of DataRow) = From x As DataRow In dados Where x("ApreciacaoGlobal").ToString() = ""
 
                         ' Each group's deletes are collected and sent as one batch, so the string
                         ' is reset per group.
