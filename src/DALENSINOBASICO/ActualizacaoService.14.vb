@@ -1565,7 +1565,7 @@ Partial Public Class ActualizacaoService
                 Dim matrizId010 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 185, 10, "Geral", 8, 0)
                 Dim matrizId011 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 20, 11, "Geral", 12, 0)
                 Dim matrizId012 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 220, 12, "Geral", 4, 0)
-                Dim matrizId013 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 229, 13, "Específica", 4, 0)
+                Dim matrizId013 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 229, 13, "Específica", 12, 0)
                 Dim matrizId014 As Integer = CriaMatrizSecundarioAntesVersao2010_103(idCurso, 230, 14, "Esécífica", 8, 0)
                 ' 231, 232 and 233 have 12 each; 231 and 232 split as 4 + 4 + 4, and 233 as 4 + 8
                 ' + 0.
@@ -1793,8 +1793,8 @@ Partial Public Class ActualizacaoService
                 CriaDistribuicaoSec(matrizId008, False, resultID19, 4, 4, 0)
                 CriaDistribuicaoSec(matrizId009, False, resultID19, 4, 4, 0)
 
-                CriaDistribuicaoSec(matrizId010, False, resultID19, 4, 4, 0)
-                CriaDistribuicaoSec(matrizId011, False, resultID19, 4, 4, 4)
+                CriaDistribuicaoSec(matrizId010, False, geral_D, 4, 4, 0)
+                CriaDistribuicaoSec(matrizId011, False, geral_D, 4, 4, 4)
                 CriaDistribuicaoSec(matrizId012, False, geral_D, 4, 0, 0)
 
                 CriaDistribuicaoSec(matrizId013, False, geral_D, 4, 4, 4)
