@@ -168,6 +168,7 @@ Partial Public Class ActualizacaoService
             sSql &= "join M_Turma on FK_Turma = PK_Turma "
             sSql &= "left join M_LinhaMatriculaNotas on PK_LinhaMatricula = FK_LinhaMatricula "
             sSql &= "where FK_Disciplina = 20 And Codigo_Interno = 200 And FK_Ano = 16 "
+            sSql &= "order by FK_Turma, PK_OfertaCurricular, PK_OfertaTurno "
 
             dt = GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sSql).Tables(0)
 
