@@ -54,8 +54,8 @@ Partial Public Class ActualizacaoService
                     Dim dataMin As Date = (From x As DataRow In cursoListaAux Select CType(x("CreatedOn"), Date)).Distinct().Min()
 
                     ' Day is always at least 1, so only the month decides. A course created on
-                    ' 2010-10-05 gives 2009, and one created on 2010-03-01 gives 2010.
-                    Dim iAnoInicio As Integer = If(dataMin.Day >= 1 AndAlso dataMin.Month >= 9, dataMin.Year - 1, dataMin.Year)
+                    ' 2010-10-05 gives 2010, and one created on 2010-03-01 gives 2009.
+                    Dim iAnoInicio As Integer = If(dataMin.Day >= 1 AndAlso dataMin.Month >= 9, dataMin.Year, dataMin.Year - 1)
                     ' For these levels the last year is the start plus the number of distinct
                     ' FK_Ano values minus one. Three years starting in 2009 give 2011.
                     Dim iAnoFim As Integer = iAnoInicio + (nQtd - 1)
@@ -87,7 +87,7 @@ Partial Public Class ActualizacaoService
                     Dim dataMin As Date = (From x As DataRow In cursoListaAux Select CType(x("CreatedOn"), Date)).Distinct().Min()
                     Dim dataMax As Date = (From x As DataRow In cursoListaAux Select CType(x("ModifiedOn"), Date)).Distinct().Max()
 
-                    Dim iAnoInicio As Integer = If(dataMin.Day >= 1 AndAlso dataMin.Month >= 9, dataMin.Year - 1, dataMin.Year)
+                    Dim iAnoInicio As Integer = If(dataMin.Day >= 1 AndAlso dataMin.Month >= 9, dataMin.Year, dataMin.Year - 1)
                     ' An end year of 0 marks a course that is still active.
                     Dim iAnoFim As Integer = 0
 
@@ -96,7 +96,7 @@ Partial Public Class ActualizacaoService
                     Dim desactivado As Boolean = CType(cursoListaAux(0)("Desactivado"), Boolean)
                     ' The deactivation year comes from the latest ModifiedOn, using the same
                     ' September rule as the start year.
-                    If desactivado Then iAnoFim = If(dataMax.Day >= 1 AndAlso dataMax.Month >= 9, dataMax.Year - 1, dataMax.Year)
+                    If desactivado Then iAnoFim = If(dataMax.Day >= 1 AndAlso dataMax.Month >= 9, dataMax.Year, dataMax.Year - 1)
 
                     If oferta.Count > 0 Then
                         iAnoInicio = oferta.Min
