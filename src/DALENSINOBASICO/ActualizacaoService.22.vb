@@ -7,9 +7,14 @@ Partial Public Class ActualizacaoService
     Private Function Actualiza_2011_10_04_18_50_00()
         Try
             Dim inicioAnoPorAno As Generic.Dictionary(Of Integer, String) = GetInicioAnoByAno()
-            Dim query As String = "SELECT COUNT(*)  FROM A_SumarioApoioIndividual  WHERE  CreatedOn IS NULL AND CreatedBy IS NULL AND ModifiedOn IS NULL AND ModifiedBy IS NULL"
-            ' The migration runs only while A_SumarioApoioIndividual holds rows whose four audit
-            ' columns are all null. When there are none, the step returns True and changes
+            Dim query As String = "SELECT (SELECT COUNT(*)  FROM A_SumarioApoioIndividual  WHERE  CreatedOn IS NULL AND CreatedBy IS NULL AND ModifiedOn IS NULL AND ModifiedBy IS NULL) + " & _
+                                  "(SELECT COUNT(*) FROM P_SumarioApoio P WHERE (P.Migrado = 0 OR P.Migrado IS NULL) AND NOT EXISTS (" & _
+                                  "SELECT 1 FROM A_SumarioApoioIndividual A WHERE DATEDIFF(day, A.DataSumario, P.DataSumario) = 0 " & _
+                                  "AND A.FK_TempoLectivo = P.FK_TempoLectivo AND A.FK_ProfessorAulasApoioIndividual = P.FK_ProfessorAulasApoio " & _
+                                  "AND A.FK_Disciplina = P.FK_Disciplina AND A.Grupo = CONVERT(VARCHAR(20), P.Grupo)))"
+            ' The migration runs while A_SumarioApoioIndividual holds rows whose four audit
+            ' columns are all null, or while P_SumarioApoio holds unmarked rows with no matching
+            ' A_SumarioApoioIndividual row. When there are none, the step returns True and changes
             ' nothing.
             Dim ACriado As Boolean = ExecuteSQLScalar(SubsonicProviderHelpers.Basico, query, 0) <> 0
             If (ACriado = False) Then
