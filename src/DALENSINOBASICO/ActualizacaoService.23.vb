@@ -138,12 +138,12 @@ Partial Public Class ActualizacaoService
 
     Private Function Actualiza_2011_12_07_15_30_00() As Boolean
         Try
-            ' Explicit PKs start at 101. If rows already exist between 101 and 199, the PK of the
-            ' last row returned is used instead.
+            ' Explicit PKs start at 101. If rows already exist between 101 and 199, the highest
+            ' such PK plus one is used instead.
             Dim pkTeav As Integer = 101
-            Dim querySql As String = "SELECT PK_TabelaAvaliacaoQuantitativaQualitativa FROM D_TabelaAvaliacaoQuantitativaQualitativa WHERE PK_TabelaAvaliacaoQuantitativaQualitativa > 100 AND PK_TabelaAvaliacaoQuantitativaQualitativa < 200"
+            Dim querySql As String = "SELECT PK_TabelaAvaliacaoQuantitativaQualitativa FROM D_TabelaAvaliacaoQuantitativaQualitativa WHERE PK_TabelaAvaliacaoQuantitativaQualitativa > 100 AND PK_TabelaAvaliacaoQuantitativaQualitativa < 200 ORDER BY PK_TabelaAvaliacaoQuantitativaQualitativa"
             Dim dataTableLastTeav As DataTable = GetDataSet(SubsonicProviderHelpers.Basico, querySql).Tables(0)
-            If dataTableLastTeav.Rows.Count > 0 Then pkTeav = CType(dataTableLastTeav.Rows(dataTableLastTeav.Rows.Count - 1)(0), Integer)
+            If dataTableLastTeav.Rows.Count > 0 Then pkTeav = CType(dataTableLastTeav.Rows(dataTableLastTeav.Rows.Count - 1)(0), Integer) + 1
             For numNivel As Integer = 0 To 20
                 Dim numPositivo As Integer = 0
                 ' Levels 10 to 20 are flagged NotaPositiva = 1, and levels 0 to 9 get 0.
@@ -287,15 +287,15 @@ Partial Public Class ActualizacaoService
                 Dim guarda As Integer = 0
                 ' An enrolment with a single matching row is left untouched.
                 If dataTableFQMatriculas.Rows.Count > 1 Then
-                    ' Keeps the line from the first row and deletes the line of every following
-                    ' row. Because of the join with M_LinhaMatriculaNotas, there is one row per
+                    ' Keeps the line from the first row and deletes every other line found in the
+                    ' following rows. Because of the join with M_LinhaMatriculaNotas, there is one row per
                     ' grade, not one per line.
                     For Each linhaRow In dataTableFQMatriculas.Rows
 
                         Dim pkLinhaMatricula As Integer = linhaRow("Pk_LinhaMatricula")
                         If guarda = 0 Then
                             guarda = pkLinhaMatricula
-                        Else
+                        ElseIf pkLinhaMatricula <> guarda Then
                             ExecuteSQL(SubsonicProviderHelpers.Basico, "DELETE FROM M_LinhaMatricula WHERE Pk_LinhaMatricula = " & pkLinhaMatricula, 0)
 
                         End If
