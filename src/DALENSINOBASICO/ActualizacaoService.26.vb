@@ -164,7 +164,7 @@ Namespace LorroTix.DALENSINOBASICO
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (36, '550'); "
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (37, '351'); "
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (37, '352'); "
-            sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (33, '801'); "
+            sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (37, '801'); "
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (38, '353'); "
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (38, '354'); "
             sql &= "INSERT INTO M_LigacaoExameDisciplinaENES (FK_DisciplinaENES, CodExame) VALUES (38, '847'); "
