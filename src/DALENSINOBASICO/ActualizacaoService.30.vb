@@ -45,7 +45,14 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim fkGrupoOpcao As Integer = matriz("FK_GrupoOpcaoDisciplinar")
                         ' The surviving course's curriculum row is matched on the same subject and
                         ' the same option group. It becomes the new target for the offers.
-                        Dim pkMatrizSobrevivente As Integer = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE FK_Curso = " & cursoSobrevivente & " AND FK_Disciplina = " & fkDisciplina & " AND FK_GrupoOpcaoDisciplinar = " & fkGrupoOpcao, InovarMais.Core.SQL.EmptyParam).FirstCell(Of Integer)(0)
+                        Dim matrizSobreviventeDT As DataTable = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE FK_Curso = " & cursoSobrevivente & " AND FK_Disciplina = " & fkDisciplina & " AND FK_GrupoOpcaoDisciplinar = " & fkGrupoOpcao, InovarMais.Core.SQL.EmptyParam)
+                        If matrizSobreviventeDT.Rows.Count = 0 Then
+                            ' The surviving course has no matching row, so this curriculum row moves
+                            ' to the surviving course together with its offers and distributions.
+                            InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Basico, "UPDATE C_MatrizCurricular SET FK_Curso = " & cursoSobrevivente & " WHERE PK_MatrizCurricular = " & pkMatrizKO, InovarMais.Core.SQL.EmptyParam)
+                            Continue For
+                        End If
+                        Dim pkMatrizSobrevivente As Integer = matrizSobreviventeDT.FirstCell(Of Integer)(0)
                         '1.Para as ofertas que tenham pkMatrizKO, colocar pkMatrizSobrevivente:
                         InovarMais.Core.SQL.X(ConnString.SubsonicProviderHelpers.Basico, "UPDATE M_OfertaCurricular SET FK_MatrizCurricular = " & pkMatrizSobrevivente & ", ModifiedBy = 'INOVAR+AZ " & versao & "', ModifiedOn = GETDATE() WHERE FK_MatrizCurricular = " & pkMatrizKO, InovarMais.Core.SQL.EmptyParam)
                     Next
