@@ -17,9 +17,9 @@ Partial Public Class ActualizacaoService
 #Region "Actualizações"
 
     ''' <summary>
-    ''' Adds per-class settings, then copies lesson start and end hours onto summaries, absences,
-    ''' support records and classes. If the settings table cannot be created, nothing else in this
-    ''' step runs.
+    ''' Adds per-class settings and hour columns (support records included), then copies lesson
+    ''' start and end hours onto summaries, absences and classes. If the settings table cannot be
+    ''' created, nothing else in this step runs.
     ''' </summary>
     Private Sub Actualiza_2012_09_27_22_00_00(versao As String)
         Dim configuracaoTurmaAluno As New Dictionary(Of String, String)
@@ -68,6 +68,9 @@ Partial Public Class ActualizacaoService
             Dim CampoInicio = bloco(5)
             Dim CampoTermo = bloco(6)
 
+            ' Support records point to the year slot table (D_AnoLectivoTempoLectivo), not to
+            ' D_TempoLectivoTurma; Actualiza_2012_10_16_15_10_00 fills their hours from that table.
+            If CampoTempoLetivoTurma = "FK_TempoLectivo" Then Continue For
 
             ' The inner join leaves rows whose time slot has no match in D_TempoLectivoTurma
             ' unchanged.
