@@ -189,14 +189,14 @@ Partial Public Class ActualizacaoService
 
         CriaMatriz8904(cursoId, 14, 204, 17, 0, {14, 15}.ToList)
 
-        CriaMatriz8904(cursoId, 15, 13, 16, 26, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 16, 14, 16, 26, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 17, 15, 16, 26, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 18, 16, 16, 26, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 19, 13, 16, 43, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 20, 14, 16, 43, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 21, 15, 16, 43, {14, 15, 16}.ToList)
-        CriaMatriz8904(cursoId, 22, 16, 16, 43, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 15, 13, 17, 26, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 16, 14, 17, 26, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 17, 15, 17, 26, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 18, 16, 17, 26, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 19, 13, 17, 43, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 20, 14, 17, 43, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 21, 15, 17, 43, {14, 15, 16}.ToList)
+        CriaMatriz8904(cursoId, 22, 16, 17, 43, {14, 15, 16}.ToList)
 
         CriaMatriz8904(cursoId, 23, 488, 18, 0, {14, 15, 16}.ToList)
         CriaMatriz8904(cursoId, 24, 489, 18, 0, {15, 16}.ToList)
