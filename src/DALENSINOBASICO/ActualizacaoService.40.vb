@@ -115,9 +115,9 @@ Partial Public Class ActualizacaoService
             Dim dt As DataTable = GetDataSet(ConnString.SubsonicProviderHelpers.Basico, SQL).Tables(0)
 
             If dt.Rows.Count = 0 Then
-                ' Exit Sub leaves the whole routine, so one missing code also skips every code
-                ' after it in the array.
-                Exit Sub
+                ' Continue For moves on to the next code, so one missing code does not skip the
+                ' codes after it in the array.
+                Continue For
             End If
 
             ' The course id is read from the first column of the first matching row, so this
