@@ -227,7 +227,7 @@ Namespace LorroTix.DALENSINOBASICO
             dicAno2012(3800) = "B422" ' Projecto Prevenção e Segurança Rodoviária
             dicAno2012(120) = "B423" ' T.I.C. / Educação Tecnológica
 
-            PreencheDisciplinasENEB(2, 2013, dicAno2012, versao)
+            PreencheDisciplinasENEB(2, 2012, dicAno2012, versao)
         End Sub
 
         Private Sub Actualiza_2013_04_26_15_55_00(ByVal versao As String)
