@@ -49,23 +49,19 @@ Namespace LorroTix.DALENSINOBASICO
             ' and no link row.
             Dim query = " select PK_EquipaPedagogicaActas, Anexo, NomeFicheiroAnexo from M_EquipaPedagogicaActas where M_EquipaPedagogicaActas.Anexo is not null "
 
-            Dim query2 = " select max(PK_FicheirosEquipaPedagogicaActas) from FicheirosEquipaPedagogicaActas "
-
             Dim t = SQL.Q(ConnString.Basico, query)
             For Each row As DataRow In t.Rows
                 Dim nome = row.Try("NomeFicheiroAnexo")
                 Dim pk = row.Try("PK_EquipaPedagogicaActas", 0)
                 Dim bytes = row.Try("Anexo", New Byte() {})
 
-                Dim query3 = " insert into FicheirosEquipaPedagogicaActas(Ficheiro,Nome) values(@Ficheiro,@Nome)"
+                Dim query3 = " insert into FicheirosEquipaPedagogicaActas(Ficheiro,Nome) values(@Ficheiro,@Nome); select cast(SCOPE_IDENTITY() as int)"
 
                 ' A null file name is stored as an empty string, and an unreadable attachment as
                 ' an empty byte array.
-                SQL.X(ConnString.Imagens, query3, New SqlParameter("@Ficheiro", bytes), New SqlParameter("@Nome", If(nome, String.Empty)))
-
-                ' The new file's key is taken as the highest key in the image store, read right
-                ' after the insert, and treated as the row just added.
-                Dim newpk = SQL.Q(ConnString.Imagens, query2).FirstCell(Of Integer)(0)
+                ' The new file's key is the identity produced by this insert, returned in the
+                ' same batch.
+                Dim newpk = SQL.Q(ConnString.Imagens, query3, New SqlParameter("@Ficheiro", bytes), New SqlParameter("@Nome", If(nome, String.Empty))).FirstCell(Of Integer)(0)
 
                 ' A zero key means no id came back, so this attachment gets no link row in the
                 ' main database.
