@@ -131,13 +131,13 @@ Partial Public Class ActualizacaoService
             CriaMatrizEDistribuicaoCurricular(idCurso, 191, 0, "Cientifica", "Ciências Aplicadas", 96, Ticks)
 
             '625         	    5.º e 6.º	Tecnologia e Processos	            Tecnológica	TE
-            CriaMatrizEDistribuicaoCurricular(idCurso, 525, 0, "Tecnológica", "Tecnologias Específicas", 423, Ticks)
+            CriaMatrizEDistribuicaoCurricular(idCurso, 524, 0, "Tecnológica", "Tecnologias Específicas", 423, Ticks)
             '874 (456)  	    5.º e 6.º	Desenho Técnico A *	                Tecnológica	TE
             CriaMatrizEDistribuicaoCurricular(idCurso, 456, 0, "Tecnológica", "Tecnologias Específicas", 232, Ticks)
             '814 (423)          5.º e 6.º	Desenho Projectivo *	            Tecnológica	TE
             CriaMatrizEDistribuicaoCurricular(idCurso, 423, 0, "Tecnológica", "Tecnologias Específicas", 166, Ticks)
             '628 (525)  	    4.º 5.º e 6.º	Elétricidade e Eletrónica A *	    Tecnológica	TE
-            CriaMatrizEDistribuicaoCurricular(idCurso, 523, 0, "Tecnológica", "Tecnologias Específicas", 411, Ticks)
+            CriaMatrizEDistribuicaoCurricular(idCurso, 525, 0, "Tecnológica", "Tecnologias Específicas", 411, Ticks)
 
             '2070      	                Estágio	                            Tecnológica	TE
 
