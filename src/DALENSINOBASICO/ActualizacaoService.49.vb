@@ -45,9 +45,9 @@ Partial Public Class ActualizacaoService
         ExecuteSQL(SubsonicProviderHelpers.Basico, qry, 0)
 
 
-        ' The read-back matches by name, not by Codigo_Interno. It returns the first course with
-        ' this name, and Rows(0) throws when none has it.
-        qry = "SELECT Pk_Curso FROM C_Curso WHERE Nome = '" & Replace(NomeCurso, "'", "''") & "'"
+        ' The read-back matches by Codigo_Interno, so an existing course with this code is
+        ' returned even when the insert above was skipped.
+        qry = "SELECT Pk_Curso FROM C_Curso WHERE Codigo_Interno = " & CodigoInterno
         dt = GetDataSet(SubsonicProviderHelpers.Basico, qry).Tables(0)
         returnValue = CInt(dt.Rows(0)(0))
 
@@ -272,6 +272,8 @@ Partial Public Class ActualizacaoService
                 If VerificaExisteCampoTabela("M_MatriculaFalta", "FK_Matricula") Then
                     cmdText &= "INNER JOIN M_Matricula ON M_Turma.PK_Turma = M_Matricula.FK_Turma " & _
                         "INNER JOIN M_MatriculaFalta ON M_Matricula.PK_Matricula = M_MatriculaFalta.FK_Matricula"
+                Else
+                    Return New Dictionary(Of Integer, Integer)
                 End If
             Case "P_SumariosActividadesNaoLectivas"
                 cmdText &= "INNER JOIN P_ProfessorActividadesNaoLectivas ON M_Turma.PK_Turma = P_ProfessorActividadesNaoLectivas.FK_Turma " & _
