@@ -59,6 +59,8 @@ Namespace LorroTix.DALENSINOBASICO
 
             Catch Ex As Exception
                 Return False
+            Finally
+                objEventLog.Dispose()
             End Try
         End Function
         ''' <summary>
@@ -87,7 +89,7 @@ Namespace LorroTix.DALENSINOBASICO
             If Ds.Tables(0).Rows.Count = 0 Then Return 0 Else Return CInt(Ds.Tables(0).Rows(0).Item(0))
         End Function
         Private Function VerificaVersaoJaExiste(versao As String) As Boolean
-            ' Unlike GravaVersao, this lookup is limited to the current school.
+            ' Like GravaVersao, this lookup is limited to the current school.
             Return ExecuteSQLScalar(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, "SELECT COUNT(Versao) FROM D_Versao WHERE FK_Escola = " & fkEscola & " AND Versao = '" & Replace(versao, "'", "''") & "'", 0) > 0
         End Function
         Private Sub CriaMatrizEDistribuicaoCurricularAntesVersao2010104(codigoInterno As Integer, ordem As Integer, fkDisciplina As Integer, categoria As String, subCategoria As String, fkGrupoOpcaoDisciplinar As Integer, cargaHorariaTotal As Integer)
@@ -108,9 +110,9 @@ Namespace LorroTix.DALENSINOBASICO
             ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql, 0)
 
             'ID Matriz
-            sql = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular WHERE FK_Curso = " & idCurso
-            ' Takes the highest matrix id for the course. This relies on the row just inserted
-            ' having the largest identity for that course.
+            sql = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular WHERE (FK_Curso = " & idCurso & ") AND (FK_Disciplina = " & fkDisciplina & ") AND (CargaHorariaTotal = " & cargaHorariaTotal & ") AND (Categoria = '" & Replace(categoria, "'", "''") & "') AND (SubCategoria = '" & Replace(subCategoria, "'", "''") & "')"
+            ' Takes the highest matrix id among the course's rows that match this discipline,
+            ' load, category and subcategory.
             Dim idMatrizCurricular As Integer = CInt(GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql).Tables(0).Rows(0).Item(0))
 
             Dim liAno As New List(Of Integer)
@@ -199,9 +201,9 @@ Namespace LorroTix.DALENSINOBASICO
             ' nothing is written.
             historico = Versao
 
-            Sql = "SELECT Versao FROM D_Versao WHERE Versao = '" & Replace(Versao, "'", "''") & "'"
+            Sql = "SELECT Versao FROM D_Versao WHERE FK_Escola = " & fkEscola & " AND Versao = '" & Replace(Versao, "'", "''") & "'"
 
-            ' This check is not filtered by school. A version already stored for any school
+            ' This check is filtered by the current school. A version already stored for it
             ' returns False without inserting.
             If (GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, Sql).Tables(0).Rows.Count > 0) Then
                 Return False
