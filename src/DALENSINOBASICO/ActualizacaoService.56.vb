@@ -236,8 +236,12 @@ Partial Public Class ActualizacaoService
 
                 Dim IDMatricula As Integer = LinhaMatricula("PK_Matricula")
                 ' Takes the first existing line of the enrolment as the source of situation, date
-                ' and TransitaAno. An enrolment with no line makes Rows(0) throw.
-                Dim LinhaMatriculaDados As DataRow = GetDataSet(SubsonicProviderHelpers.Basico, "SELECT * FROM M_LinhaMatricula WHERE Fk_Matricula = " & IDMatricula).Tables(0).Rows(0)
+                ' and TransitaAno. An enrolment with no line is skipped.
+                Dim DtLinhasMatricula As DataTable = GetDataSet(SubsonicProviderHelpers.Basico, "SELECT * FROM M_LinhaMatricula WHERE Fk_Matricula = " & IDMatricula).Tables(0)
+                If DtLinhasMatricula.Rows.Count = 0 Then
+                    Continue For
+                End If
+                Dim LinhaMatriculaDados As DataRow = DtLinhasMatricula.Rows(0)
 
                 Dim SDataSituacao As String = "NULL"
                 If Not LinhaMatriculaDados("DataSituacao") Is DBNull.Value Then
