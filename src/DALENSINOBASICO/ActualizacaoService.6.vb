@@ -116,10 +116,7 @@ Partial Public Class ActualizacaoService
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 8, 73, "Sociocultural", "Cidadania e Sociedade", 0, 30)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 9, 20, "Sociocultural", "Cidadania e Sociedade", 0, 96)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 10, 65, "Cientifica", "Ciências Aplicadas", 0, 210)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 2, 13, "Cientifica", "Ciências Aplicadas", 21, 123)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 3, 14, "Cientifica", "Ciências Aplicadas", 21, 123)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 4, 15, "Cientifica", "Ciências Aplicadas", 21, 123)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 5, 16, "Cientifica", "Ciências Aplicadas", 21, 123)
+            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 11, 31, "Cientifica", "Ciências Aplicadas", 0, 123)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 12, 135, "Tecnológica", "Tecnologias Específicas", 0, 325)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 13, 136, "Tecnológica", "Tecnologias Específicas", 0, 300)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 14, 137, "Tecnológica", "Tecnologias Específicas", 0, 275)
@@ -136,10 +133,7 @@ Partial Public Class ActualizacaoService
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 8, 73, "Sociocultural", "Cidadania e Sociedade", 0, 30)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 9, 20, "Sociocultural", "Cidadania e Sociedade", 0, 30)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 10, 65, "Cientifica", "Ciências Aplicadas", 0, 45)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 2, 13, "Cientifica", "Ciências Aplicadas", 21, 21)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 3, 14, "Cientifica", "Ciências Aplicadas", 21, 21)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 4, 15, "Cientifica", "Ciências Aplicadas", 21, 21)
-            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(97, 5, 16, "Cientifica", "Ciências Aplicadas", 21, 21)
+            CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 11, 31, "Cientifica", "Ciências Aplicadas", 0, 21)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 12, 135, "Tecnológica", "Tecnologias Específicas", 0, 325)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 13, 136, "Tecnológica", "Tecnologias Específicas", 0, 300)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(98, 14, 137, "Tecnológica", "Tecnologias Específicas", 0, 275)
@@ -193,7 +187,7 @@ Partial Public Class ActualizacaoService
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(93, 9, 20, "Sociocultural", "Cidadania e Sociedade", 0, 96)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(93, 10, 65, "Cientifica", "Ciências Aplicadas", 0, 210)
             ' Position 11 is not the same subject everywhere. It is 66 in curricula 95, 96, 91 and
-            ' 92, 31 in 93 and 94, and 32 in 89 and 90.
+            ' 92, 31 in 97, 98, 93 and 94, and 32 in 89 and 90.
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(93, 11, 31, "Cientifica", "Ciências Aplicadas", 0, 123)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(93, 12, 132, "Tecnológica", "Tecnologias Específicas", 0, 350)
             CriaMatrizEDistribuicaoCurricularAntesVersao2010104(93, 13, 133, "Tecnológica", "Tecnologias Específicas", 0, 275)
