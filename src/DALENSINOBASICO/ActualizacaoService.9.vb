@@ -277,9 +277,9 @@ Partial Public Class ActualizacaoService
             For Each row As DataRow In dt.Rows
                 Dim Fk_Matricula As Integer = row("FK_Matricula")
                 Dim Fk_Disciplina As Integer = row("FK_Disciplina")
-                ' A NULL group fails this conversion. The catch then logs and returns False, and
-                ' any batches already sent stay applied.
-                Dim Fk_GrupoOpcaoDiciplinar As Integer = row("FK_GrupoOpcaoDisciplinar")
+                ' A NULL group is read as 0, which matches neither exception below, so that row
+                ' is rewritten.
+                Dim Fk_GrupoOpcaoDiciplinar As Integer = If(IsDBNull(row("FK_GrupoOpcaoDisciplinar")), 0, CInt(row("FK_GrupoOpcaoDisciplinar")))
                 ' Subject 13 under group 24 and subject 14 under group 22 keep their current link.
                 ' Every other pair is rewritten.
                 Select Case Fk_Disciplina
