@@ -33,7 +33,7 @@ Partial Public Class ActualizacaoService
             CriaNovasDisciplinas(157, "Maquinagem de Peças com Dispositivos Auxiliares/Torneamento, Fresagem e Rectificação CNC", "M.P.D.A.T.F.R.", "MPDATFRC", 1)
             CriaNovasDisciplinas(158, "Maquinação em Máquinas Ferramenta CNC", "M.M.F.C.", "MMFC", 1)
             CriaNovasDisciplinas(159, "Instalações de Baixa Tensão de Órgãos de Protecção e de Instrumentos de Medida", "I.B.T.O.P.I.M.", "IBTOPIM", 1)
-            CriaNovasDisciplinas(160, "Automação - Instalação, Montagem e Ensaio", "A.I.M.E.", "AIMS", 1)
+            CriaNovasDisciplinas(160, "Automação - Instalação, Montagem e Ensaio", "A.I.M.E.", "AIME", 1)
             CriaNovasDisciplinas(161, "Equipamentos Electromecânicos e Electrónicos", "E.E.E.", "EEE", 1)
             CriaNovasDisciplinas(162, "Controlo e Sinalização - Instalação e Ensaio", "C.S.I.E.", "CSIE", 1)
             CriaNovasDisciplinas(163, "Manutenção de Sistemas Eléctricos, Electromecânicos e Electrónicos", "M.S.E.E.E.", "MSEEE", 1)
