@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Dim val As Object = methodInfo.GetValue(item, Nothing)
                             Select Case where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If ((val.Equals(where.ParameterValue) = False)) Then
+                                If ((Object.Equals(val, where.ParameterValue) = False)) Then
                                     removeItem = True
                                 End If
                         End Select
