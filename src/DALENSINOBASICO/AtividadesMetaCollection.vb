@@ -34,7 +34,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types, so Integer 5 does not equal
                                 ' Long 5.
-                                If val.Equals(whereItem.ParameterValue) Then
+                                If Object.Equals(val, whereItem.ParameterValue) Then
 
                                 Else
                                     found = True
