@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Select Case wh.Comparison
 
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
