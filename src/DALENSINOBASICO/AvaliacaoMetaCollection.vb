@@ -32,7 +32,7 @@ Public Class AvaliacaoMetaCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so a boxed Integer never matches
                             ' a Long parameter.
-                            If Not colValue.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(colValue, Where.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select
