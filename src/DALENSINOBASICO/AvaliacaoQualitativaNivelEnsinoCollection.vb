@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case Comparison.Equals
                                 ' Boxed values must share a type to match, e.g. Integer 5 against
                                 ' Long 5 is a mismatch and removes the item.
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select
