@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim itemValue = field.GetValue(item, Nothing)
                         Select Case constraint.Comparison
                             Case Comparison.Equals
-                                If Not itemValue.Equals(constraint.ParameterValue) Then
+                                If Not Object.Equals(itemValue, constraint.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select
