@@ -37,10 +37,10 @@ Namespace LorroTix.DALENSINOBASICO
 	                ' matching property leaves piInfo as Nothing.
 	                piInfo = item.GetType().GetProperty(Col.ColumnName)
 	
-	                If piInfo.CanRead Then
+	                If piInfo IsNot Nothing AndAlso piInfo.CanRead Then
 	                    ' Values are read through the properties, so a null Bloco or Opcao column
 	                    ' arrives as 0 and passes a condition of 0. A null String column such as
-	                    ' CreatedBy arrives as Nothing, which has no Equals to call.
+	                    ' CreatedBy arrives as Nothing and matches only a Nothing condition value.
 	                    Dim val As Object = piInfo.GetValue(item, Nothing)
 	
 	                    Select Case Col.Comparison
@@ -49,7 +49,7 @@ Namespace LorroTix.DALENSINOBASICO
 	                            ' Integer 3 but not Long 3 or the string "3", and a mismatch
 	                            ' removes the item. Comparison kinds other than Equals never
 	                            ' remove anything.
-	                            If Not val.Equals(Col.ParameterValue) Then shouldRemove = True
+	                            If Not Object.Equals(val, Col.ParameterValue) Then shouldRemove = True
 	                    End Select
 	                End If
 	
