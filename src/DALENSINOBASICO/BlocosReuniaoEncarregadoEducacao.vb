@@ -25,9 +25,9 @@ Public Class BlocosReuniaoEncarregadoEducacaoCollection
             Dim bl_ReunioELeitor As BlocosReuniaoEncarregadoEducacao = Me(i)
             For Each Where As Where In Me.wheres
                 Dim remove As Boolean = False
-                ' The property is found by the clause's column name with the default
-                ' case-sensitive lookup, so the name has to match a public property exactly.
-                Dim prop As Reflection.PropertyInfo = bl_ReunioELeitor.GetType().GetProperty(Where.ColumnName)
+                ' The property is found by the clause's column name with a case-insensitive
+                ' lookup, so the name has to match a public property apart from letter case.
+                Dim prop As Reflection.PropertyInfo = bl_ReunioELeitor.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(bl_ReunioELeitor, Nothing)
                     Select Case Where.Comparison
@@ -36,7 +36,7 @@ Public Class BlocosReuniaoEncarregadoEducacaoCollection
                             ' of 5 held as Long never equals an Integer property of 5. Null
                             ' columns read as 0 or 1900-01-01 through the getters, so those are
                             ' the values compared, not Nothing.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
