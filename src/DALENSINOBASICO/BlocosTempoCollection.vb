@@ -23,7 +23,7 @@ Public Class BlocosTempoCollection
                     Dim val As Object = prop.GetValue(bl_bloco, Nothing)
                     Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
