@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
 						Dim val As Object = wh.ParameterValue
 						Select Case wh.Comparison
 							Case Comparison.Equals
-								If (Not (propValue.Equals(val))) Then
+								If (Not (Object.Equals(propValue, val))) Then
 									found = True
 								End If
 						End Select
