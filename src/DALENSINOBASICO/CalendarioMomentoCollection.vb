@@ -28,7 +28,7 @@ Public Class CalendarioMomentoCollection
                     Dim _value As Object = [property].GetValue(item, Nothing)
                     Select Case [Where].Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not _value.Equals([Where].ParameterValue) Then
+                            If Not Object.Equals(_value, [Where].ParameterValue) Then
                                 IsRemovable = True
                             End If
                             Exit Select
