@@ -35,7 +35,7 @@ Namespace LorroTix.DALENSINOBASICO
 						' ignored.
 						Select Case Where.Comparison
 							Case Comparison.Equals
-								If Not itemValue.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(itemValue, Where.ParameterValue) Then
 									remove = True
 								End If
 							Case Else
