@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case Comparison.Equals
                                 ' Boxed Equals requires the same type, so an Integer 5 does not
                                 ' equal a Long 5.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
