@@ -19,7 +19,7 @@ Public Class ConfiguracaoCertificadoProfijFolha2Collection
                     ' Only Equals conditions can remove an item; other comparisons keep it.
                     Select Case t.Comparison
                         Case Comparison.Equals
-                            If (Not val.Equals(t.ParameterValue)) Then
+                            If (Not Object.Equals(val, t.ParameterValue)) Then
                                 removeItem = True
                             End If
                     End Select
