@@ -33,8 +33,8 @@ Public Class ConfiguracaoGraficosSecundarioCollection
             For Each col As Where In wheres
                 Dim remove As Boolean = False
                 ' Conditions are matched by reflection against property names, so a condition's
-                ' ColumnName must match a property name.
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                ' ColumnName must match a property name, ignoring case.
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val = propInfo.GetValue(item, Nothing)
                     Select Case col.Comparison
