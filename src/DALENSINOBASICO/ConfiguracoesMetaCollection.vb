@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' in the collection.
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
