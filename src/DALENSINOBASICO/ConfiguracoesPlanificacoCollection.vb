@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Case SubSonic.Comparison.Equals
                             ' For Equals criteria, the value and the parameter must be Equal, so
                             ' their types must match as well (an Integer does not equal a Long).
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 isMatch = False
                             End If
                         End Select
