@@ -30,7 +30,7 @@ Public Class ContratoAlunoEmpresaCollection
                         
                        Case Comparison.Equals
                             ' Boxed types must match here: Integer 5 does not equal Long 5.
-                            If Not (compareTo.Equals(condition.ParameterValue)) Then
+                            If Not (Object.Equals(compareTo, condition.ParameterValue)) Then
                                 remove = True
                             End If
                    End Select
