@@ -26,7 +26,7 @@ Public Class CursoCollection
                     ' Only Equals comparisons can remove an item; every other comparison keeps it.
                     Select Case test.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(val, test.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
