@@ -47,7 +47,7 @@ Public Class RegistoExameCollection
                             ' Object.Equals on the boxed value also compares types. An Integer 5
                             ' is unequal to a Long 5 or to the string "5", so that row is removed.
                             ' Match here means the item fails the condition.
-                            If Not (val.Equals(Wh.ParameterValue)) Then
+                            If Not (Object.Equals(val, Wh.ParameterValue)) Then
                                 Match = True
                             End If
                     End Select
