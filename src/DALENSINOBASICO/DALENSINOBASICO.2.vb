@@ -29,10 +29,9 @@ Public Function Filter() As RestricoesAnosReunioCollection
         For Each Where As Where In Me.wheres
                 Dim remove As Boolean = False
                 Dim ColumnValue As Object
-                ' GetProperty matches the property name exactly, case included, so
-                ' "PK_RestricoesAnosReunioes" from Columns does not find the property
-                ' Pk_RestricoesAnosReunioes; ColumnName must spell the property as declared.
-                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                ' GetProperty ignores case here, so "PK_RestricoesAnosReunioes" from Columns
+                ' finds the property Pk_RestricoesAnosReunioes.
+                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.IgnoreCase Or BindingFlags.Public Or BindingFlags.Instance)
                 
                     If prop.CanRead Then
                         ColumnValue = prop.GetValue(item, Nothing)
@@ -42,8 +41,8 @@ Public Function Filter() As RestricoesAnosReunioCollection
                              Case SubSonic.Comparison.Equals
 								' Object.Equals also compares the boxed type, so an Integer column
 								' never equals a Long or String parameter of the same number; a
-								' column that holds Nothing cannot be the target of this call.
-								If Not ColumnValue.Equals(Where.ParameterValue) Then
+								' column that holds Nothing matches only a Nothing parameter value.
+								If Not Object.Equals(ColumnValue, Where.ParameterValue) Then
 									remove = True
 								End If
                             
