@@ -466,7 +466,7 @@ End Sub
                             ' Object.Equals on boxed values also compares runtime types. An
                             ' Integer property holding 5, compared with a Long parameter holding
                             ' 5, counts as a mismatch and the item is dropped.
-                            shouldDelete = Not compare.Equals(w.ParameterValue)
+                            shouldDelete = Not Object.Equals(compare, w.ParameterValue)
                     End Select
                     If shouldDelete Then
                         Me.Remove(item)
