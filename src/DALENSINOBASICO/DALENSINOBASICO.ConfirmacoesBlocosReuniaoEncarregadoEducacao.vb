@@ -30,9 +30,9 @@ Namespace LorroTix.DALENSINOBASICO
 				' nothing is removed.
 				For Each col As SubSonic.Where In wheres
 					Dim remove As Boolean = False
-					' The property is looked up by the criterion's column name, so that name has
-					' to match a property name of this class as reflection sees it.
-					Dim compare = item.GetType().GetProperty(col.ColumnName)
+					' The property is looked up by the criterion's column name, ignoring case, so
+					' that name has to match a property name of this class apart from case.
+					Dim compare = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If compare.CanRead Then
 
