@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
 							' Only Equals criteria remove items, and the first failing criterion
 							' removes the item. Equals on boxed values also compares their types.
 							Case Comparison.Equals
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									remove = True
 								End If
 						End Select
