@@ -540,8 +540,8 @@ Public Class AvaliacaoMatriculaCollection
             For Each where As Where In wheres
                 Dim u = False
                 ' The where column name is looked up as a property name of the record, so it must
-                ' match that property's spelling exactly, including case.
-                Dim p = item.[GetType]().GetProperty(where.ColumnName)
+                ' match that property's spelling, ignoring case.
+                Dim p = item.[GetType]().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If p.CanRead Then
                     Dim val = p.GetValue(item, Nothing)
@@ -554,7 +554,7 @@ Public Class AvaliacaoMatriculaCollection
                             ' Object.Equals checks the boxed type as well as the value, so the
                             ' parameter must have the property's own type: an Integer 5 does not
                             ' equal a Long 5.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 u = True
                             End If
                     End Select
