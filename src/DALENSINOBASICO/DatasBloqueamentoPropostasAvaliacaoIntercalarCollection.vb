@@ -45,7 +45,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' ignored.
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
