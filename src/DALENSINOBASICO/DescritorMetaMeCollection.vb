@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 Dim remove As Boolean = False
                                 ' Object.Equals also compares types, so a boxed Long 5 never
                                 ' equals an Integer property holding 5.
-                                Dim test As Boolean = val.Equals(col.ParameterValue)
+                                Dim test As Boolean = Object.Equals(val, col.ParameterValue)
 
                                 If (Not test) Then
                                     remove = True
