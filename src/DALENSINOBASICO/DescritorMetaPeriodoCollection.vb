@@ -40,7 +40,7 @@ Public Class DescritorMetaPeriodoCollection
                         Case Comparison.Equals
                             ' Compares with the boxed value's Equals, so the parameter's type must
                             ' match the property's type.
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select
