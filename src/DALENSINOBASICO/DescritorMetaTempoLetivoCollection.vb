@@ -29,7 +29,7 @@ Public Class DescritorMetaTempoLetivoCollection
                     ' Only Equals comparisons remove items. Any other comparison keeps the item.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(value, w.ParameterValue) Then
                                 shouldDelete = True
                             End If
                         Case Else
