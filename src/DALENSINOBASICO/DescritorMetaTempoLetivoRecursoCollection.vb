@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' comparison.
                         Select Case colname.Comparison
                             Case [SubSonic].Comparison.Equals
-                                If Not val.Equals(colname.ParameterValue) Then
+                                If Not Object.Equals(val, colname.ParameterValue) Then
                                     bRemove = True
                                 End If
                                 Exit Select
