@@ -21,7 +21,7 @@ Public Class DescritorMetumCollection
                             ' Any failing Equals condition removes the item. Other comparisons are
                             ' ignored. Object.Equals is type-sensitive, so an Int32 5 against a
                             ' Long 5 counts as unequal.
-                            If Not itemValue.Equals(wher.ParameterValue) Then
+                            If Not Object.Equals(itemValue, wher.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
