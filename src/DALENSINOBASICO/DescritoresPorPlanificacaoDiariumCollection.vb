@@ -26,7 +26,7 @@ Public Class DescritoresPorPlanificacaoDiariumCollection
                         Dim val As Object = test.GetValue(item, Nothing)
                         Select Case where.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     toRemove = True
                                 End If
                         End Select
