@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(Where.ParameterValue) Then remove = True
+                            If Not Object.Equals(val, Where.ParameterValue) Then remove = True
                             Exit Select
                         End Select
                     End If
