@@ -23,7 +23,7 @@ Public Class DificuldadesRelatorioCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals is type-sensitive on boxed values. For example, an Integer 5
                             ' does not equal a Long 5.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 _remove = True
                             End If
                         Case Else
