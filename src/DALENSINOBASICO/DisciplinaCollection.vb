@@ -29,7 +29,7 @@ Public Class DisciplinaCollection
                     Dim testVal As Object = val.GetValue(item, Nothing)
                     Select Case Where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not testVal.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(testVal, Where.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select
