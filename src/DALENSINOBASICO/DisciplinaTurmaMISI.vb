@@ -31,7 +31,7 @@ Public Class DisciplinaTurmaMISICollection
                 Dim removeItem As Boolean = False
                 ' The condition's ColumnName is looked up as a property name on the record, by
                 ' reflection.
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case filterWhere.Comparison
