@@ -42,7 +42,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals on boxed values also compares types. A stored
                                 ' Integer 5 against a Long 5 parameter is not equal, so the item
                                 ' is removed.
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
                                     removeItem = True
                                 End If
                             ' Comparisons other than Equals are not evaluated, so those criteria
