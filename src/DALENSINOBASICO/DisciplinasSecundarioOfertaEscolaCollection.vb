@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
 							Case SubSonic.Comparison.Equals
 								' Boxed Equals also compares types, so an Integer 5 does not match
 								' a Long 5.
-								If Not value.Equals(wh.ParameterValue) Then
+								If Not Object.Equals(value, wh.ParameterValue) Then
 									remove = True
 								End If
 
