@@ -53,7 +53,7 @@ Public Class DistribuicaoModuloProfissionalizanteCollection
                             ' Object.Equals compares both type and value. A boxed Integer 5 does
                             ' not equal a Long 5 or the string "5", so ParameterValue must have
                             ' the property's exact type.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 excludeRow = True
                             End If
 
