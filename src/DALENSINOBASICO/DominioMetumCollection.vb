@@ -34,7 +34,7 @@ Partial Public Class DominioMetumCollection
 
                     Select Case column.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(column.ParameterValue) Then
+                            If Not [Object].Equals(value, column.ParameterValue) Then
                                 filtered = True
                             End If
                     End Select
