@@ -32,7 +32,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' runtime type, so an Integer 3 parameter never matches a Long 3 property.
                         Select Case col.Comparison
                             Case Comparison.Equals
-                                If Not Value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(Value, col.ParameterValue) Then
                                     remove = True
                                 End If
                             Case Else
