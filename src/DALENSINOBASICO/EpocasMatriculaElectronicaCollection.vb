@@ -39,7 +39,7 @@ Public Class EpocasMatriculaElectronicaCollection
                     ' Long 5.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
