@@ -34,7 +34,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case Comparison.Equals
                                 ' Boxed Equals needs the same type, so an Integer 5 property never
                                 ' equals a Long 5 parameter.
-                                If Not colValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(colValue, w.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select
