@@ -22,7 +22,7 @@ Public Class EstatutoAlunoMedidasCorrectivaCollection
                     Dim value As Object = prop.GetValue(item, Nothing)
                     Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 removeItem = True
                                 Exit Select
                             End If
