@@ -38,9 +38,9 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each colWhere As SubSonic.Where In Me.wheres
                     Dim isMatch As Boolean = False
                     ' The criterion's column name is looked up as a public property name,
-                    ' case-sensitive, so "Grau" finds the property but the database spelling
-                    ' "grau" does not.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName)
+                    ' ignoring case, so both "Grau" and the database spelling "grau" find the
+                    ' property.
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals comparisons can remove an item; a criterion with any other
@@ -51,7 +51,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' set flag means the item is dropped. Object.Equals also compares
                                 ' the boxed types: an Integer property holding 5 does not equal a
                                 ' Long parameter 5.
-                                If Not val.Equals(colWhere.ParameterValue) Then
+                                If Not Object.Equals(val, colWhere.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
