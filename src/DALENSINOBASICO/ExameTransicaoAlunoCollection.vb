@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case colWhere.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(colWhere.ParameterValue) Then
+                                If Not System.Object.Equals(val, colWhere.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
