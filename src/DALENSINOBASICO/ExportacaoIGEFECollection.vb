@@ -41,7 +41,7 @@ Public Class ExportacaoIGEFECollection
             Case SubSonic.Comparison.Equals
               ' Only Equals filters can drop an item, and the boxed types must match: an Integer
               ' property holding 5 does not equal a Long parameter of 5.
-              If Not compareValue.Equals(w.ParameterValue) Then
+              If Not Object.Equals(compareValue, w.ParameterValue) Then
 
                 removeThisItem = True
 
