@@ -22,7 +22,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' it.
                         Select Case where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
