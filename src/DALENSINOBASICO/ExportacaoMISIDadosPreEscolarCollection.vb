@@ -23,7 +23,7 @@ Public Class ExportacaoMISIDadosPreEscolarCollection
                         ' Only equality conditions remove records; other comparisons keep them.
                         Case Comparison.Equals
 
-                            If Not val.Equals(t.ParameterValue) Then
+                            If Not Object.Equals(val, t.ParameterValue) Then
                                 colvalue = True
                             End If
                     End Select
