@@ -34,7 +34,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals on boxed values also compares the type: an Integer
                                 ' 5 property does not equal a Long 5 parameter, so that item is
                                 ' removed.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
