@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' The parameter must have the same type as the property, or Equals
                                 ' fails.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
