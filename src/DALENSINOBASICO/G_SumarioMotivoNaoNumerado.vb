@@ -701,7 +701,7 @@ Partial Public Class SumarioMotivoNaoNumeradoCollection
                             ' Uses Object.Equals on the boxed value, so the parameter's type must
                             ' match the property's. For example, an Integer property of 3 does not
                             ' equal a Long 3.
-                            If Not value.Equals(LoopWhere.ParameterValue) Then remove = True
+                            If Not Object.Equals(value, LoopWhere.ParameterValue) Then remove = True
                     End Select
                 End If
 
