@@ -43,7 +43,7 @@ Namespace LorroTix.DALENSINOBASICO
 						' comparison stay in the collection.
 						Select Case where.Comparison
 							Case Comparison.Equals
-								If Not itemValue.Equals(where.ParameterValue) Then
+								If Not Object.Equals(itemValue, where.ParameterValue) Then
 									remove = True
 								End If
 						End Select
