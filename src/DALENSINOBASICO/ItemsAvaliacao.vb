@@ -43,7 +43,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' property's type: a Long 5 does not equal an Integer 5. A null
                                 ' Fk_Avaliacao is read through its property as 0 and compares as
                                 ' 0.
-                                If Not val.Equals(currentWhere.ParameterValue) Then
+                                If Not Object.Equals(val, currentWhere.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select
