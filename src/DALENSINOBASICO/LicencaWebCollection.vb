@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' Other comparisons are not evaluated and never remove an item.
                         Select Case currentWhere.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(currentWhere.ParameterValue) Then
+                                If Not Object.Equals(val, currentWhere.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select
