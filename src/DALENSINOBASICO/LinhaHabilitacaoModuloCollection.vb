@@ -41,7 +41,7 @@ Public Class LinhaHabilitacaoModuloCollection
                     ' Only Equals conditions remove items. Every other comparison keeps the item.
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not propval.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(propval, w.ParameterValue) Then
                                 Remove = True
                             End If
                     End Select
