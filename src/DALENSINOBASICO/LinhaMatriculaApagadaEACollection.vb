@@ -24,7 +24,7 @@ Public Class LinhaMatriculaApagadaEACollection
                     Dim val As Object = prop.GetValue(entry, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then removeEntry = True
+                            If Not Object.Equals(val, w.ParameterValue) Then removeEntry = True
                     End Select
                 End If
                 If removeEntry Then
