@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim value As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select
