@@ -26,7 +26,7 @@ Public Class LinhaMatriculaModuloVocacionalCollection
                         Case Comparison.Equals
                             ' Object.Equals compares type as well as value. For example, an
                             ' Integer 5 is not equal to a Long 5.
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 remove = True
                             End If
                         Case Else
