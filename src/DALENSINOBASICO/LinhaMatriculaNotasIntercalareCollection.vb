@@ -30,7 +30,7 @@ Public Class LinhaMatriculaNotasIntercalareCollection
                     ' Only Equals conditions can remove an item; other comparison types keep it.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not System.Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
