@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' Only equality conditions drop rows; any other comparison keeps the row.
                         Select Case wc.Comparison
                             Case Is = Comparison.Equals
-                                If Not val.Equals(wc.ParameterValue) Then
+                                If Not Object.Equals(val, wc.ParameterValue) Then
                                     darow = True
                                 End If
                         End Select
