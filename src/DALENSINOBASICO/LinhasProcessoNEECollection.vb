@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim value As Object = propertyInfo.GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     remove = True
                                 End If
 
