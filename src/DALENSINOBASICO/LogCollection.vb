@@ -35,7 +35,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Uses the boxed value's own Equals, so the types must match. An
                                 ' Integer property compared with a Long or String parameter never
                                 ' matches, and the item is removed.
-                                If Not compareResult.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(compareResult, where.ParameterValue) Then
                                     remove = True
                                 End If
                             ' Any non-equality comparison leaves the item in place.
