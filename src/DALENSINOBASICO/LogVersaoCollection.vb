@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim PropertyValue As Object = column.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
-                                If Not PropertyValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(PropertyValue, w.ParameterValue) Then
                                     compare = True
                                 End If
                                 Exit Select
