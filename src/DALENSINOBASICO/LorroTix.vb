@@ -35,9 +35,9 @@ Namespace LorroTix.DALENSINOBASICO
                     ' inherit the previous condition's verdict and removes nothing.
                     pInvalid = false
 
-                    ' ColumnName is looked up as a property name of the record, so the condition
-                    ' must carry the property's exact name rather than the database column name.
-                    Dim pInfo As System.Reflection.PropertyInfo = pObj.GetType().GetProperty(pWhere.ColumnName)
+                    ' ColumnName is looked up as a property name of the record, ignoring case, so
+                    ' the database column name from Columns also finds its property.
+                    Dim pInfo As System.Reflection.PropertyInfo = pObj.GetType().GetProperty(pWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         Dim pValue As Object = pInfo.GetValue(pObj, Nothing)
                         Select Case pWhere.Comparison
@@ -46,7 +46,7 @@ Namespace LorroTix.DALENSINOBASICO
                             ' Equals on boxed values also needs matching types: an Integer 5 does
                             ' not equal a Long 5.
                             Case SubSonic.Comparison.Equals
-                                If Not pValue.Equals(pWhere.ParameterValue) Then pInvalid = True
+                                If Not Object.Equals(pValue, pWhere.ParameterValue) Then pInvalid = True
                         End Select
                     End If
 
