@@ -30,8 +30,8 @@ Public Class AvaliacaoMatriculaTurmaCollection
             For Each Where As Where In Me.wheres
                 Dim isMatch As Boolean = False
                 ' The condition's ColumnName is looked up as a public property name on the item,
-                ' by exact, case-sensitive name.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                ' ignoring case.
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim colValue As Object = prop.GetValue(item, Nothing)
                     Select Case Where.Comparison
@@ -39,7 +39,7 @@ Public Class AvaliacaoMatriculaTurmaCollection
                             ' Object.Equals compares type as well as value. A boxed Integer
                             ' property matches only a parameter boxed as Integer, so 5 and 5L
                             ' differ.
-                            If Not colValue.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(colValue, Where.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select
