@@ -38,7 +38,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim propValue As Object = prop.GetValue(item, Nothing)
                         Select Case [where].Comparison
                             Case Comparison.Equals
-                                If Not propValue.Equals([where].ParameterValue) Then
+                                If Not Object.Equals(propValue, [where].ParameterValue) Then
                                     isMatch = True
                                     Exit Select
                                 End If
