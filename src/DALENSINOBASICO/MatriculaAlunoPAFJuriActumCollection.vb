@@ -29,7 +29,7 @@ Public Class MatriculaAlunoPAFJuriActumCollection
                             
                             ' Object.Equals also compares types, so a boxed Integer never matches
                             ' a Long parameter of the same number.
-                            If value.Equals(parameterValue) Then
+                            If Object.Equals(value, parameterValue) Then
                             Else
                             
                                 remove = True
