@@ -50,7 +50,7 @@ Namespace LorroTix.DALENSINOBASICO
                
                   ' Compares boxed values, so the types must match. For example, an Integer 5 does
                   ' not equal a Long 5.
-                  If Not val.Equals(where.ParameterValue)
+                  If Not Object.Equals(val, where.ParameterValue)
                   remove = True
                   End If
                
