@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
 						' item.
 						Select Case clause.Comparison
 							Case Comparison.Equals
-								If Not propValue.Equals(clause.ParameterValue) Then
+								If Not Object.Equals(propValue, clause.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select
