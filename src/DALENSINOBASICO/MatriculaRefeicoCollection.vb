@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' Only equality conditions can drop a record; other comparisons keep it.
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then remove = True
+                                If Not Object.Equals(val, w.ParameterValue) Then remove = True
                         End Select
                     End If
                     If remove Then
