@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
 							
 							' Only Equals removes items; other comparisons never filter.
 							Case SubSonic.Comparison.Equals
-								If Not colValue.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(colValue, Where.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select
