@@ -24,7 +24,7 @@ Namespace LorroTix.DALENSINOBASICO
 
 	Dim shouldRemove as Boolean = false
 	' The condition's column name is looked up as a property name on the record.
-	Dim p as PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+	Dim p as PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 	If p.CanRead
 
