@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                     'remember -- this is a looping structure - 
                     'don't put a return value inside it
 
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         ' The value comes through the typed getter, so a null numeric column is
                         ' compared as 0 and a null date as 1900-01-01.
@@ -48,7 +48,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals on boxed values also compares the type, so a boxed
                                 ' Integer 5 does not equal a Long 5 or the string "5", and the
                                 ' item is removed.
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     remove = True
                                 End If
 
