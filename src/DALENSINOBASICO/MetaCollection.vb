@@ -37,14 +37,14 @@ Namespace LorroTix.DALENSINOBASICO
                     'don't put a return value inside it
 
                     Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
-                    If prop.CanRead Then
+                    If prop IsNot Nothing AndAlso prop.CanRead Then
                         Dim value As Object = prop.GetValue(item, Nothing)
 
                         Select Case Where.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals also compares the type, so an Integer 5 does not
                                 ' match a Long 5.
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     remove = True
                                 End If
 
