@@ -28,7 +28,7 @@ Public Class MonitorEmpresaCollection
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 found = True
                             End If
                     End Select
