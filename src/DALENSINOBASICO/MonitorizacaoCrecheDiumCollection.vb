@@ -45,7 +45,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                                 ' An item is removed when its value differs from the parameter, so
                                 ' only items equal to every Equals condition remain.
-                                If Not columnValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(columnValue, w.ParameterValue) Then
                                     match = True
                                 End If
 
