@@ -27,7 +27,7 @@ Public Class MonitorizacaoMetaCollection
                     ' Only Equals is applied. Other comparisons never remove an item.
                     Select Case colFilter.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(colFilter.ParameterValue) Then removeItem = True
+                            If Not Object.Equals(val, colFilter.ParameterValue) Then removeItem = True
                     End Select
                 End If
                 If removeItem Then
