@@ -30,7 +30,7 @@ Public Class MotivoNaoSujeitoAvaliacaoCollection
 					    Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case Where.Comparison
 							Case SubSonic.Comparison.Equals
-						        If Not val.Equals(Where.ParameterValue) Then
+						        If Not Object.Equals(val, Where.ParameterValue) Then
 						            remove = True
 						        End If
 						End Select
