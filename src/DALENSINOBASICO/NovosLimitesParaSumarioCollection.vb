@@ -32,7 +32,7 @@ Public Class NovosLimitesParaSumarioCollection
 
                     Select Case whereItem.Comparison
                         Case SubSonic.Comparison.Equals
-                            If val.Equals(whereItem.ParameterValue) = False Then
+                            If Object.Equals(val, whereItem.ParameterValue) = False Then
                                 shouldRemove = True
                             End If
                         Case Else
