@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim Value As Object = _property.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If (Not Value.Equals(Where.ParameterValue)) Then
+                                If (Not Object.Equals(Value, Where.ParameterValue)) Then
                                     remove = True
                                 End If
                         End Select
