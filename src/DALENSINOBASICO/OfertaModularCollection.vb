@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim value As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             ' Comparisons other than Equals never remove an item.
