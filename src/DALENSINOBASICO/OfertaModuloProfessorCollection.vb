@@ -34,7 +34,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = colValue.GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select
