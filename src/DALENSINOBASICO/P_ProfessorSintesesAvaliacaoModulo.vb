@@ -29,10 +29,10 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As ProfessorSintesesAvaliacaoModulo = Me(i)
                 For Each wx As Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    ' ColumnName must match a public property name exactly, case included. The key
+                    ' ColumnName must match a public property name, case ignored. The key
                     ' and foreign-key properties are spelled Pk_ and Fk_, while their names in
                     ' Columns start with PK_ and FK_.
-                    Dim pinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wx.ColumnName)
+                    Dim pinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wx.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pinfo.CanRead Then
                         Dim colValue As Object = pinfo.GetValue(item, Nothing)
                         Select Case wx.Comparison
