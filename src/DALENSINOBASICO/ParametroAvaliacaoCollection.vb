@@ -39,7 +39,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals also compares types, so a Long 5 against an
                                 ' Integer 5 counts as a mismatch.
-                                If Not colValue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(colValue, Where.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
