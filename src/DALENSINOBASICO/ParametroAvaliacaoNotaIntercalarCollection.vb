@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                         ' never removes an item.
                         Select Case wh.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     match = True
                                 End If
                         End Select
