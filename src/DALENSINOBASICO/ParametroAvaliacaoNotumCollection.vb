@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types: an Integer 5 does not equal a
                                 ' Long 5.
-                                If Not colvalue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(colvalue, wh.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select
