@@ -30,7 +30,7 @@ Public Class ParametroCurriculoDisciplinaAnoEscolarCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares type, so an Integer property never
                             ' equals a Long parameter.
-                            If Not equalValue.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(equalValue, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
