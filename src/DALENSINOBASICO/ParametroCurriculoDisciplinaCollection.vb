@@ -24,7 +24,7 @@ Public Class ParametroCurriculoDisciplinaCollection
                 	' Only Equals conditions filter; other comparisons keep records.
                 	Select Case Where.Comparison
                     	Case SubSonic.Comparison.Equals
-							If Not propval.Equals(Where.ParameterValue) Then
+							If Not Object.Equals(propval, Where.ParameterValue) Then
                             	removeRec = True
                         	End If
                 	End Select
