@@ -35,7 +35,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals compares boxed values by type as well as value. A
                                 ' property holding Integer 5 does not equal a ParameterValue of
                                 ' Long 5, so the parameter must have the property's exact type.
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     remove = True
                                 End If
 
