@@ -43,8 +43,8 @@ Namespace LorroTix.DALENSINOBASICO
 						Case Comparison.Equals
 		                    ' Boxed Equals is type-strict. For example, an Integer 5 does not
 		                    ' equal a Long 5, so that item is removed. A null property value
-		                    ' throws here.
-		                    If Not val.Equals(w.ParameterValue) Then
+		                    ' equals only a null parameter value.
+		                    If Not Object.Equals(val, w.ParameterValue) Then
 							    remove = True
                             End If
 		                End Select
