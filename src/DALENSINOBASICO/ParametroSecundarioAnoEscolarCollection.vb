@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then found = True
+                                If Not Object.Equals(val, wh.ParameterValue) Then found = True
                         End Select
                     End If
                     If found Then
