@@ -593,7 +593,7 @@ Public Class PermicoesActividadesDiaCollection
                         Case Comparison.Equals
                             ' Equals compares the boxed values including their type, so an Integer
                             ' 1 and a Long 1 do not match and the item is removed.
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select
