@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
 						' leaves it in the collection.
 						Select Case wc.Comparison
 							Case Comparison.Equals
-								If (Not val.Equals(wc.ParameterValue)) Then
+								If (Not Object.Equals(val, wc.ParameterValue)) Then
 									iRemove = True
 								End If
 								Exit Select
