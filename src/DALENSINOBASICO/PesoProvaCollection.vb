@@ -48,7 +48,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals on boxed values also compares types, so an Integer
                                 ' 5 does not equal a Long 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bDelete = True
                                 End If
                         End Select
