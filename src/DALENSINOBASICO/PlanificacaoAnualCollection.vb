@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = compare.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     unmatched = True
                                 End If
                         End Select
