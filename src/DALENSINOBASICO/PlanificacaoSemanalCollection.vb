@@ -35,7 +35,7 @@ Partial Public Class PlanificacaoSemanalCollection
 					
 					Select Case comp
 						Case Comparison.Equals
-							If Not testVal.Equals(whereTest.ParameterValue) Then
+							If Not Object.Equals(testVal, whereTest.ParameterValue) Then
 								foundMatch = True
 							End If
 					End Select
