@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' place.
                     Select Case wt.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 isMatch = False
                             End If
                     End Select
