@@ -38,7 +38,7 @@ Public Class PrevistasDadaCollection
                     Dim value = property_info.GetValue(objeto, Nothing)
                     Select Case filtro.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(filtro.ParameterValue)
+                            If Not [Object].Equals(value, filtro.ParameterValue)
                                 eliminar = True
                             End If
                     End Select
