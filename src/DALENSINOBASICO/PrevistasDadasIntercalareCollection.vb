@@ -23,7 +23,7 @@ Public Class PrevistasDadasIntercalareCollection
                 
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
