@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Equals on boxed values also compares their types, e.g. an
                                 ' Integer 5 does not equal a Long 5.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
