@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 						Dim colValue As Object = pi.GetValue(item, Nothing)
 						Select Case wh.Comparison
 							Case Comparison.Equals
-								If Not colValue.Equals(wh.ParameterValue) Then
+								If Not Object.Equals(colValue, wh.ParameterValue) Then
 									t = True
 								End If
 								Exit Select
