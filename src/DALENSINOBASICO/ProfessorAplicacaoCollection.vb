@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
               Case Comparison.Equals
                 ' Object.Equals on boxed values also compares their type: an Integer 5 does not
                 ' equal a Long 5.
-                If Not val.Equals(test.ParameterValue) Then
+                If Not Object.Equals(val, test.ParameterValue) Then
                   remove = True
                 End If
               ' Any comparison other than Equals never removes an item.
