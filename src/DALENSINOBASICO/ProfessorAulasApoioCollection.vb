@@ -30,7 +30,7 @@ Public Class ProfessorAulasApoioCollection
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(value, where.ParameterValue) Then
                                 removeItem = True
                             End If
                         ' Comparisons other than Equals never remove an item.
