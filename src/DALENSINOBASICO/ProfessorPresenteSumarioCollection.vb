@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Case Comparison.Equals
                             ' Only Equals clauses are applied. An item whose value differs is
                             ' removed, so equal items are kept.
-                            If compareTo.Equals(whereClause.ParameterValue) = False Then
+                            If Object.Equals(compareTo, whereClause.ParameterValue) = False Then
                                 isMatch = True
                             End If
                         
