@@ -32,7 +32,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                         Select Case column.Comparison
                             Case Comparison.Equals
-                                If (Not val.Equals(column.ParameterValue)) Then
+                                If (Not Object.Equals(val, column.ParameterValue)) Then
                                     remove = True
                                 End If
                         End Select
