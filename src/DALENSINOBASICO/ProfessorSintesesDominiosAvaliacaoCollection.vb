@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim colValue As Object = pinfo.GetValue(item, Nothing)
                         Select Case wx.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not colValue.Equals(wx.ParameterValue) Then
+                                If Not Object.Equals(colValue, wx.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select
