@@ -27,9 +27,9 @@ Namespace LorroTix.DALENSINOBASICO
                 ' Conditions are ANDed: an item stays only if it passes every one.
                 For Each wt As Where In Me.wheres
                     Dim bFilterThis As Boolean = False
-                    ' The property is looked up by the exact text of the where's column name, so
-                    ' that text has to match a property name on this class.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                    ' The property is looked up by the where's column name, ignoring case, so
+                    ' that text has to match a property name on this class apart from case.
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals is applied here; a where with any other comparison never
@@ -39,7 +39,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals on boxed values also compares types, so an Integer
                                 ' column compared with a Long or a String holding the same number
                                 ' counts as unequal and removes the item.
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
                                     bFilterThis = True
                                 End If
                         End Select
