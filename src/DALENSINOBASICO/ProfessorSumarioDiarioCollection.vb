@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 							Case SubSonic.Comparison.Equals
 								' An item is removed when any Equals criterion fails, and only
 								' Equals criteria are checked.
-								If Not propertyValue.Equals(where.ParameterValue) Then
+								If Not Object.Equals(propertyValue, where.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select
