@@ -28,9 +28,9 @@ End Sub
 
             For Each w As Where in wheres
                 Dim match As Boolean = False
-                ' The where's column name must match a public property name of the record exactly,
-                ' as reflection looks it up.
-                Dim p as PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                ' The where's column name must match a public property name of the record, ignoring
+                ' case, as reflection looks it up.
+                Dim p as PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 if p.CanRead Then		
                     Dim val As Object = p.GetValue(item, Nothing)
                     Select Case w.Comparison
