@@ -32,7 +32,7 @@ Public Class RecursosDiasTempoCollection
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals on boxed values also compares types, so an Integer 5
                             ' does not equal a Long 5.
-                            If Not itemValue.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(itemValue, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
