@@ -27,7 +27,7 @@ Public Class RegistoDeEnsinoDomesticoCollection
                     Dim itemValue As Object = p.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not itemValue.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(itemValue, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
