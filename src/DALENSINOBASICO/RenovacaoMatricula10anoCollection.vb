@@ -27,7 +27,7 @@ Public Class RenovacaoMatricula10anoCollection
                     ' Only Equals conditions can drop a record; any other comparison keeps it.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then shouldRemove = True
+                            If Not Object.Equals(val, w.ParameterValue) Then shouldRemove = True
 
                     End Select
                 End If
