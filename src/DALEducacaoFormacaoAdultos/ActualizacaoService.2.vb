@@ -271,16 +271,15 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
         End Sub
 
         ''' <summary>
-        ''' Records a version string once. Repeated calls with the same string add nothing.
+        ''' Records a version string once per school. Repeated calls with the same string add nothing.
         ''' </summary>
         Private Sub GravaVersao(ByVal IDEscola As Integer, ByVal Versao As String)
 
             ' Doubling single quotes keeps Versao inside the SQL literal. For example, 2010'A
             ' becomes '2010''A'.
-            Dim sql As String = "SELECT Versao FROM D_Versao WHERE Versao = '" & Replace(Versao, "'", "''") & "'"
+            Dim sql As String = "SELECT Versao FROM D_Versao WHERE FK_Escola = " & IDEscola & " AND Versao = '" & Replace(Versao, "'", "''") & "'"
 
-            ' Duplicates are checked on Versao alone. A second school passing the same version
-            ' writes no row of its own.
+            ' Duplicates are checked per school, so each school records the version once.
             If GetDataSet(SubsonicProviderHelpers.Efa, sql).Tables(0).Rows.Count > 0 Then
                 Exit Sub
             End If

@@ -60,11 +60,8 @@ Namespace LorroTix.DALSASE
             Return SQL.Q(SubsonicProviderHelpers.Gallerex, " SELECT PK_Armazem " & " FROM D_Armazem " & " WHERE PK_Armazem IN(1,2,3,4,5) " & " AND FK_Setor =  " & GetIDSetoBaseByIDSetor(IDSetor), SQL.EmptyParam).FirstCell(Of Integer)(0)
         End Function
         Private Sub GravaVersao(ByVal IDEscola As Integer, ByVal Versao As String)
-            Dim versoes As New Versao(LorroTix.DALSASE.Versao.Columns.VersaoX, Versao)
-
-            ' A row already exists for this version string, so nothing is written. The check
-            ' ignores IDEscola, so each version is recorded once.
-            If Not versoes.IsNew Then Return
+            ' A row already exists for this school and version, so nothing is written.
+            If VerificaVersaoWebExiste(Versao, IDEscola) Then Return
 
             Dim Nova As New Versao(0)
             Nova.Fk_Escola = IDEscola

@@ -285,7 +285,7 @@ Namespace LorroTix.DalProfij
         ''' </summary>
         Private Function GravaVersao(ByVal Versao As String) As Boolean
 
-            Dim query As String = "SELECT Versao FROM D_VersaoProfij WHERE Versao = @Versao"
+            Dim query As String = "SELECT Versao FROM D_VersaoProfij WHERE FK_Escola = " & fkEscola & " AND Versao = @Versao"
             Dim Tabela = Q(Basico, query, Parameter("Versao", Versao))
 
             If Tabela.Rows.Count > 0 Then Return False

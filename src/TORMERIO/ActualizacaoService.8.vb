@@ -152,7 +152,7 @@ Partial Friend Class ActualizacaoService
         historico = versao
         Dim Query As String
         ' IF NOT EXISTS keeps the version from being recorded twice on a rerun.
-        Query = "IF NOT EXISTS(SELECT * FROM D_Versao WHERE Versao = '" & Replace(versao, "'", "''") & "') " & _
+        Query = "IF NOT EXISTS(SELECT * FROM D_Versao WHERE FK_Escola = " & _pkEscola & " AND Versao = '" & Replace(versao, "'", "''") & "') " & _
                 "INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) " & _
                 "VALUES (" & _pkEscola & ", '" & Replace(versao, "'", "''") & "', GETDATE(), 'INOVAR+AZ', GETDATE(), 'INOVAR+AZ')"
         ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, Query, 0)
