@@ -438,6 +438,8 @@ Partial Friend Class ActualizacaoService
             Return True
         Catch Ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
 
     End Function

@@ -506,6 +506,8 @@ Namespace LorroTix.DALFormacoes
                 bResult = True
             Catch ex As Exception
                 bResult = False
+            Finally
+                objEventLog.Dispose()
             End Try
 
             Return bResult

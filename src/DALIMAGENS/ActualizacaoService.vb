@@ -956,6 +956,8 @@ Friend Class ActualizacaoService
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
 
     End Function

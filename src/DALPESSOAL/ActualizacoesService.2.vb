@@ -38,6 +38,8 @@ Partial Friend Class ActualizacoesService
 
             Return False
 
+        Finally
+            objEventLog.Dispose()
         End Try
     End Function
 

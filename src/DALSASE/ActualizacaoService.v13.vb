@@ -408,6 +408,8 @@ Partial Friend Class ActualizacaoService
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
     End Function
 

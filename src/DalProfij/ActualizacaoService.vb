@@ -101,6 +101,8 @@ Namespace LorroTix.DalProfij
             Catch Ex As Exception
                 Return False
 
+            Finally
+                objEventLog.Dispose()
             End Try
 
         End Function
