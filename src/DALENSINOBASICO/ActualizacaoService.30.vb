@@ -42,10 +42,10 @@ Namespace LorroTix.DALENSINOBASICO
                     For Each matriz As DataRow In matrizes.Rows
                         Dim pkMatrizKO As Integer = matriz("PK_MatrizCurricular")
                         Dim fkDisciplina As Integer = matriz("FK_Disciplina")
-                        Dim fkGrupoOpcao As Integer = matriz("FK_GrupoOpcaoDisciplinar")
+                        Dim fkGrupoOpcao As Integer = If(IsDBNull(matriz("FK_GrupoOpcaoDisciplinar")), 0, CInt(matriz("FK_GrupoOpcaoDisciplinar")))
                         ' The surviving course's curriculum row is matched on the same subject and
                         ' the same option group. It becomes the new target for the offers.
-                        Dim matrizSobreviventeDT As DataTable = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE FK_Curso = " & cursoSobrevivente & " AND FK_Disciplina = " & fkDisciplina & " AND FK_GrupoOpcaoDisciplinar = " & fkGrupoOpcao, InovarMais.Core.SQL.EmptyParam)
+                        Dim matrizSobreviventeDT As DataTable = InovarMais.Core.SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE FK_Curso = " & cursoSobrevivente & " AND FK_Disciplina = " & fkDisciplina & " AND ISNULL(FK_GrupoOpcaoDisciplinar, 0) = " & fkGrupoOpcao, InovarMais.Core.SQL.EmptyParam)
                         If matrizSobreviventeDT.Rows.Count = 0 Then
                             ' The surviving course has no matching row, so this curriculum row moves
                             ' to the surviving course together with its offers and distributions.
