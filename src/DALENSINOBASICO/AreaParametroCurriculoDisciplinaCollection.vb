@@ -29,7 +29,7 @@ Public Class AreaParametroCurriculoDisciplinaCollection
             For Each col As Where In  Me.wheres
                 Dim removeItem As Boolean = False
                 ' The where column name must match a property name on the item.
-                Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pInfo.CanRead Then
                     Dim Value As Object = pInfo.GetValue(item, Nothing)

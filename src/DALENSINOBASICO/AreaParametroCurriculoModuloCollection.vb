@@ -22,7 +22,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each where As SubSonic.Where In wheres
                     Dim removeItem As Boolean = False
                     ' ColumnName must name a property of AreaParametroCurriculoModulo.
-                    Dim methodInfo As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim methodInfo As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                         If methodInfo.CanRead Then
                             Dim val As Object = methodInfo.GetValue(item, Nothing)
                             Select Case where.Comparison

@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim found As Boolean = False
 
                     ' Each ColumnName must name a public property of AtividadesMeta.
-                    Dim property_ As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                    Dim property_ As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If property_.CanRead Then
                         Dim val As Object = property_.GetValue(item, Nothing)
                         Select Case whereItem.Comparison

@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                 For Each wh As Where In wheres
                     Dim isMatch As Boolean = False
-                    Dim compareTo As PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName)
+                    Dim compareTo As PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If compareTo.CanRead Then
                         Dim val As Object = compareTo.GetValue(item, Nothing)
 

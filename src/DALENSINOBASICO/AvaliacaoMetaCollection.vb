@@ -25,7 +25,7 @@ Public Class AvaliacaoMetaCollection
             Dim item As AvaliacaoMeta = Me(i)
             For Each Where As Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim colValue As Object = prop.GetValue(item, Nothing)
                     Select Case Where.Comparison

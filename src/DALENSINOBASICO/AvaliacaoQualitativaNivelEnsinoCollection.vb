@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                 For Each col As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then
                         Dim value As Object = propInfo.GetValue(item, Nothing)

@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As Avaliaco = Me(i)
                 For Each constraint As SubSonic.Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim field = item.GetType().GetProperty(constraint.ColumnName)
+                    Dim field = item.GetType().GetProperty(constraint.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If field.CanRead Then
                         Dim itemValue = field.GetValue(item, Nothing)

@@ -35,7 +35,7 @@ Namespace LorroTix.DALENSINOBASICO
 	                ' ColumnName is looked up as a property of Bloco, not as a table column.
 	                ' BlocoX matches, but the column name Bloco does not, and a name with no
 	                ' matching property leaves piInfo as Nothing.
-	                piInfo = item.GetType().GetProperty(Col.ColumnName)
+	                piInfo = item.GetType().GetProperty(Col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 	
 	                If piInfo IsNot Nothing AndAlso piInfo.CanRead Then
 	                    ' Values are read through the properties, so a null Bloco or Opcao column

@@ -18,7 +18,7 @@ Public Class BlocosTempoCollection
             Dim bl_bloco As BlocosTempo = Me(i)
             For Each Where As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim prop As Reflection.PropertyInfo = bl_bloco.GetType().GetProperty(Where.ColumnName)
+                Dim prop As Reflection.PropertyInfo = bl_bloco.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(bl_bloco, Nothing)
                     Select Case Where.Comparison

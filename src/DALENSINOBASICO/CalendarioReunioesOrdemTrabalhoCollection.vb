@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
 				For Each Where As [Where] In Me.wheres
 					Dim remove As Boolean = False
 					' Each ColumnName must match a property name on the item.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty([Where].ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty([Where].ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 		
 					If pi.CanRead Then
 						Dim itemValue As Object = pi.GetValue(item, Nothing)

@@ -13,7 +13,7 @@ Public Class ConfiguracaoCertificadoProfijFolha2Collection
             Dim item As ConfiguracaoCertificadoProfijFolha2 = Me(i)
             For Each t As Where In wheres
                 Dim removeItem As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(t.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(t.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; other comparisons keep it.

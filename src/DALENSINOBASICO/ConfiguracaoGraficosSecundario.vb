@@ -39,7 +39,7 @@ Public Class ConfiguracaoGraficosSecundarioCollection
                     Dim val = propInfo.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

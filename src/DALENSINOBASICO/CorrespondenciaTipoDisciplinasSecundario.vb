@@ -22,7 +22,7 @@ Public Class CorrespondenciaValorAvaliacaoCollection
             ' the collection comes back unchanged.
             For Each w As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(o, Nothing)
                     ' Only Comparison.Equals is evaluated here, so a condition with any other
@@ -32,7 +32,7 @@ Public Class CorrespondenciaValorAvaliacaoCollection
                             ' Equals uses the runtime type of the property value, so the parameter
                             ' must have the same type as the property (Integer against Integer) to
                             ' match.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

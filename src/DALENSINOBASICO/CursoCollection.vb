@@ -20,7 +20,7 @@ Public Class CursoCollection
             Dim item As Curso = Me(i)
             For Each test As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(test.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals comparisons can remove an item; every other comparison keeps it.

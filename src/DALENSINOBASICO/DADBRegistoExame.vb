@@ -34,7 +34,7 @@ Public Class RegistoExameCollection
                 ' The where's column name is looked up as a property name, and the lookup is
                 ' case-sensitive. It must be spelled as the property (Fk_Escola), not as the
                 ' database column (FK_Escola).
-                Dim property_Info As System.Reflection.PropertyInfo = item.GetType.GetProperty(Wh.ColumnName)
+                Dim property_Info As System.Reflection.PropertyInfo = item.GetType.GetProperty(Wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_Info.CanRead Then
                     ' Values are read through the typed properties, so a null column reads as 0,
                     ' False or 1 Jan 1900. A where on Fk_Escola = 0 therefore keeps rows whose

@@ -595,13 +595,13 @@ Public Function Filter() As RestricoesAnosReunioesProfissionalCollection
         For Each Where As Where In Me.wheres
                 Dim remove As Boolean = False
                 Dim ColumnValue As Object
-                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 
                     If prop.CanRead Then
                         ColumnValue = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison
                              Case SubSonic.Comparison.Equals
-								If Not ColumnValue.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(ColumnValue, Where.ParameterValue) Then
 									remove = True
 								End If
                             

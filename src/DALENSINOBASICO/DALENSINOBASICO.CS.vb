@@ -458,8 +458,8 @@ End Sub
             For Each w As SubSonic.Where In wheres
                 ' w.ColumnName is looked up by reflection as a public property name of the record,
                 ' so it must be spelled exactly like the property, with the same case.
-                If (item.GetType().GetProperty(w.ColumnName).CanRead) Then
-                    Dim compare As Object = item.GetType().GetProperty(w.ColumnName).GetValue(item, Nothing)
+                If (item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead) Then
+                    Dim compare As Object = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
                     Dim shouldDelete As Boolean = False
                     Select Case w.Comparison
                         Case Comparison.Equals
@@ -943,7 +943,7 @@ End Sub
                             ' The parameter's runtime type must match the property's type. For
                             ' example, an Integer 5 does not equal a Long 5, so the item is
                             ' dropped.
-                            shouldDelete = Not compare.Equals(w.ParameterValue)
+                            shouldDelete = Not Object.Equals(compare, w.ParameterValue)
                     End Select
                     If shouldDelete Then
                         Me.Remove(item)

@@ -45,7 +45,7 @@ Namespace LorroTix.DALENSINOBASICO
 								' Equals on boxed values also compares their types. An Integer
 								' property holding 5 does not equal a Long parameter of 5, so that
 								' item is removed.
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									remove = True
 								End If
 						End Select

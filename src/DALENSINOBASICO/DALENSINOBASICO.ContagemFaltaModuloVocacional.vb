@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
 
 				For Each col As SubSonic.Where In wheres
 					Dim remove As Boolean = False
-					Dim compare = item.GetType().GetProperty(col.ColumnName)
+					Dim compare = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If compare.CanRead Then
 

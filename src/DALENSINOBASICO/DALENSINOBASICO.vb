@@ -41,7 +41,7 @@ Public Class MatriculaFaltumCollection
                 ' The clause's ColumnName is looked up as a public property name of the item, with
                 ' the default case-sensitive match. It has to match the property spelling, e.g.
                 ' "Fk_TipoFalta", and not the database column spelling.
-                Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_runtime.CanRead Then
                     Dim value As Object = property_runtime.GetValue(item, Nothing)
                     ' Only equality clauses are applied. Clauses with any other comparison never
@@ -53,7 +53,7 @@ Public Class MatriculaFaltumCollection
                             ' must carry the property's own type. Unset integer columns read as 0
                             ' and unset dates as 1900-01-01, so clauses compare against those
                             ' values and not against Nothing.
-                            If Not value.Equals(whereClause.ParameterValue) Then removeItem = True
+                            If Not Object.Equals(value, whereClause.ParameterValue) Then removeItem = True
                     End Select
                 End If
                 ' One failing clause is enough. Exit For stops checking further clauses, so the
@@ -874,14 +874,14 @@ Public Class MatriculaNotasApagadaCollection
                 Dim removeItem As Boolean = False
                 ' The clause's ColumnName must match a public property name of
                 ' MatriculaNotasApagada exactly, since the lookup is case-sensitive.
-                Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_runtime.CanRead Then
                     Dim value As Object = property_runtime.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
                             ' The parameter must have the property's exact type, or Object.Equals
                             ' reports a mismatch and the item is removed.
-                            If Not value.Equals(whereClause.ParameterValue) Then removeItem = True
+                            If Not Object.Equals(value, whereClause.ParameterValue) Then removeItem = True
                     End Select
                 End If
                 If removeItem Then

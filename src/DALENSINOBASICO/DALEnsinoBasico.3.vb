@@ -576,7 +576,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim remove As Boolean = False
                     ' The where clause's column name is used as the property name, so the two must
                     ' match.
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
                         ' Only equality clauses are applied here. Items are never removed for any
@@ -586,7 +586,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' The test is Object.Equals on the boxed value, so the parameter
                                 ' must have the property's exact type. For example, Integer 5 does
                                 ' not equal Long 5, and the item would be removed.
-                                If Not [val].Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals([val], colvalue.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -36,7 +36,7 @@ Public Class ParametroAvaliacaoAnoEscolarCollection
                 ' The clause's ColumnName is looked up as a property name on the item by
                 ' reflection. This lookup is case-sensitive, so the name must match the property's
                 ' spelling, which can differ from the database column's.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
@@ -46,7 +46,7 @@ Public Class ParametroAvaliacaoAnoEscolarCollection
                         Case Comparison.Equals
                             ' Object.Equals on boxed values also compares their types, so a boxed
                             ' Integer 5 does not equal a boxed Long 5.
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 removeItem = True
                             End If
 

@@ -38,7 +38,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each w As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
                     ' The where clause's ColumnName is looked up as a property name on the item.
-                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)
                         ' Only Equals conditions can remove an item. Every other comparison is

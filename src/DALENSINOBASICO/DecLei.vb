@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
 				
 				' The property is looked up by the criterion's column name using the default
 				' binding, which is case-sensitive.
-				Dim pi As Reflection.PropertyInfo = o.GetType.GetProperty(col.ColumnName)
+				Dim pi As Reflection.PropertyInfo = o.GetType.GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 			    If pi.CanRead Then
 			        Dim val As Object = pi.GetValue(o, Nothing)
 					
@@ -38,7 +38,7 @@ Namespace LorroTix.DALENSINOBASICO
 							' that marks the item for removal. For example, with an Equals
 							' criterion of AnoLectivo = 2010, an item holding 2009 is removed and
 							' one holding 2010 stays.
-							If Not val.Equals(col.ParameterValue) Then
+							If Not Object.Equals(val, col.ParameterValue) Then
 								isMatch = True
 							End If
 					End Select

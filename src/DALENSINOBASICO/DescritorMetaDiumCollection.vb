@@ -20,7 +20,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                 For Each where As SubSonic.Where In wheres
                     Dim toRemove As Boolean = False
-                    Dim test As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim test As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If test.CanRead Then
                         Dim val As Object = test.GetValue(item, Nothing)

@@ -29,8 +29,8 @@ Namespace LorroTix.DALENSINOBASICO
             For i As Integer = Me.Count - 1 To 0 Step -1
                 Dim item As DescritorMetaMe = Me(i)
                 For Each col As SubSonic.Where In wheres
-                    If (item.GetType().GetProperty(col.ColumnName).CanRead) Then
-                        Dim val = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+                    If (item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead) Then
+                        Dim val = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case Comparison.Equals
                                 Dim remove As Boolean = False

@@ -31,7 +31,7 @@ Public Class DescritorMetaPeriodoCollection
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
                 ' ColumnName must match a public property name exactly, including case.
-                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals is evaluated, so a clause with any other comparison keeps every

@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim bRemove As Boolean = False
                     ' Each Where's ColumnName is looked up as a property of the record, so it must
                     ' match a property name, not only a column name.
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(colname.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(colname.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals conditions are tested. An item is kept for any other

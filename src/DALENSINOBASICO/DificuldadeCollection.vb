@@ -21,7 +21,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim remove as Boolean = False
                     ' Each condition's ColumnName must be the name of a public property of
                     ' Dificuldade.
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison

@@ -16,7 +16,7 @@ Public Class DificuldadesRelatorioCollection
             ' comparisons are ignored and never remove an item.
             For Each w As Where In Wheres
                 Dim _remove As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val = pi.GetValue(item, Nothing)
                     Select Case w.Comparison

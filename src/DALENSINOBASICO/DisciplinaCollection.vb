@@ -23,7 +23,7 @@ Public Class DisciplinaCollection
             For Each Where As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
                 ' The where's column name must match a Disciplina property name.
-                Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If val.CanRead Then
                     Dim testVal As Object = val.GetValue(item, Nothing)

@@ -36,7 +36,7 @@ Public Class DisciplinaTurmaMISICollection
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case filterWhere.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(filterWhere.ParameterValue) Then
+                            If Not Object.Equals(val, filterWhere.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

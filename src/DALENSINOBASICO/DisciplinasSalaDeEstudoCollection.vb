@@ -32,7 +32,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' Matched by property name through reflection, case-sensitive. A ColumnName
                     ' with no readable property on the item skips that criterion and does not
                     ' remove anything.
-                    Dim compareTo As Reflection.PropertyInfo = item.[GetType]().GetProperty(wt.ColumnName)
+                    Dim compareTo As Reflection.PropertyInfo = item.[GetType]().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     'if it's not a column on the table, assume they are trying to
                     'filter on something non-persistant in the inherrited class
                     If compareTo IsNot Nothing AndAlso compareTo.CanRead Then

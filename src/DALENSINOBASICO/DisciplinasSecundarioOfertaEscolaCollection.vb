@@ -21,7 +21,7 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As DisciplinasSecundarioOfertaEscola = Me(i)
 				For Each wh As Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim [property] As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+					Dim [property] As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
 					If [property].CanRead Then
 				 Dim value As Object = [property].GetValue(item, Nothing)

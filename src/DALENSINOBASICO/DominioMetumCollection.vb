@@ -28,7 +28,7 @@ Partial Public Class DominioMetumCollection
             For Each column As Where In Me.wheres
                 Dim filtered As Boolean = False
                 ' Looks for a property named exactly like the column.
-                Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
 

@@ -30,7 +30,7 @@ Public Class EpocasMatriculaElectronicaCollection
 
                 ' The property is found by the condition's column name, and GetProperty is
                 ' case-sensitive.
-                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)

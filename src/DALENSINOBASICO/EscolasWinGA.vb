@@ -21,14 +21,14 @@ Public Class EscolaWinGACollection
                 Dim removeItem As Boolean = False
                 ' Where.ColumnName is looked up by reflection as a property name, and case must
                 ' match.
-                Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
                     Select Case Where.Comparison
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so a Long 5 parameter does not
                             ' match an Integer 5 value, and the item is removed.
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 removeItem = True
                                 Exit Select
                             End If

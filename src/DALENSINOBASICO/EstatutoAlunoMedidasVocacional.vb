@@ -806,7 +806,7 @@ Public Class EstatutoAlunoMomentoRecuperadoVocacionalCollection
                         val = pi.GetValue(item, Nothing)
                         Select Case field.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(field.ParameterValue) Then
+                                If Not Object.Equals(val, field.ParameterValue) Then
                                     isMatch = False
                                 End If
                         End Select

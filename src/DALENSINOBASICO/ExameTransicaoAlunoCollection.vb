@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As ExameTransicaoAluno = Me(i)
                 For Each colWhere As SubSonic.Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case colWhere.Comparison

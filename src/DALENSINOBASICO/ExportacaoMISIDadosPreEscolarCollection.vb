@@ -13,7 +13,7 @@ Public Class ExportacaoMISIDadosPreEscolarCollection
 
                 Dim colvalue As Boolean = False
 
-                Dim propinfo As Reflection.PropertyInfo = [item].GetType().GetProperty(t.ColumnName)
+                Dim propinfo As Reflection.PropertyInfo = [item].GetType().GetProperty(t.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If propinfo.CanRead Then
 

@@ -41,7 +41,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' wh.ColumnName is looked up as a property name of this class,
                     ' case-sensitively. "Pk_ExportacaoMISILOG" names the property, while the
                     ' database column is "PK_ExportacaoMISILOG".
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
@@ -53,7 +53,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' must not be Nothing. The boxed types must also match: a boxed
                                 ' Integer 5 compared with a Long 5 is not equal, and the item is
                                 ' removed.
-                                If Not value.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(value, wh.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

@@ -22,7 +22,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As FichaApoio = Me(i)
                 For Each w As SubSonic.Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Dim comp As SubSonic.Comparison = w.Comparison

@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim bit As Boolean = False
                     ' Each condition's ColumnName must be the name of a readable property on
                     ' Habilitacao.
-                    Dim prop As System.Reflection.PropertyInfo = game.GetType().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = game.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(game, Nothing)

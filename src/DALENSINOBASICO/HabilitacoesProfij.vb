@@ -635,7 +635,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim remove As Boolean = False
                     ' The where's ColumnName is looked up as a property name on the item's runtime
                     ' type, so it must match a public property name exactly.
-                    Dim p As PropertyInfo = item.GetType.GetProperty(filterWhere.ColumnName)
+                    Dim p As PropertyInfo = item.GetType.GetProperty(filterWhere.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)
                         ' Only Equals comparisons can remove an item. Wheres with any other
@@ -645,7 +645,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' This uses boxed Object.Equals, so the parameter must have the
                                 ' same runtime type as the property. For example, an Integer 5 is
                                 ' not equal to a Long 5.
-                                If Not value.Equals(filterWhere.ParameterValue) Then
+                                If Not Object.Equals(value, filterWhere.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

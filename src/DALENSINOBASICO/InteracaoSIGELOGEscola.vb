@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As InteracaoSIGELOGEscola = Me(i)
 				For Each where As Where In wheres
 					Dim remove As Boolean = False
-					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If p.CanRead Then
 						Dim itemValue As Object = p.GetValue(item, Nothing)
 						' Only Equals comparisons can cause removal. Items under any other

@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As LicencaWeb = Me(i)
                 For Each currentWhere As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim prop As PropertyInfo = item.GetType().GetProperty(currentWhere.ColumnName)
+                    Dim prop As PropertyInfo = item.GetType().GetProperty(currentWhere.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         ' Other comparisons are not evaluated and never remove an item.

@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' ColumnName is looked up as a property name of the item, and the lookup is
                     ' case-sensitive. Conditions must therefore use property names such as
                     ' Fk_DisciplinaENES, not the column spelling FK_DisciplinaENES.
-                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; any other comparison leaves

@@ -35,7 +35,7 @@ Public Class LinhaHabilitacaoModuloCollection
                 Dim Remove As Boolean = False
                 ' Each condition's ColumnName must be a readable property name of the item type,
                 ' with matching case.
-                Dim prop As PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim prop As PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim propval As Object = prop.GetValue(item, Nothing)
                     ' Only Equals conditions remove items. Every other comparison keeps the item.

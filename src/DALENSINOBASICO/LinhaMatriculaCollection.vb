@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each Where As Where In Me.wheres
                     Dim remove As Boolean = False
                     ' ColumnName must match a LinhaMatricula property name exactly, case included.
-                    Dim prop As PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim prop As PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim value As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison

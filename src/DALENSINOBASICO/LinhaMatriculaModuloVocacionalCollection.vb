@@ -19,7 +19,7 @@ Public Class LinhaMatriculaModuloVocacionalCollection
                 Dim remove As Boolean = False
                 ' The where's column name is used as a property name, so it must match a public
                 ' property of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wt.Comparison

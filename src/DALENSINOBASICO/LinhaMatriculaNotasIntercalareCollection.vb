@@ -24,7 +24,7 @@ Public Class LinhaMatriculaNotasIntercalareCollection
             For Each w As Where In wheres
 
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim val As Object = p.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; other comparison types keep it.

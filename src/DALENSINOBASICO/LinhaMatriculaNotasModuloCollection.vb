@@ -20,7 +20,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim o As LinhaMatriculaNotasModulo = Me(i)
                 For Each wc As SubSonic.Where In Me.wheres
                     Dim darow As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = o.GetType.GetProperty(wc.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = o.GetType.GetProperty(wc.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)
                         ' Only equality conditions drop rows; any other comparison keeps the row.

@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
                     ' ColumnName must name a public property of Log, matched case-sensitively.
-                    Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim compareResult As Object = p.GetValue(item, Nothing)

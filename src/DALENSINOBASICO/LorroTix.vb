@@ -748,13 +748,13 @@ Namespace LorroTix.DALENSINOBASICO
                     pInvalid = false
 
                     ' ColumnName must be the exact property name on the item.
-                    Dim pInfo As System.Reflection.PropertyInfo = pObj.GetType().GetProperty(pWhere.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = pObj.GetType().GetProperty(pWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         Dim pValue As Object = pInfo.GetValue(pObj, Nothing)
                         Select Case pWhere.Comparison
                             
                             Case SubSonic.Comparison.Equals
-                                If Not pValue.Equals(pWhere.ParameterValue) Then pInvalid = True
+                                If Not Object.Equals(pValue, pWhere.ParameterValue) Then pInvalid = True
                         End Select
                     End If
 

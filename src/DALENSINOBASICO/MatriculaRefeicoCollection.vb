@@ -19,7 +19,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each w As Where In wheres
                     Dim remove As Boolean = False
                     Dim pi As System.Reflection.PropertyInfo
-                    pi = c.GetType().GetProperty(w.ColumnName)
+                    pi = c.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(c, Nothing)
                         ' Only equality conditions can drop a record; other comparisons keep it.

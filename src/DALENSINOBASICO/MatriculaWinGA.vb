@@ -34,7 +34,7 @@ Namespace LorroTix.DALENSINOBASICO
 			Case Comparison.Equals
 				' Equality uses the runtime type of the value, so a boxed Integer 5 does not match
 				' a Long 5.
-				If Not myValue.Equals(column.ParameterValue) Then shouldRemove = True 
+				If Not Object.Equals(myValue, column.ParameterValue) Then shouldRemove = True 
 			Case Else
 		End Select
 	

@@ -21,7 +21,7 @@ Namespace LorroTix.DALENSINOBASICO
 				For Each column as Where in wheres
 
 	Dim shouldRemove as Boolean = false
-	Dim p as PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+	Dim p as PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 	If p.CanRead
 
@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
 		
 			Case Comparison.Equals
 				' A boxed value of another numeric type never matches.
-				If Not myValue.Equals(column.ParameterValue) Then shouldRemove = True 
+				If Not Object.Equals(myValue, column.ParameterValue) Then shouldRemove = True 
 			Case Else
 		End Select
 	

@@ -31,7 +31,7 @@ Public Class MatrizModuloProfissionalizanteCollection
             Select Case wh.Comparison
               
               Case Comparison.Equals
-                If Not val.Equals(wh.ParameterValue) Then
+                If Not Object.Equals(val, wh.ParameterValue) Then
                   bln = True
                 End If
                 

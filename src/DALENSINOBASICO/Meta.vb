@@ -31,7 +31,7 @@ Public Class MetasPercentagenCollection
                             ' Equals on boxed values also compares types, so an Integer property
                             ' of 5 against a Long parameter of 5 counts as a mismatch and the item
                             ' is removed.
-                            If Not val.Equals(colvalue.ParameterValue) Then
+                            If Not Object.Equals(val, colvalue.ParameterValue) Then
                                 ' found marks a mismatch, not a match: True means the item fails
                                 ' the filter.
                                 found = True

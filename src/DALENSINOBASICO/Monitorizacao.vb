@@ -30,7 +30,7 @@ Public Class MonitorizacaoCrecheCollection
                 Dim toRemove As Boolean = False
                 ' The property is looked up by the condition's ColumnName, so that name must match
                 ' a public property of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
@@ -38,7 +38,7 @@ Public Class MonitorizacaoCrecheCollection
                             ' Uses Object.Equals, so the types must match as well as the values.
                             ' An Integer 5 does not equal a Long 5, and that item would be
                             ' removed.
-                            If (Not val.Equals(col.ParameterValue)) Then
+                            If (Not Object.Equals(val, col.ParameterValue)) Then
                                 toRemove = True
                             End If
                     End Select

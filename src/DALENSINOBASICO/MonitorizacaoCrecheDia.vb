@@ -37,12 +37,12 @@ Public Class MonitorizacaoDiumCollection
                 Dim remove As Boolean = False
                 ' The where's column name is looked up as a property name on the item's runtime
                 ' type.
-                Dim colValue As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim colValue As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim val As Object = colValue.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
 

@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim match As Boolean = False
                     ' The where's column name is looked up as a property name on the item, so it
                     ' must match the property's spelling and case.
-                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim columnValue As Object = prop.GetValue(item, Nothing)
                         Select Case w.Comparison

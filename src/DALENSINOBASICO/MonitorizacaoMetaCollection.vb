@@ -21,7 +21,7 @@ Public Class MonitorizacaoMetaCollection
             Dim obj As MonitorizacaoMeta = Me(i)
             For Each colFilter As Where In wheres
                 Dim removeItem As Boolean = False
-                Dim pi As PropertyInfo = obj.GetType().GetProperty(colFilter.ColumnName)
+                Dim pi As PropertyInfo = obj.GetType().GetProperty(colFilter.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(obj, Nothing)
                     ' Only Equals is applied. Other comparisons never remove an item.

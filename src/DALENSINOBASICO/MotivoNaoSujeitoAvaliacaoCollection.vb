@@ -25,7 +25,7 @@ Public Class MotivoNaoSujeitoAvaliacaoCollection
 					Dim remove As Boolean = False
 					' Where.ColumnName must name a property. Equals is type-strict, so a boxed
 					' Long never matches an Integer.
-					Dim pi As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 					    Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case Where.Comparison

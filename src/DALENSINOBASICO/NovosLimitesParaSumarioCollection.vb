@@ -24,7 +24,7 @@ Public Class NovosLimitesParaSumarioCollection
 
             For Each whereItem As Where In Me.wheres
                 Dim shouldRemove = False
-                Dim propInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim propInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If propInfo.CanRead Then
 

@@ -23,7 +23,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each Where As Where In wheres
                     Dim shouldRemove As Boolean = False
                     ' The filter column name must match a property name on OfertaModular.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison

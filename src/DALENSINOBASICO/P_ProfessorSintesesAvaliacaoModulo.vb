@@ -41,7 +41,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Integer property never equals a Long or String parameter, and
                                 ' such an item is removed. colValue must not be Nothing here; the
                                 ' String properties return Nothing for a null column.
-                                If Not colValue.Equals(wx.ParameterValue) Then
+                                If Not Object.Equals(colValue, wx.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

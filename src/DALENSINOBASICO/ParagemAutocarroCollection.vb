@@ -26,7 +26,7 @@ Public Class ParagemAutocarroCollection
             Dim item = Me(i)
             For Each wheres As Where In Me.wheres
                 Dim match As Boolean = False
-                Dim propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wheres.ColumnName)
+                Dim propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wheres.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim property_value = propertyInfo.GetValue(item, Nothing)
 

@@ -32,7 +32,7 @@ Namespace LorroTix.DALENSINOBASICO
 		            
 		            ' Where.ColumnName must be the name of a public property of
 		            ' ParametroAvaliacao.
-		            Dim p As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+		            Dim p As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim colValue As Object = p.GetValue(item, Nothing)
                         Select Case Where.Comparison

@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim obj As ParametroAvaliacaoNotaIntercalar = Me(i)
                 For Each wh As Where In Me.wheres
                     Dim match As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(obj, Nothing)
                         ' Only Equals comparisons can set match; a where with any other comparison

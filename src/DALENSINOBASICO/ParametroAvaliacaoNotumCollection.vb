@@ -30,7 +30,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                     ' ColumnName must name a property; otherwise pi is Nothing and the next line
                     ' throws.
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim colvalue As Object = pi.GetValue(item, Nothing)
                         Select Case wh.Comparison

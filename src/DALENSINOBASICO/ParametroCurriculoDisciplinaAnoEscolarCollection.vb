@@ -22,7 +22,7 @@ Public Class ParametroCurriculoDisciplinaAnoEscolarCollection
                 Dim remove As Boolean = False
 
                 ' where.ColumnName must name a readable property of the item.
-                Dim equalProperty As Reflection.PropertyInfo = ParametroCurriculoDisciplinaAnoEscolar.GetType().GetProperty(where.ColumnName)
+                Dim equalProperty As Reflection.PropertyInfo = ParametroCurriculoDisciplinaAnoEscolar.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If equalProperty.CanRead Then
                     Dim equalValue As Object = equalProperty.GetValue(ParametroCurriculoDisciplinaAnoEscolar, Nothing)

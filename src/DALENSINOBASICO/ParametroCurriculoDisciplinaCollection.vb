@@ -17,7 +17,7 @@ Public Class ParametroCurriculoDisciplinaCollection
 				For Each Where As SubSonic.Where In Me.wheres
                 Dim propval As Object
                 Dim removeRec As Boolean = False
-                Dim propInfo As Reflection.PropertyInfo = rec.GetType().GetProperty(Where.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = rec.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                  	propval = propInfo.GetValue(rec, Nothing)
                 

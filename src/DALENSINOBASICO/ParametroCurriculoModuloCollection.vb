@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
 				    Dim remove as boolean = False
 					' Each ColumnName must name a public property of ParametroCurriculoModulo.
 					' Otherwise prop is Nothing and the next line throws.
-					Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+					Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				    If prop.CanRead Then
 						Dim val = prop.GetValue(item, Nothing)
 		                Select Case w.Comparison

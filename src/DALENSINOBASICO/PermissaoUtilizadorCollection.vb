@@ -23,7 +23,7 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As PermissaoUtilizador = Me(i)
 				For Each wc As Where In wheres
 					Dim iRemove As Boolean = False
-					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName)
+					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						' Only Equals conditions can remove an item; any other comparison type

@@ -31,7 +31,7 @@ Public Class PortfolioAlunoCollection
                 Dim isMatch As Boolean = False
                 ' The property is looked up by the condition's column name, so a column name must
                 ' match a property name on PortfolioAluno.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propertyValue As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals can remove an item; a condition with any other
@@ -41,7 +41,7 @@ Public Class PortfolioAlunoCollection
                             ' isMatch is set when the values differ, so items that fail the
                             ' condition are the ones dropped. Equals compares by type as well, so
                             ' an Integer property and a Long parameter never count as equal.
-                            If Not propertyValue.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, w.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -623,14 +623,14 @@ Public Class PreMatriculasDisciplinas12anoCollection
                 Dim shouldRemove As Boolean = False
                 ' The condition's column name is matched against a property name of the item by
                 ' reflection.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only equality is applied. A condition with any other comparison never
                     ' removes an item, and with no conditions the list is returned unchanged.
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

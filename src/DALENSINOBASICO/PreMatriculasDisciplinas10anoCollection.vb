@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim isMatch As Boolean = True
                 ' Looks up the property named in ColumnName, so each condition must use the
                 ' property name rather than the database column name.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can reject an item. Any other comparison leaves it in

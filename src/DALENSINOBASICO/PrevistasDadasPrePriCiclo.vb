@@ -23,7 +23,7 @@ Public Class PrevistasDadasPrePriCicloIntercalareCollection
                 Dim found As Boolean = False
                 ' The condition's column name is used as the property name to look up on the item,
                 ' so it must match a public property of the record.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals is evaluated; any other comparison leaves found
@@ -31,7 +31,7 @@ Public Class PrevistasDadasPrePriCicloIntercalareCollection
                     Select Case wh.Comparison
                         Case Comparison.Equals
 
-                            If Not (propValue.Equals(wh.ParameterValue)) Then
+                            If Not (Object.Equals(propValue, wh.ParameterValue)) Then
                                 found = True
                             End If
                     End Select

@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each col As Where In Me.wheres
                     Dim remove As Boolean = False
                     Dim t As Type = item.GetType()
-                    Dim info As System.Reflection.PropertyInfo = t.GetProperty(col.ColumnName)
+                    Dim info As System.Reflection.PropertyInfo = t.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If info.CanRead Then
                         Dim val As Object = info.GetValue(item, Nothing)

@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The lookup is case-sensitive against property names, so a condition must use
                     ' the property spelling (for example Fk_Matricula), not the column spelling
                     ' FK_Matricula.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; any other comparison leaves

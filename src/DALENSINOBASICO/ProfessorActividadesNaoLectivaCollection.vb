@@ -16,7 +16,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim itm As ProfessorActividadesNaoLectiva = Me(i)
                 For Each whr As Where In Me.wheres
                     Dim doRemove As Boolean = False
-                    Dim convertToProperty As System.Reflection.PropertyInfo = itm.GetType().GetProperty(whr.ColumnName)
+                    Dim convertToProperty As System.Reflection.PropertyInfo = itm.GetType().GetProperty(whr.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If convertToProperty.CanRead Then
                         Dim val As Object = convertToProperty.GetValue(itm, Nothing)
                         Select Case whr.Comparison

@@ -20,7 +20,7 @@ Namespace LorroTix.DALENSINOBASICO
 
         For Each test As Where In wheres
           Dim remove As Boolean = False
-          Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+          Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
           If prop.CanRead Then
             Dim val As Object = prop.GetValue(item, Nothing)

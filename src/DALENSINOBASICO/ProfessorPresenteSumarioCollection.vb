@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 					Dim compareTo As Object
 					
 				' The clause's column name must match a property name on ProfessorPresenteSumario.
-				Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+				Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (property1.CanRead) Then
                     compareTo = property1.GetValue(item, Nothing)
                     Dim op As Comparison = whereClause.Comparison

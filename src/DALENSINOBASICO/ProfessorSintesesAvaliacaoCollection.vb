@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each column As Where In wheres
                     Dim remove As Boolean = False
                     'Using reflection, check the value
-                    Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                    Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propinfo.CanRead Then
                         Dim val As Object = propinfo.GetValue(item, Nothing)
 

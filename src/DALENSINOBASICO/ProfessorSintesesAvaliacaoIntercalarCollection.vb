@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 				o = Me(i)
 				For Each w As SubSonic.Where In Me.wheres
 					Dim removeItem As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(o, Nothing)
 						Select Case w.Comparison

@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As ProfessorSintesesDominiosAvaliacao = Me(i)
                 For Each wx As Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    Dim pinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wx.ColumnName)
+                    Dim pinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wx.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pinfo.CanRead Then
                         Dim colValue As Object = pinfo.GetValue(item, Nothing)
                         Select Case wx.Comparison

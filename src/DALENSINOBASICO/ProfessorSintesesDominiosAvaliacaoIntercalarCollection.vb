@@ -16,7 +16,7 @@ Public Class ProfessorSintesesDominiosAvaliacaoIntercalarCollection
             For Each column As Where In wheres
                 Dim remove As Boolean = False
                 Dim ColumnProperty As Reflection.PropertyInfo = _
-                visadaCollection.GetType().GetProperty(column.ColumnName)
+                visadaCollection.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If ColumnProperty.CanRead Then
                     Dim value As Object = ColumnProperty.GetValue(visadaCollection, Nothing)
                     Select Case column.Comparison

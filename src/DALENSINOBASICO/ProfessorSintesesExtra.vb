@@ -20,7 +20,7 @@ Public Class ProfessorSintesesExtraCollection
                 Dim remove As Boolean = False
                 ' Looks the property up by the clause's column name on the item's runtime type, so
                 ' the column name must match a public property name on this record.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim compareTo As [Object] = prop.GetValue(item, Nothing)
                     ' Only an Equals comparison can drop an item. A clause with any other
@@ -28,7 +28,7 @@ Public Class ProfessorSintesesExtraCollection
                     ' equality tests.
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If Not compareTo.Equals(where.ParameterValue) Then
+                            If Not [Object].Equals(compareTo, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.DALENSINOBASICO
 					' The lookup is by property name and is case-sensitive, so a where must give
 					' the property spelling, such as Fk_ProfessorSumario, not the database column
 					' spelling FK_ProfessorSumario.
-					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then
 						Dim propertyValue As Object = propertyInfo.GetValue(item, Nothing)
 						' Only Equals is evaluated; a where with any other comparison never
@@ -41,7 +41,7 @@ Namespace LorroTix.DALENSINOBASICO
 								' isMatch is set when the value differs, so an item is dropped as
 								' soon as any Equals criterion fails, and only items meeting all
 								' of them remain.
-								If Not propertyValue.Equals(where.ParameterValue) Then
+								If Not Object.Equals(propertyValue, where.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The where's ColumnName is looked up by reflection as a property name on the
                     ' item, not as a database column name. The lookup is case-sensitive, so it
                     ' must match the property's spelling, e.g. Fk_Turma rather than FK_Turma.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is applied here. A where with any other
@@ -47,7 +47,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' parameter must therefore have the property's type: a boxed
                                 ' Integer 5 does not equal a Long 5, and the item would be
                                 ' removed.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select

@@ -37,7 +37,7 @@ End Sub
                         Case Comparison.Equals
                           ' A mismatch marks the item for removal, so the items kept are those
                           ' equal to every Equals where.
-                          If val.Equals(w.ParameterValue) = False Then
+                          If Object.Equals(val, w.ParameterValue) = False Then
                             match = True
                           End If
                     End Select

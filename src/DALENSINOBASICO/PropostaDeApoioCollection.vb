@@ -30,7 +30,7 @@ End Sub
                     Dim val As Object = p.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                          If val.Equals(w.ParameterValue) = False Then
+                          If Object.Equals(val, w.ParameterValue) = False Then
                             match = True
                           End If
                     End Select

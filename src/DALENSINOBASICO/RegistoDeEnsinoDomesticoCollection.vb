@@ -22,7 +22,7 @@ Public Class RegistoDeEnsinoDomesticoCollection
             Dim item As RegistoDeEnsinoDomestico = Me(i)
             For Each w As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim itemValue As Object = p.GetValue(item, Nothing)
                     Select Case w.Comparison

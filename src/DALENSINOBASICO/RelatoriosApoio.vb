@@ -43,7 +43,7 @@ Public Class RelatoriosNEECollection
                             ' Equals on the boxed value also compares types, so an Integer column
                             ' tested against a Long parameter counts as different and the item is
                             ' removed.
-                            If Not colvalue.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(colvalue, where.ParameterValue) Then
                                 bRemove = True
                             End If
                     End Select

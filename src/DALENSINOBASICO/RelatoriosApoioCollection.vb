@@ -21,7 +21,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim remove As Boolean = False
 
                     ' ColumnName is looked up as a property name on the item.
-                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(_where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals conditions are applied. Other comparisons never remove an

@@ -21,7 +21,7 @@ Public Class RenovacaoMatricula10anoCollection
             Dim obj As RenovacaoMatricula10ano = Me(i)
             For Each w As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(obj, Nothing)
                     ' Only Equals conditions can drop a record; any other comparison keeps it.

@@ -17,14 +17,14 @@ Public Class RenovacaoMatricula12anoCollection
             Dim RenovacaoMatricula12ano As RenovacaoMatricula12ano = Me(i)
                 For Each w As Where In wheres
                     Dim remove As Boolean = False
-                    Dim _prop As System.Reflection.PropertyInfo = RenovacaoMatricula12ano.GetType().GetProperty(w.ColumnName)
+                    Dim _prop As System.Reflection.PropertyInfo = RenovacaoMatricula12ano.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If _prop.CanRead Then
                         Dim _val As Object = _prop.GetValue(RenovacaoMatricula12ano, Nothing)
                         Select Case w.Comparison
                             ' Only equality conditions narrow the list; other comparison kinds
                             ' leave the record in place.
                             Case Comparison.Equals
-                                If Not _val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(_val, w.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select

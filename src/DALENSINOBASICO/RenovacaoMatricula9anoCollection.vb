@@ -18,13 +18,13 @@ Public Class RenovacaoMatricula9anoCollection
             Dim item As RenovacaoMatricula9ano = Me(i)
             For Each col As Where In wheres
                 Dim remove As Boolean = false
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item.
                     Select Case col.Comparison
                         Case Comparison.Equals
-                            If (val.Equals(col.ParameterValue) = false) Then
+                            If (Object.Equals(val, col.ParameterValue) = false) Then
                                 remove = true
                             End If
                     End Select

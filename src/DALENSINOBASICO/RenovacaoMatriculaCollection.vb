@@ -29,12 +29,12 @@ Public Class RenovacaoMatriculaCollection
             Dim item As RenovacaoMatricula = Me(i)
             For Each whereItem As Where In wheres
                 Dim bRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case whereItem.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(whereItem.ParameterValue)Then
+                            If Not Object.Equals(val, whereItem.ParameterValue)Then
                                 bRemove = True
                             End If
                             Exit Select

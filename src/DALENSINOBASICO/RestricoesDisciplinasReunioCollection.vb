@@ -25,7 +25,7 @@ Public Class RestricoesDisciplinasReunioCollection
                     Dim objectValue As Object = propinfo.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not objectValue.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(objectValue, wh.ParameterValue) Then
                                 match = True
                             End If
                     End Select

@@ -28,7 +28,7 @@ Public Class RestricoesNumeroTurmaBlocoCollection
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case whereItem.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 removeItem = True
                             End If
                         Case Else

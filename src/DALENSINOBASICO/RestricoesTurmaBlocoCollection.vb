@@ -39,7 +39,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                     ' Check for match based on ColumnName type
                     ' (Default is ColumnName.)
-                    Dim property1 = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim property1 = item.[GetType]().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     ' if we have a property with this name, let's check it
                     If property1 IsNot Nothing AndAlso property1.CanRead Then
@@ -51,7 +51,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Select Case Where.Comparison
                             Case Comparison.Equals
 
-                                If Not propertyValue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(propertyValue, Where.ParameterValue) Then
                                     expressionIsTrue = True
                                 End If
 

@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val = propertyToCheck.GetValue(item, Nothing)
                         Select Case condition.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(val, condition.ParameterValue) Then
                                     removeItem = True
                                 End If
                             ' Comparisons other than Equals never remove an item.

@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     compare = True
                                 End If
                         End Select

@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' Each where's ColumnName must name a public property of the item. Only Equals
                     ' conditions remove items. Object.Equals compares boxed values, so Integer 5
                     ' does not match Long 5.
-                    Dim propertyInfo As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim propertyInfo As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo.CanRead Then
                         compareTo = propertyInfo.GetValue(item, Nothing)
                         If col.Comparison = SubSonic.Comparison.Equals Then

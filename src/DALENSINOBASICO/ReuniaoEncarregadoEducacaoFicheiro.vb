@@ -35,7 +35,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The where's ColumnName is looked up as a public property name, and
                     ' reflection matches it case-sensitively. It must therefore equal a property
                     ' name such as Pk_Ficheiro.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim propValue As Object = pi.GetValue(item, Nothing)
                         ' Only Equals is evaluated. A condition with any other comparison never
@@ -46,7 +46,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' The comparison uses Object.Equals on the boxed property value,
                                 ' so the types must match: an Integer property does not equal a
                                 ' Long or a String 7.
-                                If Not propValue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(propValue, wh.ParameterValue) Then
                                     found = True
                                 End If
                         End Select

@@ -27,7 +27,7 @@ Public Class ReuniaoEncarregadoEducacaoOrdemTrabalhoCollection
             Dim item As ReuniaoEncarregadoEducacaoOrdemTrabalho = Me(i)
             For Each whereItem As Where In wheres
                 Dim removeItem As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     ' Only Comparison.Equals can remove an item. Clauses with any other comparison
@@ -36,7 +36,7 @@ Public Class ReuniaoEncarregadoEducacaoOrdemTrabalhoCollection
                         Case Comparison.Equals
                             ' Uses Object.Equals on the boxed values, so the types must match as
                             ' well as the values. An Integer 5 does not equal a Long 5.
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -29,7 +29,7 @@ Public Class SalaDeEstudoCollection
                Select Case .Comparison
 
                 Case Comparison.Equals
-                    If (Not val.Equals(.ParameterValue)) Then
+                    If (Not Object.Equals(val, .ParameterValue)) Then
                         removeItem = True
                     End If
                End Select

@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
 
 					Dim remove As Boolean = False
 
-					Dim p1 As PropertyInfo = u.GetType().GetProperty(w.ColumnName)
+					Dim p1 As PropertyInfo = u.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If p1.CanRead Then
 
@@ -39,7 +39,7 @@ Namespace LorroTix.DALENSINOBASICO
 						Select Case w.Comparison
 
 							Case Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									remove = True
 								End If
 								Exit Select

@@ -30,12 +30,12 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As SintesesDominiosFinal = Me(i)
                 For Each whereItem As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim property1 As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                    Dim property1 As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If property1.CanRead Then
                         Dim val As Object = property1.GetValue(item, Nothing)
                         Select Case whereItem.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(val, whereItem.ParameterValue) Then
                                     removeItem = True
                                 End If
                                 Exit Select

@@ -26,12 +26,12 @@ Namespace LorroTix.DALENSINOBASICO
 				item = Me(index)
 				For Each w As Where In wheres
 					Dim shouldRemove As Boolean = False
-					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									shouldRemove = True
 								End If
 						End Select

@@ -35,7 +35,7 @@ Public Class SumarioActNaoLetivaMotivoNaoNumeradoCollection
 
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not compare.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(compare, w.ParameterValue) Then
                                 Remove = True
                             End If
                     End Select

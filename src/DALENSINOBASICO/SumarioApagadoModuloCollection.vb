@@ -14,7 +14,7 @@ Public Class SumarioApagadoModuloCollection
             Dim item As SumarioApagadoModulo = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propertyValue As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; other comparisons keep it.

@@ -23,7 +23,7 @@ Public Class SumariosActividadesNaoLectivasFaltaCollection
                     ' Only Equals conditions remove items; other comparisons keep them.
                     Select Case Where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not testval.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(testval, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -808,7 +808,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The condition's ColumnName is looked up as a property name on the item, not
                     ' as a database column. It must therefore match a readable public property,
                     ' spelled and cased exactly as that property.
-                    Dim propTest As Reflection.PropertyInfo = _sumariosNaoIntegrado.GetType().GetProperty(w.ColumnName)
+                    Dim propTest As Reflection.PropertyInfo = _sumariosNaoIntegrado.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propTest.CanRead Then
                         Dim v As Object = propTest.GetValue(_sumariosNaoIntegrado, Nothing)
                         Select Case w.Comparison
@@ -816,7 +816,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Equals on boxed values also compares their types. An Integer
                                 ' property holding 5 does not equal a Long 5 or the String "5", so
                                 ' the parameter must have the property's own type.
-                                If (Not v.Equals(w.ParameterValue)) Then
+                                If (Not Object.Equals(v, w.ParameterValue)) Then
                                     shouldRemove = True
                                 End If
 

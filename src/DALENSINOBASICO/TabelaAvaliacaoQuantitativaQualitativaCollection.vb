@@ -15,13 +15,13 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As TabelaAvaliacaoQuantitativaQualitativa = Me(i)
 				For Each w As Where In wheres
 					Dim remove As Boolean = False
-					Dim p As Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+					Dim p As Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If p.CanRead Then
 						Dim val As Object = p.GetValue(item, Nothing)
 						' Only Equals conditions remove items; other comparisons keep them.
 						Select Case w.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									remove = True
 								End If
 								Exit Select

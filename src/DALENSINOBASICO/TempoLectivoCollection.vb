@@ -15,12 +15,12 @@ Public Class TempoLectivoCollection
             Dim tempolectivo As TempoLectivo = Me(i)
             For Each whereClause As SubSonic.Where In wheres
                 Dim isMatch As Boolean = False
-                Dim pi As Reflection.PropertyInfo = tempolectivo.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As Reflection.PropertyInfo = tempolectivo.GetType().GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(tempolectivo, Nothing)
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not propValue.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(propValue, whereClause.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -27,7 +27,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The reflection lookup is by property name and is case-sensitive. A where's
                     ' ColumnName must therefore spell a property such as Pk_TempoLectivoTurma, not
                     ' the column PK_TempoLectivoTurma.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If (pi.CanRead) Then
                         Dim colValue As Object = pi.GetValue(item, Nothing)
                         ' Only Equals comparisons are applied. A where with any other comparison
@@ -37,7 +37,7 @@ Namespace LorroTix.DALENSINOBASICO
                                 ' Object.Equals also compares the boxed types. An Integer property
                                 ' value of 3 does not equal a Long parameter of 3, so that item
                                 ' would be removed.
-                                If Not colValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(colValue, w.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -22,14 +22,14 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As TipoApoio = Me(i)
                 For Each w As SubSonic.Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If (pi.CanRead) Then
                         Dim colValue As Object = pi.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' The boxed types must match: an Integer 3 and a Long 3 are not
                                 ' equal here.
-                                If Not colValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(colValue, w.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

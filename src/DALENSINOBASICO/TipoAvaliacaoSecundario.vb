@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
 					Dim isMatch As Boolean = False
 					' The condition's ColumnName is used as the property name, so it must match a
 					' property of TipoAvaliacaoSecundario.
-					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim compareTo As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
@@ -41,7 +41,7 @@ Namespace LorroTix.DALENSINOBASICO
 								' isMatch marks a mismatch, that is, a row to drop. Example: the
 								' condition Descricao = "X" removes a row whose Descricao is "Y"
 								' and keeps a row whose Descricao is "X".
-								If (Not compareTo.Equals(w.ParameterValue)) Then
+								If (Not Object.Equals(compareTo, w.ParameterValue)) Then
 									isMatch = True
 								End If
 						End Select

@@ -28,7 +28,7 @@ Namespace LorroTix.DALENSINOBASICO
 						Dim compareTo As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case Comparison.Equals
-								If (Not compareTo.Equals(w.ParameterValue)) Then
+								If (Not Object.Equals(compareTo, w.ParameterValue)) Then
 									isMatch = True
 								End If
 						End Select

@@ -26,14 +26,14 @@ Public Class TurmaAgrupadaParaMISICollection
                 ' The condition's ColumnName is looked up as a property name of the record class,
                 ' so it must match that property name exactly, including case, for example
                 ' "Fk_Escola".
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim colvalue As Object = p.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so a boxed Integer 5 does not
                             ' equal a boxed Long 5, and the record is removed.
-                            If Not colvalue.Equals(where.ParameterValue) Then remove = True
+                            If Not Object.Equals(colvalue, where.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

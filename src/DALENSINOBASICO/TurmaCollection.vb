@@ -24,7 +24,7 @@ Namespace LorroTix.DALENSINOBASICO
                     Dim shouldRemove As Boolean = False
                     ' Matches the condition's ColumnName against a public property name of Turma
                     ' by reflection.
-                    Dim compare = item.GetType().GetProperty(whereItem.ColumnName)
+                    Dim compare = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If compare.CanRead Then
                         Dim val = compare.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item. Any other comparison leaves
@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals also compares types, so a boxed Long parameter
                                 ' never equals an Integer property, even when both hold 5.
-                                If Not val.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(val, whereItem.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

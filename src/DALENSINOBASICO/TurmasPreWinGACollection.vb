@@ -19,12 +19,12 @@ Public Class TurmasPreWinGACollection
             Dim item As TurmasPreWinGA = Me(i - 1)
             For Each where As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim colvalue As Object = p.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If Not colvalue.Equals(where.ParameterValue) Then remove = True
+                            If Not Object.Equals(colvalue, where.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

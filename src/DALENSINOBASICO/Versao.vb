@@ -28,7 +28,7 @@ Public Class VersaoCollection
                 Dim toRemove = False
                 ' The property is looked up by the where clause's column name exactly as given,
                 ' and its current value is compared.
-                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If p.CanRead Then
                     Dim c = p.GetValue(item, Nothing)
@@ -40,7 +40,7 @@ Public Class VersaoCollection
                             ' Object.Equals on boxed values compares type as well as value. An
                             ' Int32 property of 5 does not equal a Long parameter of 5, so that
                             ' item is removed. Parameters must have the property's runtime type.
-                            If Not c.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(c, col.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select
@@ -516,7 +516,7 @@ Public Class VersaoCadernetumCollection
 
             For Each col In Me.wheres
                 Dim toRemove = False
-                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If p.CanRead Then
                     Dim c = p.GetValue(item, Nothing)
@@ -526,7 +526,7 @@ Public Class VersaoCadernetumCollection
                             ' Equals is the only comparison applied, and it needs the parameter to
                             ' have the property's runtime type. For example, an Int32 of 5 against
                             ' a Long of 5 removes the item.
-                            If Not c.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(c, col.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

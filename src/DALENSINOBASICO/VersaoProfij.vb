@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                     ' The where column name is looked up as a public property of the item,
                     ' case-sensitively. For example, "Fk_Escola" matches but the database name
                     ' "FK_Escola" does not.
-                    Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)
                         ' Only Equals conditions are applied; any other comparison leaves the row
@@ -42,7 +42,7 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals compares type as well as value. An Integer
                                 ' property equals a boxed Integer 5 but not a Long 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -33,7 +33,7 @@ Namespace LorroTix.DALENSINOBASICO
                         Dim val As Object = pi.GetValue(o, Nothing)
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -35,7 +35,7 @@ Public Class AvaliacaoMetumCollection
                 Dim shouldRemove As Boolean = False
                 ' ColumnName has to match a public property name exactly, including case, since
                 ' GetProperty is called without binding flags.
-                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only equality is evaluated here. A clause with any other comparison leaves
@@ -45,7 +45,7 @@ Public Class AvaliacaoMetumCollection
                             ' Uses the boxed value's own Equals, so the parameter must be of the
                             ' same type as the property. An Integer property holding 5, compared
                             ' with a Long 5, counts as unequal, and the item is removed.
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

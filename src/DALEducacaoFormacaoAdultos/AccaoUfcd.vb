@@ -36,7 +36,7 @@ Public Class AccaoUfcdCollection
                     ' are kept.
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(value, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -35,7 +35,7 @@ Public Class AusenciaCollection
                         Case Comparison.Equals
                             ' Boxed values compare by type as well as value, so an Integer
                             ' property holding 5 does not equal a Long 5.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 bDelete = True
                             End If
                     End Select

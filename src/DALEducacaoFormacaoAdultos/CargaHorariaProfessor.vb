@@ -32,7 +32,7 @@ Public Class CargaHorariaProfessorCollection
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(value, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

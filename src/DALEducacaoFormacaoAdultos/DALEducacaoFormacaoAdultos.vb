@@ -41,7 +41,7 @@ Public Class ModuloTurma_AprenderComAutonomiaCollection
                             ' condition value must have the property's own type. For example, a
                             ' boxed Long 5 does not equal an Integer 5, so the item would be
                             ' removed.
-                            If Not testValue.Equals(val) Then
+                            If Not Object.Equals(testValue, val) Then
                                 removeItem = True
                             End If
                         End If
@@ -357,7 +357,7 @@ Public Class NivelCollection
                         Dim testValue As Object = prop.GetValue(item, Nothing)
                         If col.Comparison = SubSonic.Comparison.Equals Then
                             Dim val = col.ParameterValue
-                            If Not testValue.Equals(val) Then
+                            If Not Object.Equals(testValue, val) Then
                                 removeItem = True
                             End If
                         End If
@@ -602,7 +602,7 @@ Public Class ProfessorModulo_AprenderComAutonomiaCollection
                         Dim testValue As Object = prop.GetValue(item, Nothing)
                         If col.Comparison = SubSonic.Comparison.Equals Then
                             Dim val = col.ParameterValue
-                            If Not testValue.Equals(val) Then
+                            If Not Object.Equals(testValue, val) Then
                                 removeItem = True
                             End If
                         End If

@@ -33,7 +33,7 @@ Public Class LogCollection
                 Dim setTest As Boolean = False
                 ' wh.ColumnName is looked up by reflection as a public property name of Log, not
                 ' as a database column name. GetProperty matches case-sensitively by default.
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim propertyValue As Object = propInfo.GetValue(item, Nothing)
                     Select Case wh.Comparison
@@ -41,7 +41,7 @@ Public Class LogCollection
                             ' Equals on boxed values requires the same type as well as the same
                             ' value. A parameter of 5 boxed as Long does not equal a property
                             ' value of 5 as Integer, so that item is removed.
-                            If Not propertyValue.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, wh.ParameterValue) Then
                                 setTest = True
                             End If
                     End Select

@@ -32,7 +32,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                 For Each where As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
                     ' The condition's ColumnName must match a property name on Matricula.
-                    Dim p As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)
@@ -40,7 +40,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                             Case SubSonic.Comparison.Equals
                                 ' Equals on boxed values checks the type too, so the parameter
                                 ' must have the property's exact type.
-                                If Not value.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(value, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -34,7 +34,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                                 ' Equals on boxed values is type-sensitive, so ParameterValue must
                                 ' have the property's own type. For example, an Integer 5 never
                                 ' equals CodigoMisi's Double 5.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -36,7 +36,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                             Case SubSonic.Comparison.Equals
                                 ' ParameterValue must have the property's own type, because boxed
                                 ' values of different types never compare equal here.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -28,7 +28,7 @@ Public Class LinhaMatriculaUfcdCollection
                     Dim val As Object = propinfo.GetValue(o, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 bDelete = True
                             End If
                     End Select

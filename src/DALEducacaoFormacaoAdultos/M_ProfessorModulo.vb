@@ -51,7 +51,7 @@ Partial Public Class ProfessorModuloCollection
                                     ' Equals on a boxed value also compares types. An Integer
                                     ' property compared with a Long parameter of the same number
                                     ' counts as different, and the item is removed.
-                                    If Not val.Equals(wt.ParameterValue) Then
+                                    If Not Object.Equals(val, wt.ParameterValue) Then
                                         bMatch = True
                                     End If
                             End Select

@@ -47,7 +47,7 @@ Partial Public Class ProfessorUfcdCollection
                                 Case Comparison.Equals
                                     ' Boxed Equals requires the same type as well as the same
                                     ' value, so an Integer 5 does not equal a Long 5.
-                                    If Not val.Equals(wt.ParameterValue) Then
+                                    If Not Object.Equals(val, wt.ParameterValue) Then
                                         bMatch = True
                                     End If
                             End Select

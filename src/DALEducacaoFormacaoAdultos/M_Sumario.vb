@@ -48,7 +48,7 @@ Partial Public Class SumarioCollection
                                 Case Comparison.Equals
                                     ' Boxed Equals compares type as well as value, so an Integer
                                     ' column tested against a Long parameter never matches.
-                                    If Not val.Equals(wt.ParameterValue) Then
+                                    If Not Object.Equals(val, wt.ParameterValue) Then
                                         bMatch = True
                                     End If
                             End Select

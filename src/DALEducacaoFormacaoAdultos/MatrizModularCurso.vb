@@ -37,7 +37,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                             Case Comparison.Equals
                                 ' Object.Equals also compares the boxed type, so an Integer key
                                 ' never equals a Long parameter of the same number.
-                                If Not val.Equals(whereClause.ParameterValue) Then
+                                If Not Object.Equals(val, whereClause.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -39,7 +39,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                                 ' Object.Equals also compares the boxed type, so the parameter
                                 ' must have the property's exact type, for example Integer for
                                 ' Fk_Nivel. A Long holding the same number does not match.
-                                If Not val.Equals(whereClause.ParameterValue) Then
+                                If Not Object.Equals(val, whereClause.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -35,7 +35,7 @@ Public Class ModuloTurmaCollection
                             ' Equals on the boxed value also compares types: a Turno of 2 tested
                             ' against a parameter of 2 as Long, or as the string "2", is not
                             ' equal, and the item is removed.
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 property1 = True
                             End If
                     End Select

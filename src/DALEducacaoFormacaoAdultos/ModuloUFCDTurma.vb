@@ -36,7 +36,7 @@ Public Class ModuloUfcdTurmaCollection
                             ' against 40 as Long or Decimal fails, and the row is removed. A null
                             ' CargaHoraria reads as 0, so an Equals 0 condition keeps rows that
                             ' have no hours stored.
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 property1 = True
                             End If
                     End Select

@@ -40,7 +40,7 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                                 ' Object.Equals also compares the boxed type, so an Integer
                                 ' property never matches a Long parameter holding the same number,
                                 ' and the item is removed.
-                                If Not val.Equals(whereClause.ParameterValue) Then
+                                If Not Object.Equals(val, whereClause.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

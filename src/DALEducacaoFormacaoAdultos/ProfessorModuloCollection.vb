@@ -27,7 +27,7 @@ Public Class ProfessorModuloCollection
                     Dim val As Object = _testedProperty.GetValue(item, Nothing)
                     Select Case wc.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 property1 = True
                             End If
                     End Select

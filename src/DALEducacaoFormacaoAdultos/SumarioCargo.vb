@@ -45,7 +45,7 @@ Public Class SumarioCargoCollection
                             ' Long 5 gives False and the item is removed, so ParameterValue must
                             ' have the property's type. itemValue must not be Nothing, as from a
                             ' NULL HoraInicio, since Equals is called on it.
-                            If Not (itemValue.Equals(col.ParameterValue)) Then _
+                            If Not (Object.Equals(itemValue, col.ParameterValue)) Then _
                                 remove = True
                     End Select
                 End If

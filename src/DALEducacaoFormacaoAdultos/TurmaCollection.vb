@@ -25,14 +25,14 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                 For Each Where As Where In wheres
                     Dim removeItem As Boolean = False
                     ' Where.ColumnName must be the name of a public Turma property.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim colvalue As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types, so an Integer 5 never equals a
                                 ' Long 5.
-                                If Not colvalue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(colvalue, Where.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

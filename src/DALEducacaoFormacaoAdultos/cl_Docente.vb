@@ -34,7 +34,7 @@ Public Class DocenteCollection
 
                     Select Case col.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 compareTo = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Namespace LorroTix.DALFormacoes
                     ' GetProperty without binding flags is case-sensitive. Each ColumnName must be
                     ' spelled exactly like a public property of AlunosTurma, otherwise prop is
                     ' Nothing.
-                    Dim prop = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim propValue = prop.GetValue(item, Nothing)
                         ' Only Equals clauses can remove an item. Any other comparison leaves it
@@ -36,7 +36,7 @@ Namespace LorroTix.DALFormacoes
                                 ' Equals on the boxed value also compares types. An Integer
                                 ' property holding 5 does not equal a Long 5 or a String "5", so
                                 ' the item is removed.
-                                If Not propValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(propValue, w.ParameterValue) Then
                                     toRemove = True
                                 End If
                         End Select

@@ -22,7 +22,7 @@ Namespace LorroTix.DALFormacoes
                         Dim propValue = prop.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not propValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(propValue, w.ParameterValue) Then
                                     toRemove = True
                                 End If
                         End Select

@@ -35,7 +35,7 @@ Public Class AusenciumCollection
                 ' The where's ColumnName is looked up as a property name, case-sensitively. It
                 ' must spell a property of Ausencium exactly, for example Fk_Sumario_FModular
                 ' rather than the database name fk_Sumario_FModular.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals is applied, so a where with any other comparison never removes
@@ -45,7 +45,7 @@ Public Class AusenciumCollection
                             ' Object.Equals on boxed values also compares types: an Integer
                             ' property holding 5 does not equal a Long 5. ParameterValue must
                             ' therefore have the property's type.
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 bRemove = true
                             End If
                     End Select

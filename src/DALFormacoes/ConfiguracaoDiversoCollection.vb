@@ -34,7 +34,7 @@ Public Class ConfiguracaoDiversoCollection
                         Case Comparison.Equals
                             ' Equals also compares boxed types, so ParameterValue must match the
                             ' property's type.
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 bRemove = true
                             End If
                     End Select

@@ -502,7 +502,7 @@ Namespace LorroTix.DALFormacoes
                 ' none matches.
                 For Each col As Where In Me.wheres
                     Dim mismatch As Boolean = False
-                    Dim prop As Reflection.PropertyInfo = Versao.GetType.GetProperty(col.ColumnName)
+                    Dim prop As Reflection.PropertyInfo = Versao.GetType.GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(Versao, Nothing)
@@ -512,7 +512,7 @@ Namespace LorroTix.DALFormacoes
                                 ' type, so an Integer property never matches a Long or a String
                                 ' parameter holding the same number. The property value must not
                                 ' be Nothing here.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     mismatch = True
                                 End If
                         End Select

@@ -26,7 +26,7 @@ Public Class DocenteEmUsoCollection
                         Case Comparison.Equals
                             ' Uses Object.Equals, so the types must match. A boxed Integer 5 does
                             ' not equal a boxed Long 5.
-                            If (Not val.Equals(where.ParameterValue)) Then
+                            If (Not Object.Equals(val, where.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

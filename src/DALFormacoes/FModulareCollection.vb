@@ -20,14 +20,14 @@ Namespace LorroTix.DALFormacoes
                 Dim loadedObject As FModulare = Me(i)
                 For Each whereCondition As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim prop As PropertyInfo = loadedObject.GetType().GetProperty(whereCondition.ColumnName)
+                    Dim prop As PropertyInfo = loadedObject.GetType().GetProperty(whereCondition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim keyValue As Object = prop.GetValue(loadedObject, Nothing)
                         Select Case whereCondition.Comparison
                             Case Comparison.Equals
                                 ' Object.Equals also compares type: a boxed Integer 5 does not
                                 ' equal a Long 5, so that item is removed.
-                                If Not keyValue.Equals(whereCondition.ParameterValue) Then
+                                If Not Object.Equals(keyValue, whereCondition.ParameterValue) Then
                                     removeItem = True
                                 End If
                             Case Else

@@ -22,12 +22,12 @@ Namespace LorroTix.DALFormacoes
                 Dim item As Preferencium = Me(i)
                 For Each column As SubSonic.Where In wheres
                     Dim shouldRemove As Boolean = False
-                    Dim prop = item.[GetType]().GetProperty(column.ColumnName)
+                    Dim prop = item.[GetType]().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim compareTo As Object = prop.GetValue(item, Nothing)
                         Select Case column.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not compareTo.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(compareTo, column.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -24,14 +24,14 @@ Public Class UnidadeFormacaoCurtaDuracaoCollection
             For Each colWhere As Where In wheres
                 Dim test As Boolean = False
                 ' The condition's ColumnName must match a property name on the item.
-                Dim compareTo as System.Reflection.PropertyInfo =  item.GetType().GetProperty(colWhere.ColumnName)
+                Dim compareTo as System.Reflection.PropertyInfo =  item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If compareTo.CanRead then
                     Dim val as Object= compareTo.GetValue(item,Nothing)
                     Select Case colWhere.Comparison
                         Case SubSonic.Comparison.Equals 
                             ' Equals compares type as well as value, so an Integer 5 does not
                             ' match a Long 5.
-                            If Not val.Equals(colWhere.ParameterValue) then 
+                            If Not Object.Equals(val, colWhere.ParameterValue) then 
                                 test = True
                             End If
                     End Select	

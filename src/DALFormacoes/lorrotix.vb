@@ -34,7 +34,7 @@ Public Class InscricoCollection
 							' Uses the boxed value's Equals, so the parameter must have the same
 							' runtime type as the property. For example, Int32 5 against Int64 5
 							' is unequal and removes the item.
-							If Not val.Equals(wc.ParameterValue) Then
+							If Not Object.Equals(val, wc.ParameterValue) Then
 								iRemove = True
 							End If
 						' Only Equals conditions can remove an item. Conditions with any other

@@ -37,12 +37,12 @@ Namespace LorroTix.DALGESTREC
                     Dim found As Boolean = False
                     ' The condition's column name is looked up as a property name on the item, and
                     ' that lookup is case-sensitive, so it has to match a property name exactly.
-                    Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     found = True
                                 End If
                             Case Else

@@ -24,13 +24,13 @@ Namespace LorroTix.DALIMAGENS
                 Dim entry As AnexosFichaApoio = Me(i)
                 For Each condition As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = entry.GetType().GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = entry.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(entry, Nothing)
                         Select Case condition.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals is type-sensitive: Integer 5 does not equal Long 5.
-                                If Not value.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(value, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -29,7 +29,7 @@ Public Class ArmazenamentoDadosAnalogoDisciplinaCollection
             
             For Each condition As [Where] In wheres
                 Dim shouldRemove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(condition.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case condition.Comparison
@@ -37,7 +37,7 @@ Public Class ArmazenamentoDadosAnalogoDisciplinaCollection
                         Case Comparison.Equals
                             ' Equals on boxed values also compares type, so an Int64 parameter
                             ' never matches an Int32 property.
-                            If Not val.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(val, condition.ParameterValue) Then
                                 shouldRemove = True
                             End If
                             Exit Select

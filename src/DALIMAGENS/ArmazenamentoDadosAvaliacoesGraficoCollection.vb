@@ -23,12 +23,12 @@ End Sub
             Dim item As ArmazenamentoDadosAvaliacoesGrafico = Me(i)
             For Each wh As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim propertyVal As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim propertyVal As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If propertyVal.CanRead Then
                     Dim val As Object = propertyVal.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 remove = True
                             End If
 

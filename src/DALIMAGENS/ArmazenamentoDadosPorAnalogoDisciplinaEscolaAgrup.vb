@@ -34,7 +34,7 @@ Partial Public Class ArmazenamentoDadosPorAnalogoDisciplinaEscolaAgrupCollection
                 ' The condition's column name is used as a property name on this class. It must
                 ' match a property's spelling exactly, which is not always the database spelling
                 ' kept in Columns (FK_Disciplina there, Fk_Disciplina here).
-                Dim [property] = item.GetType().GetProperty(where.ColumnName)
+                Dim [property] = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If [property].CanRead Then
                     ' Nullable integer columns read back as 0 when empty, so an Equals condition
                     ' on 0 keeps both stored zeros and empty columns.
@@ -43,7 +43,7 @@ Partial Public Class ArmazenamentoDadosPorAnalogoDisciplinaEscolaAgrupCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals on boxed values also compares type, so a condition value of
                             ' Long 5 does not match an Integer property holding 5.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -22,12 +22,12 @@ Public Class ControloAcessoCollection
             Dim item As ControloAcesso = Me(i)
             For Each w As SubSonic.Where In Me.wheres
                 Dim removeItem As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

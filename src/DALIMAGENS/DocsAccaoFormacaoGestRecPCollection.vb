@@ -32,13 +32,13 @@ Public Class DocsAccaoFormacaoGestRecPCollection
             Dim item As DocsAccaoFormacaoGestRecP = Me(index)
             For Each whereItem As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If colValue.CanRead Then
                     Dim val As Object = colValue.GetValue(item, Nothing)
                     Select Case whereItem.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 remove = True
                             End If
                             Exit Select

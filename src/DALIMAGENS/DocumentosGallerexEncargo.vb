@@ -34,7 +34,7 @@ Public Class DocumentosGallerexEncargoCollection
                 ' ColumnName must be a public property name of DocumentosGallerexEncargo, matched
                 ' case-sensitively; the column name "FK_Encargo" does not match the property
                 ' Fk_Encargo, and GetProperty then returns Nothing.
-                Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If (propinfo.CanRead) Then
                     Dim val As Object = propinfo.GetValue(item, Nothing)
                     Select Case col.Comparison

@@ -27,7 +27,7 @@ Public Class DocumentosGallerexRelacaoNecessidadeCollection
             Dim item As DocumentosGallerexRelacaoNecessidade = Me(i)
             For Each col As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If (propinfo.CanRead) Then
                     Dim val As Object = propinfo.GetValue(item, Nothing)
                     Select Case col.Comparison

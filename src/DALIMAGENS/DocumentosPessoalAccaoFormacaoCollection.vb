@@ -32,14 +32,14 @@ Namespace LorroTix.DALIMAGENS
                 For Each condition As Where In wheres
                     Dim removeItem As Boolean = False
                     ' ColumnName must be a property name on DocumentosPessoalAccaoFormacao.
-                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If pInfo.CanRead Then
                         Dim val As Object = pInfo.GetValue(item, Nothing)
                         Select Case condition.Comparison
 
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(val, condition.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

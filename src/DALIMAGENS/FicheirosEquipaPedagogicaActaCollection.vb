@@ -36,13 +36,13 @@ Namespace LorroTix.DALIMAGENS
                     Dim found As Boolean = False
                     ' The column name is used as a property name, so the two must be spelled
                     ' alike.
-                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(colvalue.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(obj, Nothing)
                         Select Case colvalue.Comparison
 
                             Case Comparison.Equals
-                                If Not val.Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals(val, colvalue.ParameterValue) Then
                                     found = True
                                 End If
                         End Select

@@ -24,7 +24,7 @@ Public Class FicheirosPortfolioAlunoCollection
             For Each whereItem As SubSonic.Where In wheres
                 Dim shouldRemove as Boolean = false
                 
-                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(whereItem.ColumnName)
+                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions are applied; other comparison types keep the item.
@@ -32,7 +32,7 @@ Public Class FicheirosPortfolioAlunoCollection
                     Case Comparison.Equals
                         ' Object.Equals on boxed values is type-sensitive: an Integer 5 never
                         ' equals a Long 5.
-                        If Not val.Equals(whereItem.ParameterValue) Then
+                        If Not Object.Equals(val, whereItem.ParameterValue) Then
                             shouldRemove = true
                         End If
                     End Select

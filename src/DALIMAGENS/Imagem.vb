@@ -21,7 +21,7 @@ Public Class ImagemCollection
                 Dim shouldRemove As Boolean = False
                 ' The lookup uses the property name and is case-sensitive, so pass Fk_Aluno or
                 ' ImagemX. A clause whose name matches no readable property removes nothing.
-                Dim _prop = item.GetType().GetProperty(clause.ColumnName)
+                Dim _prop = item.GetType().GetProperty(clause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _prop IsNot Nothing AndAlso _prop.CanRead Then
                     Dim val = _prop.GetValue(item, Nothing)
                     Select Case clause.Comparison
@@ -29,7 +29,7 @@ Public Class ImagemCollection
                             ' Equals on boxed values also requires the same type: Integer 5
                             ' against Long 5 is unequal, so the item is removed. A Byte() equals
                             ' only the same array instance.
-                            If Not val.Equals(clause.ParameterValue) Then shouldRemove = True
+                            If Not Object.Equals(val, clause.ParameterValue) Then shouldRemove = True
                     End Select
                 End If
                 If shouldRemove Then

@@ -16,12 +16,12 @@ Public Class Imagens_PessoalCollection
             Dim item As Imagens_Pessoal = Me(i)
             For Each clause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                Dim _prop = item.GetType().GetProperty(clause.ColumnName)
+                Dim _prop = item.GetType().GetProperty(clause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _prop IsNot Nothing AndAlso _prop.CanRead Then
                     Dim val = _prop.GetValue(item, Nothing)
                     Select Case clause.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(clause.ParameterValue) Then shouldRemove = True
+                            If Not Object.Equals(val, clause.ParameterValue) Then shouldRemove = True
                     End Select
                 End If
                 If shouldRemove Then

@@ -672,7 +672,7 @@ Public Class LogCollection
             Dim item As Log = Me(i)
             For Each wc As Where In wheres
                 Dim remove As Boolean = False
-                Dim [property] As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wc.ColumnName)
+                Dim [property] As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If [property].CanRead Then
                     Dim val As Object = [property].GetValue(item, Nothing)
                     ' Only Comparison.Equals is acted on. A condition with any other comparison
@@ -683,7 +683,7 @@ Public Class LogCollection
                             ' Object.Equals compares type as well as value, so a boxed Integer 5
                             ' does not equal a boxed Long 5. Parameter values must have the
                             ' property's exact type.
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -30,14 +30,14 @@ Namespace LorroTix.DALIMAGENS
 					Dim comparison As Boolean = False
 					' The property is looked up by the condition's column name through reflection,
 					' so the match is against property names on the record.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wher.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wher.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case wher.Comparison
 							Case SubSonic.Comparison.Equals
 								' Uses Object.Equals, so the stored value and the parameter must
 								' be of the same boxed type to count as equal.
-								If (Not val.Equals(wher.ParameterValue)) Then
+								If (Not Object.Equals(val, wher.ParameterValue)) Then
 									comparison = True
 								End If
 							Case Else

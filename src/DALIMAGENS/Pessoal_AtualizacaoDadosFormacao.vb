@@ -670,7 +670,7 @@ Public Class Pessoal_AvaliacaoDesempAulasOBCollection
             Dim item As Pessoal_AvaliacaoDesempAulasOB = Me(i)
             For Each cond As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                Dim prop As PropertyInfo = item.GetType().GetProperty(cond.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(cond.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
@@ -681,7 +681,7 @@ Public Class Pessoal_AvaliacaoDesempAulasOBCollection
                             ' This is Object.Equals on boxed values, so the types must match as
                             ' well as the values. An Integer 5 never equals a Long 5 or the string
                             ' "5", and such items are removed.
-                            If Not val.Equals(cond.ParameterValue) Then removeItem = True
+                            If Not Object.Equals(val, cond.ParameterValue) Then removeItem = True
                     End Select
                 End If
                 If removeItem Then

@@ -31,7 +31,7 @@ Public Class Pessoal_AtualizacaoDadosFormacaoCollection
 
                 ' The where's column name must match a public property name of the item; if no
                 ' such property exists, _property is Nothing.
-                Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(column.ColumnName)
+                Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _property.CanRead Then
                     Dim columnValue As Object = _property.GetValue(item, Nothing)
 
@@ -45,7 +45,7 @@ Public Class Pessoal_AtualizacaoDadosFormacaoCollection
                             ' isMatch marks an item for removal: it is set when the property value
                             ' differs from the parameter. A Nothing property value has no Equals
                             ' to call.
-                            If Not columnValue.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(columnValue, column.ParameterValue) Then
                                 isMatch = True
                                 Exit Select
                             End If

@@ -37,7 +37,7 @@ Namespace LorroTix.DALIMAGENS
                     Dim remove As Boolean = False
                     ' ColumnName is looked up as a property name on the item, so it must match a
                     ' public property of Pessoal_AvaliacaoDesempenho.
-                    Dim propinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim propinfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propinfo.CanRead Then
                         Dim val As Object = propinfo.GetValue(item, Nothing)
                         ' Only Comparison.Equals removes items. Conditions with any other
@@ -47,7 +47,7 @@ Namespace LorroTix.DALIMAGENS
                                 ' Equals compares the boxed values, including their type. For
                                 ' example, an Integer property of 5 does not equal a
                                 ' ParameterValue of 5L, so the item is removed.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

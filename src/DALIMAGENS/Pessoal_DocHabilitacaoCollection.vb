@@ -22,12 +22,12 @@ Namespace LorroTix.DALIMAGENS
                 Dim item As Pessoal_DocHabilitacao = (Me(index))
                 For Each test As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(test.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case test.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(test.ParameterValue) Then remove = True
+                                If Not Object.Equals(val, test.ParameterValue) Then remove = True
                         End Select
                     End If
                     If remove Then

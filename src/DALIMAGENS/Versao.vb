@@ -28,7 +28,7 @@ Public Class VersaoCollection
                 ' items kept are therefore those equal to every Equals criterion.
                 Dim isMatch As Boolean = False
 
-                Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property1.CanRead Then
                     Dim val As Object = property1.GetValue(item, Nothing)
 
@@ -36,7 +36,7 @@ Public Class VersaoCollection
                     ' never removes an item.
                     Select Case whereItem.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

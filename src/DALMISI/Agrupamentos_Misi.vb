@@ -35,7 +35,7 @@ Public Class Agrupamentos_MisiCollection
 					' The lookup uses the exact, case-sensitive property name. The where's
 					' ColumnName must therefore match the property as declared in
 					' Agrupamentos_Misi, such as Pk_AgrupamentoMISI, not the database column.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, nothing)
@@ -46,7 +46,7 @@ Public Class Agrupamentos_MisiCollection
 								' Equals on boxed values also compares types. An Integer 5
 								' property does not equal a Long 5 parameter, so that item is
 								' removed.
-								If Not val.Equals(where.ParameterValue) Then remove = True
+								If Not Object.Equals(val, where.ParameterValue) Then remove = True
 						End Select
                     End If
 					If remove Then

@@ -29,13 +29,13 @@ Public Class Ao_ComunaCollection
 					Dim remove As Boolean = false
 					
 					' ColumnName must match a property name of Ao_Comuna exactly, including case.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, nothing)
 						Select Case where.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(where.ParameterValue) Then remove = True
+								If Not Object.Equals(val, where.ParameterValue) Then remove = True
 						End Select
                     End If
 					If remove Then

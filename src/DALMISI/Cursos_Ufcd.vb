@@ -33,7 +33,7 @@ Public Class Cursos_UfcdCollection
                             ' The property value must not be Nothing here, since Equals is called
                             ' on it. A boxed Integer 5 is not equal to a boxed Long 5, so the
                             ' parameter type must match the property type.
-                            If val.Equals(whereClause.ParameterValue) = False Then removeItem = True
+                            If Object.Equals(val, whereClause.ParameterValue) = False Then removeItem = True
                     End Select
                     If removeItem Then
                         ' Leaves the clause loop at once, so a removed item is not tested against

@@ -32,7 +32,7 @@ Namespace LorroTix.DALMISI
 					Dim remove As Boolean = False
 					' The lookup is by property name and is case-sensitive, so Where.ColumnName
 					' must match a property such as Ilha exactly.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then
 						Dim propertyValue As Object = pi.GetValue(item, Nothing)
@@ -42,7 +42,7 @@ Namespace LorroTix.DALMISI
 							Case Comparison.Equals
 								' Equals compares type as well as value, so a parameter of "5" or
 								' a Long 5 does not match an Integer property holding 5.
-								If Not propertyValue.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(propertyValue, Where.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.DALMISI
 					Dim remove As Boolean = False
 					' Property lookup is case-sensitive, so Where.ColumnName must equal a property
 					' name exactly.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then
 						Dim propertyValue As Object = pi.GetValue(item, Nothing)
@@ -41,7 +41,7 @@ Namespace LorroTix.DALMISI
 							Case Comparison.Equals
 								' Type must match as well as value, so "1" never equals an Integer
 								' property holding 1.
-								If Not propertyValue.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(propertyValue, Where.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -27,7 +27,7 @@ Public Class Escolas_MisiCollection
                 ' The lookup is by public property name and is case-sensitive, so wt.ColumnName
                 ' must spell a property exactly, for example "Agrup_Id" and not the column name
                 ' "Agrup_ID".
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     ' The value is read through the property getter, so a NULL Cod_Escola reads as
                     ' 0 and matches a condition whose value is 0.
@@ -36,7 +36,7 @@ Public Class Escolas_MisiCollection
                         Case Comparison.Equals
                             ' A boxed Integer equals only another boxed Integer, so a parameter of
                             ' 5 held as Long removes an item whose value is 5.
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -25,7 +25,7 @@ Public Class FormacaoAcademica_MisiCollection
 
                 ' wt.ColumnName must spell a public property exactly, because the lookup is
                 ' case-sensitive and by property name.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     ' A NULL CodFormacao or IDWinga reads as 0 through its getter, so it matches a
                     ' condition of 0.
@@ -34,7 +34,7 @@ Public Class FormacaoAcademica_MisiCollection
                         Case Comparison.Equals
                             ' A boxed Integer equals only another Integer, so a Long parameter
                             ' never matches.
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

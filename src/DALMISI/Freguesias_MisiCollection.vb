@@ -22,12 +22,12 @@ Public Class Freguesias_MisiCollection
             For Each wt As SubSonic.Where In wheres
                 Dim shouldRemove As Boolean = False
 
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wt.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -30,7 +30,7 @@ Namespace LorroTix.DALMISI
 		            
 		            ' The lookup is case-sensitive and uses the condition's column name as it
 		            ' stands. It must match a property name of Parentesco_Misi exactly.
-		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 		            If prop.CanRead
 		            
 		                Dim [value] As Object = prop.GetValue(item, Nothing)
@@ -40,7 +40,7 @@ Namespace LorroTix.DALMISI
 		                        ' Equals compares type as well as value. An Integer property of 5
 		                        ' against a parameter of Long 5 or String "5" is unequal, so the
 		                        ' item is removed. The property value must not be Nothing here.
-		                        If ([value].Equals(filterWhere.ParameterValue)) = False
+		                        If (Object.Equals([value], filterWhere.ParameterValue)) = False
 		                            shouldRemove=True
 		                        End If
 		                End Select

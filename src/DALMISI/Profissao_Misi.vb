@@ -33,14 +33,14 @@ Namespace LorroTix.DALMISI
                     ' GetProperty matches names case-sensitively, so a where's column name must be
                     ' spelled exactly like a property here (Classe_Id, not the database spelling
                     ' Classe_id).
-                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propValue As Object = val.GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case Comparison.Equals
                                 ' Equals compares boxed values including their type. An Integer
                                 ' property holding 5 does not equal a Long parameter holding 5.
-                                If Not propValue.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(propValue, col.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

@@ -26,7 +26,7 @@ Namespace LorroTix.DALMISI
 		            
 		            ' The column name must match a property name exactly, because the lookup is
 		            ' case-sensitive.
-		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 		            If prop.CanRead
 		            
 		                Dim [value] As Object = prop.GetValue(item, Nothing)
@@ -35,7 +35,7 @@ Namespace LorroTix.DALMISI
 		                    Case Comparison.Equals
 		                        ' Equals compares type as well as value, so Integer 5 against
 		                        ' String "5" removes the item.
-		                        If ([value].Equals(filterWhere.ParameterValue)) = False
+		                        If (Object.Equals([value], filterWhere.ParameterValue)) = False
 		                            shouldRemove=True
 		                        End If
 		                End Select

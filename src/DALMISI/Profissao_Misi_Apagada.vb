@@ -33,7 +33,7 @@ Namespace LorroTix.DALMISI
                     ' GetProperty matches names case-sensitively, so a where's column name must be
                     ' spelled exactly like a property here, for example Fk_ProfissaoMISI rather
                     ' than FK_ProfissaoMISI.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propValue As Object = val.GetValue(item, Nothing)
                         Select Case col.Comparison
@@ -41,7 +41,7 @@ Namespace LorroTix.DALMISI
                                 ' Equals compares boxed values including their type.
                                 ' Fk_ProfissaoMISI holding Integer 7 does not equal a Long
                                 ' parameter holding 7.
-                                If Not propValue.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(propValue, col.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

@@ -30,7 +30,7 @@ Namespace LorroTix.DALMISI
                     Dim remove As Boolean = False
                     ' GetProperty is case-sensitive. A where whose column name matches no readable
                     ' property is skipped and cannot remove the item.
-                    Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName)
+                    Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo IsNot Nothing AndAlso propertyInfo.CanRead Then
                         Dim objectValue As Object = propertyInfo.GetValue(loadedObject, Nothing)
 

@@ -31,7 +31,7 @@ Namespace LorroTix.DALMISI
                     Dim remove As Boolean = False
                     ' Property lookup by column name is case-sensitive. An unmatched name is
                     ' ignored rather than removing the item.
-                    Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName)
+                    Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo IsNot Nothing AndAlso propertyInfo.CanRead Then
                         Dim objectValue As Object = propertyInfo.GetValue(loadedObject, Nothing)
 

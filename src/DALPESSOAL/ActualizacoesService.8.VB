@@ -303,14 +303,14 @@ Public Class ConfigLogCollection
             For Each w As Where In wheres
                 Dim IsMatch As Boolean = False
 
-                Dim prop As PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim prop As PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim itemVal As Object = prop.GetValue(item, Nothing)
 
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not itemVal.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(itemVal, w.ParameterValue) Then
                                 IsMatch = True
                             End If
                     End Select

@@ -35,7 +35,7 @@ Public Class ArquivoCollection
                 ' ColumnName is matched against a property name, case-sensitively, so "Pk_Arquivo"
                 ' finds the property while the database name "PK_Arquivo" held in Columns does
                 ' not.
-                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName)
+                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)
                     ' Only Equals is tested; any other comparison never removes a record.
@@ -43,7 +43,7 @@ Public Class ArquivoCollection
                         Case SubSonic.Comparison.Equals
                             ' Boxed Equals compares type as well as value, so ParameterValue must
                             ' have the property's exact type.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 removeRec = True
                             End If
                     End Select

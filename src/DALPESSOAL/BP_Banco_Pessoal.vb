@@ -33,7 +33,7 @@ Public Class Bp_BancoCollection
                 Dim removeRec As Boolean = False
                 ' The lookup is by property name and is case-sensitive: "Npc" matches, while the
                 ' database name "NPC" in Columns does not.
-                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName)
+                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)
                     ' Comparisons other than Equals are ignored and keep the record.
@@ -41,7 +41,7 @@ Public Class Bp_BancoCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals on a boxed value also compares types, so an Integer key must
                             ' be compared with an Integer, not a Short or a String.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 removeRec = True
                             End If
                     End Select

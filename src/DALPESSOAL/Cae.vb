@@ -33,7 +33,7 @@ Public Class CaeCollection
                 Dim removeRec As Boolean = False
                 ' Property names, not database names, are expected: "Pk_Cae" resolves, "PK_CAE"
                 ' from Columns does not.
-                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName)
+                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)
                     ' Only Equals can remove a record; other comparisons leave it.
@@ -41,7 +41,7 @@ Public Class CaeCollection
                         Case SubSonic.Comparison.Equals
                             ' Pk_Cae and Id_Dre are Short, so a where holding Integer 5 fails
                             ' Equals against Short 5 and removes every record.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 removeRec = True
                             End If
                     End Select

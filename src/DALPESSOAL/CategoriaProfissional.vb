@@ -32,7 +32,7 @@ Public Class CategoriaProfissionalCollection
                 Dim removeRec As Boolean = False
                 ' The where's ColumnName must be the property name with its exact case, e.g.
                 ' "Pk_CategoriaProfissional", not "PK_CategoriaProfissional".
-                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName)
+                Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)
                     ' Comparisons other than Equals never remove anything.
@@ -40,7 +40,7 @@ Public Class CategoriaProfissionalCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals on boxed values requires the same type: an Integer key
                             ' compared with a String "5" always fails.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 removeRec = True
                             End If
                     End Select

@@ -31,7 +31,7 @@ Public Class PessoalMaterialEscolaCollection
                 Dim found As Boolean = False
                 ' The lookup is by .NET property name and is case-sensitive. A where on
                 ' "PK_PessoalMaterialEscola" does not match the Pk_PessoalMaterialEscola property.
-                Dim pi As System.Reflection.PropertyInfo = pessoalMaterialEscola.GetType().GetProperty(wc.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = pessoalMaterialEscola.GetType().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(pessoalMaterialEscola, Nothing)
                     ' Only Equals is evaluated. A clause with any other comparison never removes a
@@ -41,7 +41,7 @@ Public Class PessoalMaterialEscolaCollection
                             ' Boxed values are compared with Object.Equals, so the parameter must
                             ' have the property's exact type. An Integer 5 does not equal a Long
                             ' 5, and the row would be dropped.
-                            If Not value.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(value, wc.ParameterValue) Then
                                 ' found means "this clause failed", not "this clause matched".
                                 found = True
                             End If
@@ -813,7 +813,7 @@ Public Class PessoalPenhoraCollection
                     Dim value As Object = pi.GetValue(pessoalPenhora, Nothing)
                     Select Case wc.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(value, wc.ParameterValue) Then
                                 found = True
                             End If
                     End Select

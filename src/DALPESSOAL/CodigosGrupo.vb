@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim remove As Boolean = False
                     ' Looked up by the condition's column name, so each condition must name a
                     ' property of this class.
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
@@ -39,7 +39,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Object.Equals on boxed values also compares types, so an Integer
                                 ' property of 5 does not match a Long parameter of 5.
-                                If Not value.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(value, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

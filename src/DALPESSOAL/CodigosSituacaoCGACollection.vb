@@ -29,7 +29,7 @@ Namespace LorroTix.DALPESSOAL
                         Dim value As Object = pi.GetValue(item, Nothing)
                         Select Case where.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(value, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

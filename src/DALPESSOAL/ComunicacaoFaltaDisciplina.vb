@@ -31,7 +31,7 @@ Public Class ComunicacaoFaltaDisciplinaCollection
             For Each Where As SubSonic.Where In wheres
                 Dim compareAll As Boolean = False
                 Dim t As Type = item.[GetType]()
-                Dim info As System.Reflection.PropertyInfo = t.GetProperty(Where.ColumnName)
+                Dim info As System.Reflection.PropertyInfo = t.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If info.CanRead Then
                     Dim val = info.GetValue(item, Nothing)
 

@@ -24,12 +24,12 @@ Namespace LorroTix.DALPESSOAL
                 ' never remove anything.
                 For Each wt As Where In wheres
                   Dim remove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wt.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case wt.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
                                   remove = True
                                 End If
                             Case Else

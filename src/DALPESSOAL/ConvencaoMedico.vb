@@ -27,7 +27,7 @@ Public Class ConvencaoMedicoCollection
             ' property's spelling.
             For Each item As Where In Wheres
                 Dim isMatch As Boolean = False
-                Dim PropertyInfo As System.Reflection.PropertyInfo = obj.GetType.GetProperty(item.ColumnName)
+                Dim PropertyInfo As System.Reflection.PropertyInfo = obj.GetType.GetProperty(item.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (PropertyInfo.CanRead) Then
                     Dim val As Object = PropertyInfo.GetValue(obj, Nothing)
                     ' Only Equals conditions are tested, and an item is never removed because of
@@ -36,7 +36,7 @@ Public Class ConvencaoMedicoCollection
                         Case Comparison.Equals
                             ' Boxed Equals also compares types, so the parameter must have the
                             ' property's type: Integer 1 does not equal Long 1.
-                            If Not (val.Equals(item.ParameterValue)) Then
+                            If Not (Object.Equals(val, item.ParameterValue)) Then
                                 ' Here isMatch means the condition failed and the item is to be
                                 ' removed.
                                 isMatch = True

@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As D_AtualizacaoDado = Me(i)
 				For Each where As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim prop As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
@@ -39,7 +39,7 @@ Namespace LorroTix.DALPESSOAL
 							Case SubSonic.Comparison.Equals
 								' Object.Equals also compares types, so a boxed Long never equals
 								' an Integer value.
-								remove = Not val.Equals(where.ParameterValue)
+								remove = Not Object.Equals(val, where.ParameterValue)
 						End Select
 						
 					End If

@@ -21,7 +21,7 @@ Public Class D_AtualizacaoDadosDetelheCollection
 
                 Dim remove As Boolean = False
 
-                Dim pi = item.GetType().GetProperty(where.ColumnName)
+                Dim pi = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
 
@@ -31,7 +31,7 @@ Public Class D_AtualizacaoDadosDetelheCollection
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
 
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
 

@@ -26,12 +26,12 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As D_GrupoImpressao = Me(i)
 				For Each wh As SubSonic.Where In wheres
 					Dim compare As Boolean = False
-					Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim value As Object = pi.GetValue(item, Nothing)
 						Select Case wh.Comparison
 							Case SubSonic.Comparison.Equals
-                                If Not value.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(value, wh.ParameterValue) Then
                                     compare = True
                                 End If
 						End Select

@@ -41,7 +41,7 @@ Public Class D_LicencaWebCollection
 
                             ' Uses boxed equality, so an Integer 5 does not equal a Long 5 and the
                             ' item is removed. Other comparison kinds remove nothing.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 found = True
                             End If
                     End Select

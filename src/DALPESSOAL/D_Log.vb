@@ -25,12 +25,12 @@ Public Class D_LogCtrAcessoEnvioSIGACollection
                 Dim remove As Boolean = False
                 ' The where's column name is looked up as a property name on the item, so it has
                 ' to match a property of D_LogCtrAcessoEnvioSIGA.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                     Case SubSonic.Comparison.Equals
-                        If Not value.Equals(col.ParameterValue) Then
+                        If Not Object.Equals(value, col.ParameterValue) Then
                             remove = True
                         End If
                         Exit Select

@@ -32,7 +32,7 @@ Namespace LorroTix.DALPESSOAL
                     ' The lookup is by reflection on the item's own type, so ColumnName must be
                     ' spelled as a property name of this class, which is case-sensitive by
                     ' default.
-                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName)
+                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If property_Renamed.CanRead Then
                         Dim val As Object = property_Renamed.GetValue(item, Nothing)
                         ' Only Comparison.Equals is acted on. Items are never removed for any
@@ -42,7 +42,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' For a boxed value, Equals also compares the type. An Integer
                                 ' property never equals a Long or a String parameter, even when
                                 ' the number is the same.
-                                If Not val.Equals(_where.ParameterValue) Then
+                                If Not Object.Equals(val, _where.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

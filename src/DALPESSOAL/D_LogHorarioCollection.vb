@@ -32,7 +32,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Boxed Equals also compares type, so the parameter must match the
                                 ' property's type.
-                                If Not val.Equals(_where.ParameterValue) Then
+                                If Not Object.Equals(val, _where.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

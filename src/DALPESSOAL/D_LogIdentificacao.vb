@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
 						' never causes a removal.
 						Select Case whereClause.Comparison
 							Case Comparison.Equals
-								If Not value.Equals(whereClause.ParameterValue) Then
+								If Not Object.Equals(value, whereClause.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

@@ -35,7 +35,7 @@ Partial Public Class D_PedidoFeriasEstadoCollection
                 Dim toRemove As Boolean = False
                 ' The where's column name is looked up as a public property name of the item, so
                 ' it must match a property name exactly, for example "Ano".
-                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison
@@ -44,7 +44,7 @@ Partial Public Class D_PedidoFeriasEstadoCollection
                             ' Integer does not equal a parameter of 5L, so that item is removed.
                             ' The value getters turn a null column into 0 or False, so filtering
                             ' on 0 also keeps rows whose column is null.
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

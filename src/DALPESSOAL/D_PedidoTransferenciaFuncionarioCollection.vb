@@ -30,12 +30,12 @@ Partial Public Class D_PedidoTransferenciaFuncionarioCollection
 
             For Each wh As Where In wheres
                 Dim toRemove As Boolean = False
-                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
 						Dim val As Object = prop.GetValue(entry, Nothing)
 						Select Case whereItem.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(whereItem.ParameterValue) Then
+								If Not Object.Equals(val, whereItem.ParameterValue) Then
 									shouldRemove = True
 								End If
 								Exit Select

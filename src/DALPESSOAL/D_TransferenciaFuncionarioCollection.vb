@@ -25,13 +25,13 @@ Public Class D_TransferenciaFuncionarioCollection
                 Dim item As D_TransferenciaFuncionario = Me(i)
                 For Each w As Where In wheres
                     Dim compare As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         ' Only Equals criteria can drop a record; other comparisons keep it.
                         Select Case w.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(value, w.ParameterValue) Then
                                     compare = True
                                 End If
                         End Select

@@ -24,14 +24,14 @@ Namespace LorroTix.DALPESSOAL
 
                 For Each whereClause As Where In wheres
                     Dim shouldRemove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = detail.GetType().GetProperty(whereClause.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = detail.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(detail, Nothing)
 
                         Select Case whereClause.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(whereClause.ParameterValue) Then
+                                If Not Object.Equals(val, whereClause.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             ' Any other comparison keeps the record.

@@ -22,7 +22,7 @@ Public Class D_UtilizadorAutorizaFaltumCollection
                         Case Comparison.Equals
                             ' Object.Equals compares type as well as value, so a boxed Integer 1
                             ' does not equal a boxed Long 1.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                         ' Other comparison kinds never remove an item.

@@ -25,14 +25,14 @@ Public Class DescontoCollection
             Dim obj As Desconto = Me(i)
             For Each item As Where In Wheres
                 Dim isMatch As Boolean = False
-                Dim PropertyInfo As System.Reflection.PropertyInfo = obj.GetType.GetProperty(item.ColumnName)
+                Dim PropertyInfo As System.Reflection.PropertyInfo = obj.GetType.GetProperty(item.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (PropertyInfo.CanRead) Then
                     Dim val As Object = PropertyInfo.GetValue(obj, Nothing)
                     Select Case item.Comparison
                         Case Comparison.Equals
                             ' Boxed Equals also compares types, so Integer 1 does not equal Long
                             ' 1.
-                            If Not (val.Equals(item.ParameterValue)) Then
+                            If Not (Object.Equals(val, item.ParameterValue)) Then
                                 ' isMatch is set when the condition fails and marks the item for
                                 ' removal.
                                 isMatch = True

@@ -32,7 +32,7 @@ Partial Public Class DiretorCicloCollection
                 ' Each criterion's ColumnName is looked up as a property of the item, with a
                 ' case-sensitive match. It must be the property name, e.g. "Pk_DiretorCiclo", not
                 ' the column name "PK_DiretorCiclo".
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals is applied. A criterion with any other comparison
@@ -42,7 +42,7 @@ Partial Public Class DiretorCicloCollection
                             ' Equals compares boxed values, so the parameter must have the
                             ' property's exact type. An Integer property never equals a Long
                             ' parameter of the same number.
-                            If Not propValue.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(propValue, whereItem.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

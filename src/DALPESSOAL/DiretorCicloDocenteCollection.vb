@@ -35,7 +35,7 @@ Partial Public Class DiretorCicloDocenteCollection
                         Case Comparison.Equals
                             ' This is a boxed Equals, so the parameter must have the property's
                             ' exact type.
-                            If Not propValue.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(propValue, whereItem.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -24,13 +24,13 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As E_EmailAniversario = Me(i)
 				For Each w As SubSonic.Where In Me.wheres
 					Dim isMatch As Boolean = False
-					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
 								' isMatch means "differs"; the property value must not be Nothing.
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

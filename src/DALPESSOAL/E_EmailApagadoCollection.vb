@@ -32,7 +32,7 @@ Public Class E_EmailApagadoCollection
                         Case Comparison.Equals
                             ' Only Equals is checked. An item is removed when its value differs,
                             ' and any other comparison keeps the item.
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 isMatch = True
                             End If
                             Exit Select

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim unmatched As Boolean = False
                     ' GetProperty matches the .NET property name case-sensitively. Each Where must
                     ' therefore name the property exactly as it is spelled on the record.
-                    Dim c As PropertyInfo = item.GetType.GetProperty(whereExpression.ColumnName)
+                    Dim c As PropertyInfo = item.GetType.GetProperty(whereExpression.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     ' A property that cannot be read is passed over, so its condition never
                     ' removes an item.
                     If c.CanRead Then
@@ -41,7 +41,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' parameter holding Long 5 does not equal an Integer property of
                                 ' 5, and the item is dropped. A NULL integer column reads as 0
                                 ' through its property, so it matches a parameter of 0.
-                                If Not propertyValue.Equals(whereExpression.ParameterValue) Then unmatched = True
+                                If Not Object.Equals(propertyValue, whereExpression.ParameterValue) Then unmatched = True
                         End Select
                     End If
                     If unmatched Then

@@ -21,14 +21,14 @@ Public Class EscolaCollection
                 Dim bRemove As Boolean = False
                 ' The where column name must match a public property name of Escola, because the
                 ' value is read by reflection.
-                Dim pi As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(obj, Nothing)
                     ' Only Equals conditions are applied. Any other comparison leaves the item in
                     ' place.
                     Select Case w.Comparison
                     Case Comparison.Equals
-                        If Not val.Equals(w.ParameterValue) Then
+                        If Not Object.Equals(val, w.ParameterValue) Then
                             bRemove = True
                         End If
                         Exit Select

@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
                     ' The Where column name is looked up as a property name on the record, so it
                     ' has to match the property spelling (Nif, Pk_EscolaExerceClassifOrg), not the
                     ' database column spelling.
-                    Dim val As System.Reflection.PropertyInfo = obj.GetType().GetProperty(av.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = obj.GetType().GetProperty(av.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(obj, Nothing)
                         Select Case av.Comparison

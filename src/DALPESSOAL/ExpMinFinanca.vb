@@ -32,14 +32,14 @@ Public Class ExpMinFinancaCollection
                 Dim remove As Boolean = False
                 ' The condition's column name must match the property name exactly, since it is
                 ' looked up by reflection.
-                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim property_value As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals compares both value and type. For example, Ano = 2020
                             ' held as Integer does not equal 2020 passed as a Long or String.
-                            If Not property_value.Equals(col.ParameterValue) Then remove = True
+                            If Not Object.Equals(property_value, col.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

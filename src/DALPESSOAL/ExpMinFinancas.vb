@@ -26,7 +26,7 @@ Namespace LorroTix.DALPESSOAL
 					' The property is found by reflection with the name given in the criterion,
 					' matched case-sensitively, so the name must be spelled exactly as the
 					' property is, e.g. "Nome".
-					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If colValue.CanRead Then
 						Dim val As Object = colValue.GetValue(item, Nothing)
@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
 						' other comparison kinds would say.
 						Select Case where.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(where.ParameterValue) Then
+								If Not Object.Equals(val, where.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

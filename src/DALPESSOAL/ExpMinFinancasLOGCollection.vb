@@ -23,13 +23,13 @@ Namespace LorroTix.DALPESSOAL
 				For Each where As SubSonic.Where In Me.wheres
 					Dim removeItem As Boolean = False
 					' Lookup is by property name, case-sensitive.
-					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If colValue.CanRead Then
 						Dim val As Object = colValue.GetValue(item, Nothing)
 						Select Case where.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(where.ParameterValue) Then
+								If Not Object.Equals(val, where.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

@@ -31,13 +31,13 @@ Public Class ExpMinFinancasSuplementoCollection
 	        For Each _where As Where In wheres
 	            Dim cmp As Comparison = _where.Comparison
 	            Dim val As Boolean = False
-	            Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName)
+	            Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 		    
 	            If propInfo.CanRead Then
 	                Dim value As Object = propInfo.GetValue(item, Nothing)
 	                Select Case cmp
 	                    Case Comparison.Equals
-	                        If Not value.Equals(_where.ParameterValue) Then val = True
+	                        If Not Object.Equals(value, _where.ParameterValue) Then val = True
 	                End Select
                 End If
 		    

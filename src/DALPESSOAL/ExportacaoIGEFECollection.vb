@@ -45,7 +45,7 @@ Namespace LorroTix.DALPESSOAL
 							' in place.
 							Case SubSonic.Comparison.Equals
 
-								If (Not value.Equals(Where.ParameterValue)) Then
+								If (Not Object.Equals(value, Where.ParameterValue)) Then
 
 									remove = True
 

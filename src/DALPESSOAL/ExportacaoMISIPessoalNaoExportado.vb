@@ -40,7 +40,7 @@ Namespace LorroTix.DALPESSOAL
 								' the boxed type, so an Integer property against ParameterValue 5L
 								' compares False and the item is removed. The property value must
 								' not be Nothing, as with a NULL CreatedBy.
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

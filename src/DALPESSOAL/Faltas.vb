@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim isMatch As Boolean = False
                     ' The property is looked up by the criterion's column name exactly as given,
                     ' so that name has to match a readable property of Falta.
-                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(next_test.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(next_test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         ' Only Equals criteria are applied; any other comparison never causes
@@ -40,7 +40,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' A value differing from the criterion flags the item, so the
                                 ' collection keeps only items that equal every Equals criterion.
-                                If Not val.Equals(next_test.ParameterValue) Then
+                                If Not Object.Equals(val, next_test.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

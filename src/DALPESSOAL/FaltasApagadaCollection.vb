@@ -27,14 +27,14 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As FaltasApagada = Me(i)
                 For Each next_test As Where In wheres
                     Dim isMatch As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(next_test.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(next_test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case next_test.Comparison
                             Case Comparison.Equals
                                 ' A value differing from the criterion flags the item for removal,
                                 ' so only items equal on every Equals criterion remain.
-                                If Not val.Equals(next_test.ParameterValue) Then
+                                If Not Object.Equals(val, next_test.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

@@ -27,12 +27,12 @@ Public Class FaltasApagadasExtraCollection
                 Dim removeItem as Boolean = False
                 ' The where's column name is used as a property name on the record, so it has to
                 ' match a property name on this class.
-                Dim val as System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim val as System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 if (val.CanRead)
                     Dim testVal as Object = val.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            if (Not testVal.Equals(col.ParameterValue))
+                            if (Not Object.Equals(testVal, col.ParameterValue))
                                 removeItem = true
                             End If
                     End Select

@@ -20,14 +20,14 @@ Public Class FaltasDescontaTempoServicoCollection
             Dim item As FaltasDescontaTempoServico = Me(i)
             For Each col as SubSonic.Where In wheres
                 Dim removeItem as Boolean = False
-                Dim val as System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim val as System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 if (val.CanRead)
                     Dim testVal as Object = val.GetValue(item, Nothing)
                     Select Case col.Comparison
                         ' A failing value removes the item and stops checking its other
                         ' conditions.
                         Case SubSonic.Comparison.Equals
-                            if (Not testVal.Equals(col.ParameterValue))
+                            if (Not Object.Equals(testVal, col.ParameterValue))
                                 removeItem = true
                             End If
                     End Select

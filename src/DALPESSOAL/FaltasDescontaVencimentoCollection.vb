@@ -23,7 +23,7 @@ Public Class FaltasDescontaVencimentoCollection
             Dim item As FaltasDescontaVencimento = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim match As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case whereItem.Comparison
@@ -31,7 +31,7 @@ Public Class FaltasDescontaVencimentoCollection
                             ' Only Equals comparisons act. An item is removed when its property
                             ' differs from the value, so only matching items stay; other
                             ' comparison types never remove anything.
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 match = True
                             End If
                     End Select

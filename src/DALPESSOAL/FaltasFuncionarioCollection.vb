@@ -24,7 +24,7 @@ Public Class FaltasFuncionarioCollection
             Dim item As FaltasFuncionario = Me(i)
             For Each wt As Where In Me.wheres
               Dim remove As Boolean = False
-              Dim compareTo As PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+              Dim compareTo As PropertyInfo = item.GetType().GetProperty(wt.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
               If compareTo.CanRead Then
 
@@ -32,7 +32,7 @@ Public Class FaltasFuncionarioCollection
                 ' Only Equals conditions can remove an item; other comparisons keep it.
                 Select Case wt.Comparison
                   Case Comparison.Equals
-                    If Not val.Equals(wt.ParameterValue) Then
+                    If Not System.Object.Equals(val, wt.ParameterValue) Then
                       remove=True
                     End If
                 End Select

@@ -896,7 +896,7 @@ Namespace LorroTix.DALPESSOAL
                     ' The where's ColumnName is looked up as a property name on the item's runtime
                     ' type, so it has to match a property of FicheiroADMValore, not only a
                     ' database column.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case w.Comparison
@@ -904,7 +904,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Equals on a boxed value compares type as well as value, so an
                                 ' Integer 5 does not match a Long 5 or the string "5";
                                 ' ParameterValue has to carry the property's own type.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     removeIt = True
                                 End If
                         End Select

@@ -16,7 +16,7 @@ Public Class FicheiroADMValoresLogCollection
 
         For Each constraint As Where In wheres
           Dim isMatch As Boolean = False
-          Dim propertyValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(constraint.ColumnName)
+          Dim propertyValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(constraint.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
           If propertyValue.CanRead Then
             Dim objPropertyValue As Object = propertyValue.GetValue(item, Nothing)
@@ -24,7 +24,7 @@ Public Class FicheiroADMValoresLogCollection
             ' Only Equals conditions are checked; other comparisons never remove an item.
             Select Case constraint.Comparison
               Case Comparison.Equals
-                If Not objPropertyValue.Equals(constraint.ParameterValue) Then
+                If Not Object.Equals(objPropertyValue, constraint.ParameterValue) Then
                   isMatch = True
                 End If
             End Select

@@ -32,12 +32,12 @@ Namespace LorroTix.DALPESSOAL
 					Dim isMatch As Boolean = False
 					' The where's column name is looked up as a property name of the item, so it
 					' must name a readable public property.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim compare As Object = pi.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not compare.Equals(w.ParameterValue) Then
+								If Not Object.Equals(compare, w.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

@@ -28,12 +28,12 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As FicheiroADSEValore = Me(i)
 				For Each w As Where In wheres
 					Dim isMatch As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim compare As Object = pi.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not compare.Equals(w.ParameterValue) Then
+								If Not Object.Equals(compare, w.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

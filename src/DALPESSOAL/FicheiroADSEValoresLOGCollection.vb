@@ -19,7 +19,7 @@ Namespace LorroTix.DALPESSOAL
 			dim item as FicheiroADSEValoresLOG = Me(i)
 			for each w as Where In wheres
 				Dim match as Boolean = False
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case w.Comparison

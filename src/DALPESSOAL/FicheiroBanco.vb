@@ -31,14 +31,14 @@ Namespace LorroTix.DALPESSOAL
                     ' case-sensitively, so it must match a readable property of FicheiroBanco
                     ' exactly, e.g. "Pk_FicheiroBanco" rather than the database spelling
                     ' "PK_FicheiroBanco".
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' Compares with Object.Equals, so the parameter must have the
                                 ' property's own type: a Long 5 does not equal an Integer 5.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

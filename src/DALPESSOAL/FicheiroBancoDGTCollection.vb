@@ -25,12 +25,12 @@ Namespace LorroTix.DALPESSOAL
                 For Each col As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
                     ' ColumnName must exactly match a readable property name.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

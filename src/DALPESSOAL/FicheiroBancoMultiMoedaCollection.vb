@@ -26,7 +26,7 @@ Namespace LorroTix.DALPESSOAL
 
                     ' GetProperty matches by exact, case-sensitive name, so each condition's
                     ' ColumnName must equal a public property name of FicheiroBancoMultiMoeda.
-                    Dim _propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName)
+                    Dim _propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If _propInfo.CanRead Then
                         Dim val As Object = _propInfo.GetValue(item, Nothing)
@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Equality uses the boxed value's Equals, so the types must match.
                                 ' For example, an Integer 5 is not equal to a Long 5, and that
                                 ' item is removed.
-                                If Not val.Equals(whereClause.ParameterValue) Then
+                                If Not Object.Equals(val, whereClause.ParameterValue) Then
                                     Remove = True
                                 End If
                         End Select

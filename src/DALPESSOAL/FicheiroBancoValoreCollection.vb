@@ -24,7 +24,7 @@ Public Class FicheiroBancoValoreCollection
                 Dim removeItem As Boolean = False
                 'see if it's a property of our object
                 'if not, do nothing
-                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi IsNot Nothing AndAlso pi.CanRead Then
 
                     Dim val As Object = pi.GetValue(obj, Nothing)
@@ -33,7 +33,7 @@ Public Class FicheiroBancoValoreCollection
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals also compares types, so an Integer 5 against a Long 5
                             ' is unequal and drops the record.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 removeItem = True
                             End If
 					End Select

@@ -15,7 +15,7 @@ Public Class FicheiroBancoValoresLOGCollection
       For Each Where As Where In Wheres
         Dim remove As Boolean = False
         'Obter o valor da propriedade
-        Dim propertyInfo As System.Reflection.PropertyInfo = obj.GetType().GetProperty(Where.ColumnName)
+        Dim propertyInfo As System.Reflection.PropertyInfo = obj.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
         If propertyInfo.CanRead Then
           Dim value As Object = propertyInfo.GetValue(obj, Nothing)
 

@@ -16,14 +16,14 @@ Namespace LorroTix.DALPESSOAL
                 Dim item as FicheiroINSSValoresLog = Me(i)
                 for each Where As Where in wheres
                     Dim match as Boolean = False
-                    Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' A differing value drops the record; comparisons other than
                                 ' Equals never drop it.
-                                If Not val.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(val, Where.ParameterValue) Then
                                     match = True
                                 End If
                         End Select

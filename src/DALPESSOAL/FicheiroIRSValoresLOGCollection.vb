@@ -15,14 +15,14 @@ Public Class FicheiroIRSValoresLOGCollection
             Dim item As FicheiroIRSValoresLOG = Me(i)
             For Each where As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propVal As Object = pi.GetValue(item, Nothing)
                     Select Case where.Comparison
                         ' Only equality conditions can remove a record; any other comparison keeps
                         ' it.
                         Case Comparison.Equals
-                            If Not propVal.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(propVal, where.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

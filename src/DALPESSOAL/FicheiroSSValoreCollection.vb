@@ -37,7 +37,7 @@ Namespace LorroTix.DALPESSOAL
 
                     Dim bRemove As Boolean = False
                     ' The clause's column name must match a property name of FicheiroSSValore.
-                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)
                         ' Only Equals clauses can remove an item. The first failing clause removes
@@ -45,7 +45,7 @@ Namespace LorroTix.DALPESSOAL
                         Select Case w.Comparison
 
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bRemove = True
                                 End If
 

@@ -43,7 +43,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim bRemove As Boolean = False
                     ' The clause's column name is looked up as a property name on the record, so
                     ' it must match a property of this class by name.
-                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                    Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)
                         ' Only Equals comparisons are applied. A clause with any other comparison
@@ -51,7 +51,7 @@ Namespace LorroTix.DALPESSOAL
                         Select Case w.Comparison
 
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bRemove = True
                                 End If
 

@@ -18,14 +18,14 @@ Public Class FicheiroSSValoresLOGCollection
                 Dim item As FicheiroSSValoresLOG = Me(i)
                 For Each condition As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; other comparisons are
                         ' ignored.
                         Select Case condition.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(val, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -37,7 +37,7 @@ Namespace LorroTix.DALPESSOAL
                     ' ColumnName is matched against property names case-sensitively. It must be
                     ' the property spelling, such as Fk_Pessoal, not the database column name
                     ' FK_Pessoal held in Columns.
-                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propertyInfo.CanRead Then
                         Dim val As Object = propertyInfo.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item. Any other comparison leaves
@@ -48,7 +48,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' never equals a Long or Decimal parameter, and the item is
                                 ' dropped. Nullable numeric and date columns arrive here as 0 or
                                 ' 1900-01-01 from the getters, not as Nothing.
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
                                     itemValue = True
                                 End If
                         End Select

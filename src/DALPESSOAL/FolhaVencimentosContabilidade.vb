@@ -24,7 +24,7 @@ Public Class FolhaVencimentosContabilidadeCollection
                 Dim compare As Boolean = False
                 ' The where's ColumnName is used as a property name, so it has to name a readable
                 ' property of the record.
-                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions are checked. Any other comparison never removes an
@@ -34,7 +34,7 @@ Public Class FolhaVencimentosContabilidadeCollection
                             ' Equals on the boxed property value is type-strict. A parameter of
                             ' another type, such as a Long against an Integer property, counts as
                             ' a mismatch and removes the item.
-                            If Not val.Equals(col.ParameterValue) Then compare = True
+                            If Not Object.Equals(val, col.ParameterValue) Then compare = True
 
                     End Select
                 End If

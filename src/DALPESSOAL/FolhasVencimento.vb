@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
                     ' ColumnName is matched against public property names, case-sensitively, so it
                     ' must be the property's exact name. For example, "Pk_FolhasVencimentos"
                     ' matches, while the database column name "PK_FolhasVencimentos" does not.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is evaluated; under any other comparison every
@@ -44,7 +44,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Object.Equals on boxed values also compares types, so a Mes of 3
                                 ' does not equal a parameter of 3L or "3". Values come through the
                                 ' property getters, so a null Mes compares as 0.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -14,7 +14,7 @@ Public Class FolhasVencimentosDescricaoRubricaCollection
             Dim item As FolhasVencimentosDescricaoRubrica = Me(i)
             For Each condition As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim val As Object = p.GetValue(item, Nothing)
                     Select Case condition.Comparison

@@ -19,14 +19,14 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As FolhasVencimentosLOG = Me(i)
                 For Each Where As Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim property1 As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                    Dim property1 As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If property1.CanRead Then
                         Dim value As Object = property1.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; any other comparison leaves
                         ' it in place.
                         Select Case Where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(value, Where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

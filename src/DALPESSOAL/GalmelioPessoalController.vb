@@ -36,11 +36,11 @@ Namespace LorroTix.DALPESSOAL
 				For Each colvalue As Where In Me.wheres
 					' The where's ColumnName is looked up as a property name on the item, so it
 					' has to match a property of TabelaIRSMutuoAcordo exactly.
-					If item.GetType().GetProperty(colvalue.ColumnName).CanRead Then
-						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName).GetValue(item, Nothing)
+					If item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead Then
+						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
 						Select Case colvalue.Comparison
 							Case Comparison.Equals
-								If Not compareTo.Equals(colvalue.ParameterValue) Then
+								If Not Object.Equals(compareTo, colvalue.ParameterValue) Then
 									Me.Remove(item)
 									Exit For
 								End If
@@ -758,7 +758,7 @@ Namespace LorroTix.DALPESSOAL
 						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName).GetValue(item, Nothing)
 						Select Case colvalue.Comparison
 							Case Comparison.Equals
-								If Not compareTo.Equals(colvalue.ParameterValue) Then
+								If Not Object.Equals(compareTo, colvalue.ParameterValue) Then
 									Me.Remove(item)
 									Exit For
 								End If

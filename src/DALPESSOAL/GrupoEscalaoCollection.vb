@@ -20,12 +20,12 @@ Public Class GrupoEscalaoCollection
             Dim item As GrupoEscalao = Me(i)
             For Each col As SubSonic.Where In Me.wheres
                 Dim compare As Boolean = False
-                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then compare = True
+                            If Not Object.Equals(val, col.ParameterValue) Then compare = True
 
                     End Select
                 End If

@@ -31,12 +31,12 @@ Public Class GuiasVencimentoCollection
 
 				remove = False
 				
-                Dim colValue As Reflection.PropertyInfo = item.GetType.GetProperty(Col.ColumnName)
+                Dim colValue As Reflection.PropertyInfo = item.GetType.GetProperty(Col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim val As Object = colValue.GetValue(item, Nothing)
 					Select Case Col.Comparison
 		                Case Comparison.Equals
-		                    If Not val.Equals(Col.ParameterValue) Then
+		                    If Not Object.Equals(val, Col.ParameterValue) Then
 		                        remove = True
 		                    End If
 						Case Else

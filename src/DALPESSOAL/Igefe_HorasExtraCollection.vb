@@ -23,14 +23,14 @@ Namespace LorroTix.DALPESSOAL
                 For Each wt As Where In Me.wheres
                     Dim itemValue As Boolean = False
                     ' ColumnName must equal a property name exactly, including case.
-                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propertyInfo.CanRead Then
                         Dim val As Object = propertyInfo.GetValue(item, Nothing)
                         Select Case wt.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types, so the parameter needs the
                                 ' property's runtime type.
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
                                     itemValue = True
                                 End If
                         End Select

@@ -29,7 +29,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim removeItem As Boolean = False
                     ' The Where column name is used as a property name of the detail class through
                     ' reflection.
-                    Dim colValue As Object = item.GetType.GetProperty(col.ColumnName)
+                    Dim colValue As Object = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If colValue.CanRead Then
                         Dim value As Object = colValue.GetValue(item, Nothing)
 
@@ -40,7 +40,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Equals on a boxed value also compares types, so ParameterValue
                                 ' must have the property's exact type; a boxed Integer 5 compared
                                 ' with a Long 5 is not equal and the item is removed.
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

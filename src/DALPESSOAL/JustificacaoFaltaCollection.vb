@@ -25,14 +25,14 @@ Namespace LorroTix.DALPESSOAL
 
                     ' ColumnName must match a public property name of JustificacaoFalta, including
                     ' case.
-                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         Select Case where.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types, so an Integer 5 does not equal
                                 ' a Long 5.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -31,7 +31,7 @@ Public Class JustificacoesWebCollection
                     Select Case where.Comparison
                         Case Comparison.Equals
 
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
 
                                 remove = True
                             End If

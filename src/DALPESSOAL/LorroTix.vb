@@ -32,7 +32,7 @@ Namespace LorroTix.DALPESSOAL
                     ' item type, so it must match the property spelling. Reflection lookup is
                     ' case-sensitive, so Fk_Vencimento matches but the database name FK_Vencimento
                     ' held in Columns does not.
-                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
@@ -41,7 +41,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Object.Equals on the boxed property value also compares types,
                                 ' so the parameter must have the property's type. An Integer
                                 ' property holding 5 does not equal a Long 5 or the string "5".
-                                If val.Equals(condition.ParameterValue) = False Then
+                                If Object.Equals(val, condition.ParameterValue) = False Then
                                     remove = True
                                 End If
                         End Select

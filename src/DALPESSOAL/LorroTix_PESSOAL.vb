@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
                 ' than counted as a failure.
                 For Each col As Where In wheres
                     Dim remove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     
                     If Not prop.CanRead Then
                         Continue For
@@ -49,7 +49,7 @@ Namespace LorroTix.DALPESSOAL
                         ' Equals on boxed values also compares their types, so ParameterValue must
                         ' have the property's own type. For example, an Integer 3 does not equal a
                         ' Long 3, and that item would be removed.
-                        If Not val.Equals(col.ParameterValue)Then
+                        If Not Object.Equals(val, col.ParameterValue)Then
                             remove = True
                         End If
                     End Select
@@ -674,7 +674,7 @@ Namespace LorroTix.DALPESSOAL
 				
                 For Each col As Where In wheres
                     Dim remove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     
                     If Not prop.CanRead Then
                         Continue For
@@ -686,7 +686,7 @@ Namespace LorroTix.DALPESSOAL
                       Case Comparison.Equals
                         ' The comparison includes the boxed type, so ParameterValue must have the
                         ' same type as the property.
-                        If Not val.Equals(col.ParameterValue)Then
+                        If Not Object.Equals(val, col.ParameterValue)Then
                             remove = True
                         End If
                     End Select

@@ -35,13 +35,13 @@ Public Class Me_FaltaCollection
             For i As Integer = Me.Count - 1 To 0 Step -1
                 Dim item As Me_Falta = Me(i)
                 For Each col As SubSonic.Where In Me.wheres
-                    If (item.GetType().GetProperty(col.ColumnName).CanRead) Then
-                            Dim val = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+                    If (item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead) Then
+                            Dim val = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' Boxed Equals compares type as well as value: Integer 5 does not
                                 ' match Long 5, so the parameter needs the property's exact type.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     Me.Remove(item)
                                     ' The item is already gone, so its remaining conditions are
                                     ' not checked.

@@ -33,13 +33,13 @@ Public Class Me_FormacaoAcademicaCollection
             For i As Integer = Me.Count - 1 To 0 Step -1
                 Dim item As Me_FormacaoAcademica = Me(i)
                 For Each col As SubSonic.Where In Me.wheres
-                    If (item.GetType().GetProperty(col.ColumnName).CanRead) Then
-                            Dim val = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+                    If (item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead) Then
+                            Dim val = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' Boxed Equals also requires the same type, so Integer 3 never
                                 ' matches Long 3.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     Me.Remove(item)
                                     ' Stops checking a removed item's remaining conditions.
                                     Exit For

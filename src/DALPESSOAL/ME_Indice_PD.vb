@@ -26,14 +26,14 @@ Partial Public Class Me_Indice_PdCollection
 
                 For Each column As Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is applied; a where with any other comparison
                         ' leaves the item in the list.
                         Select Case column.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(value, column.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

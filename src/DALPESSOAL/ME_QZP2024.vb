@@ -34,7 +34,7 @@ Public Class Me_QZP2024Collection
 				Dim shouldRemove As Boolean = False
 				' The clause's column name is looked up as a property name on the item, so it must
 				' match a property name of this class.
-				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 					Dim compareToValue As Object = prop.GetValue(item, Nothing)
 					' Only Equals clauses are applied. A clause with any other comparison never
@@ -44,7 +44,7 @@ Public Class Me_QZP2024Collection
 							' Equals compares boxed values, so the parameter must have the
 							' property's type. For example, an Integer property holding 5 does not
 							' equal a Long parameter of 5.
-							If Not compareToValue.Equals(whereClause.ParameterValue) Then
+							If Not Object.Equals(compareToValue, whereClause.ParameterValue) Then
 								shouldRemove = True
 							End If
 					End Select

@@ -28,12 +28,12 @@ Namespace LorroTix.DALPESSOAL
 					Dim compare As Boolean = False
 					' The condition's column name must match a public property name exactly, case
 					' included.
-					Dim propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(column.ColumnName)
+					Dim propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propInfo.CanRead Then
 						Dim val As Object = propInfo.GetValue(item, Nothing)
 						Select Case column.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(column.ParameterValue) Then
+								If Not Object.Equals(val, column.ParameterValue) Then
 									compare = True
 								End If
 								Exit Select

@@ -31,12 +31,12 @@ Namespace LorroTix.DALPESSOAL
 					Dim compare As Boolean = False
 					' Looks up a property whose name equals the where column name, using ordinary
 					' case-sensitive reflection.
-					Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+					Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If val.CanRead Then
 						Dim colValue As Object = val.GetValue(item, Nothing)
 						Select Case wh.Comparison
 							Case Comparison.Equals
-								If Not colValue.Equals(wh.ParameterValue) Then
+								If Not Object.Equals(colValue, wh.ParameterValue) Then
 									compare = True
 								End If
 							Case Else

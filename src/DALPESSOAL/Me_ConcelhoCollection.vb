@@ -23,12 +23,12 @@ Public Class Me_ConcelhoCollection
             Dim item As Me_Concelho = Me(i)
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                Dim itemPropInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim itemPropInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If itemPropInfo.CanRead Then
                     Dim propValue As Object = itemPropInfo.GetValue(item, Nothing)
                     Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not propValue.Equals(Where.ParameterValue) Then remove = True
+                            If Not Object.Equals(propValue, Where.ParameterValue) Then remove = True
                     End Select
                 End If
 

@@ -32,7 +32,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim removeItem As Boolean = False
                     ' The condition's column name is looked up by exact, case-sensitive match
                     ' against this class's property names.
-                    Dim p As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim propValue As Object = p.GetValue(item, Nothing)
@@ -43,7 +43,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' This calls the boxed value's own Equals, so the types must
                                 ' agree. An Integer 5 compared with a Long 5 counts as a mismatch
                                 ' and removes the item.
-                                If Not (propValue.Equals(w.ParameterValue)) Then
+                                If Not (Object.Equals(propValue, w.ParameterValue)) Then
                                     removeItem = True
                                 End If
                                 Exit Select

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
 
                 For Each w As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim propValue As Object = p.GetValue(item, Nothing)
@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' The boxed value's own Equals is used, so an Integer compared
                                 ' with a Long of equal value counts as a mismatch.
-                                If Not (propValue.Equals(w.ParameterValue)) Then
+                                If Not (Object.Equals(propValue, w.ParameterValue)) Then
                                     removeItem = True
                                 End If
                                 Exit Select

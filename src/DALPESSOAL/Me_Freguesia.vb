@@ -36,7 +36,7 @@ Public Class Me_FreguesiaCollection
                 Dim remove As Boolean = False
                 ' The property is looked up by the condition's ColumnName, so that name has to
                 ' match a public property name of the record.
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim c As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -44,7 +44,7 @@ Public Class Me_FreguesiaCollection
                             ' Object.Equals on boxed values also compares the type, so an Integer
                             ' 5 does not equal a Long 5. The parameter value has to have the
                             ' property's type.
-                            If Not c.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(c, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

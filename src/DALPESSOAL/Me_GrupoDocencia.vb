@@ -20,7 +20,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As Me_GrupoDocencium = Me(i)
 				For Each test As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case test.Comparison
@@ -28,7 +28,7 @@ Namespace LorroTix.DALPESSOAL
 								' Object.Equals compares type as well as value, so an Integer
 								' property never equals a Long parameter of the same number, such
 								' as 5 and 5L.
-								If Not val.Equals(test.ParameterValue) Then
+								If Not Object.Equals(val, test.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
 					Dim remove As Boolean = False
 					' Each condition's ColumnName is looked up as a public property name on the
 					' record, not as a database column name.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case test.Comparison

@@ -30,14 +30,14 @@ Public Class Me_GrupoDocenciaMusicaCollection
             Dim item As Me_GrupoDocenciaMusica = Me(i)
             For Each w As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim c As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals also compares the type, so the parameter value has to
                             ' have the property's type.
-                            If Not c.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(c, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

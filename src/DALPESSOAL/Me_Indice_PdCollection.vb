@@ -16,13 +16,13 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As Me_Indice_Pd = Me(i)
 				For Each test As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case test.Comparison
 							Case SubSonic.Comparison.Equals
 								' Type must match too: Integer 5 never equals Long 5.
-								If Not val.Equals(test.ParameterValue) Then
+								If Not Object.Equals(val, test.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -24,13 +24,13 @@ Public Class Me_QzpCollection
 
                 For Each column As Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         ' Wheres with other comparisons never remove an item.
                         Select Case column.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(value, column.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -29,7 +29,7 @@ Public Class Me_Situacao_PdCollection
                 ' The clause's ColumnName is looked up as a property name, case-sensitively. It
                 ' must be spelled like the property (Pk_SituacaoPD), not like the column
                 ' (PK_SituacaoPD).
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim propertyValue As Object = pi.GetValue(item, Nothing)
@@ -41,7 +41,7 @@ Public Class Me_Situacao_PdCollection
                             ' Object.Equals compares type as well as value. A boxed Integer 5 does
                             ' not equal a Long 5, so the parameter must carry the property's exact
                             ' type.
-                            If Not propertyValue.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

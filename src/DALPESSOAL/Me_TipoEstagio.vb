@@ -27,7 +27,7 @@ Public Class Me_TipoEstagioCollection
                 Dim shouldRemove As Boolean = False
                 ' ColumnName is matched case-sensitively against property names such as
                 ' Pk_TipoEstagio, not column names such as PK_TipoEstagio.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim propertyValue As Object = pi.GetValue(item, Nothing)
@@ -37,7 +37,7 @@ Public Class Me_TipoEstagioCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals is type-sensitive. For CodTipo the parameter must be an
                             ' Integer, because a Long 3 does not equal an Integer 3.
-                            If Not propertyValue.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -25,14 +25,14 @@ Public Class Me_TipoIdentificacaoCollection
 
             For Each whereClause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim propertyValue As Object = pi.GetValue(item, Nothing)
 
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not propertyValue.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
                     ' ColumnName is matched to a property name by reflection, case-sensitively, so
                     ' it must spell the property (Pk_TipologiaUniversidade), not the column
                     ' (PK_TipologiaUniversidade).
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is evaluated; any other comparison never removes
@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Equals on boxed values also compares types: a Tipo of 5 does not
                                 ' equal a Long 5, so the parameter must be an Integer to match.
-                                If Not val.Equals(filterWhere.ParameterValue) Then
+                                If Not Object.Equals(val, filterWhere.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -24,7 +24,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim removeItem As Boolean = False
                     ' The property is looked up by exact, case-sensitive name; pass
                     ' Pk_Universidade, not the column name PK_Universidade.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Comparisons other than Equals are ignored and never remove an item.
@@ -32,7 +32,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Object.Equals on boxed values needs matching types: an Integer 3
                                 ' and a String "3" differ, so the item would be removed.
-                                If Not val.Equals(filterWhere.ParameterValue) Then
+                                If Not Object.Equals(val, filterWhere.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

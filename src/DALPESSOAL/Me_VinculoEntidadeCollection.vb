@@ -22,12 +22,12 @@ Namespace LorroTix.DALPESSOAL
                 For Each filterWhere As Where In Me.wheres
                     Dim removeItem As Boolean = False
                     ' Matched to a property name exactly, including case.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case filterWhere.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(filterWhere.ParameterValue) Then
+                                If Not Object.Equals(val, filterWhere.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

@@ -25,14 +25,14 @@ Namespace LorroTix.DALPESSOAL
                 For Each wh As Where In Me.wheres
         
                     Dim removeItem As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' Boxed Equals also compares types, so an Integer 5 against a Long
                                 ' 5 fails and the item is removed.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

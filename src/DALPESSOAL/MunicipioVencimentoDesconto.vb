@@ -22,7 +22,7 @@ Partial Public Class MunicipioVencimentoDescontoCollection
 				Dim bRemove As Boolean = False
 				' GetProperty is case-sensitive, so each where's column name must match a property
 				' name of this class exactly.
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case wh.Comparison
@@ -30,7 +30,7 @@ Partial Public Class MunicipioVencimentoDescontoCollection
 						' Boxed Equals needs the same type as well as the same value: an Integer
 						' property holding 3 does not equal a Long parameter of 3, and the item is
 						' removed.
-						If Not val.Equals(wh.ParameterValue) Then
+						If Not Object.Equals(val, wh.ParameterValue) Then
 							bRemove = True
 						End If
 					End Select

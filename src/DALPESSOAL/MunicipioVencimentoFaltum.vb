@@ -794,7 +794,7 @@ Namespace LorroTix.DALPESSOAL
 								' removed. Equals on a boxed value also compares the type, so an
 								' Integer property holding 5 against a Long parameter of 5 counts
 								' as different.
-								If Not val.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(val, Where.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

@@ -17,12 +17,12 @@ Partial Public Class MunicipioVencimentoFaltumCollection
 			Dim item As MunicipioVencimentoFaltum = Me(i)
 			For Each wh As SubSonic.Where In Me.wheres
 				Dim bRemove As Boolean = False
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case wh.Comparison
 					Case SubSonic.Comparison.Equals
-						If Not val.Equals(wh.ParameterValue) Then
+						If Not Object.Equals(val, wh.ParameterValue) Then
 							bRemove = True
 						End If
 					End Select

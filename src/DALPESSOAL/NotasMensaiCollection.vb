@@ -31,14 +31,14 @@ Public Class NotasMensaiCollection
 			Dim item As NotasMensai = Me(i)
 			For Each whereClause As [Where] In Me.wheres
 				Dim shouldRemove As Boolean = False
-				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 					Dim compareToValue As Object = prop.GetValue(item, Nothing)
 					Select Case whereClause.Comparison
 						' Only Equals clauses are applied. Any other comparison never removes an
 						' item.
 						Case SubSonic.Comparison.Equals
-							If Not compareToValue.Equals(whereClause.ParameterValue) Then
+							If Not Object.Equals(compareToValue, whereClause.ParameterValue) Then
 								shouldRemove = True
 							End If
 					End Select

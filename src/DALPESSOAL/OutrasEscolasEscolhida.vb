@@ -40,7 +40,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' 5 does not equal a Long 5. NULL columns read as 0 through the
                                 ' getters, so a condition IDEscola = 0 keeps rows whose IDEscola
                                 ' is NULL.
-                                If Not (itemValue.Equals(col.ParameterValue)) Then
+                                If Not (Object.Equals(itemValue, col.ParameterValue)) Then
                                         shouldRemove = True
                                 End If
                             Case Else

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
                 
                 For Each col As SubSonic.Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim itemValue As Object = p.GetValue(item, Nothing)
                         
@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
                             Case SubSonic.Comparison.Equals
                                 ' The values compare as boxed objects, so an Integer 5 does not
                                 ' equal a Long 5.
-                                If Not (itemValue.Equals(col.ParameterValue)) Then
+                                If Not (Object.Equals(itemValue, col.ParameterValue)) Then
                                         shouldRemove = True
                                 End If
                             Case Else

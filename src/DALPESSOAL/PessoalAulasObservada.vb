@@ -23,7 +23,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim bRemove As Boolean = False
                     ' The property is looked up by the where entry's ColumnName, so that name has
                     ' to match a public property of this class.
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is evaluated here. A where entry with any other
@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' The parameter value therefore has to be of the same type as the
                                 ' property to count as equal; for example, an Integer 5 does not
                                 ' equal a Long 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select

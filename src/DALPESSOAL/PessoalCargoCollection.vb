@@ -19,12 +19,12 @@ Namespace LorroTix.DALPESSOAL
 					Dim item As PessoalCargo = Me(i)
 					For Each wh As Where In wheres
 						Dim compare As Boolean = False
-						Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+						Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 						If pi.CanRead Then
 							Dim value As Object = pi.GetValue(item, Nothing)
 							Select Case wh.Comparison
 								Case Comparison.Equals
-									If Not value.Equals(wh.ParameterValue) Then
+									If Not Object.Equals(value, wh.ParameterValue) Then
 										compare = True
 									End If
 

@@ -14,7 +14,7 @@ Public Class PessoalCollection
             Dim pessoal As Pessoal = Me(i)
             For Each wh As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = pessoal.GetType().GetProperty(wh.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = pessoal.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(pessoal, Nothing)
                     Select Case wh.Comparison

@@ -599,7 +599,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim remove As Boolean = False
                     ' The lookup uses the property name on the item type, so each Where's
                     ' ColumnName is matched against property names, not database column names.
-                    Dim p As Reflection.PropertyInfo = item.GetType.GetProperty(column.ColumnName)
+                    Dim p As Reflection.PropertyInfo = item.GetType.GetProperty(column.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim data As Object = p.GetValue(item, Nothing)
@@ -608,7 +608,7 @@ Namespace LorroTix.DALPESSOAL
                         ' comparison is ignored here and keeps every item.
                         Select Case column.Comparison
                             Case Comparison.Equals
-                                If Not data.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(data, column.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -19,12 +19,12 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As PessoalDescendente = Me(i)
                 For Each whereItem As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         Select Case whereItem.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(val, whereItem.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -30,13 +30,13 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As PessoalDesconto = Me(I)
                 For Each column As Where In wheres
                     Dim isMatch As Boolean = False
-                    Dim prop = item.GetType().GetProperty(column.ColumnName)
+                    Dim prop = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If (prop.CanRead()) Then
                         Dim propValue = prop.GetValue(item, Nothing)
                         Select Case (column.Comparison)
                             Case Comparison.Equals
                                 ' case-sensitive equal comparison
-                                If (Not propValue.Equals(column.ParameterValue)) Then
+                                If (Not Object.Equals(propValue, column.ParameterValue)) Then
                                     isMatch = True
                                 End If
                             Case Else

@@ -23,7 +23,7 @@ Public Class PessoalDiasSemanaSubRefeicaoCollection
             For Each test As SubSonic.Where In wheres
                 Dim shouldDelete As Boolean = False
                 
-                Dim pi2 As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi2 As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi2.CanRead Then
                     Dim val2 As Object = pi2.GetValue(item, Nothing)
                     Select Case test.Comparison
@@ -31,7 +31,7 @@ Public Class PessoalDiasSemanaSubRefeicaoCollection
                         ' Only Comparison.Equals can cause a removal. An item whose conditions all
                         ' use another comparison always stays in the collection.
                         Case SubSonic.Comparison.Equals
-                            If Not val2.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(val2, test.ParameterValue) Then
                                 shouldDelete = True
                             End If
                     End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
 					
 					removeItem = False
 					'get the property in story which matches the colname
-					Dim prop as PropertyInfo = estagio.GetType().GetProperty(whereItem.ColumnName)
+					Dim prop as PropertyInfo = estagio.GetType().GetProperty(whereItem.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					
 					If prop.CanRead Then
 						Dim val as Object = prop.GetValue(estagio, Nothing)
@@ -44,7 +44,7 @@ Namespace LorroTix.DALPESSOAL
 							
 							' Equals on boxed values also compares types, so an Integer property
 							' never equals a Long parameter holding the same number.
-							If val.Equals(whereItem.ParameterValue) = False Then
+							If Object.Equals(val, whereItem.ParameterValue) = False Then
 								removeItem = True
 								
 							End If

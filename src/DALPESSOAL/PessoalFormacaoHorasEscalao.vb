@@ -29,13 +29,13 @@ Public Class PessoalFormacaoHorasEscalaoCollection
                 Dim removeItem As Boolean = False
                 ' The condition's ColumnName is looked up through reflection as a public property
                 ' name on the record.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     If col.Comparison = SubSonic.Comparison.Equals Then
                         ' Equals on boxed values also compares types. An Integer property holding
                         ' 5 does not match a Long parameter of 5, so that item is removed.
-                        If Not val.Equals(col.ParameterValue) Then
+                        If Not Object.Equals(val, col.ParameterValue) Then
                             removeItem = True
                         End If
                     End If

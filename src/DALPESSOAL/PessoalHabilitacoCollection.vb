@@ -22,12 +22,12 @@ Namespace LorroTix.DALPESSOAL
 				' keep the item.
 				For Each condition As Where In wheres
 					Dim shouldRemove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim value As Object = pi.GetValue(item, Nothing)
 						Select Case condition.Comparison
 							Case Comparison.Equals
-								If Not value.Equals(condition.ParameterValue) Then
+								If Not Object.Equals(value, condition.ParameterValue) Then
 									shouldRemove = True
 								End If
 							Case Else

@@ -15,13 +15,13 @@ Public Class PessoalHorasExtraordinariaCollection
                 Dim item As PessoalHorasExtraordinaria = Me(i)
                 For Each col As SubSonic.Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         ' Only Equals conditions can drop an item; any other comparison leaves it
                         ' in place.
                         If col.Comparison = SubSonic.Comparison.Equals Then
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 removeItem = True
                             End If
                         End If

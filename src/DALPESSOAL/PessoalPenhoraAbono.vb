@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim p As System.Reflection.PropertyInfo
                     ' The condition's ColumnName is looked up as a property name on the record, so
                     ' it must match the property's spelling and case, not the database column's.
-                    p = item.[GetType]().GetProperty(there.ColumnName)
+                    p = item.[GetType]().GetProperty(there.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
                         Select Case there.Comparison
@@ -39,7 +39,7 @@ Namespace LorroTix.DALPESSOAL
                                 ' Equals on boxed values also compares types, so a parameter of a
                                 ' different numeric type than the property, such as a Long against
                                 ' an Integer, never matches and the record is removed.
-                                If Not val.Equals(there.ParameterValue) Then
+                                If Not Object.Equals(val, there.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

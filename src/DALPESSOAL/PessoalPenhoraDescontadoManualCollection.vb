@@ -25,12 +25,12 @@ Namespace LorroTix.DALPESSOAL
                 For Each there As Where In wheres
                     Dim shouldRemove As Boolean = False
                     Dim p As System.Reflection.PropertyInfo
-                    p = item.[GetType]().GetProperty(there.ColumnName)
+                    p = item.[GetType]().GetProperty(there.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
                         Select Case there.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(there.ParameterValue) Then
+                                If Not Object.Equals(val, there.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim remove As Boolean = False
                     ' GetProperty is case-sensitive, so each ColumnName must match a public
                     ' property name of the item exactly.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Conditions with any comparison other than Equals are ignored here and

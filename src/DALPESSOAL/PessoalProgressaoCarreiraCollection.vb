@@ -18,12 +18,12 @@ Public Class PessoalProgressaoCarreiraCollection
 		 
             For Each where As SubSonic.Where In wheres
                 Dim bRemove As Boolean = false
-                Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            if Not val.Equals(where.ParameterValue) Then
+                            if Not Object.Equals(val, where.ParameterValue) Then
                                 bRemove = true
                             End If
                     End Select

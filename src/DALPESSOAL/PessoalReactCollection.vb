@@ -14,13 +14,13 @@ Public Class PessoalReactCollection
             Dim item As PessoalReact = Me(i)
             For Each w As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove records.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then remove = True
+                            If Not Object.Equals(val, w.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

@@ -14,7 +14,7 @@ Public Function Filter() As PessoalReactFSE03Collection
         For Each clause As Where In wheres
             Dim shouldRemove As Boolean = False
 
-            Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(clause.ColumnName)
+            Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(clause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
             If pi.CanRead Then
 
                 Dim val As Object = pi.GetValue(obj, Nothing)

@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim removeItem as Boolean = False
 				' The condition's column name is looked up as a property name on the item, so the
 				' two must match exactly.
-				Dim prop as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim prop as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 				Dim val As Object = prop.GetValue(item, Nothing)
 					Select Case w.Comparison
@@ -39,7 +39,7 @@ Namespace LorroTix.DALPESSOAL
 						' Boxed Equals needs the same runtime type as well as the same value. An
 						' Integer 2024 property does not equal a Long 2024 parameter, so that item
 						' would be removed.
-						If Not val.Equals(w.ParameterValue) Then
+						If Not Object.Equals(val, w.ParameterValue) Then
 							removeItem = True
 						End If
 					End Select

@@ -22,7 +22,7 @@ Public Class PlanoAplicacaoVerbaCollection
                 Dim remove As Boolean = False
                 ' ColumnName is used as a property name, so it must match a property of
                 ' PlanoAplicacaoVerba.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
@@ -30,7 +30,7 @@ Public Class PlanoAplicacaoVerbaCollection
                             ' Object.Equals compares the boxed types too, so a parameter of
                             ' another numeric type than the property never matches and the item is
                             ' removed.
-                            If Not value.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(value, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -30,14 +30,14 @@ Namespace LorroTix.DALPESSOAL
                     Dim remove As Boolean = False
                     ' ColumnName is looked up as a property name on PlanoAplicacaoVerbasLOG, not
                     ' as a database column name.
-                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim propValue As Object = prop.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
                                 ' Equals compares runtime types too: an Integer 5 does not equal a
                                 ' Long 5, so the parameter value must have the property's type.
-                                If Not propValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(propValue, w.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select

@@ -23,7 +23,7 @@ Public Class PlanoAplicacaoVerbasRubricaCollection
                     Dim remove As Boolean = False
                     ' Where.ColumnName is looked up as a public property name on the item,
                     ' case-sensitively, so it must match a property of this class exactly.
-                    Dim pInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                         If (pInfo.CanRead) Then
                         Dim val = pInfo.GetValue(item, Nothing)
                      ' Only Comparison.Equals is applied; a condition with any other comparison
@@ -34,7 +34,7 @@ Public Class PlanoAplicacaoVerbasRubricaCollection
                                        ' types must match as well as values: Integer 5 does not
                                        ' equal Long 5. Nullable columns read as 0 when NULL, so a
                                        ' NULL row matches a condition value of 0.
-                                       If (Not val.Equals(Where.ParameterValue)) Then
+                                       If (Not Object.Equals(val, Where.ParameterValue)) Then
                                             remove = True
                                         End If
                                         End Select

@@ -24,7 +24,7 @@ Public Class RegBioAccaoFormacaoCollection
                                             Case Comparison.Equals
                                        ' The boxed values must share a type to compare equal; for
                                        ' example, Integer 5 does not equal Long 5.
-                                       If (Not val.Equals(Where.ParameterValue)) Then
+                                       If (Not Object.Equals(val, Where.ParameterValue)) Then
                                             remove = True
                                         End If
                                         End Select

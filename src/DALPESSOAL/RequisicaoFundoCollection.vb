@@ -25,14 +25,14 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As DALVENC.RequisicaoFundo = Me(i)
                 For Each where__1 As Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where__1.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where__1.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case where__1.Comparison
                             Case Comparison.Equals
                                 ' isMatch is set when the value differs, so an entry is dropped on
                                 ' the first condition it fails; other comparisons never drop it.
-                                If Not val.Equals(where__1.ParameterValue) Then
+                                If Not Object.Equals(val, where__1.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

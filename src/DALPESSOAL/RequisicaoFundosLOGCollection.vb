@@ -14,7 +14,7 @@ Public Class RequisicaoFundosLOGCollection
             Dim item As RequisicaoFundosLOG = Me(i)
             For Each test As Where In wheres
                 Dim match As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can drop an entry.

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
                 For Each [where] As SubSonic.Where In wheres
                     Dim remove As Boolean = False
                     ' ColumnName must match a public property name exactly, including case.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         If [where].Comparison = SubSonic.Comparison.Equals Then

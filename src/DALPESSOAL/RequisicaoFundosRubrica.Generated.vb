@@ -20,14 +20,14 @@ Namespace LorroTix.DALPESSOAL
 
                 For Each col As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; all other comparisons keep
                         ' it.
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -24,7 +24,7 @@ Partial Public Class RubricasDescontaDescontoCollection
             Dim item As RubricasDescontaDesconto = Me(i)
             For Each w As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
@@ -32,7 +32,7 @@ Partial Public Class RubricasDescontaDescontoCollection
                         Case Comparison.Equals
                             ' This is the property value's own Equals, so the types must match:
                             ' Integer 5 does not equal Long 5.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                         Case Else

@@ -27,7 +27,7 @@ Public Class SaeCollection
             For Each col As Where In wheres
                 Dim compare As Boolean = False
                 ' The condition's column name must match a property name of Sae.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (pi.CanRead) Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case (col.Comparison)
@@ -35,7 +35,7 @@ Public Class SaeCollection
                             ' Boxed Equals also compares types. A Codigo_Sae condition therefore
                             ' needs a Short: an Integer 3 against a stored Short 3 counts as
                             ' different and removes the item.
-                            If (Not val.Equals(col.ParameterValue)) Then compare = True
+                            If (Not Object.Equals(val, col.ParameterValue)) Then compare = True
                     End Select
                 End If
                 If compare Then

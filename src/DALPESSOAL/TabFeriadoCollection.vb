@@ -23,12 +23,12 @@ Public Class TabFeriadoCollection
             ' and values must match in type as well as value.
             For Each where As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propertyValue = pi.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not propertyValue.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, where.ParameterValue) Then
                                 remove = True
                             End If
                             Exit Select

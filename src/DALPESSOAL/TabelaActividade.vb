@@ -26,7 +26,7 @@ Namespace LorroTix.DALPESSOAL
 				For Each col As Where In wheres
 					Dim compare As Boolean = False
 					' The condition's column name is looked up as a property name of the record.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If (pi.CanRead) Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case (col.Comparison)
@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
 								' therefore have the property's type: a Long 5 tested against an
 								' Integer property holding 5 counts as different, and the item is
 								' removed.
-								If (Not val.Equals(col.ParameterValue)) Then compare = True
+								If (Not Object.Equals(val, col.ParameterValue)) Then compare = True
 						End Select
 					End If
 					If compare Then

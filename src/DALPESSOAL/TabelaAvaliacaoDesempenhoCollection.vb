@@ -23,14 +23,14 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As TabelaAvaliacaoDesempenho = Me(i)
 				For Each col As Where In wheres
 					Dim compare As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If (pi.CanRead) Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case (col.Comparison)
 							Case Comparison.Equals
 								' The parameter must have the property's own type, because boxed
 								' Equals of different types is False.
-								If (Not val.Equals(col.ParameterValue)) Then compare = True
+								If (Not Object.Equals(val, col.ParameterValue)) Then compare = True
 						End Select
 					End If
 					If compare Then

@@ -14,7 +14,7 @@ Public Class TabelaBonificacoesDeficienciumCollection
             Dim item As TabelaBonificacoesDeficiencium = Me(i)
             For Each Where As [Where] In Me.wheres
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)
@@ -23,7 +23,7 @@ Public Class TabelaBonificacoesDeficienciumCollection
                     Select Case Where.Comparison
                         
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(Where.ParameterValue) Then remove = True
+                            If Not Object.Equals(value, Where.ParameterValue) Then remove = True
                     End Select
                 End If
                 

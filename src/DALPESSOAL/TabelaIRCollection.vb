@@ -20,7 +20,7 @@ Namespace LorroTix.DALPESSOAL
 
                     Dim remove As Boolean = False
 
-                    Dim prop As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(item.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(item.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(obj, Nothing)
 

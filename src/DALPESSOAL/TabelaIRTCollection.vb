@@ -29,12 +29,12 @@ Namespace LorroTix.DALPESSOAL
                 For Each whereTest As Where In wheres
                     Dim found As Boolean = False
 
-                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereTest.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereTest.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         Dim val As Object = pInfo.GetValue(item, Nothing)
                         Select Case whereTest.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(whereTest.ParameterValue) Then
+                                If Not Object.Equals(val, whereTest.ParameterValue) Then
                                     ' A mismatch on an equality test marks the item for removal.
                                     ' Only Equals tests remove anything; an item under any other
                                     ' comparison stays.

@@ -28,7 +28,7 @@ Public Class TabelaSubsidioFamiliarCollection
                 ' The where's ColumnName must match a public property name of the item exactly,
                 ' case included. Note that the key column is "PK_TabelaSubsidioFamiliar" while the
                 ' property is "Pk_TabelaSubsidioFamiliar".
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propertyValue = pi.GetValue(item, Nothing)
                     ' Only Equals comparisons are applied. A where with any other comparison never
@@ -38,7 +38,7 @@ Public Class TabelaSubsidioFamiliarCollection
                             ' Object.Equals on a boxed value also compares types. A boxed Integer
                             ' 2020 from AnoCivil does not equal a Long 2020 or the string "2020",
                             ' so the item is removed.
-                            If Not propertyValue.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(propertyValue, where.ParameterValue) Then
                                 remove = True
                             End If
                             Exit Select

@@ -31,7 +31,7 @@ Public Class TempoServicoFaltaApagadaDCCollection
                 Dim shouldRemove As Boolean = False
                 ' Each criterion's ColumnName must be the name of a readable public property of
                 ' the item.
-                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     ' Only Equals criteria can remove an item; any other comparison keeps it.
@@ -40,7 +40,7 @@ Public Class TempoServicoFaltaApagadaDCCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals is type-sensitive: an Integer value 5 does not equal a Long
                             ' value 5, so that item is removed.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     	    

@@ -39,7 +39,7 @@ Public Class VencimentoOutraMoedaConfigCollection
                 Dim remove As Boolean = False
                 ' Matched against property names, case-sensitively. The property is Fk_Escola,
                 ' while the database column is FK_Escola.
-                Dim p As PropertyInfo = (item.GetType().GetProperty(column.ColumnName))
+                Dim p As PropertyInfo = (item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase))
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)
 
@@ -48,7 +48,7 @@ Public Class VencimentoOutraMoedaConfigCollection
                             ' Boxed Equals compares the type as well as the value, so an Integer 5
                             ' does not equal a Long 5. ParameterValue must have the property's own
                             ' type.
-                            If Not value.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(value, column.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -21,13 +21,13 @@ Public Class VencimentoOutraMoedaValorCollection
             Dim item As VencimentoOutraMoedaValor = Me(i)
             For Each column As Where In wheres
                 Dim remove As Boolean = False
-                Dim p As PropertyInfo = (item.GetType().GetProperty(column.ColumnName))
+                Dim p As PropertyInfo = (item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase))
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)
 
                     Select Case column.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(value, column.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

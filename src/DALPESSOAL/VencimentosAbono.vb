@@ -28,7 +28,7 @@ Namespace LorroTix.DALPESSOAL
 				' Criteria come from wheres; with none set, every item stays.
 				For Each test As SubSonic.Where In wheres
 					Dim mismatch As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case test.Comparison
@@ -36,7 +36,7 @@ Namespace LorroTix.DALPESSOAL
 								' Only Equals criteria can remove an item; any other comparison
 								' leaves it in. Equals on boxed values also compares types, so an
 								' Integer property of 5 does not match a Long parameter of 5.
-								If Not val.Equals(test.ParameterValue) Then
+								If Not Object.Equals(val, test.ParameterValue) Then
 									mismatch = True
 								End If
 						End Select

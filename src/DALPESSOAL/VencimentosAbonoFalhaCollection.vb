@@ -26,12 +26,12 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As VencimentosAbonoFalha = Me(i)
 				For Each test As SubSonic.Where In wheres
 					Dim mismatch As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case test.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(test.ParameterValue) Then
+								If Not Object.Equals(val, test.ParameterValue) Then
 									mismatch = True
 								End If
 						End Select

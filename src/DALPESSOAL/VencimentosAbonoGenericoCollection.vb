@@ -17,7 +17,7 @@ Public Class VencimentosAbonoGenericoCollection
             ' One failing condition is enough to remove the record, so the conditions are combined
             ' with AND.
             For Each where As Where In Me.wheres
-                Dim pi As Reflection.PropertyInfo = rec.[GetType]().GetProperty(where.ColumnName)
+                Dim pi As Reflection.PropertyInfo = rec.[GetType]().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim colValue As Object = pi.GetValue(rec, Nothing)
                     Dim val As Object = where.ParameterValue

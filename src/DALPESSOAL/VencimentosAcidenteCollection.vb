@@ -24,13 +24,13 @@ Namespace LorroTix.DALPESSOAL
 					' condition. Only Equals comparisons can remove anything.
 					Dim removeItem As Boolean = False
 					'make a property object for the column in question
-					Dim _propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+					Dim _propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If _propInfo.CanRead Then
 						Dim propValue As Object = _propInfo.GetValue(item, Nothing)
 						'Select a comparison operation
 						Select Case whereItem.Comparison
 							Case Comparison.Equals
-								If Not propValue.Equals(whereItem.ParameterValue) Then
+								If Not Object.Equals(propValue, whereItem.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

@@ -29,14 +29,14 @@ Namespace LorroTix.DALPESSOAL
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
                 ' ColumnName must match a property name exactly.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case Where.Comparison
                          Case Comparison.Equals
                              ' Boxed Equals also compares types, so Integer 5 against Long 5 fails
                              ' and the item is removed.
-                             if Not (val.Equals(Where.ParameterValue)) then remove = true
+                             if Not (Object.Equals(val, Where.ParameterValue)) then remove = true
                     End Select
                 End If
                 If remove Then

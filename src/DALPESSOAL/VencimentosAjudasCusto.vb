@@ -658,7 +658,7 @@ Public Class VencimentosAjudasCustoExameCollection
                 Dim remove As Boolean = False
                 ' The property is looked up by where.ColumnName, so that value must be a public
                 ' property name of VencimentosAjudasCustoExame, not a database column name.
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If p.CanRead Then
                     Dim val As Object = p.GetValue(item, Nothing)
@@ -668,7 +668,7 @@ Public Class VencimentosAjudasCustoExameCollection
                     Select Case where.Comparison
 
                         Case Comparison.Equals
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
 

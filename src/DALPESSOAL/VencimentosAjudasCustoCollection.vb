@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
 
 					' The column name of each condition is looked up as a property name on the
 					' item.
-					Dim prop As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim propVal As Object = prop.GetValue(item, Nothing)
@@ -45,7 +45,7 @@ Namespace LorroTix.DALPESSOAL
 						' does not equal a Long 5.
 						Select Case where.Comparison
 							Case Comparison.Equals
-								If Not propVal.Equals(where.ParameterValue) Then
+								If Not Object.Equals(propVal, where.ParameterValue) Then
 									remove = True
 								End If
 						End Select

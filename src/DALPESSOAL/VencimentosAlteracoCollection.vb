@@ -19,13 +19,13 @@ Public Class VencimentosAlteracoCollection
       For i As Integer = Me.Count - 1 To 0 Step -1
          Dim item As VencimentosAlteraco = Me(i)
          For Each col As SubSonic.Where In Me.wheres
-            If (item.GetType().GetProperty(col.ColumnName).CanRead) Then
-               Dim val = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+            If (item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead) Then
+               Dim val = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
                Select Case col.Comparison
                   Case SubSonic.Comparison.Equals
                      ' Only Equals conditions filter. Boxed Equals also compares types, so Integer
                      ' 5 does not equal Long 5.
-                     If Not val.Equals(col.ParameterValue) Then
+                     If Not Object.Equals(val, col.ParameterValue) Then
                         Me.Remove(item)
                         Exit For
                      End If

@@ -11,14 +11,14 @@ Public Class VencimentosApagadoCollection
             Dim item As VencimentosApagado = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions filter; other comparison types keep the item.
                     Select Case whereItem.Comparison
                         Case Comparison.Equals
-                            If Not propValue.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(propValue, whereItem.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

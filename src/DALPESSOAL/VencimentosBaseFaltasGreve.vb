@@ -27,7 +27,7 @@ Public Class VencimentosBaseFaltasGreveCollection
                 Dim found As Boolean = False
                 ' The where's column name is looked up as a property name of the item, so it must
                 ' match the property name exactly.
-                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; any other comparison keeps it.
@@ -36,7 +36,7 @@ Public Class VencimentosBaseFaltasGreveCollection
                             ' Object.Equals checks the boxed type as well as the value, so an
                             ' Integer property compared with a Long parameter of the same number
                             ' counts as a mismatch.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 found = True
                             End If
                     End Select

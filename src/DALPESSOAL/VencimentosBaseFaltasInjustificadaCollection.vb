@@ -22,14 +22,14 @@ Public Class VencimentosBaseFaltasInjustificadaCollection
             Dim item As VencimentosBaseFaltasInjustificada = Me(i)
             For Each w As SubSonic.Where In wheres
                 Dim found As Boolean = False
-                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Equals also checks the boxed type, so a value of the same number but
                             ' another type still counts as a mismatch.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 found = True
                             End If
                     End Select

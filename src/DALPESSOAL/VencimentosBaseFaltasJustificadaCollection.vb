@@ -26,7 +26,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As VencimentosBaseFaltasJustificada = Me(i)
 				For Each w As Where In wheres
 					Dim toRemove As Boolean = False
-					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim value As Object = prop.GetValue(item, Nothing)
@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
 						' comparison keeps it. The first failing where removes the item.
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not value.Equals(w.ParameterValue) Then
+								If Not Object.Equals(value, w.ParameterValue) Then
 									toRemove = True
 								End If
 						End Select

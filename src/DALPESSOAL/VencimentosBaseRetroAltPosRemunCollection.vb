@@ -23,14 +23,14 @@ Public Class VencimentosBaseRetroAltPosRemunCollection
             Dim item As VencimentosBaseRetroAltPosRemun = Me(i)
             For Each whereClause As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereClause.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim propertyValue As [Object] = pi.GetValue(item, Nothing)
                     ' Only Equals clauses can remove an item; other comparisons keep it.
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not propertyValue.Equals(whereClause.ParameterValue) Then
+                            If Not [Object].Equals(propertyValue, whereClause.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -21,7 +21,7 @@ Namespace LorroTix.DALPESSOAL
                 item = Me.Item(index)
                 For Each col As Where In wheres
                     Dim isMatch As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item. Other comparisons leave it in
@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' An item is removed when its value differs, so only items equal
                                 ' on every Equals condition remain.
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

@@ -20,12 +20,12 @@ Namespace LorroTix.DALPESSOAL
 				item = Me(i)
 				For Each w As Where In wheres
 					Dim shouldDelete As Boolean = False
-					Dim propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+					Dim propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propInfo.CanRead Then
 						Dim itemValue As Object = propInfo.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case Comparison.Equals
-								If (Not itemValue.Equals(w.ParameterValue)) Then
+								If (Not Object.Equals(itemValue, w.ParameterValue)) Then
 									shouldDelete = True
 								End If
 							Case Else

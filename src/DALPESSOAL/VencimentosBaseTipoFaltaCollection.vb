@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
                 For Each Where As Where In wheres
                     Dim exclude As Boolean = False
                     ' Each criterion's column name must match a public property name of the item.
-                    Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim prop As PropertyInfo = item.GetType().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim _val As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison

@@ -25,14 +25,14 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As VencimentosBolsaEstudo = Me(i)
                 For Each w As Where In wheres
                     Dim shouldRemove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals also compares types, so an Integer 5 never matches
                                 ' a Long 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             Case Else

@@ -15,7 +15,7 @@ Namespace LorroTix.DALPESSOAL
 					
 					' The property is looked up by the exact ColumnName text of the condition,
 					' through reflection on the item's runtime type.
-					Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propInfo.CanRead Then
 						Dim propertyValue As Object = propInfo.GetValue(item, Nothing)
 						
@@ -25,7 +25,7 @@ Namespace LorroTix.DALPESSOAL
 							' value, so only rows equal to every Equals condition stay.
 							' Comparisons other than Equals never set isMatch and so never drop a
 							' row.
-							If Not propertyValue.Equals(where.ParameterValue) Then
+							If Not Object.Equals(propertyValue, where.ParameterValue) Then
 								isMatch = True
 							End If
 						End Select

@@ -30,7 +30,7 @@ Public Class VencimentosDescontosADSECollection
                 Dim breakOut As Boolean = False
                 ' The property is looked up by the criterion's column name as written. Only a
                 ' property with exactly that name is found.
-                Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName)
+                Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
@@ -43,7 +43,7 @@ Public Class VencimentosDescontosADSECollection
                             ' Object.Equals on boxed values needs the same type as well as the
                             ' same number. An Integer property holding 5 does not equal a Long
                             ' parameter of 5, so that item would be removed.
-                            If Not value.Equals(_where.ParameterValue) Then
+                            If Not Object.Equals(value, _where.ParameterValue) Then
                                 breakOut = True
                             End If
                     End Select

@@ -28,14 +28,14 @@ Namespace LorroTix.DALPESSOAL
                 For Each _where As Where In Me.wheres
                     Dim remove As Boolean = False
 
-                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName)
+                    Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If propertyInfo.CanRead Then
                         Dim value As Object = propertyInfo.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; other comparisons keep it.
                         Select Case _where.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(_where.ParameterValue) Then
+                                If Not Object.Equals(value, _where.ParameterValue) Then
                                     remove = True
                                 End If
 

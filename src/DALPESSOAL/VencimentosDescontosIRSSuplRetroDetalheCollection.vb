@@ -23,14 +23,14 @@ Namespace LorroTix.DALPESSOAL
 
         For Each Where As Where In Wheres
           Dim remove As Boolean = False
-          Dim pi As System.Reflection.PropertyInfo = VencimentosDescontosIRSSuplRetroDetalhe.GetType().GetProperty(Where.ColumnName)
+          Dim pi As System.Reflection.PropertyInfo = VencimentosDescontosIRSSuplRetroDetalhe.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
           If pi.CanRead Then
             Dim val As Object = pi.GetValue(VencimentosDescontosIRSSuplRetroDetalhe, Nothing)
 
             ' Only Equals conditions remove rows; any other comparison leaves the row in place.
             Select Case Where.Comparison
               Case SubSonic.Comparison.Equals
-                If Not val.Equals(Where.ParameterValue) Then
+                If Not Object.Equals(val, Where.ParameterValue) Then
                   remove = True
                 End If
             End Select

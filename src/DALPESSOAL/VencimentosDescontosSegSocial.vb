@@ -35,7 +35,7 @@ Public Class VencimentosDescontosSegSocialCollection
                 Dim bTest As Boolean = False
                 ' The condition's column name is looked up as a property name on the record class,
                 ' so the two must match.
-                Dim propInfo As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInfo As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
@@ -44,7 +44,7 @@ Public Class VencimentosDescontosSegSocialCollection
                             ' This is Object.Equals on boxed values, so the parameter must have
                             ' the property's own type. A boxed Integer 5 does not equal a boxed
                             ' Long 5, and that item would be removed.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 bTest = True
                             End If
                     End Select

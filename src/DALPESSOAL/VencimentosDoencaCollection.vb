@@ -28,13 +28,13 @@ Public Class VencimentosDoencaCollection
             Dim item As VencimentosDoenca = Me(i)
             For Each w As Where In wheres
                 Dim bTest As Boolean = False
-                Dim propInfo As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInfo As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 bTest = True
                             End If
                     End Select

@@ -28,13 +28,13 @@ Namespace LorroTix.DALPESSOAL
                     Dim remove As Boolean = False
                     ' The condition name must match a public property name of the item type
                     ' exactly, including case.
-                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         Select Case condition.Comparison
                             Case Comparison.Equals
-                                If val.Equals(condition.ParameterValue) = False Then
+                                If Object.Equals(val, condition.ParameterValue) = False Then
                                     remove = True
                                 End If
                         End Select

@@ -17,12 +17,12 @@ Public Class VencimentosEmpregoInsercaoCollection
             Dim item As VencimentosEmpregoInsercao = Me(i)
             For Each colvalue As SubSonic.Where In Me.wheres
                 Dim remove as Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item,nothing)
                     Select Case colvalue.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(colvalue.ParameterValue) Then
+                            If Not Object.Equals(val, colvalue.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -24,13 +24,13 @@ Public Class VencimentosGratificacoCollection
             For Each w As Where In wheres
                 Dim bln As Boolean = False
                 'get the property
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim columnValue As Object = propInfo.GetValue(item, Nothing)
                     Dim compare As Comparison = w.Comparison
                     Select Case compare
                         Case Comparison.Equals
-                            If Not columnValue.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(columnValue, w.ParameterValue) Then
                                 bln = True
                             End If
                     End Select

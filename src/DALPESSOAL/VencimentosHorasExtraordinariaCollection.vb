@@ -31,12 +31,12 @@ Public Class VencimentosHorasExtraordinariaCollection
                 Dim isMatch As Boolean = False
                 ' The clause's column name must match a public property name exactly, case
                 ' included.
-                Dim propertyInfo As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim propertyInfo As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim val As Object = propertyInfo.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

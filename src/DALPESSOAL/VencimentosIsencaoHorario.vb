@@ -22,7 +22,7 @@ Public Class VencimentosIsencaoHorarioCollection
                 Dim found As Boolean = False
                 ' ColumnName must name a public property of the item, because the value is read by
                 ' reflection.
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case wt.Comparison
@@ -30,7 +30,7 @@ Public Class VencimentosIsencaoHorarioCollection
                             ' This compares boxed values, so both type and value must match: an
                             ' Integer property holding 5 is not equal to a Long parameter 5, and
                             ' that item is removed.
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -17,14 +17,14 @@ Public Class VencimentosOperacoesExtraCollection
             Dim item As VencimentosOperacoesExtra = Me(i)
             For Each wt As Where In Me.wheres
                 Dim found As Boolean = False
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case wt.Comparison
                         Case Comparison.Equals
                             ' Boxed comparison, so type and value must both match: an Integer 5
                             ' differs from a Long 5.
-                            If Not val.Equals(wt.ParameterValue) Then
+                            If Not Object.Equals(val, wt.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -35,7 +35,7 @@ Public Class VencimentosOrgaosSociaiCollection
                         Case Comparison.Equals
                             ' Equals compares the boxed types too, so an Integer 5 against a Long
                             ' 5 counts as a mismatch and removes the item.
-                            If Not (val.Equals(wc.ParameterValue)) Then
+                            If Not (Object.Equals(val, wc.ParameterValue)) Then
                                 found = True
                             End If
                     End Select

@@ -23,14 +23,14 @@ Public Class VencimentosOutrasPensoCollection
             Dim obj As VencimentosOutrasPenso = Me(i)
             For Each constraint As Where In wheres
                 Dim match As Boolean = False
-                Dim ptype As Reflection.PropertyInfo = obj.[GetType]().GetProperty(constraint.ColumnName)
+                Dim ptype As Reflection.PropertyInfo = obj.[GetType]().GetProperty(constraint.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If ptype.CanRead Then
                     Dim propVal As Object = ptype.GetValue(obj, Nothing)
                     Select Case constraint.Comparison
                         Case Comparison.Equals
                             ' Here match means the value differs, so items that fail any equality
                             ' constraint are removed.
-                            If Not propVal.Equals(constraint.ParameterValue) Then
+                            If Not Object.Equals(propVal, constraint.ParameterValue) Then
                                 match = True
                             End If
                             Exit Select

@@ -24,13 +24,13 @@ Namespace LorroTix.DALPESSOAL
 
                 For Each where As SubSonic.Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim prop As Reflection.PropertyInfo = tObj.GetType().GetProperty(where.ColumnName)
+                    Dim prop As Reflection.PropertyInfo = tObj.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim columnValue As Object = prop.GetValue(tObj, Nothing)
                         Select Case where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not columnValue.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(columnValue, where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

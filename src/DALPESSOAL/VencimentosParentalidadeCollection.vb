@@ -33,7 +33,7 @@ Namespace LorroTix.DALPESSOAL
 					Dim itemType = item.GetType()
 					' The Where column name is looked up as a property name on the item, so it
 					' must match the property name.
-					Dim myProperty = itemType.GetProperty(col.ColumnName)
+					Dim myProperty = itemType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If Not myProperty.CanRead Then
 						Continue For
 					End If
@@ -41,7 +41,7 @@ Namespace LorroTix.DALPESSOAL
 					Select Case col.Comparison
 						
 						Case SubSonic.Comparison.Equals
-							If Not val.Equals(col.ParameterValue) Then remove = True								
+							If Not Object.Equals(val, col.ParameterValue) Then remove = True								
 							Exit Select
 						
 					End Select				

@@ -28,7 +28,7 @@ Namespace LorroTix.DALPESSOAL
 					Dim shouldRemove As Boolean = False
 					' The condition's ColumnName is looked up as a public property name on the
 					' item, so it has to match that property's name exactly, including case.
-					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case condition.Comparison
@@ -38,7 +38,7 @@ Namespace LorroTix.DALPESSOAL
 								' Object.Equals compares the boxed runtime types as well as the
 								' values. An Integer property holding 5 is not equal to a Long
 								' parameter value of 5, so that item would be removed.
-								If Not val.Equals(condition.ParameterValue) Then
+								If Not Object.Equals(val, condition.ParameterValue) Then
 									shouldRemove = True
 								End If
 							Case Else

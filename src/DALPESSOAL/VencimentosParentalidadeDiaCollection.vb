@@ -31,12 +31,12 @@ Public Class VencimentosParentalidadeDiaCollection
             For Each wh As SubSonic.Where In Me.wheres
                 Dim compared As Boolean = False
                 ' The property name is matched case-sensitively.
-                Dim setting As System.Reflection.PropertyInfo = (item.[GetType]().GetProperty(wh.ColumnName))
+                Dim setting As System.Reflection.PropertyInfo = (item.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase))
                 If setting.CanRead Then
                     Dim val As Object = setting.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 compared = True
                             End If
                     End Select

@@ -18,12 +18,12 @@ Public Class VencimentosParentalidadeMeseCollection
             ' Only Equals conditions remove items; other comparisons keep them.
             For Each w As Where In wheres
                 Dim bRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 bRemove = True
                             End If
                     End Select

@@ -17,7 +17,7 @@ Public Class VencimentosPessoalLimpezaCollection
 			Dim item As VencimentosPessoalLimpeza = Me(i)
 			For Each whereClause As Where In wheres
 				Dim removeItem As Boolean = False
-				Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+				Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 			
 				If propInfo.CanRead Then
 					Dim val As Object = propInfo.GetValue(item, Nothing)

@@ -26,12 +26,12 @@ Public Class VencimentosPremioDesempenhoCollection
             For Each w As Where In wheres
                 Dim shouldRemove As Boolean = False
                 ' The property is looked up by ColumnName, so the condition must name a property.
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

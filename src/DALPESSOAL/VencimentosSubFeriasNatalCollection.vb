@@ -24,14 +24,14 @@ Namespace LorroTix.DALPESSOAL
                 For Each Where As Where In wheres
                     Dim remove As Boolean = False
                     ' ColumnName is looked up as a property name on the item.
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
                                 ' Object.Equals also compares types, so an Integer 5 does not
                                 ' equal a Long 5.
-                                If Not val.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(val, Where.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -29,7 +29,7 @@ Namespace LorroTix.DALPESSOAL
 					Dim remove As Boolean = False
 					' The lookup is by property name and is case-sensitive, so the Where must use
 					' "Fk_Vencimento", not the column name "FK_Vencimento".
-					Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+					Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If column.CanRead Then
 						Dim value = column.GetValue(item, Nothing)
 						' Only Equals comparisons can remove an item; every other comparison
@@ -41,7 +41,7 @@ Namespace LorroTix.DALPESSOAL
 								' parameter must have the property's exact type. Nullable getters
 								' return 0 or 1900-01-01 for null, so filtering on 0 also keeps
 								' rows whose column is null.
-								If Not value.Equals(colvalue.ParameterValue) Then
+								If Not Object.Equals(value, colvalue.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -24,14 +24,14 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As VencimentosSubResidencium = Me(i)
 				For Each colvalue As Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+					Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If column.CanRead Then
 						Dim value = column.GetValue(item, Nothing)
 						Select Case colvalue.Comparison
 							Case Comparison.Equals
 								' Type-sensitive equality: the parameter must have the property's
 								' exact type, and a null column read as 0 matches 0.
-								If Not value.Equals(colvalue.ParameterValue) Then
+								If Not Object.Equals(value, colvalue.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -21,14 +21,14 @@ Public Class VencimentosSubTurnoCollection
                 Dim isMatch As Boolean = False
                 ' This lookup is case-sensitive, so the where column name must match the property
                 ' name's casing exactly.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
                             ' A row is removed when its value differs from the parameter of any
                             ' Equals condition.
-                            If Not value.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(value, where.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
                 For Each wh As Where In wheres
                     Dim remove As Boolean = False
                     ' ColumnName must match a public property name of the item type.
-                    Dim propinfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName)
+                    Dim propinfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propinfo.CanRead Then
                         Dim colValue As Object = propinfo.GetValue(item, Nothing)
                         ' Only Equals comparisons are evaluated. Clauses with any other comparison

@@ -30,7 +30,7 @@ Public Class VencimentosSubsidioFamiliarCollection
                 Dim remove As Boolean = False
                 ' The lookup uses the condition's column name as a property name, so it must match
                 ' a property of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 
                 If pi.CanRead Then
@@ -41,7 +41,7 @@ Public Class VencimentosSubsidioFamiliarCollection
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals on boxed values also compares types. For example, an
                             ' Integer 5 does not equal a Long 5, so the item would be removed.
-                            If Not val.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(val, test.ParameterValue) Then
 
                                 remove = True
                             End If

@@ -17,13 +17,13 @@ Public Class VencimentosSubsidioRefeicaoCollection
             Dim item As VencimentosSubsidioRefeicao = Me(i)
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
                     ' Only Equals is checked; other comparisons never remove an item.
                     Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -34,7 +34,7 @@ Namespace LorroTix.DALPESSOAL
 
                     Dim remove As Boolean = False
                     ' Each condition's ColumnName must match a property name on the item.
-                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then
 
@@ -43,7 +43,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Boxed equality requires the same type. An Integer 5 is not equal
                                 ' to a Long 5.
-                                If Not itemValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(itemValue, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

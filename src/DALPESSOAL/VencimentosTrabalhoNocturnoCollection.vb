@@ -31,7 +31,7 @@ Namespace LorroTix.DALPESSOAL
                     Dim bRemove As Boolean = False
                     ' wt.ColumnName must equal a public property name of the item, with matching
                     ' case.
-                    Dim pItem As System.Reflection.PropertyInfo = Item.GetType().GetProperty(wt.ColumnName)
+                    Dim pItem As System.Reflection.PropertyInfo = Item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pItem.CanRead Then
                         Dim val As Object = pItem.GetValue(Item, Nothing)
                         ' Only Equals conditions are applied. Items are kept whatever any other
@@ -40,7 +40,7 @@ Namespace LorroTix.DALPESSOAL
                             Case Comparison.Equals
                                 ' Equals also compares the boxed types. An Integer 5 does not
                                 ' equal a Long 5 parameter, so that item is removed.
-                                If Not val.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(val, wt.ParameterValue) Then
 
                                     bRemove = True
 

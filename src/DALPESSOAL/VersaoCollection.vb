@@ -17,7 +17,7 @@ Namespace LorroTix.DALPESSOAL
                 item = Me.Item(i)
                 For Each L As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(L.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(L.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         'Compare the values
                         Dim value As Object = pi.GetValue(item, Nothing)
@@ -25,7 +25,7 @@ Namespace LorroTix.DALPESSOAL
                             Case SubSonic.Comparison.Equals
                                 ' Equals on boxed values also compares type, so a Long 5 does not
                                 ' match an Integer 5.
-                                If Not value.Equals(L.ParameterValue) Then
+                                If Not Object.Equals(value, L.ParameterValue) Then
                                     remove = True
                                 End If
                             Case Else

@@ -23,14 +23,14 @@ Namespace LorroTix.DALPESSOAL
 					Dim found As Boolean = False
 					' The where's ColumnName is resolved by reflection as a property name on the
 					' item, so it must match the property's spelling.
-					Dim colValue As PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName)
+					Dim colValue As PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If colValue.CanRead Then
 						Dim val As Object = colValue.GetValue(item, Nothing)
 						' Only Equals conditions are evaluated. A condition with any other
 						' comparison leaves the item in place.
 						Select Case wh.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(wh.ParameterValue) Then
+								If Not Object.Equals(val, wh.ParameterValue) Then
 									found = True
 								End If
 						End Select

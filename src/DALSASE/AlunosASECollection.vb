@@ -20,14 +20,14 @@ Public Class AlunosASECollection
             Dim item As AlunosASE = Me(i)
             For Each col As SubSonic.Where In wheres
                 Dim compare As Boolean = False
-                Dim val As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(col.ColumnName)
+                Dim val As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If val.CanRead Then
                     Dim testval As Object = val.GetValue(item, Nothing)
                     Select Case col.Comparison
                         ' Only Equals criteria are applied; a criterion with any other comparison
                         ' never removes an item.
                         Case SubSonic.Comparison.Equals
-                            If Not testval.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(testval, col.ParameterValue) Then
                                 compare = True
                             End If
                     End Select

@@ -28,13 +28,13 @@ Namespace LorroTix.DALSASE
                     Dim removeItem As Boolean = False
                     ' GetProperty matches the where column name against property names
                     ' case-sensitively.
-                    Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereTest.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereTest.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
                         Select Case whereTest.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(whereTest.ParameterValue) Then
+                                If Not Object.Equals(val, whereTest.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

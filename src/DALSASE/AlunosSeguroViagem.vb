@@ -33,7 +33,7 @@ Public Class AlunosSeguroViagemCollection
             Dim obj As AlunosSeguroViagem = Me(i)
             For Each ett As SubSonic.Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(ett.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(ett.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     ' The comparison is Object.Equals on the boxed property value, so a parameter
                     ' of another type (a Long against an Integer column) never counts as equal.
@@ -43,7 +43,7 @@ Public Class AlunosSeguroViagemCollection
                             ' Only Equals conditions act; any other comparison never removes an
                             ' item. Despite its name, isMatch marks a mismatch, and a mismatch
                             ' removes the item.
-                            If Not val.Equals(ett.ParameterValue) Then
+                            If Not Object.Equals(val, ett.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -32,14 +32,14 @@ Public Class AlunosTransportadoCollection
             Dim obj As AlunosTransportado = Me(i)
             For Each ett As SubSonic.Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(ett.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(ett.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(obj, Nothing)
                     Select Case ett.Comparison
                         Case Comparison.Equals
                             ' Only Equals conditions act; any other comparison never removes an
                             ' item. An item stays only when every Equals condition matches.
-                            If Not val.Equals(ett.ParameterValue) Then
+                            If Not Object.Equals(val, ett.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Public Class AnaliseFinanceiraAuxiliosEconomicoCollection
             For Each whereClause As Where In wheres
                 Dim removeItem As Boolean = False
             
-                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only an Equals comparison can drop an item. Any other comparison leaves it

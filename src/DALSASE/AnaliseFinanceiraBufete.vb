@@ -30,13 +30,13 @@ Namespace LorroTix.DALSASE
 					Dim isMatch As Boolean = False
 					' The property is looked up by the where's column name, so that name must
 					' match a public property of the record exactly.
-					Dim property_ As Reflection.PropertyInfo = obj.GetType().GetProperty(colWhere.ColumnName)
+					Dim property_ As Reflection.PropertyInfo = obj.GetType().GetProperty(colWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If property_.CanRead Then
 						Dim v1 As Object = property_.GetValue(obj, Nothing)
 						Select Case colWhere.Comparison
 							Case Comparison.Equals
 								Dim v2 As Object = colWhere.ParameterValue
-								If Not v1.Equals(v2) Then
+								If Not Object.Equals(v1, v2) Then
 									' Here "match" means the value differs, which marks the item
 									' for removal.
 									isMatch = True 

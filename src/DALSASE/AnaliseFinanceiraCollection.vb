@@ -26,7 +26,7 @@ Namespace LorroTix.DALSASE
 				' never remove anything.
 				For Each w As Where In wheres 
 					Dim bRemove As Boolean = False
-					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)         
 						Select Case w.Comparison							
@@ -34,7 +34,7 @@ Namespace LorroTix.DALSASE
 								' Equals on the boxed value is type-sensitive, so the parameter
 								' must have the property's exact type. An Integer 5 does not match
 								' a Long 5 or "5".
-								If Not val.Equals(w.ParameterValue)                           
+								If Not Object.Equals(val, w.ParameterValue)                           
 									bREmove = True
 								End If								
 						End Select

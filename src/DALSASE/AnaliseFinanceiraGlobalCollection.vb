@@ -24,13 +24,13 @@ Namespace LorroTix.DALSASE
 				obj = Me(i)
 				For Each colWhere As Where In Me.wheres
 					Dim isMatch As Boolean = False
-					Dim property_ As Reflection.PropertyInfo = obj.GetType().GetProperty(colWhere.ColumnName)
+					Dim property_ As Reflection.PropertyInfo = obj.GetType().GetProperty(colWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If property_.CanRead Then
 						Dim v1 As Object = property_.GetValue(obj, Nothing)
 						Select Case colWhere.Comparison
 							Case Comparison.Equals
 								Dim v2 As Object = colWhere.ParameterValue
-								If Not v1.Equals(v2) Then
+								If Not Object.Equals(v1, v2) Then
 									isMatch = True 
 								End If
 						End Select

@@ -40,14 +40,14 @@ Public Class AnaliseFinanceiraLeiteEscolarCollection
                 Dim remove As Boolean = False
                 ' The property is looked up by the condition's column name, using the default
                 ' case-sensitive match of GetProperty.
-                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(o, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Equals on boxed values also compares their types, so a boxed Integer
                             ' 5 does not equal a boxed Long 5, and the item is removed.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -29,7 +29,7 @@ Namespace LorroTix.DALSASE
 
                 For Each column As SubSonic.Where In Me.wheres
                     Dim removeRow As Boolean = False
-                    Dim colValue As PropertyInfo = rowObj.[GetType]().GetProperty(column.ColumnName)
+                    Dim colValue As PropertyInfo = rowObj.[GetType]().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If colValue.CanRead Then
                         Dim val As Object = colValue.GetValue(rowObj, Nothing)
@@ -39,7 +39,7 @@ Namespace LorroTix.DALSASE
                                 ' Boxed Equals also compares types. For example, an Integer 5 does
                                 ' not equal a Long 5, so a condition value of another type drops
                                 ' the row.
-                                If val.Equals(column.ParameterValue) Then
+                                If Object.Equals(val, column.ParameterValue) Then
                                     'nothing
 
                                 Else

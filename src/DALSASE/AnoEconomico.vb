@@ -31,7 +31,7 @@ Public Class AnoEconomicoCollection
                 ' The lookup is by .NET property name and is case-sensitive. Each where's column
                 ' name must therefore match a public property of this class exactly, such as
                 ' "Pk_AnoEconomico" rather than the column name "PK_AnoEconomico".
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals is applied. A where with any other comparison never
@@ -41,7 +41,7 @@ Public Class AnoEconomicoCollection
                             ' Object.Equals compares type as well as value. A boxed Integer 2024
                             ' does not equal a boxed Long 2024, so the parameter value must have
                             ' the property's own type.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Public Class AnoEconomicoTrimestreCollection
                 Dim found As Boolean = False
                 ' wh.ColumnName must be a property name of AnoEconomicoTrimestre, since it is
                 ' looked up by reflection, not as a column.
-                Dim compareTo As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim compareTo As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If compareTo.CanRead Then
                     Dim val As Object = compareTo.GetValue(item, Nothing)
@@ -35,7 +35,7 @@ Public Class AnoEconomicoTrimestreCollection
                     ' removal.
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 found = True
                             End If
 

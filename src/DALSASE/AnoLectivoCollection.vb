@@ -21,13 +21,13 @@ Namespace LorroTix.DALSASE
                 For Each condition As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
                     ' The property is looked up by the condition's column name.
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         ' Only Equals is evaluated; other comparisons never remove an item.
                         Select Case condition.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(value, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                                 Exit Select

@@ -30,7 +30,7 @@ Public Class ArmazemCollection
                 ' The property is looked up by the condition's column name with the default
                 ' case-sensitive reflection lookup, so the name must match a property name
                 ' exactly.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
@@ -41,7 +41,7 @@ Public Class ArmazemCollection
                             ' holding 5. Nullable integer, boolean and date columns read through
                             ' their typed getters as 0, False or 1 Jan 1900 when null, so a
                             ' condition on those values also matches null rows.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                             

@@ -23,7 +23,7 @@ Public Class ArmazemLeiteEscolarUtilizadorCollection
             
             For Each where As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
@@ -31,7 +31,7 @@ Public Class ArmazemLeiteEscolarUtilizadorCollection
                         Case SubSonic.Comparison.Equals
                             ' Boxed values compare type too, so the condition value must have the
                             ' property's exact type to match.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                             

@@ -34,7 +34,7 @@ Namespace LorroTix.DALSASE
                     ' ColumnName must match a public property name of Balanco exactly, including
                     ' case, because GetProperty is called with default binding. The PK_ and FK_
                     ' names in Columns differ in case from the property names.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim compareTo As Object = pi.GetValue(item, Nothing)
                         ' Only Equals criteria remove items. A where using any other comparison
@@ -45,7 +45,7 @@ Namespace LorroTix.DALSASE
                                 ' ParameterValue must have the property's type. Comparing an
                                 ' Integer property holding 5 with a Long 5 does not match, and the
                                 ' item is removed.
-                                If Not compareTo.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(compareTo, column.ParameterValue) Then
                                     remove__1 = True
                                 End If
                                 ' to add more just make a new Case and write your filter

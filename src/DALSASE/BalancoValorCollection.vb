@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
                     ' The clause column name is looked up through reflection as a property name,
                     ' and the lookup is case-sensitive. It has to match a property of BalancoValor
                     ' exactly, not a database column name.
-                    Dim prop As System.Reflection.PropertyInfo = BalancoValor.[GetType]().GetProperty(wh.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = BalancoValor.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         val = prop.GetValue(BalancoValor, Nothing)
 
@@ -44,7 +44,7 @@ Namespace LorroTix.DALSASE
                                 ' Object.Equals on boxed values compares type as well as value. An
                                 ' Integer property matched against a Long parameter holding the
                                 ' same number counts as different, and the item is removed.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -29,14 +29,14 @@ Namespace LorroTix.DALSASE
                 For Each wh as Where In wheres
                     Dim columnValue As Boolean = False
                     ' ColumnName must be a property name of BolsaMerito, matched case-sensitively.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     if pi.CanRead then
                         Dim val As Object = pi.GetValue(item,nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
                                 ' The parameter must have the property's exact type for Equals to
                                 ' match.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     columnValue = true
                                 End If
                         End Select

@@ -26,7 +26,7 @@ Public Class BonificacoCollection
 
             For Each col As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim testVal As Object = prop.GetValue(item, Nothing)
@@ -35,7 +35,7 @@ Public Class BonificacoCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares types. For example, Integer 5 does not
                             ' equal Long 5 or the string "5".
-                            If Not testVal.Equals(col.ParameterValue) Then shouldRemove = True
+                            If Not Object.Equals(testVal, col.ParameterValue) Then shouldRemove = True
                             Exit Select
                     End Select
                 End If

@@ -16,13 +16,13 @@ Public Class BonificacoesEscaloCollection
 			Dim item As BonificacoesEscalo = Me(i)
 			For Each w As Where In wheres
 				Dim remove As Boolean = False
-				Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 					Dim val As Object = prop.GetValue(item, Nothing)
 					Select Case w.Comparison
 						Case Comparison.Equals
 							' Boxed Equals needs matching types: Integer 1 differs from Long 1.
-							If Not val.Equals(w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								remove = True
 							End If
 					End Select

@@ -21,14 +21,14 @@ Public Class CandidaturaCollection
                 Dim remove As Boolean = False
 
                 ' ColumnName is used as a case-sensitive Candidatura property name.
-                Dim property_ As System.Reflection.PropertyInfo = item.GetType().GetProperty([where].ColumnName)
+                Dim property_ As System.Reflection.PropertyInfo = item.GetType().GetProperty([where].ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_.CanRead Then
                     Dim propertyValue As Object = property_.GetValue(item, Nothing)
                     Select Case [where].Comparison
                         Case Comparison.Equals
                             ' Boxed Equals also compares types: an Integer 5 does not match a Long
                             ' 5.
-                            If Not propertyValue.Equals([where].ParameterValue) Then
+                            If Not Object.Equals(propertyValue, [where].ParameterValue) Then
                                 ' no match - remove item
                                 remove = True
                             End If

@@ -39,7 +39,7 @@ Namespace LorroTix.DALSASE
                     Dim remove As Boolean = False
                     ' The property is found by the condition's column name, so a condition only
                     ' applies when that name matches a property of this class.
-                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
@@ -52,7 +52,7 @@ Namespace LorroTix.DALSASE
                                 ' This uses boxed Object.Equals, so the types must match as well
                                 ' as the values: an Integer 5 does not equal a Long 5, and the row
                                 ' is removed.
-                                If val.Equals(w.ParameterValue) = False Then
+                                If Object.Equals(val, w.ParameterValue) = False Then
                                     remove = True
                                 End If
                                 Exit Select

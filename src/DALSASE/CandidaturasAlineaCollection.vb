@@ -32,7 +32,7 @@ Namespace LorroTix.DALSASE
 
                 For Each w As Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
@@ -42,7 +42,7 @@ Namespace LorroTix.DALSASE
                             Case Comparison.Equals
                                 ' Boxed Equals needs the same type: an Integer 5 does not equal a
                                 ' Long 5.
-                                If val.Equals(w.ParameterValue) = False Then
+                                If Object.Equals(val, w.ParameterValue) = False Then
                                     remove = True
                                 End If
                                 Exit Select

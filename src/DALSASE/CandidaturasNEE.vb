@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
                 For Each w As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
                     ' The where's column name is used as the name of a property on the record.
-                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         ' Only Equals conditions are tested. A condition with any other comparison
@@ -44,7 +44,7 @@ Namespace LorroTix.DALSASE
                                 ' runtime type as the property. For example, an Integer 5 does not
                                 ' equal a Long 5. A null nullable column reads as 0, False or
                                 ' 1900-01-01, so it matches a filter on that placeholder.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -28,12 +28,12 @@ Public Class CargoCollection
             Dim item As Cargo = Me(i)
             For Each w As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -35,7 +35,7 @@ Public Class CargoContaGerenciumCollection
 
                 ' ColumnName is looked up as a property name on the item, so it has to match a
                 ' property of the item.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; any other comparison keeps it.
@@ -43,7 +43,7 @@ Public Class CargoContaGerenciumCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so an Integer value 5 and a Long
                             ' parameter 5 differ and the item is removed.
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

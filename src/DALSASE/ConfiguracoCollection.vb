@@ -25,7 +25,7 @@ Public Class ConfiguracoCollection
 
                 Dim shouldRemove As Boolean = False
 
-                Dim pi As PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                Dim pi As PropertyInfo = item.GetType.GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals comparisons can remove an item. Every other comparison keeps it.
@@ -33,7 +33,7 @@ Public Class ConfiguracoCollection
                         Case Comparison.Equals
                             ' This is boxed Object.Equals, so types must match. An Integer 5 is
                             ' not equal to a Long 5.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Public Class ContaCorrenteOutraBonificacaoCollection
                 ' has to be spelled like the property, for example
                 ' Pk_ContaCorrenteOutraBonificacao rather than the database spelling
                 ' PK_ContaCorrenteOutraBonificacao.
-                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(o, Nothing)
                     Select Case w.Comparison
@@ -34,7 +34,7 @@ Public Class ContaCorrenteOutraBonificacaoCollection
                             ' Equals on the boxed value also compares types. An Integer 5 held in
                             ' Fk_Candidatura does not equal a Long 5 parameter value, so that
                             ' record is removed.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -30,7 +30,7 @@ Namespace LorroTix.DALSASE
                 Dim item As ContaGerencium = Me(i)
                 For Each w As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         ' Only Equals conditions can remove an item; other comparisons are

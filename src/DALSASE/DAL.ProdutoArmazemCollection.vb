@@ -20,13 +20,13 @@ Namespace LorroTix.DALSASE
                 For Each _Where As Where In wheres
                     Dim _isMatch As Boolean = False
                     ' Use Reflection to get the property on the object
-                    Dim prop = _Struct.[GetType]().GetProperty(_Where.ColumnName)
+                    Dim prop = _Struct.[GetType]().GetProperty(_Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val = prop.GetValue(_Struct, Nothing)
                         ' Only Equals is handled; other comparisons never remove an item.
                         Select Case _Where.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(_Where.ParameterValue) Then
+                                If Not Object.Equals(val, _Where.ParameterValue) Then
                                     _isMatch = True
                                 End If
                         End Select

@@ -40,7 +40,7 @@ Namespace LorroTix.DALSASE
                                 ' the parameter must have the property's exact type. A Numero of 5
                                 ' does not equal a parameter of 5L or "5", and that item is
                                 ' removed.
-                                If Not columnValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(columnValue, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -32,7 +32,7 @@ Namespace LorroTix.DALSASE
                             Case Comparison.Equals
                                 ' Equals also compares type, so a parameter of 5L never matches an
                                 ' Integer property holding 5, and the item is removed.
-                                If Not columnValue.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(columnValue, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -34,7 +34,7 @@ Namespace LorroTix.DALSASE
                     Dim remove As Boolean = False
                     ' The property is looked up by the where's ColumnName, so this works only
                     ' where a property has exactly that name.
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals is checked. Any other comparison leaves remove False, so the
@@ -44,7 +44,7 @@ Namespace LorroTix.DALSASE
                                 ' Uses Object.Equals on the boxed property value, so the type must
                                 ' match as well. For example, an Integer 5 is not equal to a
                                 ' String "5".
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

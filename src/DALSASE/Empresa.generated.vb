@@ -33,12 +33,12 @@ Namespace LorroTix.DALSASE
                 Dim item As Empresa = Me(i)
                 For Each wh As Where In wheres
                     Dim remove As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

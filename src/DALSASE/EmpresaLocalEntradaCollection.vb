@@ -26,7 +26,7 @@ Public Class EmpresaLocalEntradaCollection
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
                     ' ColumnName must exactly match a public property of EmpresaLocalEntrada.
-                    Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)
                         Select Case where.Comparison

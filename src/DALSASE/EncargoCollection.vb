@@ -32,12 +32,12 @@ Namespace LorroTix.DALSASE
 					' the value, and that item is then removed. Only the Equals condition removes
 					' items, so items that equal every Equals condition are kept.
 					Dim isMatch As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim compareTo As Object = pi.GetValue(item, Nothing)
 						Select Case whereClause.Comparison
 							Case Comparison.Equals
-								If Not compareTo.Equals(whereClause.ParameterValue) Then
+								If Not Object.Equals(compareTo, whereClause.ParameterValue) Then
 									isMatch = True
 								End If
 								Exit Select

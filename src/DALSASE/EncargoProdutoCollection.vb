@@ -19,7 +19,7 @@ Namespace LorroTix.DALSASE
                 Dim item As EncargoProduto = Me(i)
                 For Each Where As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim propertyInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim propertyInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If (propertyInfo.CanRead) Then
                         Dim val As Object = propertyInfo.GetValue(item, Nothing)
@@ -28,7 +28,7 @@ Namespace LorroTix.DALSASE
                             ' Only Equals conditions can remove items; other comparisons leave
                             ' them.
                             Case Comparison.Equals
-                                If (Not val.Equals(Where.ParameterValue)) Then
+                                If (Not Object.Equals(val, Where.ParameterValue)) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -25,7 +25,7 @@ Namespace LorroTix.DALSASE
 					Dim remove As Boolean = False
 					' The property is looked up by the condition's column name, so that name must
 					' match a public property of the record, case included.
-					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then
 						Dim val As Object = propertyInfo.GetValue(item, Nothing)
 							
@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
 							Case SubSonic.Comparison.Equals
 								' Boxed values compare by type as well as by value, so an Integer
 								' property never equals a Long parameter holding the same number.
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									remove = True
 								End If
 						End Select

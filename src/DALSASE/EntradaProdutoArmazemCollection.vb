@@ -21,13 +21,13 @@ Namespace LorroTix.DALSASE
 				Dim item As EntradaProdutoArmazem = Me(i)
 				For Each col As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then
 						Dim val As Object = propertyInfo.GetValue(item, Nothing)
 							
 						Select Case col.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -20,14 +20,14 @@ Public Class EscaloCollection
                 Dim remove As Boolean = False
 
                 'Use reflection to get the property of the object
-                Dim testPropInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim testPropInfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If testPropInfo.CanRead Then
                     Dim val As Object = testPropInfo.GetValue(item, Nothing)
 
                     Select Case col.Comparison
 
                         Case Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
 

@@ -35,7 +35,7 @@ Public Class EscaloesGallerexSigeCollection
                 ' The condition's ColumnName must match a public property name of the item
                 ' exactly, case included. The Columns strings spell the key columns differently,
                 ' e.g. "FK_Escola" against the property Fk_Escola.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals is evaluated. A condition with any other comparison never marks
@@ -46,7 +46,7 @@ Public Class EscaloesGallerexSigeCollection
                             ' must be the property's own type: an Integer 5 matches, a Long 5 does
                             ' not. Nullable integer properties read NULL as 0, so a condition on 0
                             ' also keeps rows whose column is NULL.
-                            If Not value.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(value, condition.ParameterValue) Then
                                 isMismatch = True
                             End If
 

@@ -31,7 +31,7 @@ Public Class EstadoManualCollection
             Dim item As EstadoManual = Me(i)
 			For Each condition As Where In Me.wheres
                 Dim isMismatch As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case condition.Comparison
@@ -39,7 +39,7 @@ Public Class EstadoManualCollection
                             ' Only Equals conditions are checked. ParameterValue must be the
                             ' property's own type, since a boxed Long never equals a boxed
                             ' Integer.
-                            If Not value.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(value, condition.ParameterValue) Then
                                 isMismatch = True
                             End If
 

@@ -21,14 +21,14 @@ Namespace LorroTix.DALSASE
 				Dim item As ExistenciaArmazem = Me(i)
 				For Each where As Where In Me.wheres
 					Dim isRemovable As Boolean = False
-					Dim pi As PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						' Only Equals conditions can remove an item. Other comparisons leave it in
 						' the list.
 						Select Case where.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(where.ParameterValue) Then
+								If Not Object.Equals(val, where.ParameterValue) Then
 									isRemovable = True
 								End If
 						End Select

@@ -28,14 +28,14 @@ Namespace LorroTix.DALSASE
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
                     ' Each condition's ColumnName must name a public property of ExportacaoMISI.
-                    Dim pValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim pValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pValue.CanRead Then
                         Dim value As Object = pValue.GetValue(item, Nothing)
                         Select Case where.Comparison
                             Case Comparison.Equals
                                 ' Object.Equals needs matching types, so Integer 5 does not equal
                                 ' Long 5.
-                                If Not value.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(value, where.ParameterValue) Then
                                     remove = True
                                 End If
                             ' Any other comparison never removes an item.

@@ -26,12 +26,12 @@ Namespace LorroTix.DALSASE
 				Dim item As FacturaDeRequisicaoPorSinistro = Me(i)
 				For Each w As Where In wheres
 					Dim match As Boolean = False
-					Dim p As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim p As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If p.CanRead Then
 						Dim val As Object = p.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									match = True
 								End If
 						End Select

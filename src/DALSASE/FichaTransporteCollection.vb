@@ -26,14 +26,14 @@ Public Class FichaTransporteCollection
 
 
                 Dim bRemove As Boolean = False
-                Dim pNew As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pNew As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pNew.CanRead Then
                     Dim val As Object = pNew.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Equals on boxed values also compares the type, so Integer 5 does not
                             ' equal Long 5.
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 bRemove = True
                             End If
                             Exit Select

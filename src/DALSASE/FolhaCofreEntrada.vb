@@ -37,7 +37,7 @@ Namespace LorroTix.DALSASE
 					Dim isRemovable As Boolean = False
 					' The lookup is by property name and is case-sensitive, so a condition must
 					' use the property's spelling (Fk_Sector), not the column's (FK_Sector).
-					Dim prop As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
@@ -45,7 +45,7 @@ Namespace LorroTix.DALSASE
 							Case SubSonic.Comparison.Equals
 								' Object.Equals on boxed values also compares types, so an Integer
 								' property holding 5 matches an Integer 5 but not a Long 5.
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									isRemovable = True
 								End If
 						End Select

@@ -31,13 +31,13 @@ Namespace LorroTix.DALSASE
 
 				For Each col As SubSonic.Where In Me.wheres
 					Dim isRemovable As Boolean = False
-					Dim prop As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
 						Select Case col.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									isRemovable = True
 								End If
 						End Select

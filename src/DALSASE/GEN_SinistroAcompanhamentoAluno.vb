@@ -31,7 +31,7 @@ Namespace LorroTix.DALSASE
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals is type-sensitive: a boxed Integer 5 and a boxed
                                 ' Long 5 are unequal, so that item would be removed.
-                                If Not val.Equals(test.ParameterValue) Then
+                                If Not Object.Equals(val, test.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -28,7 +28,7 @@ Namespace LorroTix.DALSASE
                     Dim bRemove As Boolean = False
                     ' ColumnName is looked up as a case-sensitive property name on Iva, so a
                     ' condition only matches when it names an Iva property exactly.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propertyValue As Object = val.GetValue(item, Nothing)
                         ' Only Equals comparisons can mark an item; any other comparison leaves it
@@ -38,7 +38,7 @@ Namespace LorroTix.DALSASE
                                 ' Equals on boxed values also compares their types, so
                                 ' ParameterValue must have the property's type: an Integer 0 is
                                 ' not equal to a Double 0.0.
-                                If Not propertyValue.Equals(colWhere.ParameterValue) Then
+                                If Not Object.Equals(propertyValue, colWhere.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select

@@ -12,7 +12,7 @@ Public Class LeiteEscolarCollection
             Dim currentItem As LeiteEscolar = Item(i)
             For Each whereClause As Where In wheres
                 Dim removeItem As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = currentItem.GetType().GetProperty(whereClause.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = currentItem.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(currentItem, Nothing)
                     ' Only Equals conditions drop records; other comparisons keep everything.

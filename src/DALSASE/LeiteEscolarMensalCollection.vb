@@ -27,7 +27,7 @@ Namespace LorroTix.DALSASE
 
                     Dim RemoveIt As Boolean = False
 
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(Test.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(Test.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         'CompareTo throws an exception for nulls.

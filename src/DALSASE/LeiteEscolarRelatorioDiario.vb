@@ -45,7 +45,7 @@ Namespace LorroTix.DALSASE
 								' Object.Equals on a boxed value is false across types, so an
 								' Int32 property never matches a Long parameter of 5.
 								' ParameterValue must have the property's runtime type.
-								If Not compareTo.Equals(whereItem.ParameterValue) Then
+								If Not Object.Equals(compareTo, whereItem.ParameterValue) Then
 									removeItem = True
 									' The first failed condition is enough to remove the item, so
 									' the remaining conditions are skipped.

@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
 							Case Comparison.Equals
 								' Boxed Equals is type-sensitive, so the parameter must have the
 								' property's runtime type.
-								If Not compareTo.Equals(whereItem.ParameterValue) Then
+								If Not Object.Equals(compareTo, whereItem.ParameterValue) Then
 									removeItem = True
 									Exit For
 								End If

@@ -28,12 +28,12 @@ Namespace LorroTix.DALSASE
                 For Each w As Where In wheres
                     Dim remove As Boolean = False
                     ' The lookup uses the column name as a property name, so the two must match.
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(value, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

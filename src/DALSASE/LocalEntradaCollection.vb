@@ -22,7 +22,7 @@ Namespace LorroTix.DALSASE
 
                     ' The property is looked up by the where clause's column name, so it must
                     ' match a property name of LocalEntrada.
-                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         Select Case whereClause.Comparison

@@ -25,14 +25,14 @@ Namespace LorroTix.DALSASE
 				Dim o As Log = Me(i)
 				For Each w As Where In Me.wheres
 					Dim bRemove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim columnValue As Object = pi.GetValue(o, Nothing)
 						Select Case w.Comparison
 						
 							' Only Equals conditions can remove a row. Other comparisons keep it.
 							Case Comparison.Equals
-								If Not columnValue.Equals(w.ParameterValue) Then
+								If Not Object.Equals(columnValue, w.ParameterValue) Then
 									bRemove = True
 								End If
 						End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.DALSASE
                 Dim item As LogVersao = Me(i)
                 For Each wh As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
 
@@ -39,7 +39,7 @@ Namespace LorroTix.DALSASE
                             Case Comparison.Equals
                                 ' Equals also compares type. For example, the string "5" never
                                 ' equals an Integer 5, so that item is removed.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     removeItem = True
                                 End If
                                 Exit Select

@@ -30,7 +30,7 @@ Namespace LorroTix.DALSASE
                     ' ColumnName is looked up as a property name on Recibo, so it must match a
                     ' property as spelled there, for example Pk_Recibo rather than the column name
                     ' PK_Recibo.
-                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         Dim val As Object = pInfo.GetValue(item, Nothing)
                         Select Case w.Comparison
@@ -38,7 +38,7 @@ Namespace LorroTix.DALSASE
                                 ' Object.Equals compares the boxed values including their type, so
                                 ' an Integer property holding 5 does not equal a parameter of Long
                                 ' 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select

@@ -32,7 +32,7 @@ Namespace LorroTix.DALSASE
                 Dim item As ManualEscolar_Unused = Me(i)
                 For Each colvalue As Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim val As Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+                    Dim val As Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
@@ -40,7 +40,7 @@ Namespace LorroTix.DALSASE
                                 ' Object.Equals on boxed values also compares types, so an Integer
                                 ' property tested against a Long 5 counts as unequal and the item
                                 ' is removed.
-                                If Not testVal.Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals(testVal, colvalue.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

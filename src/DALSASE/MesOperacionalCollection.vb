@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
                         Dim testVal As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
                             Case Comparison.Equals
-                                If Not testVal.Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals(testVal, colvalue.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -18,7 +18,7 @@ Namespace LorroTix.DALSASE
                 Dim item As Mod3DRE = Me(i)
                 For Each Where As SubSonic.Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case Where.Comparison
@@ -26,7 +26,7 @@ Namespace LorroTix.DALSASE
                         Case SubSonic.Comparison.Equals
                             ' Boxed Equals also compares types, so 5 as Integer does not equal 5
                             ' as Long.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 removeItem = True
                             End If
                             Exit Select

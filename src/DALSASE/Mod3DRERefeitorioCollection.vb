@@ -18,14 +18,14 @@ Public Class Mod3DRERefeitorioCollection
             
             For Each Where As Where In wheres
                 Dim bRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only equality conditions are applied; any other comparison leaves the item
                     ' in place.
                     Select case Where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 bRemove = True
                             End If
                     End Select

@@ -16,14 +16,14 @@ Public Class Mod3DRESuplementoCollection
             Dim item As Mod3DRESuplemento = Me(i)
             For Each condition As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim compareTo As Object = prop.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; other comparisons keep it.
                     Select Case condition.Comparison
 
                     Case SubSonic.Comparison.Equals
-                        If Not compareTo.Equals(condition.ParameterValue) Then
+                        If Not Object.Equals(compareTo, condition.ParameterValue) Then
                             shouldRemove = True
                         End If
 

@@ -21,12 +21,12 @@ Namespace LorroTix.DALSASE
                 Dim item As ObservacoesComunicado = Me(i)
                 For Each Where As Where In wheres
                     Dim shouldRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim testValue As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
-                                If Not testValue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(testValue, Where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

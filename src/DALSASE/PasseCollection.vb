@@ -25,7 +25,7 @@ Namespace LorroTix.DALSASE
                     Dim shouldRemove As Boolean = False
                     ' ColumnName is looked up as a property name on Passe, so it must match the
                     ' property's spelling.
-                    Dim prop As Reflection.PropertyInfo = [pass].GetType().GetProperty(condition.ColumnName)
+                    Dim prop As Reflection.PropertyInfo = [pass].GetType().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim propValue As Object = prop.GetValue([pass], Nothing)
                         ' Only Equals is evaluated. Any other comparison never removes an item.
@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals compares type as well as value. A boxed Integer 5
                                 ' does not equal a Long 5, so that item is removed.
-                                If Not propValue.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(propValue, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

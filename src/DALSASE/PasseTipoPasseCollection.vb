@@ -19,12 +19,12 @@ Public Class PasseTipoPasseCollection
                 Dim shouldRemove As Boolean = False
                 ' Each ColumnName must name a readable property of PasseTipoPasse. Only Equals is
                 ' enforced, and the first failing clause removes the item.
-                Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName)
+                Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _property.CanRead Then
                     Dim val As Object = _property.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                             Exit Select

@@ -18,14 +18,14 @@ Public Class PasseTipoPasseTransportadoraCollection
             Dim item As PasseTipoPasseTransportadora = Me(i)
             For Each whereClause As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereClause.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim test As Object = prop.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so a boxed Long never matches an
                             ' Integer property.
-                            removeItem = Not test.Equals(whereClause.ParameterValue)
+                            removeItem = Not Object.Equals(test, whereClause.ParameterValue)
                     End Select
                 End If
                 If removeItem Then

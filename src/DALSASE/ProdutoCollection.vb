@@ -20,7 +20,7 @@ Public Class ProdutoCollection
             For Each Where As Where In Me.wheres
                 Dim removeItem As Boolean = False
                 ' ColumnName is looked up as a case-sensitive property name.
-                Dim piInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                Dim piInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If piInfo.CanRead Then
                     Dim val As Object = piInfo.GetValue(item, Nothing)
@@ -28,7 +28,7 @@ Public Class ProdutoCollection
                         Case SubSonic.Comparison.Equals
                             ' Object.Equals needs the same boxed type: Integer 5 does not equal
                             ' Long 5.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -28,13 +28,13 @@ Namespace LorroTix.DALSASE
                     'use reflection to get the property of the object
                     Dim compareTo As Object = Nothing
                     ' Each condition's ColumnName is looked up as a property name on the item.
-                    Dim propInfo As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                    Dim propInfo As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         compareTo = propInfo.GetValue(item, Nothing)
 
                         Select Case whereItem.Comparison
                             Case Comparison.Equals
-                                If Not compareTo.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(compareTo, whereItem.ParameterValue) Then
                                     bln = True
                                 End If
                         End Select

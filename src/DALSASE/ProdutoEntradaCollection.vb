@@ -21,7 +21,7 @@ Namespace LorroTix.DALSASE
 					Dim shouldRemove As Boolean = False
 					' ColumnName is matched against ProdutoEntrada property names,
 					' case-sensitively.
-					Dim prop = item.GetType.GetProperty(w.ColumnName)
+					Dim prop = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
@@ -31,7 +31,7 @@ Namespace LorroTix.DALSASE
 							Case SubSonic.Comparison.Equals
 								' Boxed Equals requires matching types, so Integer 5 does not
 								' equal Long 5.
-								If Not (val.Equals(w.ParameterValue)) Then shouldRemove = True
+								If Not (Object.Equals(val, w.ParameterValue)) Then shouldRemove = True
 						End Select
 					End If
 					If shouldRemove Then

@@ -38,12 +38,12 @@ Public Class ProdutoFornecedorCollection
                 Dim remove As Boolean = False
                 ' The condition's ColumnName is looked up as a property name on the item, so it
                 ' has to match a property name, not only the database column name.
-                Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim val As [Object] = propertyInfo.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If (Not val.Equals(col.ParameterValue)) Then
+                            If (Not [Object].Equals(val, col.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

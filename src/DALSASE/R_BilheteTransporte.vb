@@ -35,7 +35,7 @@ Namespace LorroTix.DALSASE
                     ' "Pk_BilheteTransporte", not the column name "PK_BilheteTransporte".
                     ' GetProperty matches case-sensitively and returns Nothing when no property
                     ' has that name.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     if pi.CanRead then
                         Dim val As Object = pi.GetValue(item,nothing)
                         ' Only Equals is evaluated. Any other comparison leaves columnValue False,
@@ -47,7 +47,7 @@ Namespace LorroTix.DALSASE
                                 ' and the item would be removed. Null columns read as 0 or
                                 ' 1900-01-01 through the properties, so those are the values that
                                 ' match them.
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     columnValue = true
                                 End If
                         End Select

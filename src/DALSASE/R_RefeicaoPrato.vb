@@ -41,7 +41,7 @@ Namespace LorroTix.DALSASE
 
                     ' The condition's column name is looked up as a public property name of the
                     ' entry.
-                    Dim pi As System.Reflection.PropertyInfo = entry.GetType.GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = entry.GetType.GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(entry, Nothing)
                         Select Case condition.Comparison
@@ -49,7 +49,7 @@ Namespace LorroTix.DALSASE
                                 ' Uses the boxed value's own Equals, so the types must match as
                                 ' well. An Integer 5 tested against a Long 5 counts as different,
                                 ' and the entry is removed.
-                                If Not val.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(val, condition.ParameterValue) Then
                                     ' True here marks the entry for removal because its value did
                                     ' not equal the parameter.
                                     IsMatch = True

@@ -24,7 +24,7 @@ Public Partial Class ReconciliacaoBancariaDepositoCollection
 				Dim shouldRemove As Boolean = False
 				' Each where.ColumnName is looked up as a property name on the record, so it must
 				' match a public property name.
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					If where.Comparison <> SubSonic.Comparison.Equals Then
@@ -32,7 +32,7 @@ Public Partial Class ReconciliacaoBancariaDepositoCollection
 						' Object.Equals on boxed values is type-sensitive: an Integer property
 						' holding 5 does not equal a Long 5. The parameter value must have the
 						' property's exact type.
-						If Not val.Equals(where.ParameterValue) Then
+						If Not Object.Equals(val, where.ParameterValue) Then
 							shouldRemove = True
 						End If
 					End If

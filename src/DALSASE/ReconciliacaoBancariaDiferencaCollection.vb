@@ -19,14 +19,14 @@ Public Partial Class ReconciliacaoBancariaDiferencaCollection
 			Dim item As ReconciliacaoBancariaDiferenca = Me(i)
 			For Each where As SubSonic.Where In wheres
 				Dim shouldRemove As Boolean = False
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					If where.Comparison <> SubSonic.Comparison.Equals Then
 					Else
 						' Object.Equals is type-sensitive, so the parameter value must have the
 						' property's exact type.
-						If Not val.Equals(where.ParameterValue) Then
+						If Not Object.Equals(val, where.ParameterValue) Then
 							shouldRemove = True
 						End If
 					End If

@@ -24,7 +24,7 @@ Namespace LorroTix.DALSASE
 					Dim remove As Boolean = False
 					' Every condition's ColumnName must be the exact name of a public property of
 					' the item.
-					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim colvalue As Object = pi.GetValue(item, Nothing)
 						' Only equality conditions can remove an item. Conditions with any other
@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
 							Case Comparison.Equals
 								' Boxed values must match in type as well as value: Integer 5 does
 								' not equal Long 5.
-								If Not colvalue.Equals(wh.ParameterValue) Then
+								If Not Object.Equals(colvalue, wh.ParameterValue) Then
 									remove = True
 								End If
 						End Select

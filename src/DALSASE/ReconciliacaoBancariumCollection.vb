@@ -21,14 +21,14 @@ Namespace LorroTix.DALSASE
                 Dim item As ReconciliacaoBancarium = Me(i)
                 For Each whereItem As Where In wheres
                     Dim remove As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
 
                         Select Case whereItem.Comparison
                             Case Comparison.Equals
-                                If val.Equals(whereItem.ParameterValue) = False Then
+                                If Object.Equals(val, whereItem.ParameterValue) = False Then
                                     remove = True
                                 End If
                             Case Else

@@ -27,12 +27,12 @@ Namespace LorroTix.DALSASE
 			For Each whereItem As Where In wheres
 				Dim canDelete As Boolean = False
 
-				Dim propertyInfo As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+				Dim propertyInfo As PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 				If propertyInfo.CanRead Then
 					Dim value As Object = propertyInfo.GetValue(item, Nothing)
 					Select Case whereItem.Comparison
 						Case Comparison.Equals
-							If Not (value.Equals(whereItem.ParameterValue)) Then
+							If Not (Object.Equals(value, whereItem.ParameterValue)) Then
 								canDelete = True
 							End If
 						' Conditions other than Equals never remove an item.

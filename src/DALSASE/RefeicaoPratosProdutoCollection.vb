@@ -34,12 +34,12 @@ Namespace LorroTix.DALSASE
                 For Each condition As Where In Me.wheres
                     Dim IsMatch As Boolean = False
 
-                    Dim pi As System.Reflection.PropertyInfo = entry.GetType.GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = entry.GetType.GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(entry, Nothing)
                         Select Case condition.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(val, condition.ParameterValue) Then
                                     IsMatch = True
                                 End If
                             Case Else

@@ -25,13 +25,13 @@ Namespace LorroTix.DALSASE
 			Dim item As RefeicaoPratosSige = Me(i)
 			For Each col As Where In wheres
 				Dim remove As Boolean = False
-                Dim val As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim val As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If val.CanRead Then
 					Dim value As Object = val.GetValue(item, Nothing)
 					Select Case col.Comparison
 						Case Comparison.Equals
 							' Only Equals conditions can remove an item; others keep it.
-							If value.Equals(col.ParameterValue) = False Then remove = True
+							If Object.Equals(value, col.ParameterValue) = False Then remove = True
 					End Select
 				End If
 				If remove Then

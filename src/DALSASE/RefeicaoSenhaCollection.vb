@@ -23,13 +23,13 @@ Namespace LorroTix.DALSASE
                     Dim shouldRemove As Boolean = False
 
                     Dim colValue As Object
-                    If (item.GetType().GetProperty(w.ColumnName).CanRead) Then
-                        colValue = item.GetType().GetProperty(w.ColumnName).GetValue(item, Nothing)
+                    If (item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead) Then
+                        colValue = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' Boxed values also compare by type, so an Integer 5 never equals
                                 ' a Long 5.
-                                If (Not colValue.Equals(w.ParameterValue)) Then
+                                If (Not Object.Equals(colValue, w.ParameterValue)) Then
                                     shouldRemove = True
                                 End If
 

@@ -15,13 +15,13 @@ Public Class RefeicaoSenhasSigeCollection
 
             For Each w As Where In Me.wheres
                 shouldRemove = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim columnValue As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; other comparisons keep it.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If columnValue.Equals(w.ParameterValue) Then
+                            If Object.Equals(columnValue, w.ParameterValue) Then
                             Else
                                 shouldRemove = True
                             End If

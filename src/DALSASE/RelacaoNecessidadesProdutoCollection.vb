@@ -15,14 +15,14 @@ Namespace LorroTix.DALSASE
                 Dim obj As RelacaoNecessidadesProduto = Me(i)
                 For Each w As SubSonic.Where In wheres
                     Dim bRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = obj.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(obj, Nothing)
                         Select Case w.Comparison
                             ' Only Equals criteria can remove an item; any other comparison keeps
                             ' it.
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select

@@ -23,7 +23,7 @@ Partial Public Class RequisicaoPorSinistroCollection
                     Dim val As Object = colValue.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 removeItem = True
                             End If
                             Exit Select

@@ -22,12 +22,12 @@ Public Class RequisitanteCollection
             For Each wh As Where In Me.wheres
                 Dim removeItem As Boolean = False
 
-                Dim colValue As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName)
+                Dim colValue As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim val As Object = colValue.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 removeItem = True
                             End If
                             Exit Select

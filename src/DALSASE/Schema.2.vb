@@ -27,7 +27,7 @@ Namespace LorroTix.DALSASE
                     ' Each condition's ColumnName is looked up by reflection as a property name of
                     ' the item, so it must name a property of ExistenciaFinal, not only a database
                     ' column.
-                    Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If column.CanRead Then
                         Dim value = column.GetValue(item, Nothing)
                         ' Only Comparison.Equals can drop an item. Conditions with any other
@@ -37,7 +37,7 @@ Namespace LorroTix.DALSASE
                                 ' Object.Equals on boxed values also compares types. A boxed
                                 ' Integer 5 does not equal a boxed Long 5, so the parameter value
                                 ' must have the property's exact type.
-                                If Not value.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(value, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

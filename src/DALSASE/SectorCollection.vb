@@ -34,7 +34,7 @@ Public Class SectorCollection
                 Dim changed As Boolean = False
 
                 ' Each condition's ColumnName needs a Sector property of exactly that name.
-                Dim propinfo As System.Reflection.PropertyInfo = temp.[GetType]().GetProperty(infoWhere.ColumnName)
+                Dim propinfo As System.Reflection.PropertyInfo = temp.[GetType]().GetProperty(infoWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 ' only test properties I can read
                 If propinfo.CanRead Then
@@ -48,7 +48,7 @@ Public Class SectorCollection
 
                             ' Equals is type-sensitive: a boxed Integer 5 against a Long 5 gives
                             ' False, so the item is removed.
-                            If Not value.Equals(infoWhere.ParameterValue) Then
+                            If Not Object.Equals(value, infoWhere.ParameterValue) Then
                                 changed = True
                             End If
                     End Select

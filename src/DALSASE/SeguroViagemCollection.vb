@@ -36,7 +36,7 @@ Namespace LorroTix.DALSASE
             For Each whereClause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
 
-                Dim prop As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case whereClause.Comparison

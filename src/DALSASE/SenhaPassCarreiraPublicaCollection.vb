@@ -33,7 +33,7 @@ Namespace LorroTix.DALSASE
 						Dim value As Object = pi.GetValue(item, Nothing)
 						Select Case whereItem.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not value.Equals(whereItem.ParameterValue) Then
+								If Not Object.Equals(value, whereItem.ParameterValue) Then
 									hide = True
 								End If
 							End Select

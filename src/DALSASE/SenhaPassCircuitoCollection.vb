@@ -31,7 +31,7 @@ Namespace LorroTix.DALSASE
 						comparand = pi.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case Comparison.Equals
-								If Not comparand.Equals(w.ParameterValue) Then
+								If Not Object.Equals(comparand, w.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

@@ -20,12 +20,12 @@ Namespace LorroTix.DALSASE
                 Dim item As SinistroAtropelamentoDetalhe = Me(i)
                 For Each test As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
                         Select Case test.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(test.ParameterValue) Then
+                                If Not Object.Equals(val, test.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -31,7 +31,7 @@ Public Class SinistroCausaAcidenteCollection
                     ' item.
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 removeItem = True
 
                             End If

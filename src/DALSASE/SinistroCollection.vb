@@ -31,7 +31,7 @@ Public Class SinistroCollection
                 For Each wh As SubSonic.Where In Me.wheres
                     Dim bMatch As Boolean = False
                     ' Each ColumnName must name a public property of Sinistro.
-                    Dim testVal As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim testVal As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If testVal.CanRead Then
                         Dim colValue As Object = testVal.GetValue(item, Nothing)
                         Select Case wh.Comparison
@@ -39,7 +39,7 @@ Public Class SinistroCollection
                             ' colValue must not be Nothing.
                             Case SubSonic.Comparison.Equals
                                 'The = IS handler
-                                If Not colValue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(colValue, wh.ParameterValue) Then
                                     ' Here bMatch is set when the values differ, and that marks
                                     ' the item for removal.
                                     bMatch = True

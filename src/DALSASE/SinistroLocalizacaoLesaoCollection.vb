@@ -26,7 +26,7 @@ Public Class SinistroLocalizacaoLesaoCollection
                     ' Comparisons other than Equals never remove an item.
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(val, whereClause.ParameterValue) Then
                                 removeItem = True
 
                             End If

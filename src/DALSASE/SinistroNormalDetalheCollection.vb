@@ -29,7 +29,7 @@ Public Class SinistroNormalDetalheCollection
                 Dim remove As Boolean = False
 
                 ' ColumnName must match a property name of SinistroNormalDetalhe.
-                Dim p As PropertyInfo = item.GetType.GetProperty(Linq.ColumnName)
+                Dim p As PropertyInfo = item.GetType.GetProperty(Linq.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     objVal = p.GetValue(item, Nothing)
 
@@ -39,7 +39,7 @@ Public Class SinistroNormalDetalheCollection
                             compareVal = Linq.ParameterValue
                             ' Object.Equals needs the same boxed type: Integer 5 does not equal
                             ' Long 5.
-                            If Not objVal.Equals(compareVal) Then
+                            If Not Object.Equals(objVal, compareVal) Then
                                 remove = True
                             End If
                     End Select

@@ -31,7 +31,7 @@ End Sub
             ' GetProperty(String) is case-sensitive.
             For Each w As Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim _msp As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim _msp As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _msp.CanRead Then
                     Dim val As Object = _msp.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -39,7 +39,7 @@ End Sub
                             ' Object.Equals compares type as well as value, so a boxed Integer 5
                             ' does not equal a Long 5 or the string "5"; filter values must have
                             ' the property's own type.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 ' Despite its name, isMatch becomes True when the value differs. A
                                 ' differing item is dropped, so only items equal on every Equals
                                 ' filter remain. Other comparison kinds never drop an item.
@@ -823,7 +823,7 @@ End Sub
             Dim item As RelacaoNecessidade = Me(i)
             For Each w As Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim _msp As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim _msp As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _msp.CanRead Then
                     Dim val As Object = _msp.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -831,7 +831,7 @@ End Sub
                             ' Object.Equals needs the filter value to have the property's own
                             ' type. Despite the name, isMatch is True on a difference, and a
                             ' differing item is dropped.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -25,14 +25,14 @@ Public Class SuplementoCollection
                 Dim remove As Boolean = False
                 ' The lookup is by property name on the item, so where.ColumnName must name a
                 ' readable property of Suplemento.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item. Conditions with any other
                     ' comparison are ignored.
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(value, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

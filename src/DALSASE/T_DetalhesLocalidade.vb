@@ -36,7 +36,7 @@ Namespace LorroTix.DALSASE
                     Dim remove As Boolean = False
                     ' Each ColumnName must match a public property name on the item, because the
                     ' lookup is by reflection, not by database column.
-                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     ' A condition on a write-only property is skipped and never removes the item.
                     If Not property_Renamed.CanRead Then
@@ -51,7 +51,7 @@ Namespace LorroTix.DALSASE
                             ' Object.Equals on boxed values also compares types, so an Int64
                             ' parameter of 5 does not match an Integer property holding 5. The
                             ' property value must not be Nothing here.
-                            If Not pValue.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(pValue, whereItem.ParameterValue) Then
                                 remove = True
 
                             End If

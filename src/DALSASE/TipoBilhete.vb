@@ -764,7 +764,7 @@ Partial Public Class TipoBilheteCollection
                 ' The lookup is by property name and is case-sensitive, so ColumnName must be a
                 ' property such as "Fk_EscolaHasValue" or "Fk_Escola". "FK_Escola" from Columns
                 ' does not match.
-                Dim prop As System.Reflection.PropertyInfo = GetType(TipoBilhete).GetProperty(w.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = GetType(TipoBilhete).GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
                     ' Comparison.Is never removes an item. Every other comparison is treated as
@@ -775,7 +775,7 @@ Partial Public Class TipoBilheteCollection
                             ' Equals on boxed values also compares types. For example, a boxed
                             ' Integer 5 does not equal a Long 5, so the ParameterValue must have
                             ' the property's type.
-                            If Not (value.Equals(w.ParameterValue)) Then
+                            If Not (Object.Equals(value, w.ParameterValue)) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -21,14 +21,14 @@ Namespace LorroTix.DALSASE
 				Dim item As TipoBilhete = Me(i)
 				For Each w As SubSonic.Where In wheres
 					Dim isRemovable As Boolean = False
-					Dim compareTo As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim compareTo As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If compareTo.CanRead Then
 						Dim val As Object = compareTo.GetValue(item, Nothing)
 						' Only Equals conditions are applied; any other comparison leaves the item
 						' in place.
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									isRemovable = True
 								End If
 						End Select

@@ -472,7 +472,7 @@ Public Class TipoCantinaCollection
                         Case Comparison.Equals
                             ' Boxed Equals also compares types. For example, an Integer 1 does not
                             ' equal a Long 1, so the ParameterValue must have the property's type.
-                            If Not (value.Equals(w.ParameterValue)) Then
+                            If Not (Object.Equals(value, w.ParameterValue)) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -38,7 +38,7 @@ Public Class TipoCircuitoCollection
                         Case SubSonic.Comparison.Equals
                             ' Equals also compares types. A boxed Integer 5 does not equal a Long
                             ' 5, so that item is removed.
-                            If Not val.Equals(w.ParameterValue) Then bln = True
+                            If Not Object.Equals(val, w.ParameterValue) Then bln = True
                     End Select
                 End If
                 If bln Then

@@ -26,12 +26,12 @@ Public Class TipoDiscriminacaoDespesaCollection
             For Each w As Where In wheres
                 Dim bln As Boolean = False
                 Dim val As Object
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     val = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then bln = True
+                            If Not Object.Equals(val, w.ParameterValue) Then bln = True
                     End Select
                 End If
                 If bln Then

@@ -19,12 +19,12 @@ Public Class TipoEmentumCollection
                 Dim removeItem As Boolean = False
                 Dim colValue As Object
                 ' ColumnName must name a TipoEmentum property.
-                Dim propInst As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim propInst As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInst.CanRead Then
                     colValue = propInst.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not colValue.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(colValue, wh.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

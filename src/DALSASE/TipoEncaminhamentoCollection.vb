@@ -22,13 +22,13 @@ Public Class TipoEncaminhamentoCollection
                 Dim remove As Boolean = False
                 ' ColumnName is read as an item property. Only Equals comparisons remove; others
                 ' keep the item.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
                             ' A boxed Integer never equals a boxed Long.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

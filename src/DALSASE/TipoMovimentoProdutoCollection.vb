@@ -22,7 +22,7 @@ Namespace LorroTix.DALSASE
 				For Each col As SubSonic.Where In Me.wheres
 					Dim shouldRemove As Boolean = False
 					Dim columnType As System.Type = item.GetType()
-					Dim columnInfo As System.Reflection.PropertyInfo = columnType.GetProperty(col.ColumnName)
+					Dim columnInfo As System.Reflection.PropertyInfo = columnType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If columnInfo.CanRead Then
 						Dim columnValue As Object = columnInfo.GetValue(item, Nothing)
@@ -31,7 +31,7 @@ Namespace LorroTix.DALSASE
 						Select Case col.Comparison
 
   						Case SubSonic.Comparison.Equals
-								If Not columnValue.Equals(col.ParameterValue) Then
+								If Not Object.Equals(columnValue, col.ParameterValue) Then
 	                shouldRemove = True
  		           	End If
 						End Select

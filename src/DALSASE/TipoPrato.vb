@@ -29,7 +29,7 @@ Partial Public Class TipoPratoCollection
                 ' Each condition's ColumnName is looked up as a property name on the item. The
                 ' lookup is case-sensitive, so the name must match the property's spelling
                 ' exactly.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     ' The value goes through the property getter, so a null Tipo compares as 0 and
                     ' a null date as 1 January 1900. Example: the condition Tipo = 0 keeps rows
@@ -42,7 +42,7 @@ Partial Public Class TipoPratoCollection
                             ' Object.Equals also compares the boxed type. An Int64 parameter of 3
                             ' does not equal an Integer property of 3, so the parameter must have
                             ' the property's type.
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

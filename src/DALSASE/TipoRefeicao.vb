@@ -38,7 +38,7 @@ Partial Public Class TipoRefeicaoCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares the boxed type, so an Int64 3 never
                             ' matches an Integer property holding 3.
-                            If Not value.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(value, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -28,13 +28,13 @@ Namespace LorroTix.DALSASE
 			Dim item As TipoTransporte =Me(i)
 				For Each Where As Where In Me.wheres
 					Dim remove As Boolean = false
-					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If p.CanRead Then
 						Dim value As Object = p.GetValue(item, Nothing)
 						Select Case Where.Comparison
 							Case Comparison.Equals
-								If Not value.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(value, Where.ParameterValue) Then
    						           	remove = true
 								End If
 						End Select

@@ -26,14 +26,14 @@ Public Class TrimestreCollection
         Dim removeItem As Boolean = False
         ' The condition's ColumnName is looked up as a property name, e.g. "TrimestreX", not the
         ' database name "Trimestre".
-        Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+        Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         If pi.CanRead Then
           Dim value As Object = pi.GetValue(item, Nothing)
           Select Case wh.Comparison
 
             ' Other comparison kinds never remove an item.
             Case Comparison.Equals
-              If Not value.Equals(wh.ParameterValue) Then
+              If Not Object.Equals(value, wh.ParameterValue) Then
                 removeItem = True
               End If
           End Select

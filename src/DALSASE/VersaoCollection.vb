@@ -22,13 +22,13 @@ Public Class VersaoCollection
       Dim item As Versao = Me(i)
       For Each wh As Where In wheres
         Dim removeItem As Boolean = False
-        Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+        Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         If pi.CanRead Then
           Dim value As Object = pi.GetValue(item, Nothing)
           Select Case wh.Comparison
 
             Case Comparison.Equals
-              If Not value.Equals(wh.ParameterValue) Then
+              If Not Object.Equals(value, wh.ParameterValue) Then
                 removeItem = True
               End If
           End Select

@@ -28,12 +28,12 @@ Namespace LorroTix.DALVENC
         Dim o As AbonosFaltasDesconto = Me(i)
         For Each w As SubSonic.Where In Me.wheres
           Dim doRemove As Boolean = False
-          Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+          Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
           If pi.CanRead Then
             Dim val As Object = pi.GetValue(o, Nothing)
             Select Case w.Comparison
               Case SubSonic.Comparison.Equals
-                If Not val.Equals(w.ParameterValue) Then
+                If Not Object.Equals(val, w.ParameterValue) Then
                   doRemove = True
                 End If
             End Select

@@ -23,7 +23,7 @@ Public Function Filter() As AnoMesActivoCollection
 			
 			Dim isMatch As Boolean = False
 			
-            Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+            Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 			
 			If pi.CanRead Then
 			
@@ -33,7 +33,7 @@ Public Function Filter() As AnoMesActivoCollection
 
                     Case Comparison.Equals
                         ' Only Equals wheres are checked. Other comparisons never remove an item.
-                        If Not val.Equals(w.ParameterValue) Then
+                        If Not Object.Equals(val, w.ParameterValue) Then
                             isMatch = True
                         End If
                 End Select

@@ -33,14 +33,14 @@ Public Class ArquivoCollection
                 Dim found As Boolean = False
                 ' Wh.ColumnName is looked up as a public property name of the record, so it must
                 ' match the property spelling, not the database column name.
-                Dim colValue As PropertyInfo = Arquivo.GetType().GetProperty(Wh.ColumnName)
+                Dim colValue As PropertyInfo = Arquivo.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Arquivo, Nothing)
                     Select Case Wh.Comparison
                         Case Comparison.Equals
                             ' Object.Equals is used, so the parameter must have the property's
                             ' runtime type. For example, Integer 5 does not equal String "5".
-                            If Not value.Equals(Wh.ParameterValue) Then
+                            If Not Object.Equals(value, Wh.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -32,14 +32,14 @@ Public Class Bp_BancoCollection
                 Dim found As Boolean = False
                 ' The lookup is case-sensitive by default, so the property name "Npc" matches and
                 ' the column name "NPC" does not.
-                Dim colValue As PropertyInfo = Bp_Banco.GetType().GetProperty(Wh.ColumnName)
+                Dim colValue As PropertyInfo = Bp_Banco.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Bp_Banco, Nothing)
                     Select Case Wh.Comparison
                         Case Comparison.Equals
                             ' Every property except Id is a String, so parameters for those
                             ' conditions must be strings to match.
-                            If Not value.Equals(Wh.ParameterValue) Then
+                            If Not Object.Equals(value, Wh.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -31,12 +31,12 @@ Public Class CaeCollection
                 Dim found As Boolean = False
                 ' Id_Cae and Id_Dre are Short, so their conditions need a Short parameter. An
                 ' Integer never equals them and the record is dropped.
-                Dim colValue As PropertyInfo = Cae.GetType().GetProperty(Wh.ColumnName)
+                Dim colValue As PropertyInfo = Cae.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Cae, Nothing)
                     Select Case Wh.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(Wh.ParameterValue) Then
+                            If Not Object.Equals(value, Wh.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -28,12 +28,12 @@ Public Class CategoriaProfissionalCollection
             Dim CategoriaProfissional As CategoriaProfissional = Me(i)
             For Each Wh As Where In wheres
                 Dim found As Boolean = False
-                Dim colValue As PropertyInfo = CategoriaProfissional.GetType().GetProperty(Wh.ColumnName)
+                Dim colValue As PropertyInfo = CategoriaProfissional.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(CategoriaProfissional, Nothing)
                     Select Case Wh.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(Wh.ParameterValue) Then
+                            If Not Object.Equals(value, Wh.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -24,7 +24,7 @@ Public Class CentroCustoCollection
                 Dim remove As Boolean = false
                 ' Each Where column name is looked up by reflection as a public property of the
                 ' item, so it must name a readable property of CentroCusto.
-                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead
                     Dim val as Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
@@ -32,7 +32,7 @@ Public Class CentroCustoCollection
                             ' Equals compares boxed values, so the parameter must have the
                             ' property's exact type. For example, Integer 5 and Long 5 are not
                             ' equal.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -23,14 +23,14 @@ Public Class CodigosGrupoCollection
                 Dim remove As Boolean = false
                 ' The Where column name must name a readable public property of CodigosGrupo,
                 ' because it is looked up by reflection.
-                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead
                     Dim val as Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Boxed Equals requires the parameter to have the property's type. For
                             ' example, Integer 5 does not equal Long 5.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

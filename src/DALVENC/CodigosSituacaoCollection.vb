@@ -20,12 +20,12 @@ Public Class CodigosSituacaoCollection
             Dim item as CodigosSituacao = Me(i)
             For Each col As SubSonic.Where in Me.wheres
                 Dim remove As Boolean = false
-                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName)
+                Dim pi as System.Reflection.PropertyInfo = item.GetType.GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead
                     Dim val as Object = pi.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

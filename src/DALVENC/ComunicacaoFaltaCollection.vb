@@ -18,7 +18,7 @@ Namespace LorroTix.DALVENC
                     Dim isMatch As Boolean = False
 
 
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim columnValue As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
@@ -28,7 +28,7 @@ Namespace LorroTix.DALVENC
                                 ' Despite its name, isMatch is set when the value differs. Only
                                 ' items equal on every Equals filter stay, and other comparisons
                                 ' are ignored.
-                                If Not columnValue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(columnValue, Where.ParameterValue) Then
                                     isMatch = True
                                 End If
 

@@ -32,14 +32,14 @@ Namespace LorroTix.DALVENC
                 For Each wh As Where In wheres
                     Dim colValue As Boolean = False
                     'get a value for the specified column.
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim compareTo As Object = prop.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
                                 ' Only Equals conditions can remove an item. A condition with any
                                 ' other comparison never removes anything.
-                                If Not (compareTo.Equals(wh.ParameterValue)) Then
+                                If Not (Object.Equals(compareTo, wh.ParameterValue)) Then
                                     colValue = True
                                 End If
                         End Select

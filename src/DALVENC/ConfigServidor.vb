@@ -25,14 +25,14 @@ Public Class ConfigServidorCollection
             ' Every condition must hold for an item to stay, and the first failing one removes it.
             For Each w As Where In wheres
                 Dim removeItem As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim compareTo As Object = prop.GetValue(item, Nothing)
                     ' Only equality is evaluated, so a condition with any other comparison never
                     ' removes the item.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not compareTo.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(compareTo, w.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -33,7 +33,7 @@ Namespace LorroTix.DALVENC
                             ' Boxed values compare by type as well as value, so the parameter must
                             ' have the property's type. For example, an Int64 5 does not equal the
                             ' Integer 5 that Processo returns.
-                            If Not value.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(value, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select
@@ -396,10 +396,10 @@ Namespace LorroTix.DALVENC
                 Dim item As PessoalCentroCusto = Me(i)
                 For Each col As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim value As Object = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+                    Dim value As Object = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(value, col.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

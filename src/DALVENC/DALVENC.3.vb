@@ -301,7 +301,7 @@ Namespace LorroTix.DALVENC
                     ' case-sensitive. It must spell the property as declared (Nome, not the
                     ' database column NOME). A name with no matching property yields Nothing here,
                     ' and the next line then throws.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim paramvalue As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
@@ -310,7 +310,7 @@ Namespace LorroTix.DALVENC
                                 ' be Nothing. A boxed Integer 5 is not equal to a Long 5, so a
                                 ' Numero condition given 5L removes every item. A Nothing Nome
                                 ' throws instead of being compared.
-                                If Not paramvalue.Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals(paramvalue, colvalue.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select
@@ -721,14 +721,14 @@ Namespace LorroTix.DALVENC
                     Dim remove As Boolean = False
                     ' ColumnName must match a Sindicato property name exactly, case included, or
                     ' this yields Nothing and the next line throws.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim paramvalue As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' The property value must not be Nothing, and the parameter must
                                 ' be of the same type as the property to compare equal.
-                                If Not paramvalue.Equals(colvalue.ParameterValue) Then
+                                If Not Object.Equals(paramvalue, colvalue.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -215,7 +215,7 @@ Namespace LorroTix.DALVENC
                     ' ColumnName is looked up as a public instance property of the item's runtime
                     ' type, and GetProperty matches the name case-sensitively. The condition must
                     ' use the property name, which can differ in case from the column string.
-                    Dim pi = item.[GetType]().GetProperty(condition.ColumnName)
+                    Dim pi = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     ' Write-only properties are skipped, so a condition on one never removes
                     ' anything.
                     If pi.CanRead Then
@@ -230,7 +230,7 @@ Namespace LorroTix.DALVENC
                                 ' ParameterValue must carry the property's exact type. The
                                 ' property value must also not be Nothing, since Equals is called
                                 ' on it.
-                                If Not value.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(value, condition.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select

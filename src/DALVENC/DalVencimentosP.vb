@@ -393,7 +393,7 @@ End Class
 				' it, and Exit For stops checking it further, so it is never removed twice.
 				For Each w As Where In Me.wheres
 					Dim shouldRemove As Boolean = False
-					Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+					Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						' The value comes from the typed property, not the raw column, so a null
 						' column is compared as 0 and an Equals 0 condition keeps rows whose
@@ -403,7 +403,7 @@ End Class
 						' removes an item, so it lets everything through.
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not columnValue.Equals(w.ParameterValue) Then
+								If Not Object.Equals(columnValue, w.ParameterValue) Then
 									shouldRemove = True
 								End If
 						End Select
@@ -657,7 +657,7 @@ End Class
 				Dim o As EscolaTurmasContrAssociacao = Me(i)
 				For Each w As Where In Me.wheres
 					Dim shouldRemove As Boolean = False
-					Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+					Dim pi As PropertyInfo = o.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						' The value comes from the typed property, not the raw column, so a null
 						' column is compared as 0 and an Equals 0 condition keeps rows whose
@@ -665,7 +665,7 @@ End Class
 						Dim columnValue As Object = pi.GetValue(o, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								If Not columnValue.Equals(w.ParameterValue) Then
+								If Not Object.Equals(columnValue, w.ParameterValue) Then
 									shouldRemove = True
 								End If
 						End Select

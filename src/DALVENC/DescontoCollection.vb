@@ -23,14 +23,14 @@ Namespace LorroTix.DALVENC
                 Dim item As DALPESSOAL.Desconto = Me(i)
                 For Each w As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim compareTo As Object = prop.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
                                 ' Only equality conditions can remove an item, and any other
                                 ' comparison leaves it in place.
-                                If Not compareTo.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(compareTo, w.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

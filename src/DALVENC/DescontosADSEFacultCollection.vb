@@ -32,7 +32,7 @@ Namespace LorroTix.DALVENC
                         Select Case w.Comparison
                             Case Comparison.Equals
                                 ' Boxed Equals is type-strict: Integer 5 never equals Long 5.
-                                If Not valueOfItem.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(valueOfItem, w.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -26,7 +26,7 @@ Public Class DescontosCGACodSituacaoCollection
                 Dim remove As Boolean = False
                 ' ColumnName is looked up as a public property name on the item, and the lookup is
                 ' case-sensitive.
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case where.Comparison
@@ -34,7 +34,7 @@ Public Class DescontosCGACodSituacaoCollection
                             ' The property value's own Equals is used, so the boxed types must
                             ' match. An Integer property compared with a Long parameter value of
                             ' the same number is not equal, and the item is removed.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

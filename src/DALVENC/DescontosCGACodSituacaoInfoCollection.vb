@@ -21,14 +21,14 @@ Public Class DescontosCGACodSituacaoInfoCollection
             Dim item As DescontosCGACodSituacaoInfo = Me(i)
             For Each where As Where In wheres
                 Dim remove As Boolean = False
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case Comparison.Equals
                             ' Compares using the value's own Equals, so the boxed types must match
                             ' exactly.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Inherits ActiveList(Of DescontosFGCT, DescontosFGCTCollection)
                 Dim shouldRemove As Boolean = False
                 ' The where's column name is used as a property name on the record, so it has to
                 ' match a property name as declared on the class.
-                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(o, Nothing)
                     ' Only Equals comparisons can remove an item; a where with any other
@@ -36,7 +36,7 @@ Inherits ActiveList(Of DescontosFGCT, DescontosFGCTCollection)
                             ' Uses the boxed value's own Equals, so the where value must have the
                             ' same runtime type as the property: an Integer 5 does not equal a
                             ' Long 5, and the row is dropped.
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -22,14 +22,14 @@ Public Class DescontosFCTCollection
 			for each wh as Where in wheres
 				Dim _val As Boolean = False
 				Dim colValue As Object = nothing
-				Dim p As System.Reflection.PropertyInfo = row.GetType.GetProperty(wh.ColumnName)
+				Dim p As System.Reflection.PropertyInfo = row.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				if p.CanRead Then
 					colValue = p.GetValue(row, Nothing)
 					Select case wh.Comparison
 						Case Comparison.Equals
 							' Only Equals conditions can remove a row. The match uses
 							' Object.Equals, so the value types must match exactly.
-							if Not colValue.Equals(wh.ParameterValue) Then
+							if Not Object.Equals(colValue, wh.ParameterValue) Then
 								_val = True
                             End If
 					End Select

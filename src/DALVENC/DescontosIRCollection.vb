@@ -28,14 +28,14 @@ Namespace LorroTix.DALVENC
                 ' value is removed, and any other comparison keeps it.
                 For Each Where As Where In Me.wheres
                     Dim isMatch As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
 
                         Dim propValue As Object = pi.GetValue(item, Nothing)
 
                         Select Case Where.Comparison
                             Case Comparison.Equals
-                                If Not propValue.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(propValue, Where.ParameterValue) Then
                                     isMatch = True
                                 End If
                         End Select

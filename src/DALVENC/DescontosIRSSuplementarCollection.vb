@@ -22,7 +22,7 @@ Public Class DescontosIRSSuplementarCollection
             For Each whereItem As Where In wheres
                 Dim remove As Boolean = False
                 ' The condition's column name must also be a property name of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions remove items; other comparisons are ignored.
@@ -30,7 +30,7 @@ Public Class DescontosIRSSuplementarCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares types, so a boxed Integer 5 does not
                             ' equal a Long 5.
-                            If Not val.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(val, whereItem.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

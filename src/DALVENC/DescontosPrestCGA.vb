@@ -27,7 +27,7 @@ Public Class DescontosPrestCGACollection
                 Dim remove As Boolean = False
                 ' Each where's ColumnName is resolved by reflection to a property of the same name
                 ' on the item.
-                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim itemValue As Object = p.GetValue(item, Nothing)
                     Select Case col.Comparison
@@ -35,7 +35,7 @@ Public Class DescontosPrestCGACollection
                             ' The check uses the boxed value's Equals, so the parameter must have
                             ' the same runtime type as the property. An Integer property holding 5
                             ' does not equal a Long parameter of 5.
-                            If Not itemValue.Equals(col.ParameterValue) Then remove = True
+                            If Not Object.Equals(itemValue, col.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

@@ -21,12 +21,12 @@ Partial Public Class DescontosssCollection
 			Dim item As Descontosss = Me(i)
 			For Each w As SubSonic.Where In wheres
 				Dim shouldRemove As Boolean = False
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case w.Comparison
 						Case SubSonic.Comparison.Equals
-							If Not val.Equals( w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								shouldRemove = True
 							End If
 					End Select

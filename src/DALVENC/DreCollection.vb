@@ -26,7 +26,7 @@ Partial Public Class DreCollection
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case w.Comparison
 						Case SubSonic.Comparison.Equals
-							If Not val.Equals( w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								shouldRemove = True
 							End If
 					End Select

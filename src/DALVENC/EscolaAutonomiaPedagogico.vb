@@ -33,14 +33,14 @@ Namespace LorroTix.DALVENC
 
                     ' The property is looked up by the condition's column name, so a Where must
                     ' use a name that is a readable property on the record.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(item, Nothing)
 
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not testVal.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(testVal, col.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -27,14 +27,14 @@ Namespace LorroTix.DALVENC
                     Dim remove As Boolean = False
 
                     ' The condition's column name must match a readable property name.
-                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(item, Nothing)
 
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not testVal.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(testVal, col.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -31,14 +31,14 @@ Namespace LorroTix.DALVENC
                 Dim item As EstadosCivi = Me(i - 1)
                 For Each wh As Where In wheres
                     Dim bln As Boolean = False
-                    Dim test As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim test As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If test.CanRead Then
                         Dim val As Object = test.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
                                 ' An item is dropped when its value differs from any Equals
                                 ' criterion. Other comparison kinds never drop it.
-                                If Not val.Equals(wh.ParameterValue) Then bln = True
+                                If Not Object.Equals(val, wh.ParameterValue) Then bln = True
                         End Select
                     End If
                     If bln Then

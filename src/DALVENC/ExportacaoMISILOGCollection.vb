@@ -33,14 +33,14 @@ Namespace LorroTix.DALVENC
                     Dim bln As Boolean = False
                     ' Each criterion is matched to a property that has the criterion's column
                     ' name.
-                    Dim test As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim test As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If test.CanRead Then
                         Dim val As Object = test.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case Comparison.Equals
                                 ' Only Equals criteria can drop an item. Any other comparison
                                 ' keeps it.
-                                If Not val.Equals(wh.ParameterValue) Then bln = True
+                                If Not Object.Equals(val, wh.ParameterValue) Then bln = True
                         End Select
                     End If
                     If bln Then

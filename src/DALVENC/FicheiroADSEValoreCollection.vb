@@ -34,14 +34,14 @@ Public Class FicheiroADSEValoreCollection
             For Each wc As Where In wheres
                 Dim removeItem As Boolean = False
                 'see if we match the filter
-                Dim val As PropertyInfo = item.GetType().GetProperty(wc.ColumnName)
+                Dim val As PropertyInfo = item.GetType().GetProperty(wc.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If (val.CanRead) Then
                     Dim columnValue As Object = val.GetValue(item, Nothing)
                     Select Case wc.Comparison
                         Case Comparison.Equals
                             ' Compares the boxed values with Equals, so the types must match. For
                             ' example, Integer 5 does not equal Long 5.
-                            If (Not columnValue.Equals(wc.ParameterValue)) Then
+                            If (Not Object.Equals(columnValue, wc.ParameterValue)) Then
                                 removeItem = True
                             End If
                     End Select

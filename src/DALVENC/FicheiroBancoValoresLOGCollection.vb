@@ -32,14 +32,14 @@ Namespace LorroTix.DALVENC
                 Dim item As FicheiroBancoValoresLOG = Me(i)
                 For Each whereSpec As Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim [property] As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereSpec.ColumnName)
+                    Dim [property] As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereSpec.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If [property].CanRead Then
                         Dim value As Object = [property].GetValue(item, Nothing)
                         ' Only Equals comparisons can remove an item; any other comparison keeps
                         ' it.
                         Select Case whereSpec.Comparison
                             Case Comparison.Equals
-                                If Not value.Equals(whereSpec.ParameterValue) Then
+                                If Not Object.Equals(value, whereSpec.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

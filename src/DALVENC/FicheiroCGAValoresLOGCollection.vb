@@ -15,7 +15,7 @@ Public Class FicheiroCGAValoresLOGCollection
             For Each whereClause As Where In Me.wheres
                 Dim removeItem As Boolean = False
 
-                Dim propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName)
+                Dim propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If propertyInfo.CanRead Then
                     Dim value As Object = propertyInfo.GetValue(item, Nothing)
@@ -24,7 +24,7 @@ Public Class FicheiroCGAValoresLOGCollection
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
 
-                            If Not value.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(value, whereClause.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -33,7 +33,7 @@ Namespace LorroTix.DALVENC
           ' The condition's ColumnName is looked up as a property name with a case-sensitive
           ' match. A condition must use the property name, such as "Nif", not the column constant
           ' Columns.Nif, which is "NIF".
-          Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+          Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
           If pi.CanRead Then
             Dim value As Object = pi.GetValue(item, Nothing)
             ' Only Equals is evaluated. A condition with any other comparison never removes an
@@ -42,7 +42,7 @@ Namespace LorroTix.DALVENC
               Case Comparison.Equals
                 ' Boxed Equals needs the same type as well as the same value. An Integer 2024
                 ' compared with a Long 2024 is unequal, so that item is removed.
-                If Not value.Equals(condition.ParameterValue) Then
+                If Not Object.Equals(value, condition.ParameterValue) Then
                   removeItem = True
                 End If
             End Select

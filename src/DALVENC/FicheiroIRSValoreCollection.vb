@@ -30,14 +30,14 @@ Namespace LorroTix.DALVENC
         For Each condition As Where In Me.wheres
           Dim removeItem As Boolean = False
           ' ColumnName must match a property name exactly, including case.
-          Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName)
+          Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
           If pi.CanRead Then
             Dim value As Object = pi.GetValue(item, Nothing)
             Select Case condition.Comparison
               Case Comparison.Equals
                 ' Boxed Equals needs the same type as well as the same value. Only Equals
                 ' conditions remove items.
-                If Not value.Equals(condition.ParameterValue) Then
+                If Not Object.Equals(value, condition.ParameterValue) Then
                   removeItem = True
                 End If
             End Select

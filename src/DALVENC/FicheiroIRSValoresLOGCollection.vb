@@ -16,13 +16,13 @@ Namespace LorroTix.DALVENC
 				Dim item As FicheiroIRSValoresLOG = Me(i)
 				For Each col As Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
 						Select Case col.Comparison
 							' Only Equals conditions can drop an item; other comparisons keep it.
 							Case Comparison.Equals
-								If Not val.Equals(col.ParameterValue) Then
+								If Not Object.Equals(val, col.ParameterValue) Then
 									remove = True
 								End If
 						End Select

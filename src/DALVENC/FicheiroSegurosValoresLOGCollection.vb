@@ -14,7 +14,7 @@ Public Class FicheiroSegurosValoresLOGCollection
             For Each column As Where In wheres
 
                 Dim remove As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can drop an item; other comparisons keep it.

@@ -38,7 +38,7 @@ Namespace LorroTix.DALVENC
                 Dim item As FolhasVencimento = Me(i)
                 For Each where As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
@@ -47,7 +47,7 @@ Namespace LorroTix.DALVENC
                                 ' Object.Equals on boxed values needs matching types, so an
                                 ' Integer 5 does not equal a Long 5. A NULL column reads as 0
                                 ' through its property, so it matches a condition on 0.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             Case Else

@@ -38,7 +38,7 @@ Namespace LorroTix.DALVENC
                 Dim item As FolhasVencimentosValore = Me(i)
                 For Each where As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
@@ -49,7 +49,7 @@ Namespace LorroTix.DALVENC
                                 ' Integer 5 does not match 5.0. NULL columns are compared as their
                                 ' property defaults: 0 for the numbers, and 1900-01-01 for
                                 ' DataPagamento.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             Case Else

@@ -350,7 +350,7 @@ Namespace LorroTix.DALVENC
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name of the item,
 					' using the default case-sensitive reflection match.
-					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then
 						Dim value As Object = p.GetValue(item, Nothing)
@@ -359,7 +359,7 @@ Namespace LorroTix.DALVENC
 								' Object.Equals also compares runtime types, so a boxed Integer 5
 								' does not equal a Long 5; the parameter value must have the
 								' property's own type to match.
-								If Not value.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(value, Where.ParameterValue) Then
 									remove = True
 								End If
 						End Select
@@ -666,7 +666,7 @@ Namespace LorroTix.DALVENC
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name, with a
 					' case-sensitive match.
-					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then
 						Dim value As Object = p.GetValue(item, Nothing)
@@ -674,7 +674,7 @@ Namespace LorroTix.DALVENC
 							Case SubSonic.Comparison.Equals
 								' Equals also compares runtime types, so the parameter value must
 								' have the property's own type to match.
-								If Not value.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(value, Where.ParameterValue) Then
 									remove = True
 								End If
 						End Select
@@ -974,7 +974,7 @@ Namespace LorroTix.DALVENC
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name, with a
 					' case-sensitive match.
-					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then
 						Dim value As Object = p.GetValue(item, Nothing)
@@ -982,7 +982,7 @@ Namespace LorroTix.DALVENC
 							Case SubSonic.Comparison.Equals
 								' Equals also compares runtime types, so the parameter value must
 								' have the property's own type to match.
-								If Not value.Equals(Where.ParameterValue) Then
+								If Not Object.Equals(value, Where.ParameterValue) Then
 									remove = True
 								End If
 						End Select

@@ -36,7 +36,7 @@ Namespace LorroTix.DALVENC
                 Dim item As DALPESSOAL.GrupoEscalao = Me(i)
                 For Each where As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)
@@ -44,7 +44,7 @@ Namespace LorroTix.DALVENC
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals needs the same boxed type on both sides, so an
                                 ' Integer and a Long with equal values do not match.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                             Case Else

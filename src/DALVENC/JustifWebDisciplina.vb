@@ -46,7 +46,7 @@ Public Class JustifWebDisciplinaCollection
                 ' The criterion's column name is looked up as a public property name of the
                 ' record, and the default lookup is case-sensitive. It must therefore be spelled
                 ' exactly like the property (Id_Justificacao), not like the database column.
-                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then
                     iValue = propInf.GetValue(item, Nothing)
                     ' Only Comparison.Equals is evaluated. Criteria with any other comparison
@@ -57,7 +57,7 @@ Public Class JustifWebDisciplinaCollection
                             ' Object.Equals on boxed values also compares types. An Integer
                             ' property holding 5 does not equal a Long parameter of 5, so the
                             ' parameter must be given in the property's own type.
-                            If (Not iValue.Equals(w.ParameterValue)) Then
+                            If (Not Object.Equals(iValue, w.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

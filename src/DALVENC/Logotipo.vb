@@ -42,7 +42,7 @@ Public Class LogotipoCollection
 
                 ' The criterion name must match a property name exactly, including case: "Id", not
                 ' the database column "ID".
-                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then
                     iValue = propInf.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -51,7 +51,7 @@ Public Class LogotipoCollection
                             ' Only Equals criteria are checked, and the parameter must have the
                             ' property's own type. For the Byte() properties, Equals compares
                             ' array references, so two arrays holding the same bytes do not match.
-                            If (Not iValue.Equals(w.ParameterValue)) Then
+                            If (Not Object.Equals(iValue, w.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

@@ -28,7 +28,7 @@ Partial Public Class Me_AutonomiaPedagogicaCollection
                 Dim remove As Boolean = False
                 ' The property is looked up by the condition's column name, so that name must
                 ' match a property of this class exactly, case included.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions are applied; a condition with any other comparison
@@ -37,7 +37,7 @@ Partial Public Class Me_AutonomiaPedagogicaCollection
                         Case Comparison.Equals
                             ' Equals on the boxed value is type-sensitive: an Id of 5 compared
                             ' with a Long 5 counts as unequal, and the item is removed.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

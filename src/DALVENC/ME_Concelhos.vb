@@ -28,7 +28,7 @@ Public Class Me_ConcelhoCollection
                 Dim remove As Boolean = False
                 ' The condition's column name must match a property of this class exactly, case
                 ' included.
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions are applied; any other comparison never removes an
@@ -37,7 +37,7 @@ Public Class Me_ConcelhoCollection
                         Case Comparison.Equals
                             ' Equals on the boxed value is type-sensitive: an Id of 5 compared
                             ' with a Long 5 counts as unequal, and the item is removed.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -37,7 +37,7 @@ Public Class Me_CursosCEF_Efa_ProfissionalCollection
                         Case Comparison.Equals
                             ' Equals on the boxed value is type-sensitive, so the condition's
                             ' value must be a String to match either column.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

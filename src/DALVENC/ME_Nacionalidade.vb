@@ -26,7 +26,7 @@ Namespace LorroTix.DALVENC
                 For Each col As SubSonic.Where In wheres
                     Dim bDone As Boolean = False
 
-                    Dim val As System.Reflection.PropertyInfo = Me(i).GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = Me(i).GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
 
                         Dim thisValue = val.GetValue(Me(i), Nothing)
@@ -35,7 +35,7 @@ Namespace LorroTix.DALVENC
                             ' Only Equals is evaluated; items tested with any other comparison are
                             ' kept.
                             Case SubSonic.Comparison.Equals
-                                If Not thisValue.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(thisValue, col.ParameterValue) Then
                                     bDone = True
                                 End If
                         End Select

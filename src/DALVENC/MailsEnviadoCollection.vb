@@ -39,7 +39,7 @@ Public Class MailsEnviadoCollection
                 Dim iValue As Object
 
                 ' Criterion column names must equal property names exactly, including case.
-                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then
                     iValue = propInf.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -47,7 +47,7 @@ Public Class MailsEnviadoCollection
                         ' Only Equals criteria can remove an item, and one failed criterion is
                         ' enough to remove it.
                         Case Comparison.Equals
-                            If (Not iValue.Equals(w.ParameterValue)) Then
+                            If (Not Object.Equals(iValue, w.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

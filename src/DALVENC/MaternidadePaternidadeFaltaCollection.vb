@@ -16,14 +16,14 @@ Namespace LorroTix.DALVENC
 				Dim item As MaternidadePaternidadeFalta = Me(i)
 				For Each where As Where In Me.wheres
 					Dim remove As Boolean = False
-					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
 						' Only Equals conditions can drop an item; other comparisons keep it.
 						Select Case where.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(where.ParameterValue) Then
+								If Not Object.Equals(val, where.ParameterValue) Then
 									remove = True
 								End If
 						End Select

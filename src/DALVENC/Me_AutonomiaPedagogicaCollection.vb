@@ -29,14 +29,14 @@ Namespace LorroTix.DALVENC
                 For Each wh As Where In wheres
                     Dim doRemove As Boolean = False
                     
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         
                         Select Case wh.Comparison
                             
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     doRemove = True
                                 End If
                             

@@ -32,7 +32,7 @@ Public Class Me_EscolasPrivadoCollection
                 
                 ' ColumnName is looked up as a property name, and GetProperty is case-sensitive.
                 ' Use "Dre", not the column name "DRE".
-                Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     
                     Dim val As Object = pi.GetValue(item, Nothing)
@@ -42,7 +42,7 @@ Public Class Me_EscolasPrivadoCollection
                         Case Comparison.Equals
                             ' Object.Equals compares type as well as value, so an Integer 5
                             ' property does not match a Long 5 or the string "5".
-                            If Not val.Equals(j.ParameterValue) Then
+                            If Not Object.Equals(val, j.ParameterValue) Then
                                 isMatch = False
                             End If
                     End Select

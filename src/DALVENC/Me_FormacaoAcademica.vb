@@ -31,7 +31,7 @@ Public Class Me_FormacaoAcademicaCollection
                 
                 ' ColumnName must be a property name with exact casing, such as "CodFormacao",
                 ' because GetProperty is case-sensitive.
-                Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     
                     Dim val As Object = pi.GetValue(item, Nothing)
@@ -40,7 +40,7 @@ Public Class Me_FormacaoAcademicaCollection
                         Case Comparison.Equals
                             ' Equals compares type as well as value, so the parameter must be an
                             ' Integer to match Id or CodFormacao.
-                            If Not val.Equals(j.ParameterValue) Then
+                            If Not Object.Equals(val, j.ParameterValue) Then
                                 isMatch = False
                             End If
                     End Select

@@ -32,7 +32,7 @@ Namespace LorroTix.DALVENC
                         ' Only Equals criteria can remove an item; other comparisons keep it.
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not thisValue.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(thisValue, col.ParameterValue) Then
                                     bDone = True
                                 End If
                         End Select

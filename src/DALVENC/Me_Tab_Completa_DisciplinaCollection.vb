@@ -26,7 +26,7 @@ Namespace LorroTix.DALVENC
                 For Each wt As Where In wheres
                     Dim shouldDelete As Boolean = False
 
-                    Dim compareTo As Object, c As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wt.ColumnName)
+                    Dim compareTo As Object, c As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If c.CanRead Then
                         compareTo = c.GetValue(item, Nothing)
@@ -34,7 +34,7 @@ Namespace LorroTix.DALVENC
                             Case Comparison.Equals
                                 ' Equals on boxed values also compares their types, so a Long 5
                                 ' parameter does not match an Integer property holding 5.
-                                If Not compareTo.Equals(wt.ParameterValue) Then
+                                If Not Object.Equals(compareTo, wt.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select

@@ -30,7 +30,7 @@ Namespace LorroTix.DALVENC
                 ' is removed.
                 For Each condition As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = record.[GetType]().GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = record.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim testValue As Object = pi.GetValue(record, Nothing)
                         'only the AND operator is supported: if one test fails, the item fails
@@ -40,7 +40,7 @@ Namespace LorroTix.DALVENC
                                 ' Equals on a boxed value is type-sensitive, so the parameter must
                                 ' have the property's own type. An Integer Tipo of 2 does not
                                 ' equal a Long 2.
-                                If Not testValue.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(testValue, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -34,14 +34,14 @@ Namespace LorroTix.DALVENC
                     
                     ' The condition's column name is looked up as a property name on the item, by
                     ' reflection.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         
                         Select Case wh.Comparison
                             
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(val, wh.ParameterValue) Then
                                     doRemove = True
                                 End If
                             

@@ -36,7 +36,7 @@ Namespace LorroTix.DALVENC
                             ' Only Equals is tested, and it is type-sensitive: the parameter must
                             ' have the property's own type.
                             Case Comparison.Equals
-                                If Not testValue.Equals(condition.ParameterValue) Then
+                                If Not Object.Equals(testValue, condition.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

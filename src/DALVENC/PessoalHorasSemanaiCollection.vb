@@ -17,13 +17,13 @@ Public Class PessoalHorasSemanaiCollection
             Dim item As PessoalHorasSemanai = Me(i)
             For Each wc As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions remove items; other comparisons keep them.
                     Select Case wc.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

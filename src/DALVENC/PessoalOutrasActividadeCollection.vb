@@ -23,13 +23,13 @@ Inherits ActiveList(Of PessoalOutrasActividade, PessoalOutrasActividadeCollectio
 		    Dim item As PessoalOutrasActividade = Me(index)
             For Each where As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi = item.GetType().GetProperty(where.ColumnName)
+                Dim pi = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can drop an item; any other comparison kind keeps it.
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If (Not value.Equals(where.ParameterValue)) Then
+                            If (Not Object.Equals(value, where.ParameterValue)) Then
                                 remove = True
                             End If
                     End Select

@@ -27,7 +27,7 @@ Public Class RegBioAccaoFormacaoCollection
                         Case Comparison.Equals
 
                             ' Boxed Equals also compares types: Integer 5 does not equal Long 5.
-                            If Not val.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(val, wh.ParameterValue) Then
                                 remove = True
                             End If
 

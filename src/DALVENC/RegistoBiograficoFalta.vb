@@ -44,12 +44,12 @@ Namespace LorroTix.DALVENC
 					Dim remove As Boolean = false
 					' The clause's column name is looked up as a public property name on the item,
 					' so it must match the property's spelling as well as the database column.
-					Dim val As Object = item.GetType.GetProperty(whereClause.ColumnName).GetValue(item,nothing)
+					Dim val As Object = item.GetType.GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item,nothing)
 					Select Case whereClause.Comparison
 						Case Comparison.Equals
 							' Only exact equality is tested. An item is removed as soon as it
 							' fails one clause, so it stays only if it matches every clause.
-							If Not val.Equals(whereClause.ParameterValue) Then
+							If Not Object.Equals(val, whereClause.ParameterValue) Then
 								remove = true
 							End If
 						' The throw happens partway through the loop, so items already removed by

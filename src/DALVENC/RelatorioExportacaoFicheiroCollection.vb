@@ -41,10 +41,10 @@ Namespace LorroTix.DALVENC
 				For Each whereClause As SubSonic.Where In wheres
 					Dim remove As Boolean = false
 					' The column name is resolved as a public property name on the item.
-					Dim val As Object = item.GetType.GetProperty(whereClause.ColumnName).GetValue(item,nothing)
+					Dim val As Object = item.GetType.GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item,nothing)
 					Select Case whereClause.Comparison
 						Case Comparison.Equals
-							If Not val.Equals(whereClause.ParameterValue) Then
+							If Not Object.Equals(val, whereClause.ParameterValue) Then
 								remove = true
 							End If
 						' Only Equals is supported. Any other comparison throws, and removals

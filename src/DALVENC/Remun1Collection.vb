@@ -21,7 +21,7 @@ Public Class Remun1Collection
                     ' Only Equals conditions can drop an item; other comparisons keep it.
                     Select Case r.Comparison
                         Case Comparison.Equals
-                            If Not valueOfColumn.Equals(r.ParameterValue) Then
+                            If Not Object.Equals(valueOfColumn, r.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -12,14 +12,14 @@ Public Class Remun1FaltaCollection
             For Each w As Where In wheres
 
                 Dim shouldRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only Equals is tested; any other comparison keeps the record.
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(value, w.ParameterValue) Then
                                 shouldRemove = True
                             End If
                             Exit Select

@@ -21,12 +21,12 @@ Public Class RequisicaoFundosValoreCollection
             Dim item As RequisicaoFundosValore = Me(i)
             For Each w As Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propVal As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case Comparison.Equals
-                            If Not propVal.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(propVal, w.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -27,7 +27,7 @@ Public Class RequisicaoFundoCollection
                 ' The where's column name is looked up as a property name, so it must match a
                 ' property such as "Adse" rather than the database column "ADSE"; the lookup is
                 ' case-sensitive.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propVal As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -36,7 +36,7 @@ Public Class RequisicaoFundoCollection
                             ' have the property's exact type: an Integer 5 does not equal a Long
                             ' 5. Null columns read as 0, so filtering Ano by 0 also keeps rows
                             ' with no year.
-                            If Not propVal.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(propVal, w.ParameterValue) Then
                                 isMatch = True
                             End If
                     End Select

@@ -27,11 +27,11 @@ Public Class SaeCollection
                 Dim iWillDelete As Boolean = False
 
                 ' Object.Equals needs matching boxed types, so Integer 5 never equals Long 5.
-                Dim compareTo As Object = row.GetType().GetProperty(w.ColumnName).GetValue(row, Nothing)
+                Dim compareTo As Object = row.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(row, Nothing)
                 Select Case w.Comparison
                     ' Only Equals conditions can remove rows.
                     Case SubSonic.Comparison.Equals
-                        If Not compareTo.Equals(w.ParameterValue) Then
+                        If Not Object.Equals(compareTo, w.ParameterValue) Then
                             iWillDelete = True
                         End If
                 End Select

@@ -27,7 +27,7 @@ Namespace LorroTix.DALVENC
 
 					Dim shouldRemove As Boolean = False
 
-					Dim prop As PropertyInfo = GetType(SubRefeicaoFalta).GetProperty(whereClause.ColumnName)
+					Dim prop As PropertyInfo = GetType(SubRefeicaoFalta).GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 
@@ -38,7 +38,7 @@ Namespace LorroTix.DALVENC
 
 							Case Comparison.Equals
 
-								If Not parentValue.Equals(whereClause.ParameterValue) Then shouldRemove = True
+								If Not Object.Equals(parentValue, whereClause.ParameterValue) Then shouldRemove = True
 
 						End Select
 

@@ -29,13 +29,13 @@ namespace LorroTix.DALVENC
                 For Each Where As Where In Wheres
 
                     Dim isMatch As Boolean = True
-                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(val, Where.ParameterValue) Then
                                     isMatch = False
                                 End If
                                 Exit Select

@@ -36,7 +36,7 @@ Namespace LorroTix.DALVENC
 							Case Comparison.Equals
 								' Boxed Equals needs matching types: Integer 5 is not equal to
 								' Long 5.
-								If Not val.Equals(whereVar.ParameterValue) Then
+								If Not Object.Equals(val, whereVar.ParameterValue) Then
 									bRemove = True
 								End If
 						End Select

@@ -16,12 +16,12 @@ Public Class TabelaCollection
             Dim item As Tabela = Me(i)
             For Each whereItem As [Where] In wheres
                 Dim match As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim itemValue As Object = p.GetValue(item, Nothing)
                     Select Case whereItem.Comparison
                         Case Comparison.Equals
-                            If Not itemValue.Equals(whereItem.ParameterValue) Then
+                            If Not Object.Equals(itemValue, whereItem.ParameterValue) Then
                                 match = True
                             End If
                             Exit Select

@@ -43,7 +43,7 @@ Namespace LorroTix.DALVENC
 							Case Comparison.Equals
 								' Object.Equals is type-sensitive, so a boxed Integer never equals
 								' a boxed Long of the same number.
-								If Not val.Equals(wheres.ParameterValue) Then
+								If Not Object.Equals(val, wheres.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

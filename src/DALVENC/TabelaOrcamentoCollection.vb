@@ -32,7 +32,7 @@ Namespace LorroTix.DALVENC
 				For Each wheres As Where In Me.wheres
 					Dim removeItem As Boolean = False
 					
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wheres.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wheres.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
@@ -43,7 +43,7 @@ Namespace LorroTix.DALVENC
 							Case Comparison.Equals
 								' Object.Equals is type-sensitive, so a boxed Integer never equals
 								' a boxed Long of the same number.
-								If Not val.Equals(wheres.ParameterValue) Then
+								If Not Object.Equals(val, wheres.ParameterValue) Then
 									removeItem = True
 								End If
 						End Select

@@ -33,7 +33,7 @@ Public Function Filter() As TaxasSegurancaSocialCollection
                 Dim Match As Boolean = False
                 ' The criterion's ColumnName must be the name of a public property of this class,
                 ' because the lookup is by property name.
-                Dim PropInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                Dim PropInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If PropInfo.CanRead Then
                     Dim PropValue As Object = PropInfo.GetValue(item, Nothing)
                     ' Only Equals criteria are applied here. A criterion with any other comparison
@@ -43,7 +43,7 @@ Public Function Filter() As TaxasSegurancaSocialCollection
                             ' Match means the item fails this criterion. Object.Equals on boxed
                             ' values also compares runtime types, so a Double property only
                             ' matches a Double parameter: 0.11R matches, 0.11D does not.
-                            If Not PropValue.Equals(Where.ParameterValue) Then Match = True
+                            If Not Object.Equals(PropValue, Where.ParameterValue) Then Match = True
                     End Select
                 End If
                 If Match Then

@@ -31,7 +31,7 @@ Public Function Filter() As TaxasSegurancaSocialMaior2010Collection
             For Each Where As SubSonic.Where In Me.wheres
                 Dim Match As Boolean = False
                 ' The criterion's ColumnName must be a property name of this class.
-                Dim PropInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+                Dim PropInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If PropInfo.CanRead Then
                     Dim PropValue As Object = PropInfo.GetValue(item, Nothing)
                     ' Only Equals criteria remove items. Other comparisons are ignored.
@@ -39,7 +39,7 @@ Public Function Filter() As TaxasSegurancaSocialMaior2010Collection
                         Case Comparison.Equals
                             ' Object.Equals also compares runtime types, so the parameter needs
                             ' the property's exact type, for example a Double for Taxa.
-                            If Not PropValue.Equals(Where.ParameterValue) Then Match = True
+                            If Not Object.Equals(PropValue, Where.ParameterValue) Then Match = True
                     End Select
                 End If
                 If Match Then

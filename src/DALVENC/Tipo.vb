@@ -38,7 +38,7 @@ namespace LorroTix.DALVENC
                     Dim isMatch As Boolean = True
                     ' ColumnName is looked up as a public property name, case-sensitively. It must
                     ' be "Minedu" or "Id_Tipo", not the database names "MINEDU" or "ID_Tipo".
-                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
@@ -49,7 +49,7 @@ namespace LorroTix.DALVENC
                                 ' Compares boxed values with Object.Equals, so the types must
                                 ' match exactly. An Id_Tipo of 5 (Integer) does not equal a
                                 ' parameter of 5L (Long) or "5".
-                                If Not val.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(val, Where.ParameterValue) Then
                                     isMatch = False
                                 End If
                                 Exit Select

@@ -26,7 +26,7 @@ Public Class VencAbonosFalhaCollection
 					Dim propVal As Object = p.GetValue(item, Nothing)
 					Select Case column.Comparison
 						Case Comparison.Equals
-							If Not (propVal.Equals(column.ParameterValue)) Then
+							If Not (Object.Equals(propVal, column.ParameterValue)) Then
 								remove = True
 							End If
 					End Select

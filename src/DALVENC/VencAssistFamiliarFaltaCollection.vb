@@ -24,7 +24,7 @@ Public Class VencAssistFamiliarFaltaCollection
                 Dim found As Boolean = False
 
                 ' The column name must match a property name.
-                Dim prop As System.Reflection.PropertyInfo = rec.GetType().GetProperty(wc.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = rec.GetType().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(rec, Nothing)
@@ -32,7 +32,7 @@ Public Class VencAssistFamiliarFaltaCollection
                     Select Case wc.Comparison
                         Case Comparison.Equals
                             ' found marks a mismatch. One mismatch removes the record.
-                            If Not val.Equals(wc.ParameterValue) Then
+                            If Not Object.Equals(val, wc.ParameterValue) Then
                                 found = True
                             End If
                     End Select

@@ -107,12 +107,12 @@ Namespace LorroTix.DALVENC
                     Dim compare As Boolean = False
                     ' Each Where column name must match a property name of VencGratificaco,
                     ' because the lookup is done by reflection.
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item,Nothing)
                         Select Case whereItem.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(value, whereItem.ParameterValue) Then
                                     compare = True
                                 End If
                                 Exit Select

@@ -23,13 +23,13 @@ Public Class VencHoraCollection
             Dim item As VencHora = Me(i)
             For Each whereClause As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only equality conditions can drop an item; other comparisons keep it.
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(value, whereClause.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

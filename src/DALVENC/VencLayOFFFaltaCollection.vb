@@ -29,12 +29,12 @@ Namespace LorroTix.DALVENC
                 Dim item As VencLayOFFFalta = Me(i)
                 For Each wh As Where In wheres
                     Dim remove as Boolean = false
-                    Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If property1.CanRead Then
                         Dim propValue As Object = property1.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not propValue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(propValue, wh.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -30,7 +30,7 @@ Public Class VencRemun1Collection
 
                 removeItem = False
 
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then
                     compareTo = prop.GetValue(item, Nothing)
@@ -40,7 +40,7 @@ Public Class VencRemun1Collection
                             ' Equals on boxed values is type-sensitive, so the parameter value
                             ' must have the property's type. For example, a Long 5 does not equal
                             ' an Integer 5.
-                            removeItem = Not compareTo.Equals(Where.ParameterValue)
+                            removeItem = Not Object.Equals(compareTo, Where.ParameterValue)
 
                             If removeItem Then
                                 Exit For

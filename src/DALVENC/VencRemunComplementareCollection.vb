@@ -13,13 +13,13 @@ Public Class VencRemunComplementareCollection
             Dim item As VencRemunComplementare = Me(i)
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     ' Only Equals conditions can drop an item; any other comparison keeps it.
                     Select Case Where.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

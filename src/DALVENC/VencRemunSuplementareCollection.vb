@@ -19,14 +19,14 @@ Public Class VencRemunSuplementareCollection
             For Each whereClause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
 
-                Dim prop = item.[GetType]().GetProperty(whereClause.ColumnName)
+                Dim prop = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim compareTo As Object = prop.GetValue(item, Nothing)
 
                     ' Only Equals clauses can remove; other comparisons keep the item.
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
-                            If Not compareTo.Equals(whereClause.ParameterValue) Then
+                            If Not Object.Equals(compareTo, whereClause.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

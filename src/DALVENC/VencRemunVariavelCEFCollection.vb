@@ -15,7 +15,7 @@ Namespace LorroTix.DALVENC
 
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
-                    Dim prop = item.GetType.GetProperty(where.ColumnName)
+                    Dim prop = item.GetType.GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val = prop.GetValue(item, Nothing)
                         ' Only Equals conditions can drop an item; other comparisons keep it.

@@ -22,13 +22,13 @@ Namespace LorroTix.DALVENC
                 Dim item As VencRemunVariavelCNO = Me(i)
                 For Each col As Where In wheres
                     Dim shouldRemove As Boolean = False
-                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim propInfo As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim value As Object = propInfo.GetValue(item, Nothing)
                         ' Only Equals conditions can drop an item; any other comparison keeps it.
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -19,14 +19,14 @@ Public Class VencRemunVariavelPROFCollection
                 Dim remove = False
 
                 ' Check each property of obj (VencRemunVariavelPROF entity object)
-                Dim p As Reflection.PropertyInfo = obj.[GetType]().GetProperty(where.ColumnName)
+                Dim p As Reflection.PropertyInfo = obj.[GetType]().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
 
                     Dim objValue As Object = p.GetValue(obj, Nothing)
                     ' Only Equals conditions can remove an item.
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If Not objValue.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(objValue, where.ParameterValue) Then
                                 remove = True
                             End If
 

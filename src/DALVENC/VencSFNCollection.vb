@@ -10,7 +10,7 @@ Public Class VencSFNCollection
             Dim item As VencSFN = Me(i)
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim val0 As Object = propertyInfo.GetValue(item, Nothing)
                     Select Case Where.Comparison

@@ -19,14 +19,14 @@ Namespace LorroTix.DALVENC
               Dim item As VencSubRefeicao = Me(i)
               For Each whereClause As Where In Me.wheres
                   Dim remove As Boolean = False
-                  Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName)
+                  Dim _property As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                   If _property.CanRead Then
                       Dim val As Object = _property.GetValue(item, Nothing)
                       Select Case whereClause.Comparison
                           ' Only equality is tested; a clause with any other comparison keeps the
                           ' item.
                           Case Comparison.Equals
-                              If Not val.Equals(whereClause.ParameterValue) Then
+                              If Not Object.Equals(val, whereClause.ParameterValue) Then
                                   remove = True
                               End If
                       End Select

@@ -25,14 +25,14 @@ Namespace LorroTix.DALVENC
                 Dim item As VencSubsidioFamiliar = Me(i)
                 For Each column As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                    Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)
                         ' Only Equals conditions drop items; a condition with any other comparison
                         ' never removes anything.
                         Select Case column.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(val, column.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -15,7 +15,7 @@ Namespace LorroTix.DALVENC
                 For Each column As SubSonic.Where In wheres
                     Dim remove As Boolean = False
                     Dim val As System.Reflection.PropertyInfo
-                    val = o.[GetType]().GetProperty(column.ColumnName)
+                    val = o.[GetType]().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If val.CanRead Then
                         Dim testValue As Object = val.GetValue(o, Nothing)
@@ -23,7 +23,7 @@ Namespace LorroTix.DALVENC
                         ' in the list.
                         Select Case column.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not testValue.Equals(column.ParameterValue) Then
+                                If Not Object.Equals(testValue, column.ParameterValue) Then
                                     remove = True
                                 End If
                                 Exit Select

@@ -19,13 +19,13 @@ Namespace LorroTix.DALVENC
 
                 For Each col As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim value As Object = prop.GetValue(item, Nothing)
                         ' Only Equals conditions drop records; other comparisons keep them.
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not value.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(value, col.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -29,14 +29,14 @@ Namespace LorroTix.DALVENC
 			Dim item As VencimentosAbono = Me(i)
 			For Each w As SubSonic.Where In Me.wheres
 				Dim removeItem As Boolean = False
-				Dim compare As System.Reflection.PropertyInfo = GetType(VencimentosAbono).GetProperty(w.ColumnName)
+				Dim compare As System.Reflection.PropertyInfo = GetType(VencimentosAbono).GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If compare.CanRead Then
 					Dim val As Object = compare.GetValue(item, Nothing)
 					' Only Equals conditions can remove an item; any other comparison leaves it in
 					' the list.
 					Select Case w.Comparison
 						Case Comparison.Equals
-							If Not val.Equals(w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								removeItem = True
 								Exit Select
 							End If

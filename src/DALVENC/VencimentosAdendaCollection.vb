@@ -32,7 +32,7 @@ Namespace LorroTix.DALVENC
 					' Only Equals conditions remove items; other comparisons are ignored.
 					Select Case w.Comparison
 						Case Comparison.Equals
-							If Not val.Equals(w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								removeItem = True
 								Exit Select
 							End If

@@ -25,14 +25,14 @@ Public Class VencimentosAnosCiviCollection
             ' of the Where, read from the item by reflection.
             For Each column As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val = propInfo.GetValue(item, Nothing)
                     ' Only Equals comparisons can remove an item; any other comparison type leaves
                     ' the item in place.
                     Select Case column.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(val, column.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

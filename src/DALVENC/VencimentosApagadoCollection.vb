@@ -21,14 +21,14 @@ Public Class VencimentosApagadoCollection
             Dim item As VencimentosApagado = Me(i)
             For Each column As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val = propInfo.GetValue(item, Nothing)
                     Select Case column.Comparison
                         ' Only Equals criteria remove items. Any other comparison leaves the item
                         ' in place.
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(val, column.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -17,14 +17,14 @@ Public Class VencimentosContratoMECollection
             Dim item As VencimentosContratoME = Me(i)
             For Each condition As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim val As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName)
+                Dim val As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If val.CanRead Then
                     Dim testValue = val.GetValue(item, Nothing)
                     ' Only equality conditions are applied; any other comparison never removes an
                     ' item.
                     Select Case condition.Comparison
                         Case Comparison.Equals
-                            If Not testValue.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(testValue, condition.ParameterValue) Then
                                 shouldRemove = True
                             End If
                     End Select

@@ -34,14 +34,14 @@ Namespace LorroTix.DALVENC
           Dim remove As Boolean = False
           ' The clause's column name is looked up as a property name on the record type, so it has
           ' to match a public property of the record.
-          Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+          Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
           If prop.CanRead Then
             Dim val As Object = prop.GetValue(item, Nothing)
             Select Case w.Comparison
               Case Comparison.Equals
                 ' Equals on boxed values also compares types, so the parameter must have the
                 ' property's own type: an Integer 5 does not equal a Long 5 or a Double 5.0.
-                If Not val.Equals(w.ParameterValue) Then
+                If Not Object.Equals(val, w.ParameterValue) Then
                   remove = True
                 End If
             End Select

@@ -28,12 +28,12 @@ Namespace LorroTix.DALVENC
         Dim item As VencimentosRecibosVerde = Me(i)
         For Each w As Where In wheres
           Dim remove As Boolean = False
-          Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+          Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
           If prop.CanRead Then
             Dim val As Object = prop.GetValue(item, Nothing)
             Select Case w.Comparison
               Case Comparison.Equals
-                If Not val.Equals(w.ParameterValue) Then
+                If Not Object.Equals(val, w.ParameterValue) Then
                   remove = True
                 End If
             End Select

@@ -33,7 +33,7 @@ Public Class VencimentosRetroativoCollection
                         Case Comparison.Equals
                             ' Object.Equals also compares type, so a boxed Integer never equals a
                             ' Long.
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 bRemove = True
                             End If
                     End Select

@@ -21,13 +21,13 @@ Public Class PessoalCollection
             Dim item As Pessoal = Me(i)
             For Each where As SubSonic.Where In [wheres]
                 Dim bRemove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can drop a record; other comparisons keep it.
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 bRemove = True
                             End If
                             Exit Select

@@ -28,7 +28,7 @@ Public Class EscalaoAseExtraCollection
 				Dim remove As Boolean = False
 				' The lookup is by exact property name, case included, so a Where column name must
 				' match a property name on this class.
-				Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+				Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 				If prop.CanRead Then
 					Dim val As Object = prop.GetValue(item, Nothing)
@@ -36,7 +36,7 @@ Public Class EscalaoAseExtraCollection
  						Case SubSonic.Comparison.Equals
 							' This uses the boxed value's Equals, so the types must agree as well
 							' as the values: a boxed Integer 5 does not equal a boxed Long 5.
-							If Not val.Equals(Where.ParameterValue) Then
+							If Not Object.Equals(val, Where.ParameterValue) Then
 								remove = True
 							End If
 					End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.TORMERIO
                     deleteItem = False
                     ' The lookup is by .NET property name and is case-sensitive, so ColumnName has
                     ' to match a property of this class, not merely a column.
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only Equals can remove an item; a condition with any other comparison
@@ -42,7 +42,7 @@ Namespace LorroTix.TORMERIO
                                 ' property of 5 against a parameter holding the string "5" is
                                 ' unequal, so the item goes. Nullable columns read as 0 or False
                                 ' when NULL, so a NULL AnoLectivo passes a condition of 0.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     deleteItem = True
                                 End If
                                 Exit Select

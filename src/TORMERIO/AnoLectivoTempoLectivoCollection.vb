@@ -24,14 +24,14 @@ Namespace LorroTix.TORMERIO
                 Dim item As AnoLectivoTempoLectivo = Me(i)
                 For Each where As Where In wheres
                     deleteItem = False
-                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case where.Comparison
                             Case Comparison.Equals
                                 ' Object.Equals compares type too, so an Integer 5 against the
                                 ' string "5" removes the item.
-                                If Not val.Equals(where.ParameterValue) Then
+                                If Not Object.Equals(val, where.ParameterValue) Then
                                     deleteItem = True
                                 End If
                                 Exit Select

@@ -35,7 +35,7 @@ Namespace LorroTix.TORMERIO
                     ' The lookup is by property name and is case-sensitive, so wh.ColumnName must
                     ' match a property name exactly, as in "Fk_Sala". The Columns value "FK_Sala"
                     ' differs in case.
-                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim value As Object = propInfo.GetValue(item, Nothing)
                         ' Only Equals conditions are evaluated. Any other comparison never removes
@@ -47,7 +47,7 @@ Namespace LorroTix.TORMERIO
                                 ' have the property's exact type. An Integer 5 compared with a
                                 ' Long 5 or with the String "5" is not equal, and the item is
                                 ' dropped.
-                                If Not value.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(value, wh.ParameterValue) Then
                                     match = True
                                 End If
 

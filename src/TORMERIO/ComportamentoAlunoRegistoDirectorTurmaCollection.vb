@@ -25,7 +25,7 @@ Partial Public Class ComportamentoAlunoRegistoDirectorTurmaCollection
             For Each w As Where In Me.wheres
                 Dim toRemove As Boolean = False
                 ' w.ColumnName must match a public property name of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
@@ -33,7 +33,7 @@ Partial Public Class ComportamentoAlunoRegistoDirectorTurmaCollection
                             ' Only Equals conditions are applied, and other comparisons keep the
                             ' item. Equals is type-sensitive, so an Integer property never equals
                             ' a Long parameter.
-                            If Not propValue.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(propValue, w.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

@@ -26,7 +26,7 @@ Namespace LorroTix.TORMERIO
                 ' The property is looked up by the condition's ColumnName with a case-sensitive
                 ' match. The name has to be spelt as the record property, e.g. Fk_Aluno, not the
                 ' database column FK_Aluno.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
 
@@ -39,7 +39,7 @@ Namespace LorroTix.TORMERIO
                             ' not equal the Integer property value 5. Null numeric columns read as
                             ' 0 and null dates as 1900-01-01, so those are the values an Equals
                             ' test sees.
-                            If Not val.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(val, test.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

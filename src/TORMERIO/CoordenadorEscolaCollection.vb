@@ -18,7 +18,7 @@ Namespace LorroTix.TORMERIO
 
                 Dim removeItem As Boolean = False
                 ' ColumnName must match a property name exactly, case included.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then
 
@@ -26,7 +26,7 @@ Namespace LorroTix.TORMERIO
 
                     Select Case test.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(val, test.ParameterValue) Then
                                 removeItem = True
                             End If
                     End Select

@@ -31,7 +31,7 @@ Namespace LorroTix.TORMERIO
 
                     ' The property is looked up by the condition's column name, so the condition
                     ' must use the exact spelling and case of a public property of the record.
-                    Dim pi As Reflection.PropertyInfo = o.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = o.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim colvalue As Object = pi.GetValue(o, Nothing)
                         Select Case wh.Comparison
@@ -40,7 +40,7 @@ Namespace LorroTix.TORMERIO
                                 ' must have the property's exact type: an Integer 5 never equals a
                                 ' Long 5. Null columns read through the typed getters as 0,
                                 ' 1900-01-01 or False, so they match those values.
-                                If Not colvalue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(colvalue, wh.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select

@@ -28,7 +28,7 @@ Public Class HabilitacoesNotaCollection
             Dim item As HabilitacoesNota = Me(i)
             For Each col As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = (item).GetType().GetProperty(col.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = (item).GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (p.CanRead) Then
                     Dim val As Object = p.GetValue(item, Nothing)
                     Select Case col.Comparison
@@ -38,7 +38,7 @@ Public Class HabilitacoesNotaCollection
                             ' Nullable columns read through properties that turn NULL into 0,
                             ' False or 1 Jan 1900, so a filter on 0 also keeps rows whose column
                             ' is NULL.
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                         Case Else

@@ -42,7 +42,7 @@ Namespace LorroTix.TORMERIO
                     ' ColumnName is looked up as a case-sensitive property name, so it must match
                     ' the property's spelling, such as "Ip" or "Pk_HabilitacoesSecundario_Log",
                     ' not the column's "IP" or "PK_HabilitacoesSecundario_Log".
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case w.Comparison
@@ -50,7 +50,7 @@ Namespace LorroTix.TORMERIO
                                 ' This is boxed equality, so the types must match as well as the
                                 ' values: an Integer 5 compared with a Long 5 is not equal, and
                                 ' the item is removed.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -26,14 +26,14 @@ Namespace LorroTix.TORMERIO
                 For Each wh As SubSonic.Where In Me.wheres
                     Dim shouldDelete As Boolean = False
 
-                    Dim pi As Reflection.PropertyInfo = o.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = o.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim colvalue As Object = pi.GetValue(o, Nothing)
                         Select Case wh.Comparison
                             Case SubSonic.Comparison.Equals
                                 ' The parameter must box to the property's exact type to compare
                                 ' equal.
-                                If Not colvalue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(colvalue, wh.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select

@@ -25,7 +25,7 @@ Namespace LorroTix.TORMERIO
 			For i As Integer = Me.Count - 1 To 0 Step -1
 				Dim item As EmailEnviado = Me(i)
 				For Each test As Where In wheres
-					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					Dim shouldDelete As Boolean = False
 
 					If pi.CanRead Then
@@ -33,7 +33,7 @@ Namespace LorroTix.TORMERIO
 						' Only Equals criteria can remove an item; other comparisons keep it.
 						Select Case test.Comparison
 							Case Comparison.Equals
-								If Not val.Equals(test.ParameterValue) Then
+								If Not Object.Equals(val, test.ParameterValue) Then
 									shouldDelete = True
 								End If
 						End Select

@@ -26,14 +26,14 @@ Public Class EmailLogCollection
             Dim item As EmailLog = Me.Item(i)
             For Each Where As Where In Me.wheres
                 Dim match As Boolean = False
-                Dim propertyInfo__1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                Dim propertyInfo__1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propertyInfo__1.CanRead Then
                     Dim val As Object = propertyInfo__1.GetValue(item, Nothing)
                     Select Case Where.Comparison
                         Case Comparison.Equals
                             ' Only Equals filters can drop an item; any other comparison leaves it
                             ' in place.
-                            If Not val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(val, Where.ParameterValue) Then
                                 match = True
                             End If
                     End Select

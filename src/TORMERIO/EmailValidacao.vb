@@ -33,14 +33,14 @@ Public Class EmailValidacaoCollection
                 Dim shouldRemove As Boolean = False
                 ' The clause's ColumnName is looked up as a property name on the row, so it must
                 ' match a property exactly.
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Equals compares by runtime type, so an Integer property never equals
                             ' a Long parameter, e.g. 5 vs 5L.
-                            If Not (val.Equals(whereClause.ParameterValue)) Then
+                            If Not (Object.Equals(val, whereClause.ParameterValue)) Then
                                 shouldRemove = True
                             End If
                     End Select

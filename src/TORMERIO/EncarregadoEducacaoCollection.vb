@@ -29,12 +29,12 @@ Public Class EncarregadoEducacaoCollection
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
                 ' The clause's ColumnName must match a property name on the row exactly.
-                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+                Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case whereClause.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not (val.Equals(whereClause.ParameterValue)) Then
+                            If Not (Object.Equals(val, whereClause.ParameterValue)) Then
                                 shouldRemove = True
                             End If
                     End Select

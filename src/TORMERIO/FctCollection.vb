@@ -27,13 +27,13 @@ Namespace LorroTix.TORMERIO
         Dim item As Fct = Me(i)
         For Each wh As Where In wheres
             Dim bRemove As Boolean = false
-            Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+            Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
             If pi.CanRead Then
                 Dim val As Object = pi.GetValue(item, Nothing)
                 Select Case wh.Comparison
                     
                     Case Comparison.Equals
-                        If Not val.Equals(wh.ParameterValue) Then bRemove = True
+                        If Not Object.Equals(val, wh.ParameterValue) Then bRemove = True
                         
                 End Select
             End If

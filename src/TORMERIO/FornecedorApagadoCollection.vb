@@ -12,13 +12,13 @@ Public Class FornecedorApagadoCollection
                 Dim item As FornecedorApagado = Me(i)
                 For Each w As Where In wheres
                     Dim bRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim propVal As Object = pi.GetValue(item, Nothing)
                         ' Other comparison types never remove an item.
                         Select Case w.Comparison
                             Case Comparison.Equals
-                                If Not propVal.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(propVal, w.ParameterValue) Then
                                     bRemove = True
                                 End If
                         End Select

@@ -32,14 +32,14 @@ Public Class Habilitacao1CicloSecundarioDisciplinaCollection
                 Dim remove As Boolean = False
                 ' The property is looked up by the where's ColumnName, so that name has to match a
                 ' property name of this class, including its capitalization.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     ' Only SubSonic.Comparison.Equals is checked here. A where with any other
                     ' comparison never removes an item, so those criteria always count as matches.
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not value.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(value, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -16,7 +16,7 @@ Namespace LorroTix.TORMERIO
                 For Each clause As Where In wheres
                     Dim remove As Boolean = False
 
-                    Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(clause.ColumnName)
+                    Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(clause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)
@@ -24,7 +24,7 @@ Namespace LorroTix.TORMERIO
                         Select Case clause.Comparison
 
                         Case Comparison.Equals
-                            If Not val.Equals(clause.ParameterValue) Then
+                            If Not Object.Equals(val, clause.ParameterValue) Then
                                 remove = True
                             End If
 

@@ -15,7 +15,7 @@ Namespace LorroTix.TORMERIO
 				For Each where As Where In wheres
 
 					Dim isMatch As Boolean = False
-					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If p.CanRead Then
 						Dim val As Object = p.GetValue(item, Nothing)
@@ -23,7 +23,7 @@ Namespace LorroTix.TORMERIO
 						Select Case where.Comparison
 							Case Comparison.Equals
 								' A differing value marks the item for removal.
-								If Not val.Equals(where.ParameterValue) Then
+								If Not Object.Equals(val, where.ParameterValue) Then
 									isMatch = True
 								End If
 						End Select

@@ -28,7 +28,7 @@ Namespace LorroTix.TORMERIO
 			Dim remove As Boolean = False
 			' Each where's ColumnName is looked up as a property name on the item, so it must be
 			' spelled like the property (for example Fk_Aluno), not only like the database column.
-			Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName)
+			Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 			If val.CanRead Then
 			  Dim testVal As Object = val.GetValue(item, Nothing)
 			  ' Only Comparison.Equals can remove an item; a where with any other comparison never
@@ -38,7 +38,7 @@ Namespace LorroTix.TORMERIO
 				  ' Equals on boxed values also compares types, so an Int32 property matched
 				  ' against a Long parameter of the same number counts as different, and the item
 				  ' is removed.
-				  If Not testVal.Equals(colvalue.ParameterValue) Then
+				  If Not Object.Equals(testVal, colvalue.ParameterValue) Then
 					remove = True
 				  End If
 			  End Select

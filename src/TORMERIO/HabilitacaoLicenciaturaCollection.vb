@@ -25,12 +25,12 @@ Public Class HabilitacaoLicenciaturaCollection
 
 				
 				' ColumnName is looked up as a property name.
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case test.Comparison
 						Case SubSonic.Comparison.Equals
-							If Not val.Equals(test.ParameterValue) Then
+							If Not Object.Equals(val, test.ParameterValue) Then
 								shouldDelete = True
 							End If
 					End Select

@@ -17,7 +17,7 @@ Namespace LorroTix.TORMERIO
 				Dim item As HabilitacaoPrimario = Me(i)
 				For Each w As Where In wheres
 					Dim match As Boolean = False
-					Dim prop = item.GetType().GetProperty(w.ColumnName)
+					Dim prop = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
@@ -25,7 +25,7 @@ Namespace LorroTix.TORMERIO
 								' Match here means the value differs: items failing an Equals
 								' condition are removed, and other comparisons never remove
 								' anything.
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									match = True
 								End If
 							Case Else

@@ -13,7 +13,7 @@ Public Class HabilitacaoPrimarioDisciplinaCollection
 			Dim item As HabilitacaoPrimarioDisciplina = Me(i)
 			For Each whereClause As Where In wheres
 				Dim __bln_remove As Boolean = False
-				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+				Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 					Dim colvalue As Object = prop.GetValue(item, Nothing)
 					' Only Equals conditions drop items; other comparisons keep them.

@@ -29,14 +29,14 @@ Namespace LorroTix.TORMERIO
                 For Each w As Where In Me.wheres
                     Dim bRemove As Boolean = False
                     ' The where's column name is used as the property name on the record.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         ' Only the Equals comparison can remove an item. A clause with any other
                         ' comparison leaves the item in place.
                         Select Case w.Comparison
                             Case Comparison.Equals
-                                If (Not val.Equals(w.ParameterValue)) Then
+                                If (Not Object.Equals(val, w.ParameterValue)) Then
                                     bRemove = True
                                 End If
                         End Select

@@ -21,14 +21,14 @@ Namespace LorroTix.TORMERIO
                 For Each test As Where In wheres
                     Dim shouldDelete As Boolean = False
 
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case test.Comparison
                             ' Only equality conditions remove items; any other comparison keeps
                             ' them.
                             Case Comparison.Equals
-                                If Not val.Equals(test.ParameterValue) Then
+                                If Not Object.Equals(val, test.ParameterValue) Then
                                     shouldDelete = True
                                 End If
                         End Select

@@ -16,12 +16,12 @@ Public Class Habilitacoes1CicloCollection
             For Each w As SubSonic.Where In Me.wheres
                 Dim compare As Boolean = False
 
-                Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName)
+                Dim pi As Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case w.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(w.ParameterValue) Then
+                            If Not Object.Equals(val, w.ParameterValue) Then
                                 compare = True
                             End If
                     End Select

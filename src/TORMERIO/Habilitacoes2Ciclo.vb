@@ -39,7 +39,7 @@ Namespace LorroTix.TORMERIO
                     ' GetProperty matches the name with exact casing by default, so each
                     ' condition's ColumnName must be spelled exactly like a public property of the
                     ' item.
-                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                    Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim propValue As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals is evaluated. A condition with any other
@@ -49,7 +49,7 @@ Namespace LorroTix.TORMERIO
                                 ' Object.Equals on boxed values also compares types. For example,
                                 ' a boxed Integer 5 does not equal a boxed Long 5, so such an item
                                 ' counts as unequal and is removed.
-                                If Not propValue.Equals(wh.ParameterValue) Then
+                                If Not Object.Equals(propValue, wh.ParameterValue) Then
                                     found = True
                                 End If
                                 Exit Select

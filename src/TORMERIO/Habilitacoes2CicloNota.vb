@@ -25,7 +25,7 @@ Public Class Habilitacoes2CicloNotaCollection
                 Dim remove As Boolean = False
                 ' The where's column name must match a public property name exactly, because
                 ' GetProperty with only a name does a case-sensitive lookup.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison
@@ -34,7 +34,7 @@ Public Class Habilitacoes2CicloNotaCollection
                             ' tested against a Long parameter of 5 counts as different and the
                             ' item is removed. Nullable columns are read through their property,
                             ' so a null Fk_Disciplina is compared as 0.
-                            If Not value.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(value, wh.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

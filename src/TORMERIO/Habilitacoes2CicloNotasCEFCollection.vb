@@ -19,12 +19,12 @@ Public Class Habilitacoes2CicloNotasCEFCollection
             Dim item As Habilitacoes2CicloNotasCEF = Me(i)
             For Each wh As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(wh.ParameterValue) Then
+                            If Not Object.Equals(value, wh.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -26,12 +26,12 @@ Namespace LorroTix.TORMERIO
                 ' types, so an Int32 value of 5 never equals a Long 5.
                 For Each test As Where In wheres
                     Dim removeItem As Boolean = False
-                    Dim prop = item.GetType().GetProperty(test.ColumnName)
+                    Dim prop = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val = prop.GetValue(item, Nothing)
                         Select Case test.Comparison
                             Case Comparison.Equals
-                                If Not val.Equals(test.ParameterValue) Then
+                                If Not Object.Equals(val, test.ParameterValue) Then
                                     removeItem = True
                                 End If
                         End Select

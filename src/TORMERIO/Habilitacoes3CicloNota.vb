@@ -34,7 +34,7 @@ Public Partial Class Habilitacoes3CicloNotaCollection
             For Each Where As Where In wheres
                 Dim zApagar As Boolean = False
                 'Get a propertyinfo with the right name.
-                Dim pi As System.Reflection.PropertyInfo = Item.GetType.GetProperty(Where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = Item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 ' ColumnName must be a public property name with exact case. Fk_Disciplina is
                 ' found, while the column spelling FK_Disciplina finds no property.
                 If pi.CanRead Then
@@ -48,7 +48,7 @@ Public Partial Class Habilitacoes3CicloNotaCollection
                             ' does not equal 3L or "3", and ParameterValue must have the
                             ' property's type. Nullable columns are read through their getters, so
                             ' a null column is compared as 0, False or 1 January 1900.
-                            If Not Val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(Val, Where.ParameterValue) Then
                                 zApagar = True
                             End If
                     End Select

@@ -31,14 +31,14 @@ Public Partial Class Habilitacoes3CicloNotasCEFCollection
             For Each Where As Where In wheres
                 Dim zApagar As Boolean = False
                 'Get a propertyinfo with the right name.
-                Dim pi As System.Reflection.PropertyInfo = Item.GetType.GetProperty(Where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = Item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim Val As Object = pi.GetValue(Item, Nothing)
 
                     Select Case Where.Comparison
                         Case SubSonic.Comparison.Equals
                             ' Equals needs matching types: Integer 3 is not 3L.
-                            If Not Val.Equals(Where.ParameterValue) Then
+                            If Not Object.Equals(Val, Where.ParameterValue) Then
                                 zApagar = True
                             End If
                     End Select

@@ -23,14 +23,14 @@ Public Class HabilitacoesArtisticoCollection
                 Dim remove As Boolean = False
 
                 ' ColumnName must match a public property name of HabilitacoesArtistico exactly.
-                Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(colWhere.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)
                     Select Case colWhere.Comparison
                         Case Comparison.Equals
                             ' Boxed values also compare by type, so Integer 5 does not equal Long
                             ' 5 and the item is removed.
-                            If Not value.Equals(colWhere.ParameterValue) Then
+                            If Not Object.Equals(value, colWhere.ParameterValue) Then
                                 remove = True
                             End If
                         Case Else

@@ -31,7 +31,7 @@ Namespace LorroTix.TORMERIO
                     Dim remove As Boolean = False
                     ' The where's column name is looked up as a property name on the record, not
                     ' as a database column name.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim Value As Object = pi.GetValue(item, Nothing)
                         ' Only Comparison.Equals can drop a row; a where with any other comparison
@@ -41,7 +41,7 @@ Namespace LorroTix.TORMERIO
                                 ' Object.Equals on boxed values also compares their types, so an
                                 ' Int32 property never matches an Int64 or String parameter that
                                 ' holds the same number.
-                                If Not Value.Equals(whereItem.ParameterValue) Then remove = True
+                                If Not Object.Equals(Value, whereItem.ParameterValue) Then remove = True
                         End Select
                     End If
                     ' Leave the where loop once the row is gone, so that later conditions are not

@@ -19,14 +19,14 @@ Public Class HabilitacoesDisciplinasNotasArtCollection
             For Each column As Where In Me.wheres
                 Dim bRemove = False
 
-                Dim propInfo = loopItem.GetType.GetProperty(column.ColumnName)
+                Dim propInfo = loopItem.GetType.GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim testVal = propInfo.GetValue(loopItem, Nothing)
 
                     ' Only Equals conditions can remove an item; any other comparison keeps it.
                     Select Case column.Comparison
                         Case Comparison.Equals
-                            If Not testVal.Equals(column.ParameterValue) Then
+                            If Not Object.Equals(testVal, column.ParameterValue) Then
                                 bRemove = True
                             End If
                     End Select

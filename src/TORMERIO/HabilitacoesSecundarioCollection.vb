@@ -27,12 +27,12 @@ Public Class HabilitacoesSecundarioCollection
             Dim item As HabilitacoesSecundario = Me(i)
             For Each col As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim p As System.Reflection.PropertyInfo = (item).GetType().GetProperty(col.ColumnName)
+                Dim p As System.Reflection.PropertyInfo = (item).GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (p.CanRead) Then
                     Dim val As Object = p.GetValue(item, Nothing)
                     Select Case col.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(col.ParameterValue) Then
+                            If Not Object.Equals(val, col.ParameterValue) Then
                                 remove = True
                             End If
                         Case Else

@@ -10,7 +10,7 @@ Public Class HabilitacoesSecundarioNotaCollection
             Dim item As HabilitacoesSecundarioNota = Me(i)
             For Each test As Where In wheres
                 Dim shouldDelete As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Equals conditions can remove an item; any other comparison keeps it.

@@ -36,14 +36,14 @@ Namespace LorroTix.TORMERIO
                 For Each w As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
                     ' ColumnName must match a property name exactly, including case.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)
                         Select Case w.Comparison
                             Case Comparison.Equals
                                 ' Boxed equality requires matching types, so an Integer 5 does not
                                 ' equal a Long 5.
-                                If Not val.Equals(w.ParameterValue) Then
+                                If Not Object.Equals(val, w.ParameterValue) Then
                                     shouldRemove = True
                                 End If
                         End Select

@@ -21,7 +21,7 @@ Public Class HorarioModuloCollection
 					Dim item As HorarioModulo = Me(index)
 					For Each column As Where In wheres
 						Dim remove As Boolean = False
-						Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+						Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 						If p.CanRead Then
 
@@ -29,7 +29,7 @@ Public Class HorarioModuloCollection
 							Select Case column.Comparison
 
 								Case Comparison.Equals
-									If Not objValue.Equals(column.ParameterValue) Then
+									If Not Object.Equals(objValue, column.ParameterValue) Then
 										remove = True
 									End If
 

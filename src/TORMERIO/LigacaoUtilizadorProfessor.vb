@@ -46,7 +46,7 @@ Namespace LorroTix.TORMERIO
                     Dim remove As Boolean = False
                     ' The property is looked up by the condition's ColumnName, so that name must
                     ' match a property name of LigacaoUtilizadorProfessor.
-                    Dim p As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                    Dim p As Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then
                         Dim compare As Object = p.GetValue(item, Nothing)
@@ -54,7 +54,7 @@ Namespace LorroTix.TORMERIO
                         Select Case whereItem.Comparison
 
                             Case SubSonic.Comparison.Equals
-                                If Not compare.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(compare, whereItem.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

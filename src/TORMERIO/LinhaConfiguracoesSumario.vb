@@ -28,7 +28,7 @@ Public Class LinhaConfiguracoesSumarioCollection
                 Dim remove As Boolean = False
                 ' The Where's column name is looked up as a property name, so it has to match a
                 ' public property of the record.
-                Dim pi As PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(test.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim compareTo As Object = pi.GetValue(item, Nothing)
                     
@@ -37,7 +37,7 @@ Public Class LinhaConfiguracoesSumarioCollection
                             ' Object.Equals on boxed values also compares types, so an Integer
                             ' property never equals a Long or String parameter holding the same
                             ' number.
-                            If Not compareTo.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(compareTo, test.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

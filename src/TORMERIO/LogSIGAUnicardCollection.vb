@@ -16,13 +16,13 @@ Public Class LogSIGAUnicardCollection
 			Dim item As LogSIGAUnicard = Me(i)
 			For Each Where As Where In Wheres
 				Dim remove As Boolean = False
-				Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName)
+				Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 				If prop.CanRead Then
 					Dim val As Object = prop.GetValue(item, Nothing)
 					Select Case Where.Comparison
  						Case SubSonic.Comparison.Equals
-							If Not val.Equals(Where.ParameterValue) Then
+							If Not Object.Equals(val, Where.ParameterValue) Then
 								remove = True
 							End If
 					End Select

@@ -18,13 +18,13 @@ Public Class LoginDoAlunoCollection
             For Each test As Where In wheres
                 
                 Dim remove As Boolean = False
-                Dim pi As PropertyInfo = item.GetType().GetProperty(test.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(test.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim compareTo As Object = pi.GetValue(item, Nothing)
                     
                     Select Case test.Comparison
                         Case Comparison.Equals
-                            If Not compareTo.Equals(test.ParameterValue) Then
+                            If Not Object.Equals(compareTo, test.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -18,7 +18,7 @@ Namespace LorroTix.TORMERIO
             Dim item As RegistosDeManutencao = Me(i)
             For Each column As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case column.Comparison

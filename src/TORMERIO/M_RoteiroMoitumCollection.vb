@@ -24,7 +24,7 @@ Namespace LorroTix.TORMERIO
 					Dim removeItem As Boolean = False
 					' w.ColumnName must match a public property name exactly, including case. If
 					' nothing matches, prop is Nothing.
-					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)

@@ -20,13 +20,13 @@ Public Class M_RoteiroSybeniaDetalheCollection
 
                 Dim remove As Boolean = False
                 ' Each condition's column name must match a public property of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim testValue As Object = pi.GetValue(item, Nothing)
 
                     Select Case col.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not testValue.Equals(col.ParameterValue) Then remove = True
+                            If Not Object.Equals(testValue, col.ParameterValue) Then remove = True
                             Exit Select
                     End Select
                 End If

@@ -33,16 +33,16 @@ Namespace LorroTix.TORMERIO
 				For Each col As SubSonic.Where In Me.wheres
 					' The where clause's column name is looked up as a property name on the
 					' record, so it must match the property's spelling and case.
-					If (Not (item.GetType().GetProperty(col.ColumnName).CanRead)) Then
+					If (Not (item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead)) Then
 						Continue For
 					End If
-					Dim val As Object = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+					Dim val As Object = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
 					Select Case col.Comparison
 						Case Comparison.Equals
 							' Object.Equals on the boxed value needs the same runtime type as the
 							' parameter. For example, an Integer 5 is not equal to a Long 5, so a
 							' mismatch removes every item.
-							If (Not (val.Equals(col.ParameterValue))) Then
+							If (Not (Object.Equals(val, col.ParameterValue))) Then
 								Me.Remove(item)
 								' Leaves the where loop once the item is removed, so it is not
 								' tested against the remaining clauses.

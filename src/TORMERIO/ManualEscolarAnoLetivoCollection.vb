@@ -27,13 +27,13 @@ Namespace LorroTix.TORMERIO
 			For i As Integer = Me.Count - 1 To 0 Step -1
 				Dim item As ManualEscolarAnoLetivo = Me(i)
 				For Each col As SubSonic.Where In Me.wheres
-					If (Not (item.GetType().GetProperty(col.ColumnName).CanRead)) Then
+					If (Not (item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead)) Then
 						Continue For
 					End If
-					Dim val As Object = item.GetType().GetProperty(col.ColumnName).GetValue(item, Nothing)
+					Dim val As Object = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).GetValue(item, Nothing)
 					Select Case col.Comparison
 						Case Comparison.Equals
-							If (Not (val.Equals(col.ParameterValue))) Then
+							If (Not (Object.Equals(val, col.ParameterValue))) Then
 								Me.Remove(item)
 								' Stops testing an item once it has been removed.
 								Exit For

@@ -23,7 +23,7 @@ Public Class MapasEQAVETCollection
                 Dim toRemove As Boolean = False
                 ' The condition's ColumnName is looked up as a property name on the item, so the
                 ' condition must name the property exactly as the class spells it.
-                Dim property2 As Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName)
+                Dim property2 As Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If property2.CanRead Then
                     Dim value As Object = property2.GetValue(item, Nothing)
@@ -35,7 +35,7 @@ Public Class MapasEQAVETCollection
                             ' never equals a Long parameter, so that item is removed. Nullable
                             ' columns are read through their non-nullable properties, so a NULL
                             ' Ano reads as 0 and a condition Ano = 0 keeps it.
-                            If Not value.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(value, condition.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

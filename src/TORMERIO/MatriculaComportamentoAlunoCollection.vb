@@ -21,13 +21,13 @@ Public Class MatriculaComportamentoAlunoCollection
             Dim item As MatriculaComportamentoAluno = Me(i)
             For Each condition As Where In wheres
                 Dim toRemove As Boolean = False
-                Dim property2 As Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName)
+                Dim property2 As Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If property2.CanRead Then
                     Dim value As Object = property2.GetValue(item, Nothing)
                     Select Case condition.Comparison
                         Case Comparison.Equals
-                            If Not value.Equals(condition.ParameterValue) Then
+                            If Not Object.Equals(value, condition.ParameterValue) Then
                                 toRemove = True
                             End If
                     End Select

@@ -10,13 +10,13 @@ Public Class MatriculaComportamentoAlunoModuloCollection
             Dim rec As MatriculaComportamentoAlunoModulo = Me(i)
             For Each comparison As Where In Me.wheres
                 Dim isMatch As Boolean = False
-                Dim propInfo As System.Reflection.PropertyInfo = rec.GetType().GetProperty(comparison.ColumnName)
+                Dim propInfo As System.Reflection.PropertyInfo = rec.GetType().GetProperty(comparison.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim o As Object = propInfo.GetValue(rec, Nothing)
                     Select Case comparison.Comparison
                         ' Only Equals conditions remove records; other comparisons keep them.
                         Case SubSonic.Comparison.Equals
-                            If Not o.Equals(comparison.ParameterValue) Then isMatch = True
+                            If Not Object.Equals(o, comparison.ParameterValue) Then isMatch = True
 
                     End Select
                 End If

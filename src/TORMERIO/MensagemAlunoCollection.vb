@@ -27,7 +27,7 @@ Namespace LorroTix.TORMERIO
                 Dim item As MensagemAluno = Me(i)
                 For Each wt As Where In Me.wheres
                     Dim bRemove As Boolean = False
-                    Dim pI As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                    Dim pI As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pI.CanRead Then
                         Dim val As Object = pI.GetValue(item, Nothing)
 

@@ -32,12 +32,12 @@ Namespace LorroTix.TORMERIO
                 For Each Where As Where In wheres
                     Dim bln As Boolean = False
                     ' The criterion's ColumnName is matched against a property name.
-                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim compareTo As Object = pi.GetValue(item, Nothing)
                         Select Case Where.Comparison
                             Case Comparison.Equals
-                                If Not compareTo.Equals(Where.ParameterValue) Then
+                                If Not Object.Equals(compareTo, Where.ParameterValue) Then
                                     bln = True
                                 End If
                         End Select

@@ -31,12 +31,12 @@ Public Class ParentescoCollection
             For Each where As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
                 ' The condition's ColumnName has to match a property name on Parentesco.
-                Dim prop As System.Reflection.PropertyInfo = item.[GetType].GetProperty(where.ColumnName)
+                Dim prop As System.Reflection.PropertyInfo = item.[GetType].GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

@@ -25,7 +25,7 @@ Public Class PessoalNaoExportaSIGACollection
             For Each where As Where In wheres
                 Dim remove As Boolean = False
                 ' Get a reference to the property using Reflection.
-                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     'get the value for this record for this property
                     Dim val As New Object
@@ -37,7 +37,7 @@ Public Class PessoalNaoExportaSIGACollection
                     ' match a Long 5.
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            If Not val.Equals(where.ParameterValue) Then remove = True
+                            If Not Object.Equals(val, where.ParameterValue) Then remove = True
                     End Select
                 End If
                 If remove Then

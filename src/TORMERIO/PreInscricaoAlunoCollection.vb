@@ -19,13 +19,13 @@ Public Class PreInscricaoAlunoCollection
             Dim item As PreInscricaoAluno = Me(i)
             For Each where As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property1.CanRead Then
                     Dim val As Object = property1.GetValue(item, Nothing)
                     ' Only Equals criteria remove items; other comparisons keep them.
                     Select Case where.Comparison
                         Case SubSonic.Comparison.Equals
-                            If Not val.Equals(where.ParameterValue) Then
+                            If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If
                     End Select

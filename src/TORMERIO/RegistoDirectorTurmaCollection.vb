@@ -24,7 +24,7 @@ Namespace LorroTix.TORMERIO
 				Dim item As RegistoDirectorTurma = Me(i)
 				For Each w As SubSonic.Where In wheres
 					Dim shouldRemove As Boolean = False
-					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim pi As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)
@@ -33,7 +33,7 @@ Namespace LorroTix.TORMERIO
 							' Only Equals conditions are applied. A where clause with any other
 							' comparison never removes an item.
 							Case Comparison.Equals
-								If Not val.Equals(w.ParameterValue) Then
+								If Not Object.Equals(val, w.ParameterValue) Then
 									shouldRemove = True
 								End If
 						End Select

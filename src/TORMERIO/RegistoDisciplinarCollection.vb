@@ -18,12 +18,12 @@ Public Class RegistoDisciplinarCollection
 			Dim remove as Boolean
 			For Each w as Where in wheres
 				remove=false
-				Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim pi as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val as Object = pi.GetValue(item,nothing)
 					Select Case w.Comparison
 						Case Comparison.Equals
-							If Not val.Equals(w.ParameterValue) Then
+							If Not Object.Equals(val, w.ParameterValue) Then
 								remove=True
 							End If
 						Case Else

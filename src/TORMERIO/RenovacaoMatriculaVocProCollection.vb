@@ -16,13 +16,13 @@ Public Class RenovacaoMatriculaVocProCollection
                     For Each col As SubSonic.Where In wheres
 
                     Dim removeRecord As Boolean = False
-                    Dim prop As PropertyInfo = rec.GetType.GetProperty(col.ColumnName)
+                    Dim prop As PropertyInfo = rec.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(rec, Nothing)
                         ' Only Equals conditions can remove a record; other comparisons keep it.
                         Select Case col.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(col.ParameterValue) Then
+                                If Not Object.Equals(val, col.ParameterValue) Then
                                     removeRecord = True
                                 End If
                         End Select

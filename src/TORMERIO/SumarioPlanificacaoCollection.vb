@@ -20,7 +20,7 @@ Public Class SumarioPlanificacaoCollection
             Dim item As SumarioPlanificacao = Me(i)
             For Each column As SubSonic.Where In wheres
                 Dim IsMatch As Boolean = False
-                Dim prop As PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+                Dim prop As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)
                     Select Case column.Comparison

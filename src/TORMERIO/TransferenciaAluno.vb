@@ -25,7 +25,7 @@ Namespace LorroTix.TORMERIO
                     ' property of TransferenciaAluno with matching case. Type.GetProperty matches
                     ' case, and the key and link names in Columns start with "PK_" and "FK_" while
                     ' the properties start with "Pk_" and "Fk_".
-                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         ' Properties over NULL columns return 0 or 1900-01-01 here, so an Equals 0
                         ' condition also keeps rows whose column is NULL.
@@ -35,7 +35,7 @@ Namespace LorroTix.TORMERIO
                                 ' Equals is called on the value, so it must not be Nothing. Boxed
                                 ' values must also share a type: a Fk_Aluno of 5 against a
                                 ' ParameterValue of 5L counts as unequal, and the item is removed.
-                                If Not val.Equals(colWhere.ParameterValue) Then
+                                If Not Object.Equals(val, colWhere.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

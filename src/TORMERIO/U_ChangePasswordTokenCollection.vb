@@ -24,14 +24,14 @@ Namespace LorroTix.TORMERIO
 				Dim item As U_ChangePasswordToken = Me(i)
 				For Each condition As Where In wheres
 					Dim _IsMatch As Boolean = True
-					Dim _property = item.[GetType]().GetProperty(condition.ColumnName)
+					Dim _property = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If _property.CanRead Then
 						Dim propValue As Object = _property.GetValue(item, Nothing)
 						' Only Equals is checked. Any other comparison leaves the item in the
 						' list.
 						Select Case condition.Comparison
 							Case Comparison.Equals
-								_IsMatch = propValue.Equals(condition.ParameterValue)
+								_IsMatch = Object.Equals(propValue, condition.ParameterValue)
 								Exit Select
 						End Select
 					End If

@@ -18,12 +18,12 @@ Namespace LorroTix.TORMERIO
                 Dim item As Utilizador = Me(i)
                 For Each colWhere As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName)
+                    Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         Dim val As Object = pInfo.GetValue(item, Nothing)
                         Select Case colWhere.Comparison
                             Case SubSonic.Comparison.Equals
-                                If Not val.Equals(colWhere.ParameterValue) Then
+                                If Not Object.Equals(val, colWhere.ParameterValue) Then
                                     remove = True
                                 End If
                         End Select

@@ -22,13 +22,13 @@ Namespace LorroTix.TORMERIO
 				
 		For Each w As Subsonic.Where In Me.wheres
 			Dim bRemove = False
-			Dim pi = versao.GetType.GetProperty(w.ColumnName)
+			Dim pi = versao.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 			If pi.CanRead Then
 				Dim val = pi.GetValue(versao, nothing)
 				select case w.Comparison
 					Case Comparison.Equals
 						' Type-sensitive: an Integer 5 never equals a Long 5.
-						If Not val.Equals(w.ParameterValue) Then
+						If Not Object.Equals(val, w.ParameterValue) Then
 							bRemove = True
 						End If
 				end select

@@ -904,7 +904,7 @@ Namespace LorroTix.TORMERIO
                     ' The where's column name is looked up as a public property name of the item.
                     ' GetProperty without binding flags is case-sensitive, so the name must match
                     ' the property's spelling exactly.
-                    Dim pi As Reflection.PropertyInfo = (item.GetType()).GetProperty(whereItem.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = (item.GetType()).GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
 
@@ -916,7 +916,7 @@ Namespace LorroTix.TORMERIO
                                 ' Object.Equals on the boxed value also compares types. An Integer
                                 ' property holding 1, compared with a Long parameter value of 1,
                                 ' is not equal, and the item is removed.
-                                If Not value.Equals(whereItem.ParameterValue) Then
+                                If Not Object.Equals(value, whereItem.ParameterValue) Then
 
                                     remove = True
 
