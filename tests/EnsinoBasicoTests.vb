@@ -49,6 +49,10 @@ Namespace LorroTix.Tests
                 Assert.StartsWith("INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (7, '2010.052'", versoes(1).Text)
                 Assert.StartsWith("INSERT INTO D_VersaoProfij (FK_Escola, Versao", versoes(2).Text)
                 Assert.Equal("2011.01", versoes(2).Params("@Versao"))
+                ' Each service looks for the version of this school only before recording it.
+                For Each versao In versoes
+                    Assert.Contains("WHERE FK_Escola = 7 AND Versao = ", sent(sent.IndexOf(versao) - 1).Text)
+                Next
                 Assert.All(sent, Sub(s) Assert.Equal("EnsinoBasico", s.Database))
             End Using
         End Sub
@@ -65,6 +69,32 @@ Namespace LorroTix.Tests
                 Assert.Contains(sent, Function(s) s.Text.StartsWith("UPDATE C_MatrizCurricular SET FK_Disciplina = 31, ModifiedBy = 'INOVAR+AZ 2010.189'"))
                 Assert.DoesNotContain(sent, Function(s) s.Text.StartsWith("INSERT INTO D_Versao (FK_Escola"))
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub GroupStepGoesOnPastAMissingCourse()
+            Using server As New SqlServerStandIn()
+                UseEnsinoBasico(server)
+                Dim eb As New DALENSINOBASICO.ActualizacaoService(7)
+                Assert.Empty(eb.Actualiza(7, eb.Datas(240)))
+                ' The server has none of the four courses; each one is still looked for.
+                Dim sent = server.Statements()
+                For Each codigo In {327, 330, 333, 335}
+                    Assert.Contains(sent, Function(s) s.Text = "SELECT * FROM C_Curso WHERE Codigo_Interno = " & codigo)
+                Next
+            End Using
+        End Sub
+
+        <Fact>
+        Public Sub FilterDropsRowsWithANullTextColumnAndFindsTheKeyByItsColumnName()
+            Dim aberta As New DALENSINOBASICO.LinhasApoio() With {.Pk_LinhasApoio = 1, .Estado = "Aberta"}
+            Dim semEstado As New DALENSINOBASICO.LinhasApoio() With {.Pk_LinhasApoio = 2}
+            Dim porEstado As New DALENSINOBASICO.LinhasApoioCollection() From {aberta, semEstado}
+            porEstado.Where(DALENSINOBASICO.LinhasApoio.Columns.Estado, "Aberta").Filter()
+            Assert.Same(aberta, Assert.Single(porEstado))
+            Dim porChave As New DALENSINOBASICO.LinhasApoioCollection() From {aberta, semEstado}
+            porChave.Where(DALENSINOBASICO.LinhasApoio.Columns.Pk_LinhasApoio, 2).Filter()
+            Assert.Same(semEstado, Assert.Single(porChave))
         End Sub
 
         <Fact>

@@ -65,6 +65,18 @@ Namespace LorroTix.Tests
         End Sub
 
         <Fact>
+        Public Sub FailingCleanupStepRecordsNoVersion()
+            Using server As New SqlServerStandIn()
+                UseRegular(server)
+                ' The step's deletes go to BASICO, which cannot be reached.
+                SQL.SetConnectionString(BdItem.BASICO, "Data Source=127.0.0.1,1;Initial Catalog=BASICO;User ID=u;Password=p;Connect Timeout=2")
+                Dim up As IUpdateBD = New Regular_2012486()
+                Assert.ThrowsAny(Of Exception)(Sub() up.Run(7))
+                Assert.DoesNotContain(server.Statements(), Function(s) s.Text.Contains("D_Versao ("))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub SecondaryCourseGetsItsMatrixAndYearlyDistribution()
             Using server As New SqlServerStandIn()
                 UseRegular(server, BdItem.Inovar, BdItem.Escola)
