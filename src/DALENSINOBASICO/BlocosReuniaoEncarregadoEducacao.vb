@@ -34,8 +34,8 @@ Public Class BlocosReuniaoEncarregadoEducacaoCollection
                         Case Comparison.Equals
                             ' Object.Equals on boxed values also compares types, so a clause value
                             ' of 5 held as Long never equals an Integer property of 5. Null
-                            ' columns read as 0 or 1900-01-01 through the getters, so those are
-                            ' the values compared, not Nothing.
+                            ' number and date columns read as 0 or 1900-01-01 through the getters;
+                            ' a null text column reads as Nothing and matches only Nothing.
                             If Not Object.Equals(val, Where.ParameterValue) Then
                                 remove = True
                             End If

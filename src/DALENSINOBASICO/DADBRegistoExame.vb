@@ -31,8 +31,8 @@ Public Class RegistoExameCollection
             ' no wheres the collection comes back unchanged.
             For Each Wh As Where In Me.wheres
                 Dim Match As Boolean = False
-                ' The where's column name is looked up as a property name, and the lookup is
-                ' case-sensitive. It must be spelled as the property (Fk_Escola), not as the
+                ' The where's column name is looked up as a property name, and the lookup
+                ' ignores case. It may be spelled as the property (Fk_Escola) or as the
                 ' database column (FK_Escola).
                 Dim property_Info As System.Reflection.PropertyInfo = item.GetType.GetProperty(Wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_Info.CanRead Then

@@ -457,7 +457,7 @@ End Sub
             ' combine as AND.
             For Each w As SubSonic.Where In wheres
                 ' w.ColumnName is looked up by reflection as a public property name of the record,
-                ' so it must be spelled exactly like the property, with the same case.
+                ' ignoring case, so it must be spelled like the property apart from case.
                 If (item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead) Then
                     Dim compare As Object = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
                     Dim shouldDelete As Boolean = False

@@ -38,9 +38,9 @@ Public Class MatriculaFaltumCollection
             Dim item As MatriculaFaltum = Me(i)
             For Each whereClause As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' The clause's ColumnName is looked up as a public property name of the item, with
-                ' the default case-sensitive match. It has to match the property spelling, e.g.
-                ' "Fk_TipoFalta", and not the database column spelling.
+                ' The clause's ColumnName is looked up as a public property name of the item,
+                ' ignoring case. It has to match the property spelling apart from case, e.g.
+                ' "Fk_TipoFalta", so the database column spelling "FK_TipoFalta" also matches.
                 Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_runtime.CanRead Then
                     Dim value As Object = property_runtime.GetValue(item, Nothing)
@@ -873,7 +873,7 @@ Public Class MatriculaNotasApagadaCollection
             For Each whereClause As Where In Me.wheres
                 Dim removeItem As Boolean = False
                 ' The clause's ColumnName must match a public property name of
-                ' MatriculaNotasApagada exactly, since the lookup is case-sensitive.
+                ' MatriculaNotasApagada apart from case, since the lookup ignores case.
                 Dim property_runtime As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_runtime.CanRead Then
                     Dim value As Object = property_runtime.GetValue(item, Nothing)

@@ -34,8 +34,8 @@ Public Class ParametroAvaliacaoAnoEscolarCollection
                 ' Reset for each clause, so one clause's result does not carry over to the next.
                 Dim removeItem As Boolean = False
                 ' The clause's ColumnName is looked up as a property name on the item by
-                ' reflection. This lookup is case-sensitive, so the name must match the property's
-                ' spelling, which can differ from the database column's.
+                ' reflection. This lookup ignores case, so the name must match the property's
+                ' spelling apart from case, which can differ from the database column's.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then

@@ -26,8 +26,8 @@ Namespace LorroTix.DALENSINOBASICO
 			For Each col In Me.wheres
 				Dim isMatch As Boolean = False
 				
-				' The property is looked up by the criterion's column name using the default
-				' binding, which is case-sensitive.
+				' The property is looked up by the criterion's column name using a binding
+				' that ignores case.
 				Dim pi As Reflection.PropertyInfo = o.GetType.GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 			    If pi.CanRead Then
 			        Dim val As Object = pi.GetValue(o, Nothing)

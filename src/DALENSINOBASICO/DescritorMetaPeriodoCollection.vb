@@ -30,7 +30,7 @@ Public Class DescritorMetaPeriodoCollection
             Dim item As DescritorMetaPeriodo = Me(i)
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
-                ' ColumnName must match a public property name exactly, including case.
+                ' ColumnName must match a public property name, ignoring case.
                 Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

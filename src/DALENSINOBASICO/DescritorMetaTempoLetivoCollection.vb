@@ -22,7 +22,7 @@ Public Class DescritorMetaTempoLetivoCollection
 
                 Dim shouldDelete As Boolean = False
 
-                ' w.ColumnName must equal a public property name exactly, case included.
+                ' w.ColumnName must equal a public property name, ignoring case.
                 Dim pi = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value = pi.GetValue(item, Nothing)

@@ -29,7 +29,7 @@ Namespace LorroTix.DALENSINOBASICO
                 ' removes it.
                 For Each wt As Where In wheres
                     Dim removeItem As Boolean = False
-                    ' Matched by property name through reflection, case-sensitive. A ColumnName
+                    ' Matched by property name through reflection, ignoring case. A ColumnName
                     ' with no readable property on the item skips that criterion and does not
                     ' remove anything.
                     Dim compareTo As Reflection.PropertyInfo = item.[GetType]().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)

@@ -27,7 +27,7 @@ Partial Public Class DominioMetumCollection
             Dim item As DominioMetum = Me(i)
             For Each column As Where In Me.wheres
                 Dim filtered As Boolean = False
-                ' Looks for a property named exactly like the column.
+                ' Looks for a property named like the column, ignoring case.
                 Dim pi As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)

@@ -28,8 +28,8 @@ Public Class EpocasMatriculaElectronicaCollection
             For Each w As Where In wheres
                 Dim remove As Boolean = False
 
-                ' The property is found by the condition's column name, and GetProperty is
-                ' case-sensitive.
+                ' The property is found by the condition's column name, and GetProperty ignores
+                ' case here.
                 Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then

@@ -19,8 +19,8 @@ Public Class EscolaWinGACollection
             Dim item As EscolaWinGA = Me(i)
             For Each Where As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' Where.ColumnName is looked up by reflection as a property name, and case must
-                ' match.
+                ' Where.ColumnName is looked up by reflection as a property name, and case is
+                ' ignored.
                 Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)

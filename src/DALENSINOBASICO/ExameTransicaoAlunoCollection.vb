@@ -26,7 +26,7 @@ Namespace LorroTix.DALENSINOBASICO
 		Public Function Filter() As ExameTransicaoAlunoCollection
             ' Walks backward so removals never shift indexes still to visit. An item is dropped
             ' when any Equals criterion fails, compared with Object.Equals against the property
-            ' named by the criterion, case-sensitive.
+            ' named by the criterion, ignoring case.
             For i As Integer = Me.Count - 1 To 0 Step -1
                 Dim item As ExameTransicaoAluno = Me(i)
                 For Each colWhere As SubSonic.Where In Me.wheres

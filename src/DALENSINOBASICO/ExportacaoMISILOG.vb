@@ -38,9 +38,9 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each wh As [Where] In wheres
                     Dim shouldRemove As Boolean = False
 
-                    ' wh.ColumnName is looked up as a property name of this class,
-                    ' case-sensitively. "Pk_ExportacaoMISILOG" names the property, while the
-                    ' database column is "PK_ExportacaoMISILOG".
+                    ' wh.ColumnName is looked up as a property name of this class, ignoring
+                    ' case. "Pk_ExportacaoMISILOG" names the property, while the database
+                    ' column is "PK_ExportacaoMISILOG"; either spelling finds it.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
@@ -49,10 +49,10 @@ Namespace LorroTix.DALENSINOBASICO
                         ' never removes an item.
                         Select Case wh.Comparison
                             Case Comparison.Equals
-                                ' Equals is called on the value read from the item, so that value
-                                ' must not be Nothing. The boxed types must also match: a boxed
-                                ' Integer 5 compared with a Long 5 is not equal, and the item is
-                                ' removed.
+                                ' Object.Equals is called with the value read from the item, so a
+                                ' Nothing value matches only a Nothing ParameterValue. The boxed
+                                ' types must also match: a boxed Integer 5 compared with a Long 5
+                                ' is not equal, and the item is removed.
                                 If Not Object.Equals(value, wh.ParameterValue) Then
                                     shouldRemove = True
                                 End If

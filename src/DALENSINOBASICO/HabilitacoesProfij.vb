@@ -634,7 +634,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each filterWhere As [Where] In wheres
                     Dim remove As Boolean = False
                     ' The where's ColumnName is looked up as a property name on the item's runtime
-                    ' type, so it must match a public property name exactly.
+                    ' type, ignoring case, so it must match a public property name apart from case.
                     Dim p As PropertyInfo = item.GetType.GetProperty(filterWhere.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)

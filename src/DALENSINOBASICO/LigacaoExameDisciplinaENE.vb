@@ -25,9 +25,9 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As LigacaoExameDisciplinaENE = Me(i)
                 For Each condition As Where In wheres
                     Dim removeItem As Boolean = False
-                    ' ColumnName is looked up as a property name of the item, and the lookup is
-                    ' case-sensitive. Conditions must therefore use property names such as
-                    ' Fk_DisciplinaENES, not the column spelling FK_DisciplinaENES.
+                    ' ColumnName is looked up as a property name of the item, and the lookup ignores
+                    ' case. Conditions may therefore use property names such as Fk_DisciplinaENES or
+                    ' the column spelling FK_DisciplinaENES.
                     Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim val As Object = propInfo.GetValue(item, Nothing)

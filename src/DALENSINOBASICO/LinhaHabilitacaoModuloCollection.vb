@@ -34,7 +34,7 @@ Public Class LinhaHabilitacaoModuloCollection
             For Each w As Where In wheres
                 Dim Remove As Boolean = False
                 ' Each condition's ColumnName must be a readable property name of the item type,
-                ' with matching case.
+                ' ignoring case.
                 Dim prop As PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim propval As Object = prop.GetValue(item, Nothing)

@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
                 ' it.
                 For Each Where As Where In Me.wheres
                     Dim remove As Boolean = False
-                    ' ColumnName must match a LinhaMatricula property name exactly, case included.
+                    ' ColumnName must match a LinhaMatricula property name, ignoring case.
                     Dim prop As PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim value As Object = prop.GetValue(item, Nothing)

@@ -24,7 +24,7 @@ Namespace LorroTix.DALENSINOBASICO
                 ' fails.
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
-                    ' ColumnName must name a public property of Log, matched case-sensitively.
+                    ' ColumnName must name a public property of Log, matched case-insensitively.
                     Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If p.CanRead Then

@@ -32,7 +32,7 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each [where] As Where In Me.wheres
                     Dim isMatch As Boolean = False
                     ' ColumnName is looked up as a property name by reflection, so it must match
-                    ' the property's spelling and case.
+                    ' the property's spelling, ignoring case.
                     Dim prop As PropertyInfo = item.[GetType]().GetProperty([where].ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim propValue As Object = prop.GetValue(item, Nothing)

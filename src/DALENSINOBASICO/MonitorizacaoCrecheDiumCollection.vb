@@ -36,7 +36,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                     Dim match As Boolean = False
                     ' The where's column name is looked up as a property name on the item, so it
-                    ' must match the property's spelling and case.
+                    ' must match the property's spelling, ignoring case.
                     Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim columnValue As Object = prop.GetValue(item, Nothing)

@@ -39,8 +39,8 @@ Namespace LorroTix.DALENSINOBASICO
                             Case SubSonic.Comparison.Equals
                                 ' Object.Equals on a boxed value also compares types, so an
                                 ' Integer property never equals a Long or String parameter, and
-                                ' such an item is removed. colValue must not be Nothing here; the
-                                ' String properties return Nothing for a null column.
+                                ' such an item is removed. The String properties return Nothing
+                                ' for a null column, which matches only a Nothing parameter value.
                                 If Not Object.Equals(colValue, wx.ParameterValue) Then
                                     isMatch = True
                                 End If

@@ -25,7 +25,7 @@ Namespace LorroTix.DALENSINOBASICO
 
                     Dim remove As Boolean = False
                     ' The condition's ColumnName is used as a property name on the item's runtime
-                    ' type, so it must match a public property name exactly.
+                    ' type, so it must match a public property name, ignoring case.
                     Dim ex As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If ex.CanRead Then
                         Dim value As Object = ex.GetValue(item, Nothing)

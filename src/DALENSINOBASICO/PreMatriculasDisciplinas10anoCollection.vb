@@ -27,8 +27,8 @@ Namespace LorroTix.DALENSINOBASICO
             Dim item As PreMatriculasDisciplinas10ano = Me(i)
             For Each wt As Where In wheres
                 Dim isMatch As Boolean = True
-                ' Looks up the property named in ColumnName, so each condition must use the
-                ' property name rather than the database column name.
+                ' Looks up the property named in ColumnName, ignoring case, so a condition may
+                ' use the property name or the database column name, which differ only in case.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

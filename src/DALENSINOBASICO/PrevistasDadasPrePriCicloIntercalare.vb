@@ -28,8 +28,8 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each wt As Where In Me.wheres
                     Dim removeItem As Boolean = False
                     
-                    ' The lookup is case-sensitive against property names, so a condition must use
-                    ' the property spelling (for example Fk_Matricula), not the column spelling
+                    ' The lookup ignores case against property names, so a condition may use the
+                    ' property spelling (for example Fk_Matricula) or the column spelling
                     ' FK_Matricula.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then

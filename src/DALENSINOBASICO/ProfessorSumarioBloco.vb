@@ -28,8 +28,8 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As ProfessorSumarioBloco = Me(i)
 				For Each where As SubSonic.Where In Me.wheres
 					Dim isMatch As Boolean = False
-					' The lookup is by property name and is case-sensitive, so a where must give
-					' the property spelling, such as Fk_ProfessorSumario, not the database column
+					' The lookup is by property name and ignores case, so a where may give either
+					' the property spelling, such as Fk_ProfessorSumario, or the database column
 					' spelling FK_ProfessorSumario.
 					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then

@@ -34,8 +34,8 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each wh As Where In wheres
                     Dim shouldDelete As Boolean = False
                     ' The where's ColumnName is looked up by reflection as a property name on the
-                    ' item, not as a database column name. The lookup is case-sensitive, so it
-                    ' must match the property's spelling, e.g. Fk_Turma rather than FK_Turma.
+                    ' item, not as a database column name. The lookup ignores case, so it must
+                    ' match the property's spelling apart from case, e.g. Fk_Turma or FK_Turma.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -33,8 +33,8 @@ Namespace LorroTix.DALENSINOBASICO
                     ' then removed.
                     Dim found As Boolean = False
                     ' The where's ColumnName is looked up as a public property name, and
-                    ' reflection matches it case-sensitively. It must therefore equal a property
-                    ' name such as Pk_Ficheiro.
+                    ' reflection matches it ignoring case. It must therefore equal a property
+                    ' name such as Pk_Ficheiro apart from case.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim propValue As Object = pi.GetValue(item, Nothing)

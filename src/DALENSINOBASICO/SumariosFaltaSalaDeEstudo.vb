@@ -807,7 +807,7 @@ Namespace LorroTix.DALENSINOBASICO
                     shouldRemove = False
                     ' The condition's ColumnName is looked up as a property name on the item, not
                     ' as a database column. It must therefore match a readable public property,
-                    ' spelled and cased exactly as that property.
+                    ' spelled as that property, ignoring case.
                     Dim propTest As Reflection.PropertyInfo = _sumariosNaoIntegrado.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propTest.CanRead Then
                         Dim v As Object = propTest.GetValue(_sumariosNaoIntegrado, Nothing)

@@ -24,8 +24,8 @@ Namespace LorroTix.DALENSINOBASICO
                 Dim item As TempoLectivoTurma = Me(i)
                 For Each w As SubSonic.Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    ' The reflection lookup is by property name and is case-sensitive. A where's
-                    ' ColumnName must therefore spell a property such as Pk_TempoLectivoTurma, not
+                    ' The reflection lookup is by property name and ignores case. A where's
+                    ' ColumnName may therefore spell a property such as Pk_TempoLectivoTurma, or
                     ' the column PK_TempoLectivoTurma.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If (pi.CanRead) Then

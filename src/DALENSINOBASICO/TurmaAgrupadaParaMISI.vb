@@ -24,8 +24,7 @@ Public Class TurmaAgrupadaParaMISICollection
             For Each where As Where In Me.wheres
                 Dim remove As Boolean = False
                 ' The condition's ColumnName is looked up as a property name of the record class,
-                ' so it must match that property name exactly, including case, for example
-                ' "Fk_Escola".
+                ' so it must match that property name, ignoring case, for example "Fk_Escola".
                 Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim colvalue As Object = p.GetValue(item, Nothing)

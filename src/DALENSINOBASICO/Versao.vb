@@ -26,7 +26,7 @@ Public Class VersaoCollection
 
             For Each col In Me.wheres
                 Dim toRemove = False
-                ' The property is looked up by the where clause's column name exactly as given,
+                ' The property is looked up by the where clause's column name, ignoring case,
                 ' and its current value is compared.
                 Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 

@@ -31,8 +31,8 @@ Namespace LorroTix.DALENSINOBASICO
                 For Each w As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
                     ' The where column name is looked up as a public property of the item,
-                    ' case-sensitively. For example, "Fk_Escola" matches but the database name
-                    ' "FK_Escola" does not.
+                    ' ignoring case. For example, "Fk_Escola" matches and so does the database name
+                    ' "FK_Escola".
                     Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(o, Nothing)

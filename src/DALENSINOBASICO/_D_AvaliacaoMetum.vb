@@ -33,8 +33,8 @@ Public Class AvaliacaoMetumCollection
             ' where clauses, nothing is removed.
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
-                ' ColumnName has to match a public property name exactly, including case, since
-                ' GetProperty is called without binding flags.
+                ' ColumnName has to match a public property name apart from case, since
+                ' GetProperty is called with BindingFlags.IgnoreCase.
                 Dim pi As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

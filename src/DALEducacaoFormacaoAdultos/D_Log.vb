@@ -32,7 +32,7 @@ Public Class LogCollection
             For Each wh As Where In wheres
                 Dim setTest As Boolean = False
                 ' wh.ColumnName is looked up by reflection as a public property name of Log, not
-                ' as a database column name. GetProperty matches case-sensitively by default.
+                ' as a database column name. GetProperty matches ignoring case here.
                 Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim propertyValue As Object = propInfo.GetValue(item, Nothing)

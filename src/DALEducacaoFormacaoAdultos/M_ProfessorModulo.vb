@@ -39,8 +39,8 @@ Partial Public Class ProfessorModuloCollection
                 Select Case wt.ColumnName
                     Case Else
                         ' Each where's ColumnName must equal a public property name of
-                        ' ProfessorModulo. The value read must not be Nothing, because it is the
-                        ' receiver of Equals.
+                        ' ProfessorModulo. A value read as Nothing matches only a Nothing
+                        ' ParameterValue.
                         Dim propInfo As Reflection.PropertyInfo = GetType(ProfessorModulo).GetProperty(wt.ColumnName)
                         If propInfo.CanRead Then
                             Dim val As Object = propInfo.GetValue(item, Nothing)

@@ -37,7 +37,7 @@ Partial Public Class ProfessorUfcdCollection
                 Select Case wt.ColumnName
                     Case Else
                         ' Looks the property up on the runtime type of the item. ColumnName must
-                        ' match a public property name, and the value read must not be Nothing.
+                        ' match a public property name, and a Nothing value matches only Nothing.
                         Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
                         If propInfo.CanRead Then
                             Dim val As Object = propInfo.GetValue(item, Nothing)

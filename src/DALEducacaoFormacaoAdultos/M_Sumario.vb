@@ -37,8 +37,8 @@ Partial Public Class SumarioCollection
                 Select Case wt.ColumnName
                     Case Else
                         ' ColumnName must be a public property of the runtime item type. The value
-                        ' read must not be Nothing, since Equals is called on it; the text columns
-                        ' here may hold NULL.
+                        ' read may be Nothing, which matches only a Nothing parameter value; the
+                        ' text columns here may hold NULL.
                         Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
                         If propInfo.CanRead Then
                             Dim val As Object = propInfo.GetValue(item, Nothing)

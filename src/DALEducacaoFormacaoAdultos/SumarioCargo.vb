@@ -43,8 +43,8 @@ Public Class SumarioCargoCollection
                         Case Comparison.Equals
                             ' Object.Equals compares type as well as value. An Integer 5 against a
                             ' Long 5 gives False and the item is removed, so ParameterValue must
-                            ' have the property's type. itemValue must not be Nothing, as from a
-                            ' NULL HoraInicio, since Equals is called on it.
+                            ' have the property's type. An itemValue of Nothing, as from a NULL
+                            ' HoraInicio, matches only a Nothing ParameterValue.
                             If Not (Object.Equals(itemValue, col.ParameterValue)) Then _
                                 remove = True
                     End Select

@@ -23,8 +23,8 @@ Namespace LorroTix.DALFormacoes
                 Dim item As AlunosTurma = Me(i)
                 For Each w As Where In wheres
                     Dim toRemove As Boolean = False
-                    ' GetProperty without binding flags is case-sensitive. Each ColumnName must be
-                    ' spelled exactly like a public property of AlunosTurma, otherwise prop is
+                    ' GetProperty with the IgnoreCase flag ignores case. Each ColumnName must be
+                    ' spelled like a public property of AlunosTurma apart from case, or prop is
                     ' Nothing.
                     Dim prop = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then

@@ -32,9 +32,9 @@ Public Class AusenciumCollection
             ' checked for it.
             For Each wh As Where In wheres
                 Dim bRemove As Boolean = false
-                ' The where's ColumnName is looked up as a property name, case-sensitively. It
-                ' must spell a property of Ausencium exactly, for example Fk_Sumario_FModular
-                ' rather than the database name fk_Sumario_FModular.
+                ' The where's ColumnName is looked up as a property name, ignoring case. It
+                ' must spell a property of Ausencium apart from case, so Fk_Sumario_FModular and
+                ' the database name fk_Sumario_FModular both match.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

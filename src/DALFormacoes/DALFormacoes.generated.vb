@@ -510,8 +510,8 @@ Namespace LorroTix.DALFormacoes
                             Case Comparison.Equals
                                 ' Object.Equals on the boxed value needs a parameter of the same
                                 ' type, so an Integer property never matches a Long or a String
-                                ' parameter holding the same number. The property value must not
-                                ' be Nothing here.
+                                ' parameter holding the same number. A Nothing property value
+                                ' matches only a Nothing parameter.
                                 If Not Object.Equals(val, col.ParameterValue) Then
                                     mismatch = True
                                 End If

@@ -36,7 +36,7 @@ Namespace LorroTix.DALGESTREC
 
                     Dim found As Boolean = False
                     ' The condition's column name is looked up as a property name on the item, and
-                    ' that lookup is case-sensitive, so it has to match a property name exactly.
+                    ' that lookup ignores case, so it has to match a property name apart from case.
                     Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)

@@ -31,9 +31,9 @@ Partial Public Class ArmazenamentoDadosPorAnalogoDisciplinaEscolaAgrupCollection
             Dim item As ArmazenamentoDadosPorAnalogoDisciplinaEscolaAgrup = Me(i)
             For Each where As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                ' The condition's column name is used as a property name on this class. It must
-                ' match a property's spelling exactly, which is not always the database spelling
-                ' kept in Columns (FK_Disciplina there, Fk_Disciplina here).
+                ' The condition's column name is used as a property name on this class, ignoring
+                ' case. It must match a property's spelling apart from case, so the database
+                ' spelling kept in Columns also works (FK_Disciplina there, Fk_Disciplina here).
                 Dim [property] = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If [property].CanRead Then
                     ' Nullable integer columns read back as 0 when empty, so an Equals condition

@@ -32,8 +32,8 @@ Public Class DocumentosGallerexEncargoCollection
             For Each col As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
                 ' ColumnName must be a public property name of DocumentosGallerexEncargo, matched
-                ' case-sensitively; the column name "FK_Encargo" does not match the property
-                ' Fk_Encargo, and GetProperty then returns Nothing.
+                ' ignoring case; the column name "FK_Encargo" finds the property Fk_Encargo, and a
+                ' name that differs by more than case makes GetProperty return Nothing.
                 Dim propinfo As Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If (propinfo.CanRead) Then
                     Dim val As Object = propinfo.GetValue(item, Nothing)

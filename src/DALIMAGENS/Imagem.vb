@@ -19,7 +19,7 @@ Public Class ImagemCollection
             Dim item As Imagem = Me(i)
             For Each clause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                ' The lookup uses the property name and is case-sensitive, so pass Fk_Aluno or
+                ' The lookup uses the property name and ignores case, so pass Fk_Aluno or
                 ' ImagemX. A clause whose name matches no readable property removes nothing.
                 Dim _prop = item.GetType().GetProperty(clause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _prop IsNot Nothing AndAlso _prop.CanRead Then

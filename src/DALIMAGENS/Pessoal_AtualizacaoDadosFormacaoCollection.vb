@@ -43,8 +43,8 @@ Public Class Pessoal_AtualizacaoDadosFormacaoCollection
 
 
                             ' isMatch marks an item for removal: it is set when the property value
-                            ' differs from the parameter. A Nothing property value has no Equals
-                            ' to call.
+                            ' differs from the parameter. A Nothing property value matches only a
+                            ' Nothing parameter value.
                             If Not Object.Equals(columnValue, column.ParameterValue) Then
                                 isMatch = True
                                 Exit Select

@@ -32,9 +32,9 @@ Public Class Agrupamentos_MisiCollection
 				For Each where As Where In [wheres]
 					Dim remove As Boolean = false
 					
-					' The lookup uses the exact, case-sensitive property name. The where's
-					' ColumnName must therefore match the property as declared in
-					' Agrupamentos_Misi, such as Pk_AgrupamentoMISI, not the database column.
+					' The lookup uses the property name, ignoring case, so the where's ColumnName
+					' may be the property as declared in Agrupamentos_Misi, such as
+					' Pk_AgrupamentoMISI, or the database column PK_AgrupamentoMISI.
 					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then

@@ -28,7 +28,7 @@ Public Class Ao_ComunaCollection
 				For Each where As Where In [wheres]
 					Dim remove As Boolean = false
 					
-					' ColumnName must match a property name of Ao_Comuna exactly, including case.
+					' ColumnName must match a property name of Ao_Comuna, ignoring case.
 					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then

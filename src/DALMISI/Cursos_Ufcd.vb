@@ -30,9 +30,9 @@ Public Class Cursos_UfcdCollection
 
                     Select Case whereClause.Comparison
                         Case Comparison.Equals
-                            ' The property value must not be Nothing here, since Equals is called
-                            ' on it. A boxed Integer 5 is not equal to a boxed Long 5, so the
-                            ' parameter type must match the property type.
+                            ' The property value may be Nothing here; Object.Equals matches it
+                            ' only with a Nothing parameter. A boxed Integer 5 is not equal to a
+                            ' boxed Long 5, so the parameter type must match the property type.
                             If Object.Equals(val, whereClause.ParameterValue) = False Then removeItem = True
                     End Select
                     If removeItem Then

@@ -30,8 +30,8 @@ Namespace LorroTix.DALMISI
 				' ends the check for it.
 				For Each Where As Where In Me.wheres
 					Dim remove As Boolean = False
-					' The lookup is by property name and is case-sensitive, so Where.ColumnName
-					' must match a property such as Ilha exactly.
+					' The lookup is by property name and ignores case, so Where.ColumnName
+					' must match a property such as Ilha apart from case.
 					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then

@@ -29,8 +29,8 @@ Namespace LorroTix.DALMISI
 				' remaining conditions.
 				For Each Where As Where In Me.wheres
 					Dim remove As Boolean = False
-					' Property lookup is case-sensitive, so Where.ColumnName must equal a property
-					' name exactly.
+					' Property lookup ignores case, so Where.ColumnName must equal a property
+					' name apart from case.
 					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then

@@ -24,8 +24,8 @@ Public Class Escolas_MisiCollection
             For Each wt As SubSonic.Where In wheres
                 Dim shouldRemove As Boolean = False
 
-                ' The lookup is by public property name and is case-sensitive, so wt.ColumnName
-                ' must spell a property exactly, for example "Agrup_Id" and not the column name
+                ' The lookup is by public property name and ignores case, so wt.ColumnName
+                ' must spell a property apart from case, for example "Agrup_Id" or the column name
                 ' "Agrup_ID".
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then

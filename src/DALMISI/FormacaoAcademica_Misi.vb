@@ -23,8 +23,8 @@ Public Class FormacaoAcademica_MisiCollection
             For Each wt As SubSonic.Where In wheres
                 Dim shouldRemove As Boolean = False
 
-                ' wt.ColumnName must spell a public property exactly, because the lookup is
-                ' case-sensitive and by property name.
+                ' wt.ColumnName must spell a public property apart from case, because the
+                ' lookup ignores case and is by property name.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     ' A NULL CodFormacao or IDWinga reads as 0 through its getter, so it matches a

@@ -28,8 +28,8 @@ Namespace LorroTix.DALMISI
 		            
 		            Dim shouldRemove As Boolean = False
 		            
-		            ' The lookup is case-sensitive and uses the condition's column name as it
-		            ' stands. It must match a property name of Parentesco_Misi exactly.
+		            ' The lookup ignores case and uses the condition's column name as it
+		            ' stands. It must match a property name of Parentesco_Misi apart from case.
 		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 		            If prop.CanRead
 		            
@@ -39,7 +39,7 @@ Namespace LorroTix.DALMISI
 		                    Case Comparison.Equals
 		                        ' Equals compares type as well as value. An Integer property of 5
 		                        ' against a parameter of Long 5 or String "5" is unequal, so the
-		                        ' item is removed. The property value must not be Nothing here.
+		                        ' item is removed. A Nothing property value matches only Nothing.
 		                        If (Object.Equals([value], filterWhere.ParameterValue)) = False
 		                            shouldRemove=True
 		                        End If

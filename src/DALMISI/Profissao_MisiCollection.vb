@@ -24,8 +24,8 @@ Namespace LorroTix.DALMISI
 		            
 		            Dim shouldRemove As Boolean = False
 		            
-		            ' The column name must match a property name exactly, because the lookup is
-		            ' case-sensitive.
+		            ' The column name must match a property name apart from case, because the
+		            ' lookup is case-insensitive.
 		            Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 		            If prop.CanRead
 		            

@@ -30,9 +30,9 @@ Namespace LorroTix.DALMISI
                 Dim item As Profissao_Misi_Apagada = Me(i)
                 For Each col As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    ' GetProperty matches names case-sensitively, so a where's column name must be
-                    ' spelled exactly like a property here, for example Fk_ProfissaoMISI rather
-                    ' than FK_ProfissaoMISI.
+                    ' GetProperty matches names ignoring case, so a where's column name must be
+                    ' spelled like a property here apart from case, for example Fk_ProfissaoMISI
+                    ' or FK_ProfissaoMISI.
                     Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propValue As Object = val.GetValue(item, Nothing)

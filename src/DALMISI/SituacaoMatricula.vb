@@ -29,7 +29,7 @@ Namespace LorroTix.DALMISI
                 For Each column As Where In Me.wheres
                     'if the loaded value of the object is not equal to the where value then remove it from the collection
                     Dim remove As Boolean = False
-                    ' Lookup by the where's column name is case-sensitive. A name that matches no
+                    ' Lookup by the where's column name ignores case. A name that matches no
                     ' readable property is ignored and never removes the item.
                     Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo IsNot Nothing AndAlso propertyInfo.CanRead Then

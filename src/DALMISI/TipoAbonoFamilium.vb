@@ -28,7 +28,7 @@ Namespace LorroTix.DALMISI
                 For Each column As Where In Me.wheres
                     'if the loaded value of the object is not equal to the where value then remove it from the collection
                     Dim remove As Boolean = False
-                    ' GetProperty is case-sensitive. A where whose column name matches no readable
+                    ' GetProperty ignores case here. A where whose column name matches no readable
                     ' property is skipped and cannot remove the item.
                     Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo IsNot Nothing AndAlso propertyInfo.CanRead Then

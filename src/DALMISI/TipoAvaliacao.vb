@@ -29,7 +29,7 @@ Namespace LorroTix.DALMISI
                 For Each column As Where In Me.wheres
                     'if the loaded value of the object is not equal to the where value then remove it from the collection
                     Dim remove As Boolean = False
-                    ' Property lookup by column name is case-sensitive. An unmatched name is
+                    ' Property lookup by column name ignores case. An unmatched name is
                     ' ignored rather than removing the item.
                     Dim propertyInfo As PropertyInfo = loadedObject.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyInfo IsNot Nothing AndAlso propertyInfo.CanRead Then

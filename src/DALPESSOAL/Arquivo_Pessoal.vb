@@ -32,9 +32,8 @@ Public Class ArquivoCollection
             ' A record stays only if it passes every where; the first where it fails removes it.
             For Each col As Where In wheres
                 Dim removeRec As Boolean = False
-                ' ColumnName is matched against a property name, case-sensitively, so "Pk_Arquivo"
-                ' finds the property while the database name "PK_Arquivo" held in Columns does
-                ' not.
+                ' ColumnName is matched against a property name, ignoring case, so "Pk_Arquivo"
+                ' finds the property and so does the database name "PK_Arquivo" held in Columns.
                 Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)

@@ -31,8 +31,8 @@ Public Class Bp_BancoCollection
             ' Every where must hold for a record to stay; one failing where is enough to drop it.
             For Each col As Where In wheres
                 Dim removeRec As Boolean = False
-                ' The lookup is by property name and is case-sensitive: "Npc" matches, while the
-                ' database name "NPC" in Columns does not.
+                ' The lookup is by property name and ignores case: "Npc" matches, and so does the
+                ' database name "NPC" in Columns.
                 Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)

@@ -29,8 +29,8 @@ Public Class PessoalMaterialEscolaCollection
             Dim pessoalMaterialEscola As PessoalMaterialEscola = Me(i)
             For Each wc As Where In Me.wheres
                 Dim found As Boolean = False
-                ' The lookup is by .NET property name and is case-sensitive. A where on
-                ' "PK_PessoalMaterialEscola" does not match the Pk_PessoalMaterialEscola property.
+                ' The lookup is by .NET property name and ignores case. A where on
+                ' "PK_PessoalMaterialEscola" matches the Pk_PessoalMaterialEscola property.
                 Dim pi As System.Reflection.PropertyInfo = pessoalMaterialEscola.GetType().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(pessoalMaterialEscola, Nothing)

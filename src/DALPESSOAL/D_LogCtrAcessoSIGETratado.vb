@@ -30,8 +30,8 @@ Namespace LorroTix.DALPESSOAL
                     ' Reset for each condition. One failing condition is enough to drop the item.
                     Dim removeItem As Boolean = False
                     ' The lookup is by reflection on the item's own type, so ColumnName must be
-                    ' spelled as a property name of this class, which is case-sensitive by
-                    ' default.
+                    ' spelled as a property name of this class, apart from case, which the lookup
+                    ' ignores.
                     Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If property_Renamed.CanRead Then
                         Dim val As Object = property_Renamed.GetValue(item, Nothing)

@@ -34,7 +34,7 @@ Partial Public Class D_PedidoFeriasEstadoCollection
             For Each wh As Where In wheres
                 Dim toRemove As Boolean = False
                 ' The where's column name is looked up as a public property name of the item, so
-                ' it must match a property name exactly, for example "Ano".
+                ' it must match a property name, ignoring case, for example "Ano".
                 Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

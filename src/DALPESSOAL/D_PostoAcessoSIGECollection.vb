@@ -27,7 +27,7 @@ Public Class D_PostoAcessoSIGECollection
 
             For Each w As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' ColumnName must match a property name exactly, including case.
+                ' ColumnName must match a property name, ignoring case.
                 Dim p As Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim _val As Object = p.GetValue(item, Nothing)

@@ -29,9 +29,9 @@ Partial Public Class DiretorCicloCollection
             Dim item As DiretorCiclo = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' Each criterion's ColumnName is looked up as a property of the item, with a
-                ' case-sensitive match. It must be the property name, e.g. "Pk_DiretorCiclo", not
-                ' the column name "PK_DiretorCiclo".
+                ' Each criterion's ColumnName is looked up as a property of the item, ignoring
+                ' case. It must be the property name apart from case, e.g. "Pk_DiretorCiclo", so
+                ' the column name "PK_DiretorCiclo" also matches.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)

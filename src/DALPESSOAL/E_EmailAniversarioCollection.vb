@@ -29,7 +29,7 @@ Namespace LorroTix.DALPESSOAL
 						Dim val As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison
 							Case SubSonic.Comparison.Equals
-								' isMatch means "differs"; the property value must not be Nothing.
+								' isMatch means "differs"; a Nothing value matches only Nothing.
 								If Not Object.Equals(val, w.ParameterValue) Then
 									isMatch = True
 								End If

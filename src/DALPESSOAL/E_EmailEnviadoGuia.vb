@@ -25,8 +25,8 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As E_EmailEnviadoGuia = Me(i)
                 For Each whereExpression As Where In Me.wheres
                     Dim unmatched As Boolean = False
-                    ' GetProperty matches the .NET property name case-sensitively. Each Where must
-                    ' therefore name the property exactly as it is spelled on the record.
+                    ' GetProperty matches the .NET property name ignoring case. Each Where must
+                    ' therefore name the property as it is spelled on the record, apart from case.
                     Dim c As PropertyInfo = item.GetType.GetProperty(whereExpression.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     ' A property that cannot be read is passed over, so its condition never
                     ' removes an item.

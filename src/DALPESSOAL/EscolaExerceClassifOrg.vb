@@ -33,9 +33,9 @@ Namespace LorroTix.DALPESSOAL
                 Dim obj As EscolaExerceClassifOrg = Me(i)
                 For Each av As Where In wheres
                     Dim bRemove As Boolean = False
-                    ' The Where column name is looked up as a property name on the record, so it
-                    ' has to match the property spelling (Nif, Pk_EscolaExerceClassifOrg), not the
-                    ' database column spelling.
+                    ' The Where column name is looked up as a property name on the record,
+                    ' ignoring case, so the property spelling (Nif, Pk_EscolaExerceClassifOrg) and
+                    ' the database column spelling (NIF, PK_EscolaExerceClassifOrg) both match.
                     Dim val As System.Reflection.PropertyInfo = obj.GetType().GetProperty(av.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(obj, Nothing)

@@ -31,8 +31,8 @@ Public Class EstadosCiviCollection
             ' Conditions combine as AND: an item stays only if every Equals condition matches.
             For Each col As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                ' The condition's column name must match the property name exactly, since it is
-                ' looked up by reflection.
+                ' The condition's column name must match the property name apart from case, since
+                ' it is looked up by reflection with IgnoreCase.
                 Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim property_value As Object = pi.GetValue(item, Nothing)

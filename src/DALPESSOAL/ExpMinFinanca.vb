@@ -30,8 +30,8 @@ Public Class ExpMinFinancaCollection
             Dim item As ExpMinFinanca = Me(i)
             For Each col As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                ' The condition's column name must match the property name exactly, since it is
-                ' looked up by reflection.
+                ' The condition's column name must match the property name apart from case, since
+                ' it is looked up by reflection ignoring case.
                 Dim pi As PropertyInfo = item.GetType.GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim property_value As Object = pi.GetValue(item, Nothing)

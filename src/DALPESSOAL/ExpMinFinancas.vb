@@ -24,8 +24,8 @@ Namespace LorroTix.DALPESSOAL
 				For Each where As SubSonic.Where In Me.wheres
 					Dim removeItem As Boolean = False
 					' The property is found by reflection with the name given in the criterion,
-					' matched case-sensitively, so the name must be spelled exactly as the
-					' property is, e.g. "Nome".
+					' matched ignoring case, so the name must be spelled as the property is, apart
+					' from case, e.g. "Nome".
 					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If colValue.CanRead Then

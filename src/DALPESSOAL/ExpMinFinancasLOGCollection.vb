@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As ExpMinFinancasLOG = Me(i)
 				For Each where As SubSonic.Where In Me.wheres
 					Dim removeItem As Boolean = False
-					' Lookup is by property name, case-sensitive.
+					' Lookup is by property name, ignoring case.
 					Dim colValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If colValue.CanRead Then

@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim obj As ExportacaoIGEFELogPessoal = Me(i)
                 For Each av As Where In wheres
                     Dim bRemove As Boolean = False
-                    ' The Where column name must match a property name of the record exactly.
+                    ' The Where column name must match a property name of the record, case ignored.
                     Dim val As System.Reflection.PropertyInfo = obj.GetType().GetProperty(av.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim testVal As Object = val.GetValue(obj, Nothing)

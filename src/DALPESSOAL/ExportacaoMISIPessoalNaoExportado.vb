@@ -38,8 +38,8 @@ Namespace LorroTix.DALPESSOAL
 							Case SubSonic.Comparison.Equals
 								' Here isMatch means "does not match". Object.Equals also compares
 								' the boxed type, so an Integer property against ParameterValue 5L
-								' compares False and the item is removed. The property value must
-								' not be Nothing, as with a NULL CreatedBy.
+								' compares False and the item is removed. A Nothing property value,
+								' as with a NULL CreatedBy, matches only a Nothing ParameterValue.
 								If Not Object.Equals(val, w.ParameterValue) Then
 									isMatch = True
 								End If

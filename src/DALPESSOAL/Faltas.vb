@@ -29,8 +29,8 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As Falta = Me(i)
                 For Each next_test As Where In wheres
                     Dim isMatch As Boolean = False
-                    ' The property is looked up by the criterion's column name exactly as given,
-                    ' so that name has to match a readable property of Falta.
+                    ' The property is looked up by the criterion's column name, ignoring case,
+                    ' so that name has to match a readable property of Falta apart from case.
                     Dim prop As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(next_test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(item, Nothing)

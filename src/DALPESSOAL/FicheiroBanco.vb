@@ -27,9 +27,9 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As FicheiroBanco = Me(i)
                 For Each col As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    ' The criterion's ColumnName is looked up as a property name,
-                    ' case-sensitively, so it must match a readable property of FicheiroBanco
-                    ' exactly, e.g. "Pk_FicheiroBanco" rather than the database spelling
+                    ' The criterion's ColumnName is looked up as a property name, ignoring
+                    ' case, so it must match a readable property of FicheiroBanco apart from
+                    ' case, e.g. "Pk_FicheiroBanco" or the database spelling
                     ' "PK_FicheiroBanco".
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then

@@ -24,7 +24,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As FicheiroBancoDGT = Me(i)
                 For Each col As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    ' ColumnName must exactly match a readable property name.
+                    ' ColumnName must match a readable property name, ignoring case.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -24,8 +24,8 @@ Namespace LorroTix.DALPESSOAL
                 For Each whereClause As Where In Me.wheres
                     Dim Remove As Boolean = False
 
-                    ' GetProperty matches by exact, case-sensitive name, so each condition's
-                    ' ColumnName must equal a public property name of FicheiroBancoMultiMoeda.
+                    ' GetProperty matches by name, ignoring case, so each condition's ColumnName
+                    ' must equal a public property name of FicheiroBancoMultiMoeda apart from case.
                     Dim _propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If _propInfo.CanRead Then

@@ -8,7 +8,7 @@ Public Class FicheiroBancoValoreCollection
 
     Public Function Filter() As FicheiroBancoValoreCollection
 
-        'For Simplicity Case sensitivity aside, just match the Column Name
+        'For Simplicity, ignoring case, just match the Column Name
         'with a property name and we're good.
 
         'We'll loop backwards through the List

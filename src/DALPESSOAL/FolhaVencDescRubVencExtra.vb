@@ -34,8 +34,8 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As FolhaVencDescRubVencExtra = Me(i)
                 For Each wt As Where In Me.wheres
                     Dim itemValue As Boolean = False
-                    ' ColumnName is matched against property names case-sensitively. It must be
-                    ' the property spelling, such as Fk_Pessoal, not the database column name
+                    ' ColumnName is matched against property names ignoring case. It may be
+                    ' the property spelling, such as Fk_Pessoal, or the database column name
                     ' FK_Pessoal held in Columns.
                     Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propertyInfo.CanRead Then

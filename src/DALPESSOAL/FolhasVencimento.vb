@@ -31,9 +31,9 @@ Namespace LorroTix.DALPESSOAL
                 ' stops checking it. An empty wheres list leaves the collection as it was.
                 For Each w As Where In wheres
                     Dim remove As Boolean = False
-                    ' ColumnName is matched against public property names, case-sensitively, so it
-                    ' must be the property's exact name. For example, "Pk_FolhasVencimentos"
-                    ' matches, while the database column name "PK_FolhasVencimentos" does not.
+                    ' ColumnName is matched against public property names, ignoring case, so it
+                    ' must be the property's name apart from case. "Pk_FolhasVencimentos" matches,
+                    ' and so does the database column name "PK_FolhasVencimentos".
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

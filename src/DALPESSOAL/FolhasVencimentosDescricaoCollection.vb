@@ -24,7 +24,7 @@ Namespace LorroTix.DALPESSOAL
             For i As Integer = Me.Count - 1 To 0 Step -1
                 Dim item As FolhasVencimentosDescricao = Me(i)
                 ' Conditions combine as AND, and only Comparison.Equals removes items. ColumnName
-                ' must be an exact, case-sensitive property name.
+                ' must be a property name, matched ignoring case.
                 For Each w As Where In wheres
                     Dim remove As Boolean = False
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)

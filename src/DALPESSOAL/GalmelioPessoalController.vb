@@ -35,7 +35,7 @@ Namespace LorroTix.DALPESSOAL
 				' skips the remaining wheres for it.
 				For Each colvalue As Where In Me.wheres
 					' The where's ColumnName is looked up as a property name on the item, so it
-					' has to match a property of TabelaIRSMutuoAcordo exactly.
+					' has to match a property of TabelaIRSMutuoAcordo apart from case.
 					If item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead Then
 						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
 						Select Case colvalue.Comparison

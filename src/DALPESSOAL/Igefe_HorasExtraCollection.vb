@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As Igefe_HorasExtra = Me(i)
                 For Each wt As Where In Me.wheres
                     Dim itemValue As Boolean = False
-                    ' ColumnName must equal a property name exactly, including case.
+                    ' ColumnName must equal a property name, ignoring case.
                     Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If propertyInfo.CanRead Then
                         Dim val As Object = propertyInfo.GetValue(item, Nothing)

@@ -23,7 +23,7 @@ Namespace LorroTix.DALPESSOAL
                    
                     Dim remove As Boolean = False
 
-                    ' ColumnName must match a public property name of JustificacaoFalta, including
+                    ' ColumnName must match a public property name of JustificacaoFalta, ignoring
                     ' case.
                     Dim propInfo As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then

@@ -29,9 +29,9 @@ Namespace LorroTix.DALPESSOAL
                 For Each condition As Where In Me.wheres
                     Dim remove As Boolean = False
                     ' The condition's column name is looked up as a public property name of the
-                    ' item type, so it must match the property spelling. Reflection lookup is
-                    ' case-sensitive, so Fk_Vencimento matches but the database name FK_Vencimento
-                    ' held in Columns does not.
+                    ' item type, so it must match the property spelling apart from case. The lookup
+                    ' ignores case, so Fk_Vencimento matches and so does the database name
+                    ' FK_Vencimento held in Columns.
                     Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then

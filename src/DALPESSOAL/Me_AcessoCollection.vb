@@ -26,8 +26,8 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As Me_Acesso = Me(i)
 				For Each column As SubSonic.Where In Me.wheres
 					Dim compare As Boolean = False
-					' The condition's column name must match a public property name exactly, case
-					' included.
+					' The condition's column name must match a public property name, ignoring
+					' case.
 					Dim propInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propInfo.CanRead Then
 						Dim val As Object = propInfo.GetValue(item, Nothing)

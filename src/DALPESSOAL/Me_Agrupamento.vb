@@ -29,8 +29,8 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As Me_Agrupamento = Me(i)
 				For Each wh As SubSonic.Where In wheres
 					Dim compare As Boolean = False
-					' Looks up a property whose name equals the where column name, using ordinary
-					' case-sensitive reflection.
+					' Looks up a property whose name equals the where column name, using reflection
+					' that ignores case.
 					Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If val.CanRead Then
 						Dim colValue As Object = val.GetValue(item, Nothing)

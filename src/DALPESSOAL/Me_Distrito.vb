@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
 
                 For Each w As Where In wheres
                     Dim removeItem As Boolean = False
-                    ' The condition's column name is looked up by exact, case-sensitive match
+                    ' The condition's column name is looked up by a case-insensitive match
                     ' against this class's property names.
                     Dim p As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 

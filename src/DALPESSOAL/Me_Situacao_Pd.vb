@@ -26,8 +26,8 @@ Public Class Me_Situacao_PdCollection
 
             For Each whereClause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                ' The clause's ColumnName is looked up as a property name, case-sensitively. It
-                ' must be spelled like the property (Pk_SituacaoPD), not like the column
+                ' The clause's ColumnName is looked up as a property name, ignoring case. It
+                ' may be spelled like the property (Pk_SituacaoPD) or like the column
                 ' (PK_SituacaoPD).
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 

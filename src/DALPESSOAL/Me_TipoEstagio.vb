@@ -25,8 +25,8 @@ Public Class Me_TipoEstagioCollection
 
             For Each whereClause As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                ' ColumnName is matched case-sensitively against property names such as
-                ' Pk_TipoEstagio, not column names such as PK_TipoEstagio.
+                ' ColumnName is matched ignoring case against property names such as
+                ' Pk_TipoEstagio, so column names such as PK_TipoEstagio also match.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then

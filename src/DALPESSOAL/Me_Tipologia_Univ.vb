@@ -24,8 +24,8 @@ Namespace LorroTix.DALPESSOAL
                 ' with no criteria nothing is removed.
                 For Each filterWhere As Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    ' ColumnName is matched to a property name by reflection, case-sensitively, so
-                    ' it must spell the property (Pk_TipologiaUniversidade), not the column
+                    ' ColumnName is matched to a property name by reflection, ignoring case, so
+                    ' it may spell the property (Pk_TipologiaUniversidade) or the column
                     ' (PK_TipologiaUniversidade).
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then

@@ -22,8 +22,8 @@ Namespace LorroTix.DALPESSOAL
                 ' Every criterion must pass to keep an item; with no criteria nothing is removed.
                 For Each filterWhere As Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    ' The property is looked up by exact, case-sensitive name; pass
-                    ' Pk_Universidade, not the column name PK_Universidade.
+                    ' The property is looked up by name, ignoring case; pass
+                    ' Pk_Universidade or the column name PK_Universidade.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -21,7 +21,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As Me_VinculoEntidade = Me(i)
                 For Each filterWhere As Where In Me.wheres
                     Dim removeItem As Boolean = False
-                    ' Matched to a property name exactly, including case.
+                    ' Matched to a property name, ignoring case.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(filterWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -20,8 +20,8 @@ Partial Public Class MunicipioVencimentoDescontoCollection
 			Dim item As MunicipioVencimentoDesconto = Me(i)
 			For Each wh As SubSonic.Where In Me.wheres
 				Dim bRemove As Boolean = False
-				' GetProperty is case-sensitive, so each where's column name must match a property
-				' name of this class exactly.
+				' GetProperty ignores case here, so each where's column name must match a property
+				' name of this class apart from case.
 				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)

@@ -29,8 +29,8 @@ Namespace LorroTix.DALPESSOAL
                 For Each there As Where In wheres
                     Dim shouldRemove As Boolean = False
                     Dim p As System.Reflection.PropertyInfo
-                    ' The condition's ColumnName is looked up as a property name on the record, so
-                    ' it must match the property's spelling and case, not the database column's.
+                    ' The condition's ColumnName is looked up as a property name on the record,
+                    ' ignoring case, so the database column's spelling works too.
                     p = item.[GetType]().GetProperty(there.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim val As Object = p.GetValue(item, Nothing)

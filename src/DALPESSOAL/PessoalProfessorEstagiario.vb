@@ -32,8 +32,8 @@ Namespace LorroTix.DALPESSOAL
                 ' combined with AND.
                 For Each [where] As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    ' GetProperty is case-sensitive, so each ColumnName must match a public
-                    ' property name of the item exactly.
+                    ' GetProperty ignores case here, so each ColumnName must match a public
+                    ' property name of the item apart from case.
                     Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

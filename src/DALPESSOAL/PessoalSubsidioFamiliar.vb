@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
 			For Each w As Where In wheres
 				Dim removeItem as Boolean = False
 				' The condition's column name is looked up as a property name on the item, so the
-				' two must match exactly.
+				' two must match apart from case.
 				Dim prop as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 				Dim val As Object = prop.GetValue(item, Nothing)

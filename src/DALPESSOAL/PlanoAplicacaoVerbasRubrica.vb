@@ -22,7 +22,7 @@ Public Class PlanoAplicacaoVerbasRubricaCollection
                 For Each Where As SubSonic.Where In Wheres
                     Dim remove As Boolean = False
                     ' Where.ColumnName is looked up as a public property name on the item,
-                    ' case-sensitively, so it must match a property of this class exactly.
+                    ' ignoring case, so it must match a property of this class apart from case.
                     Dim pInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                         If (pInfo.CanRead) Then
                         Dim val = pInfo.GetValue(item, Nothing)

@@ -26,7 +26,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As RequisicaoFundosResumo = Me(i)
                 For Each [where] As SubSonic.Where In wheres
                     Dim remove As Boolean = False
-                    ' ColumnName must match a public property name exactly, including case.
+                    ' ColumnName must match a public property name, ignoring case.
                     Dim pi As PropertyInfo = item.GetType().GetProperty([where].ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -25,9 +25,9 @@ Public Class TabelaSubsidioFamiliarCollection
             ' empty wheres list nothing is removed.
             For Each where As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                ' The where's ColumnName must match a public property name of the item exactly,
-                ' case included. Note that the key column is "PK_TabelaSubsidioFamiliar" while the
-                ' property is "Pk_TabelaSubsidioFamiliar".
+                ' The where's ColumnName must match a public property name of the item, ignoring
+                ' case. Note that the key column "PK_TabelaSubsidioFamiliar" therefore finds the
+                ' property "Pk_TabelaSubsidioFamiliar".
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propertyValue = pi.GetValue(item, Nothing)

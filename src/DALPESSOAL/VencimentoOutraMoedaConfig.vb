@@ -37,8 +37,8 @@ Public Class VencimentoOutraMoedaConfigCollection
             Dim item As VencimentoOutraMoedaConfig = Me(i)
             For Each column As Where In wheres
                 Dim remove As Boolean = False
-                ' Matched against property names, case-sensitively. The property is Fk_Escola,
-                ' while the database column is FK_Escola.
+                ' Matched against property names, ignoring case. The property is Fk_Escola,
+                ' and the database column FK_Escola also matches.
                 Dim p As PropertyInfo = (item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase))
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)

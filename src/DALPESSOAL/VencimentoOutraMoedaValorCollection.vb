@@ -16,7 +16,7 @@ Public Class VencimentoOutraMoedaValorCollection
     Public Function Filter() As VencimentoOutraMoedaValorCollection
 
         ' Goes backwards so that removals do not skip items. Only Equals conditions remove
-        ' anything, and they match property names case-sensitively.
+        ' anything, and they match property names ignoring case.
         For i As Integer = Me.Count - 1 To 0 Step -1
             Dim item As VencimentoOutraMoedaValor = Me(i)
             For Each column As Where In wheres

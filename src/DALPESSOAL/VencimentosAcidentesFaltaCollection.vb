@@ -28,7 +28,7 @@ Namespace LorroTix.DALPESSOAL
             ' remove it. An empty wheres list leaves everything.
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                ' ColumnName must match a property name exactly.
+                ' ColumnName must match a property name, ignoring case.
                 Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)

@@ -25,8 +25,8 @@ Public Class VencimentosBaseFaltasGreveCollection
             Dim item As VencimentosBaseFaltasGreve = Me(i)
             For Each w As SubSonic.Where In wheres
                 Dim found As Boolean = False
-                ' The where's column name is looked up as a property name of the item, so it must
-                ' match the property name exactly.
+                ' The where's column name is looked up as a property name of the item, ignoring
+                ' case, so it must match the property name apart from case.
                 Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(item, Nothing)

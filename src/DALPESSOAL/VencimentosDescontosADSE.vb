@@ -28,8 +28,8 @@ Public Class VencimentosDescontosADSECollection
             'assume the item matches, then prove it doesn't
             For Each _where As Where In wheres
                 Dim breakOut As Boolean = False
-                ' The property is looked up by the criterion's column name as written. Only a
-                ' property with exactly that name is found.
+                ' The property is looked up by the criterion's column name, ignoring case. Only a
+                ' property with that name apart from case is found.
                 Dim prop As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead Then

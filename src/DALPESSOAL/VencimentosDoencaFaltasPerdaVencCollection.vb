@@ -26,8 +26,8 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As VencimentosDoencaFaltasPerdaVenc = Me(i)
                 For Each condition As Where In Me.wheres
                     Dim remove As Boolean = False
-                    ' The condition name must match a public property name of the item type
-                    ' exactly, including case.
+                    ' The condition name must match a public property name of the item type,
+                    ' ignoring case.
                     Dim propInfo As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                     If propInfo.CanRead Then

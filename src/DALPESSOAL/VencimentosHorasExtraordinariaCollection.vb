@@ -29,8 +29,8 @@ Public Class VencimentosHorasExtraordinariaCollection
             Dim item As VencimentosHorasExtraordinaria = Me(i)
             For Each whereClause As Where In wheres
                 Dim isMatch As Boolean = False
-                ' The clause's column name must match a public property name exactly, case
-                ' included.
+                ' The clause's column name must match a public property name, ignoring
+                ' case.
                 Dim propertyInfo As PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim val As Object = propertyInfo.GetValue(item, Nothing)

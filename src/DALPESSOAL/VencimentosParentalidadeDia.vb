@@ -27,7 +27,7 @@ Namespace LorroTix.DALPESSOAL
 				For Each condition As Where In Me.wheres
 					Dim shouldRemove As Boolean = False
 					' The condition's ColumnName is looked up as a public property name on the
-					' item, so it has to match that property's name exactly, including case.
+					' item, so it has to match that property's name, ignoring case.
 					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)

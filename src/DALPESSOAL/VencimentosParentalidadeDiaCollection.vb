@@ -30,7 +30,7 @@ Public Class VencimentosParentalidadeDiaCollection
             Dim item As VencimentosParentalidadeDia = Me(i)
             For Each wh As SubSonic.Where In Me.wheres
                 Dim compared As Boolean = False
-                ' The property name is matched case-sensitively.
+                ' The property name is matched ignoring case.
                 Dim setting As System.Reflection.PropertyInfo = (item.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase))
                 If setting.CanRead Then
                     Dim val As Object = setting.GetValue(item, Nothing)

@@ -27,8 +27,8 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As VencimentosSubRepresentacao = Me(i)
 				For Each colvalue As Where In Me.wheres
 					Dim remove As Boolean = False
-					' The lookup is by property name and is case-sensitive, so the Where must use
-					' "Fk_Vencimento", not the column name "FK_Vencimento".
+					' The lookup is by property name and ignores case, so the Where may use
+					' "Fk_Vencimento" or the column name "FK_Vencimento".
 					Dim column As System.Reflection.PropertyInfo = item.GetType().GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If column.CanRead Then
 						Dim value = column.GetValue(item, Nothing)

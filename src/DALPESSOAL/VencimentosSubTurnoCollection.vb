@@ -19,8 +19,8 @@ Public Class VencimentosSubTurnoCollection
             Dim item As VencimentosSubTurno = Me(i)
             For Each where As SubSonic.Where In Me.wheres
                 Dim isMatch As Boolean = False
-                ' This lookup is case-sensitive, so the where column name must match the property
-                ' name's casing exactly.
+                ' This lookup is case-insensitive, so the where column name must match the
+                ' property name, though its casing may differ.
                 Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)

@@ -29,7 +29,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim Item As VencimentosTrabalhoNocturno = Me(i)
                 For Each wt As Where In wheres
                     Dim bRemove As Boolean = False
-                    ' wt.ColumnName must equal a public property name of the item, with matching
+                    ' wt.ColumnName must equal a public property name of the item, ignoring
                     ' case.
                     Dim pItem As System.Reflection.PropertyInfo = Item.GetType().GetProperty(wt.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pItem.CanRead Then

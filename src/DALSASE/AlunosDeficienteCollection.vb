@@ -27,7 +27,7 @@ Namespace LorroTix.DALSASE
 
                     Dim removeItem As Boolean = False
                     ' GetProperty matches the where column name against property names
-                    ' case-sensitively.
+                    ' ignoring case.
                     Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(whereTest.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                     If p.CanRead Then

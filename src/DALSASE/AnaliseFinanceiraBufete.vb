@@ -28,8 +28,8 @@ Namespace LorroTix.DALSASE
 				obj = Me(i)
 				For Each colWhere As Where In Me.wheres
 					Dim isMatch As Boolean = False
-					' The property is looked up by the where's column name, so that name must
-					' match a public property of the record exactly.
+					' The property is looked up by the where's column name, ignoring case, so that
+					' name must match a public property of the record apart from case.
 					Dim property_ As Reflection.PropertyInfo = obj.GetType().GetProperty(colWhere.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If property_.CanRead Then
 						Dim v1 As Object = property_.GetValue(obj, Nothing)

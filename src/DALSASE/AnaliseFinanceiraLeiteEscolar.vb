@@ -38,8 +38,8 @@ Public Class AnaliseFinanceiraLeiteEscolarCollection
             Dim o As AnaliseFinanceiraLeiteEscolar = Me(i)
             For Each w As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                ' The property is looked up by the condition's column name, using the default
-                ' case-sensitive match of GetProperty.
+                ' The property is looked up by the condition's column name, using a
+                ' case-insensitive match of GetProperty.
                 Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(o, Nothing)

@@ -28,9 +28,9 @@ Public Class AnoEconomicoCollection
             ' drop it.
             For Each col As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                ' The lookup is by .NET property name and is case-sensitive. Each where's column
-                ' name must therefore match a public property of this class exactly, such as
-                ' "Pk_AnoEconomico" rather than the column name "PK_AnoEconomico".
+                ' The lookup is by .NET property name and ignores case. Each where's column
+                ' name must therefore match a public property of this class apart from case, so
+                ' "Pk_AnoEconomico" and the column name "PK_AnoEconomico" both match.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

@@ -27,9 +27,9 @@ Public Class ArmazemCollection
             
             For Each where As SubSonic.Where In wheres
                 Dim remove As Boolean = False
-                ' The property is looked up by the condition's column name with the default
-                ' case-sensitive reflection lookup, so the name must match a property name
-                ' exactly.
+                ' The property is looked up by the condition's column name with a
+                ' case-insensitive reflection lookup, so the name must match a property name
+                ' apart from case.
                 Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 
                 If prop.CanRead Then

@@ -31,9 +31,9 @@ Namespace LorroTix.DALSASE
                 Dim item As Balanco = Me(i)
                 For Each column As SubSonic.Where In Me.wheres
                     Dim remove__1 As Boolean = False
-                    ' ColumnName must match a public property name of Balanco exactly, including
-                    ' case, because GetProperty is called with default binding. The PK_ and FK_
-                    ' names in Columns differ in case from the property names.
+                    ' ColumnName must match a public property name of Balanco, ignoring case,
+                    ' because GetProperty is called with IgnoreCase. The PK_ and FK_ names in
+                    ' Columns differ only in case from the property names, so they match too.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(column.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim compareTo As Object = pi.GetValue(item, Nothing)

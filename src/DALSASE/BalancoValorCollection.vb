@@ -31,8 +31,8 @@ Namespace LorroTix.DALSASE
                     Dim remove As Boolean = False
                     Dim val As Object = Nothing
                     ' The clause column name is looked up through reflection as a property name,
-                    ' and the lookup is case-sensitive. It has to match a property of BalancoValor
-                    ' exactly, not a database column name.
+                    ' and the lookup ignores case. It has to match a property of BalancoValor
+                    ' apart from case; it is not looked up as a database column name.
                     Dim prop As System.Reflection.PropertyInfo = BalancoValor.[GetType]().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         val = prop.GetValue(BalancoValor, Nothing)

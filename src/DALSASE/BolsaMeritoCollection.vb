@@ -28,7 +28,7 @@ Namespace LorroTix.DALSASE
                 Dim item as BolsaMerito =Me(i)
                 For Each wh as Where In wheres
                     Dim columnValue As Boolean = False
-                    ' ColumnName must be a property name of BolsaMerito, matched case-sensitively.
+                    ' ColumnName must be a property name of BolsaMerito, matched ignoring case.
                     Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     if pi.CanRead then
                         Dim val As Object = pi.GetValue(item,nothing)

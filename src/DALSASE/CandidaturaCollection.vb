@@ -20,7 +20,7 @@ Public Class CandidaturaCollection
             For Each [where] As Where In Me.wheres
                 Dim remove As Boolean = False
 
-                ' ColumnName is used as a case-sensitive Candidatura property name.
+                ' ColumnName is used as a Candidatura property name, ignoring case.
                 Dim property_ As System.Reflection.PropertyInfo = item.GetType().GetProperty([where].ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property_.CanRead Then
                     Dim propertyValue As Object = property_.GetValue(item, Nothing)

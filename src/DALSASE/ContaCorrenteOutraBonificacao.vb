@@ -22,9 +22,9 @@ Public Class ContaCorrenteOutraBonificacaoCollection
             Dim o As ContaCorrenteOutraBonificacao = Me(i)
             For Each w As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
-                ' The where's column name is looked up as a property name, case-sensitively. It
-                ' has to be spelled like the property, for example
-                ' Pk_ContaCorrenteOutraBonificacao rather than the database spelling
+                ' The where's column name is looked up as a property name, ignoring case. It
+                ' has to be spelled like the property apart from case, for example
+                ' Pk_ContaCorrenteOutraBonificacao or the database spelling
                 ' PK_ContaCorrenteOutraBonificacao.
                 Dim pi As System.Reflection.PropertyInfo = o.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then

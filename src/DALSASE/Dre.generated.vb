@@ -32,8 +32,8 @@ Namespace LorroTix.DALSASE
                 Dim item As Dre = Me(i)
                 For Each wh As Where In wheres
                     Dim remove As Boolean = False
-                    ' The property is looked up by the where's ColumnName, so this works only
-                    ' where a property has exactly that name.
+                    ' The property is looked up by the where's ColumnName, ignoring case, so
+                    ' this works only where a property has that name apart from case.
                     Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

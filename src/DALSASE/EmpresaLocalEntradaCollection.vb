@@ -25,7 +25,7 @@ Public Class EmpresaLocalEntradaCollection
                 Dim item As EmpresaLocalEntrada = Me(i)
                 For Each where As Where In wheres
                     Dim remove As Boolean = False
-                    ' ColumnName must exactly match a public property of EmpresaLocalEntrada.
+                    ' ColumnName must match a public property of EmpresaLocalEntrada, case ignored.
                     Dim p As PropertyInfo = item.GetType().GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If p.CanRead Then
                         Dim value As Object = p.GetValue(item, Nothing)

@@ -24,7 +24,7 @@ Namespace LorroTix.DALSASE
 				For Each col As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
 					' The property is looked up by the condition's column name, so that name must
-					' match a public property of the record, case included.
+					' match a public property of the record, ignoring case.
 					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then
 						Dim val As Object = propertyInfo.GetValue(item, Nothing)

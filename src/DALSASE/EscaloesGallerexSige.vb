@@ -32,9 +32,9 @@ Public Class EscaloesGallerexSigeCollection
             Dim item As EscaloesGallerexSige = Me(i)
 			For Each condition As Where In Me.wheres
                 Dim isMismatch As Boolean = False
-                ' The condition's ColumnName must match a public property name of the item
-                ' exactly, case included. The Columns strings spell the key columns differently,
-                ' e.g. "FK_Escola" against the property Fk_Escola.
+                ' The condition's ColumnName must match a public property name of the item,
+                ' ignoring case. The Columns strings spell the key columns in a different case,
+                ' e.g. "FK_Escola" against the property Fk_Escola, and still find the property.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)

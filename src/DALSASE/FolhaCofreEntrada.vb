@@ -35,8 +35,8 @@ Namespace LorroTix.DALSASE
 
 				For Each col As SubSonic.Where In Me.wheres
 					Dim isRemovable As Boolean = False
-					' The lookup is by property name and is case-sensitive, so a condition must
-					' use the property's spelling (Fk_Sector), not the column's (FK_Sector).
+					' The lookup is by property name and ignores case, so a condition may use
+					' the property's spelling (Fk_Sector) or the column's (FK_Sector).
 					Dim prop As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then

@@ -26,8 +26,8 @@ Namespace LorroTix.DALSASE
                     ' The flag is reset for each condition, and an item is dropped on the first
                     ' condition it fails.
                     Dim bRemove As Boolean = False
-                    ' ColumnName is looked up as a case-sensitive property name on Iva, so a
-                    ' condition only matches when it names an Iva property exactly.
+                    ' ColumnName is looked up as a property name on Iva, ignoring case, so a
+                    ' condition only matches when it names an Iva property apart from case.
                     Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propertyValue As Object = val.GetValue(item, Nothing)

@@ -19,7 +19,7 @@ Public Class ProdutoCollection
             Dim item As Produto = Me(i)
             For Each Where As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' ColumnName is looked up as a case-sensitive property name.
+                ' ColumnName is looked up as a property name, ignoring case.
                 Dim piInfo As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If piInfo.CanRead Then

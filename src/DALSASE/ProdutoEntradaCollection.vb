@@ -20,7 +20,7 @@ Namespace LorroTix.DALSASE
 				For Each w As Where In wheres
 					Dim shouldRemove As Boolean = False
 					' ColumnName is matched against ProdutoEntrada property names,
-					' case-sensitively.
+					' ignoring case.
 					Dim prop = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val = prop.GetValue(item, Nothing)

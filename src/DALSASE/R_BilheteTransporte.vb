@@ -31,10 +31,10 @@ Namespace LorroTix.DALSASE
                 Dim item as BilheteTransporte =Me(i)
                 For Each wh as Where In wheres
                     Dim columnValue As Boolean = False
-                    ' wh.ColumnName must be the property name as spelled on the class, such as
-                    ' "Pk_BilheteTransporte", not the column name "PK_BilheteTransporte".
-                    ' GetProperty matches case-sensitively and returns Nothing when no property
-                    ' has that name.
+                    ' wh.ColumnName must be the property name as spelled on the class, apart
+                    ' from case, such as "Pk_BilheteTransporte" or the column name
+                    ' "PK_BilheteTransporte". GetProperty matches ignoring case and returns
+                    ' Nothing when no property has that name.
                     Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     if pi.CanRead then
                         Dim val As Object = pi.GetValue(item,nothing)

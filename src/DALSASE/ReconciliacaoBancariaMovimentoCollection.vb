@@ -22,8 +22,8 @@ Namespace LorroTix.DALSASE
 				Dim item As ReconciliacaoBancariaMovimento = Me(i)
 				For Each wh As Where In Me.wheres
 					Dim remove As Boolean = False
-					' Every condition's ColumnName must be the exact name of a public property of
-					' the item.
+					' Every condition's ColumnName must be the name of a public property of
+					' the item, ignoring case.
 					Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim colvalue As Object = pi.GetValue(item, Nothing)

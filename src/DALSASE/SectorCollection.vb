@@ -33,7 +33,7 @@ Public Class SectorCollection
                 ' was the value changed to something else?
                 Dim changed As Boolean = False
 
-                ' Each condition's ColumnName needs a Sector property of exactly that name.
+                ' Each condition's ColumnName needs a Sector property of that name, ignoring case.
                 Dim propinfo As System.Reflection.PropertyInfo = temp.[GetType]().GetProperty(infoWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 ' only test properties I can read

@@ -36,7 +36,7 @@ Public Class SinistroCollection
                         Dim colValue As Object = testVal.GetValue(item, Nothing)
                         Select Case wh.Comparison
                             ' Equals also compares types, so an Integer 5 does not equal a Long 5.
-                            ' colValue must not be Nothing.
+                            ' A Nothing colValue matches only a Nothing parameter value.
                             Case SubSonic.Comparison.Equals
                                 'The = IS handler
                                 If Not Object.Equals(colValue, wh.ParameterValue) Then

@@ -27,8 +27,8 @@ End Sub
         For i As Integer = Me.Count - 1 To 0 Step -1
             Dim item As RegistoManualEntradaSaida = Me(i)
             ' Each filter is matched against a property found by reflection, so w.ColumnName must
-            ' equal a readable property name of the item, case included, because
-            ' GetProperty(String) is case-sensitive.
+            ' equal a readable property name of the item, ignoring case, because
+            ' GetProperty is called with BindingFlags.IgnoreCase.
             For Each w As Where In Me.wheres
                 Dim isMatch As Boolean = False
                 Dim _msp As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)

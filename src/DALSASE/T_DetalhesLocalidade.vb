@@ -49,8 +49,8 @@ Namespace LorroTix.DALSASE
 
                         Case Comparison.Equals
                             ' Object.Equals on boxed values also compares types, so an Int64
-                            ' parameter of 5 does not match an Integer property holding 5. The
-                            ' property value must not be Nothing here.
+                            ' parameter of 5 does not match an Integer property holding 5. A
+                            ' Nothing property value matches only a Nothing parameter.
                             If Not Object.Equals(pValue, whereItem.ParameterValue) Then
                                 remove = True
 

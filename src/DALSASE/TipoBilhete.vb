@@ -761,9 +761,9 @@ Partial Public Class TipoBilheteCollection
             Dim item As TipoBilhete = Me(i)
             For Each w As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                ' The lookup is by property name and is case-sensitive, so ColumnName must be a
-                ' property such as "Fk_EscolaHasValue" or "Fk_Escola". "FK_Escola" from Columns
-                ' does not match.
+                ' The lookup is by property name and ignores case, so ColumnName must be a
+                ' property such as "Fk_EscolaHasValue" or "Fk_Escola", apart from case.
+                ' "FK_Escola" from Columns matches too.
                 Dim prop As System.Reflection.PropertyInfo = GetType(TipoBilhete).GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)

@@ -27,8 +27,8 @@ Partial Public Class TipoPratoCollection
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
                 ' Each condition's ColumnName is looked up as a property name on the item. The
-                ' lookup is case-sensitive, so the name must match the property's spelling
-                ' exactly.
+                ' lookup ignores case, so the name must match the property's spelling apart
+                ' from case.
                 Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     ' The value goes through the property getter, so a null Tipo compares as 0 and

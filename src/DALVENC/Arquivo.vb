@@ -31,8 +31,8 @@ Public Class ArquivoCollection
             Dim Arquivo As Arquivo = Me(i)
             For Each Wh As Where In wheres
                 Dim found As Boolean = False
-                ' Wh.ColumnName is looked up as a public property name of the record, so it must
-                ' match the property spelling, not the database column name.
+                ' Wh.ColumnName is looked up as a public property name of the record, ignoring
+                ' case, so the property spelling and the database column name both match.
                 Dim colValue As PropertyInfo = Arquivo.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Arquivo, Nothing)

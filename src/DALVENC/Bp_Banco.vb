@@ -30,8 +30,8 @@ Public Class Bp_BancoCollection
             Dim Bp_Banco As Bp_Banco = Me(i)
             For Each Wh As Where In wheres
                 Dim found As Boolean = False
-                ' The lookup is case-sensitive by default, so the property name "Npc" matches and
-                ' the column name "NPC" does not.
+                ' The lookup ignores case, so both the property name "Npc" and the column name
+                ' "NPC" match.
                 Dim colValue As PropertyInfo = Bp_Banco.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Bp_Banco, Nothing)

@@ -297,19 +297,19 @@ Namespace LorroTix.DALVENC
                 ' holds. Comparisons other than Equals never remove anything.
                 For Each colvalue As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    ' ColumnName is looked up as a property name, and GetProperty is
-                    ' case-sensitive. It must spell the property as declared (Nome, not the
-                    ' database column NOME). A name with no matching property yields Nothing here,
+                    ' ColumnName is looked up as a property name, and GetProperty ignores case
+                    ' here. It may spell the property as declared (Nome) or as the database
+                    ' column (NOME). A name with no matching property yields Nothing here,
                     ' and the next line then throws.
                     Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim paramvalue As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
                             Case SubSonic.Comparison.Equals
-                                ' Object.Equals is type-sensitive, and the property value must not
-                                ' be Nothing. A boxed Integer 5 is not equal to a Long 5, so a
-                                ' Numero condition given 5L removes every item. A Nothing Nome
-                                ' throws instead of being compared.
+                                ' Object.Equals is type-sensitive, and a Nothing property value
+                                ' matches only a Nothing parameter. A boxed Integer 5 is not equal
+                                ' to a Long 5, so a Numero condition given 5L removes every item.
+                                ' A Nothing Nome is removed unless the parameter is Nothing too.
                                 If Not Object.Equals(paramvalue, colvalue.ParameterValue) Then
                                     remove = True
                                 End If
@@ -719,15 +719,15 @@ Namespace LorroTix.DALVENC
                 Dim item As Sindicato = Me(i)
                 For Each colvalue As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
-                    ' ColumnName must match a Sindicato property name exactly, case included, or
+                    ' ColumnName must match a Sindicato property name apart from case, or
                     ' this yields Nothing and the next line throws.
                     Dim val As System.Reflection.PropertyInfo = item.GetType.GetProperty(colvalue.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim paramvalue As Object = val.GetValue(item, Nothing)
                         Select Case colvalue.Comparison
                             Case SubSonic.Comparison.Equals
-                                ' The property value must not be Nothing, and the parameter must
-                                ' be of the same type as the property to compare equal.
+                                ' A Nothing property value equals only Nothing, and the parameter
+                                ' must be of the same type as the property to compare equal.
                                 If Not Object.Equals(paramvalue, colvalue.ParameterValue) Then
                                     remove = True
                                 End If

@@ -213,8 +213,8 @@ Namespace LorroTix.DALVENC
                 For Each condition As Where In wheres
                     Dim remove = False
                     ' ColumnName is looked up as a public instance property of the item's runtime
-                    ' type, and GetProperty matches the name case-sensitively. The condition must
-                    ' use the property name, which can differ in case from the column string.
+                    ' type, and GetProperty matches the name ignoring case. The condition must use
+                    ' the property name or a column string that differs from it only in case.
                     Dim pi = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     ' Write-only properties are skipped, so a condition on one never removes
                     ' anything.
@@ -227,9 +227,9 @@ Namespace LorroTix.DALVENC
                                 ' Object.Equals on boxed values compares type as well as value. A
                                 ' property holding Integer 5 does not equal a ParameterValue of
                                 ' Long 5 or the string "5", and the item is removed.
-                                ' ParameterValue must carry the property's exact type. The
-                                ' property value must also not be Nothing, since Equals is called
-                                ' on it.
+                                ' ParameterValue must carry the property's exact type. A property
+                                ' value of Nothing matches only a ParameterValue of Nothing, and
+                                ' the item is removed otherwise.
                                 If Not Object.Equals(value, condition.ParameterValue) Then
                                     remove = True
                                 End If

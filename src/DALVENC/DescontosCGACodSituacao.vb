@@ -24,8 +24,8 @@ Public Class DescontosCGACodSituacaoCollection
             ' item. A Where with any other comparison keeps it.
             For Each where As Where In wheres
                 Dim remove As Boolean = False
-                ' ColumnName is looked up as a public property name on the item, and the lookup is
-                ' case-sensitive.
+                ' ColumnName is looked up as a public property name on the item, and the lookup
+                ' ignores case.
                 Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)

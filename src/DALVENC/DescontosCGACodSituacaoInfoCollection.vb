@@ -26,8 +26,8 @@ Public Class DescontosCGACodSituacaoInfoCollection
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case where.Comparison
                         Case Comparison.Equals
-                            ' Compares using the value's own Equals, so the boxed types must match
-                            ' exactly.
+                            ' Compares using Object.Equals, so the boxed types must match exactly,
+                            ' and a Nothing value matches only a Nothing parameter.
                             If Not Object.Equals(val, where.ParameterValue) Then
                                 remove = True
                             End If

@@ -30,8 +30,8 @@ Namespace LorroTix.DALVENC
         Dim item As FicheiroIR = Me(i)
         For Each condition As Where In Me.wheres
           Dim removeItem As Boolean = False
-          ' The condition's ColumnName is looked up as a property name with a case-sensitive
-          ' match. A condition must use the property name, such as "Nif", not the column constant
+          ' The condition's ColumnName is looked up as a property name, ignoring case.
+          ' A condition may use the property name, such as "Nif", or the column constant
           ' Columns.Nif, which is "NIF".
           Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
           If pi.CanRead Then

@@ -29,7 +29,7 @@ Namespace LorroTix.DALVENC
         Dim item As FicheiroIRSValore = Me(i)
         For Each condition As Where In Me.wheres
           Dim removeItem As Boolean = False
-          ' ColumnName must match a property name exactly, including case.
+          ' ColumnName must match a property name, ignoring case.
           Dim pi As PropertyInfo = item.GetType().GetProperty(condition.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
           If pi.CanRead Then
             Dim value As Object = pi.GetValue(item, Nothing)

@@ -349,7 +349,7 @@ Namespace LorroTix.DALVENC
 				For Each Where As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name of the item,
-					' using the default case-sensitive reflection match.
+					' using a case-insensitive reflection match.
 					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then
@@ -665,7 +665,7 @@ Namespace LorroTix.DALVENC
 				For Each Where As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name, with a
-					' case-sensitive match.
+					' case-insensitive match.
 					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then
@@ -973,7 +973,7 @@ Namespace LorroTix.DALVENC
 				For Each Where As SubSonic.Where In Me.wheres
 					Dim remove As Boolean = False
 					' The condition's column name is looked up as a property name, with a
-					' case-sensitive match.
+					' case-insensitive match.
 					Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If (p.CanRead) Then

@@ -44,8 +44,8 @@ Public Class JustifWebDisciplinaCollection
                 Dim iValue As Object
 
                 ' The criterion's column name is looked up as a public property name of the
-                ' record, and the default lookup is case-sensitive. It must therefore be spelled
-                ' exactly like the property (Id_Justificacao), not like the database column.
+                ' record, and the lookup ignores case. It may therefore be spelled like the
+                ' property (Id_Justificacao) or like the database column (ID_Justificacao).
                 Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then
                     iValue = propInf.GetValue(item, Nothing)

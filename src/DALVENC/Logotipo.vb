@@ -40,7 +40,7 @@ Public Class LogotipoCollection
                 Dim remove As Boolean = False
                 Dim iValue As Object
 
-                ' The criterion name must match a property name exactly, including case: "Id", not
+                ' The criterion name must match a property name apart from case: "Id", or
                 ' the database column "ID".
                 Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then

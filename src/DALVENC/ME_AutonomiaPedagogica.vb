@@ -27,7 +27,7 @@ Partial Public Class Me_AutonomiaPedagogicaCollection
             For Each where As Where In wheres
                 Dim remove As Boolean = False
                 ' The property is looked up by the condition's column name, so that name must
-                ' match a property of this class exactly, case included.
+                ' match a property of this class, ignoring case.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

@@ -26,8 +26,8 @@ Public Class Me_ConcelhoCollection
             Dim item As Me_Concelho = Me(i)
             For Each where As Where In wheres
                 Dim remove As Boolean = False
-                ' The condition's column name must match a property of this class exactly, case
-                ' included.
+                ' The condition's column name must match a property of this class, ignoring
+                ' case.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)

@@ -38,7 +38,7 @@ Public Class MailsEnviadoCollection
                 Dim remove As Boolean = False
                 Dim iValue As Object
 
-                ' Criterion column names must equal property names exactly, including case.
+                ' Criterion column names must equal property names, ignoring case.
                 Dim propInf As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (propInf.CanRead) Then
                     iValue = propInf.GetValue(item, Nothing)

@@ -30,8 +30,8 @@ Public Class Me_EscolasPrivadoCollection
             For Each j As Where In [wheres]
                 Dim isMatch As Boolean = True
                 
-                ' ColumnName is looked up as a property name, and GetProperty is case-sensitive.
-                ' Use "Dre", not the column name "DRE".
+                ' ColumnName is looked up as a property name, and GetProperty ignores case here.
+                ' "Dre" and the column name "DRE" both work.
                 Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     

@@ -29,8 +29,8 @@ Public Class Me_FormacaoAcademicaCollection
             For Each j As Where In [wheres]
                 Dim isMatch As Boolean = True
                 
-                ' ColumnName must be a property name with exact casing, such as "CodFormacao",
-                ' because GetProperty is case-sensitive.
+                ' ColumnName must be a property name such as "CodFormacao", in any casing,
+                ' because GetProperty is called with IgnoreCase.
                 Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(j.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     

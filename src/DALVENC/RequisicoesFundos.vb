@@ -25,8 +25,8 @@ Public Class RequisicaoFundoCollection
             For Each w As Where In Me.wheres
                 Dim isMatch As Boolean = False
                 ' The where's column name is looked up as a property name, so it must match a
-                ' property such as "Adse" rather than the database column "ADSE"; the lookup is
-                ' case-sensitive.
+                ' property such as "Adse"; the database column "ADSE" works too, since the
+                ' lookup ignores case.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propVal As Object = pi.GetValue(item, Nothing)

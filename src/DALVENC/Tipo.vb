@@ -36,8 +36,8 @@ namespace LorroTix.DALVENC
                 For Each Where As Where In Wheres
 
                     Dim isMatch As Boolean = True
-                    ' ColumnName is looked up as a public property name, case-sensitively. It must
-                    ' be "Minedu" or "Id_Tipo", not the database names "MINEDU" or "ID_Tipo".
+                    ' ColumnName is looked up as a public property name, ignoring case. It may
+                    ' be "Minedu" or "Id_Tipo", or the database names "MINEDU" or "ID_Tipo".
                     Dim pi As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then

@@ -26,8 +26,8 @@ Public Class EscalaoAseExtraCollection
 			Dim item As EscalaoAseExtra = Me(i)
 			For Each Where As Where In Wheres
 				Dim remove As Boolean = False
-				' The lookup is by exact property name, case included, so a Where column name must
-				' match a property name on this class.
+				' The lookup is by property name, ignoring case, so a Where column name must
+				' match a property name on this class apart from case.
 				Dim prop As System.Reflection.PropertyInfo = item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 				If prop.CanRead Then

@@ -29,8 +29,8 @@ Namespace LorroTix.TORMERIO
                 ' and stops the checks for it.
                 For Each where As Where In wheres
                     deleteItem = False
-                    ' The lookup is by .NET property name and is case-sensitive, so ColumnName has
-                    ' to match a property of this class, not merely a column.
+                    ' The lookup is by .NET property name and ignores case, so ColumnName has to
+                    ' match a property of this class, not merely a column.
                     Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

@@ -32,9 +32,9 @@ Namespace LorroTix.TORMERIO
                 For Each wh As Where In wheres
                     Dim match As Boolean = False
 
-                    ' The lookup is by property name and is case-sensitive, so wh.ColumnName must
-                    ' match a property name exactly, as in "Fk_Sala". The Columns value "FK_Sala"
-                    ' differs in case.
+                    ' The lookup is by property name and ignores case, so wh.ColumnName must
+                    ' match a property name apart from case, as in "Fk_Sala". The Columns value
+                    ' "FK_Sala" differs only in case and also matches.
                     Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If propInfo.CanRead Then
                         Dim value As Object = propInfo.GetValue(item, Nothing)

@@ -23,9 +23,9 @@ Namespace LorroTix.TORMERIO
             For Each test As Where In Me.wheres
 
                 Dim removeItem As Boolean = False
-                ' The property is looked up by the condition's ColumnName with a case-sensitive
-                ' match. The name has to be spelt as the record property, e.g. Fk_Aluno, not the
-                ' database column FK_Aluno.
+                ' The property is looked up by the condition's ColumnName, ignoring case.
+                ' The name has to be spelt as the record property apart from case, e.g. Fk_Aluno,
+                ' so the database column FK_Aluno also matches.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then

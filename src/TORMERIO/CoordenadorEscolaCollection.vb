@@ -17,7 +17,7 @@ Namespace LorroTix.TORMERIO
             For Each test As Where In Me.wheres
 
                 Dim removeItem As Boolean = False
-                ' ColumnName must match a property name exactly, case included.
+                ' ColumnName must match a property name, ignoring case.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(test.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If pi.CanRead Then

@@ -30,7 +30,7 @@ Namespace LorroTix.TORMERIO
                     Dim shouldDelete As Boolean = False
 
                     ' The property is looked up by the condition's column name, so the condition
-                    ' must use the exact spelling and case of a public property of the record.
+                    ' must use the spelling, apart from case, of a public property of the record.
                     Dim pi As Reflection.PropertyInfo = o.GetType().GetProperty(wh.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim colvalue As Object = pi.GetValue(o, Nothing)

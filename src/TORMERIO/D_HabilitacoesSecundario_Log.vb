@@ -39,9 +39,9 @@ Namespace LorroTix.TORMERIO
                 ' criteria can remove an item; any other comparison leaves it in place.
                 For Each w As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    ' ColumnName is looked up as a case-sensitive property name, so it must match
-                    ' the property's spelling, such as "Ip" or "Pk_HabilitacoesSecundario_Log",
-                    ' not the column's "IP" or "PK_HabilitacoesSecundario_Log".
+                    ' ColumnName is looked up as a property name ignoring case, so the property's
+                    ' spelling, such as "Ip" or "Pk_HabilitacoesSecundario_Log", matches, as does
+                    ' the column's "IP" or "PK_HabilitacoesSecundario_Log".
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

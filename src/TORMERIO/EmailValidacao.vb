@@ -32,7 +32,7 @@ Public Class EmailValidacaoCollection
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
                 ' The clause's ColumnName is looked up as a property name on the row, so it must
-                ' match a property exactly.
+                ' match a property apart from case.
                 Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)

@@ -28,7 +28,7 @@ Public Class EncarregadoEducacaoCollection
             Dim item As EncarregadoEducacao = Me(i)             
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
-                ' The clause's ColumnName must match a property name on the row exactly.
+                ' The clause's ColumnName must match a property name on the row, ignoring case.
                 Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)

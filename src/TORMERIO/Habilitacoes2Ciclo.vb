@@ -36,9 +36,8 @@ Namespace LorroTix.TORMERIO
                 ' removes it, and the Exit For stops the remaining conditions from being checked.
                 For Each wh As Where In wheres
                     Dim found As Boolean = False
-                    ' GetProperty matches the name with exact casing by default, so each
-                    ' condition's ColumnName must be spelled exactly like a public property of the
-                    ' item.
+                    ' GetProperty is called with IgnoreCase, so each condition's ColumnName must
+                    ' be spelled like a public property of the item, apart from case.
                     Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim propValue As Object = pi.GetValue(item, Nothing)

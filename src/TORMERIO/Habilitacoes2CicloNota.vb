@@ -23,8 +23,8 @@ Public Class Habilitacoes2CicloNotaCollection
             Dim item As Habilitacoes2CicloNota = Me(i)
             For Each wh As Where In wheres
                 Dim remove As Boolean = False
-                ' The where's column name must match a public property name exactly, because
-                ' GetProperty with only a name does a case-sensitive lookup.
+                ' The where's column name must match a public property name apart from case,
+                ' because GetProperty is called with BindingFlags.IgnoreCase.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wh.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)

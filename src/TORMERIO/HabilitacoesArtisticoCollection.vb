@@ -22,7 +22,7 @@ Public Class HabilitacoesArtisticoCollection
             For Each colWhere As Where In Me.wheres
                 Dim remove As Boolean = False
 
-                ' ColumnName must match a public property name of HabilitacoesArtistico exactly.
+                ' ColumnName must match a public HabilitacoesArtistico property name, ignoring case.
                 Dim p As System.Reflection.PropertyInfo = item.GetType.GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If p.CanRead Then
                     Dim value As Object = p.GetValue(item, Nothing)

@@ -35,7 +35,7 @@ Namespace LorroTix.TORMERIO
                 Dim item As HistoricoPercurso = Me(i)
                 For Each w As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    ' ColumnName must match a property name exactly, including case.
+                    ' ColumnName must match a property name, ignoring case.
                     Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim val As Object = pi.GetValue(item, Nothing)

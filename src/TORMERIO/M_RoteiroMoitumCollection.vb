@@ -22,8 +22,8 @@ Namespace LorroTix.TORMERIO
 				Dim item As M_RoteiroMoitum = Me(i)
 				For Each w As Where In Me.wheres
 					Dim removeItem As Boolean = False
-					' w.ColumnName must match a public property name exactly, including case. If
-					' nothing matches, prop is Nothing.
+					' w.ColumnName must match a public property name, ignoring case. If nothing
+					' matches, prop is Nothing.
 					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then

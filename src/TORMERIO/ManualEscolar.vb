@@ -32,7 +32,7 @@ Namespace LorroTix.TORMERIO
 				' leaves the collection unchanged.
 				For Each col As SubSonic.Where In Me.wheres
 					' The where clause's column name is looked up as a property name on the
-					' record, so it must match the property's spelling and case.
+					' record, ignoring case, so only the property's spelling has to match.
 					If (Not (item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase).CanRead)) Then
 						Continue For
 					End If

@@ -22,7 +22,7 @@ Public Class MapasEQAVETCollection
             For Each condition As Where In wheres
                 Dim toRemove As Boolean = False
                 ' The condition's ColumnName is looked up as a property name on the item, so the
-                ' condition must name the property exactly as the class spells it.
+                ' condition must name the property as the class spells it, ignoring case.
                 Dim property2 As Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                 If property2.CanRead Then

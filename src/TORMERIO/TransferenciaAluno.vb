@@ -22,9 +22,9 @@ Namespace LorroTix.TORMERIO
                 For Each colWhere As SubSonic.Where In Me.wheres
                     Dim remove As Boolean = False
                     ' ColumnName is used as a property name, so it must name a readable public
-                    ' property of TransferenciaAluno with matching case. Type.GetProperty matches
-                    ' case, and the key and link names in Columns start with "PK_" and "FK_" while
-                    ' the properties start with "Pk_" and "Fk_".
+                    ' property of TransferenciaAluno, ignoring case. Type.GetProperty ignores case
+                    ' here, so the key and link names in Columns that start with "PK_" and "FK_"
+                    ' find the properties that start with "Pk_" and "Fk_".
                     Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pInfo.CanRead Then
                         ' Properties over NULL columns return 0 or 1900-01-01 here, so an Equals 0
@@ -32,7 +32,7 @@ Namespace LorroTix.TORMERIO
                         Dim val As Object = pInfo.GetValue(item, Nothing)
                         Select Case colWhere.Comparison
                             Case SubSonic.Comparison.Equals
-                                ' Equals is called on the value, so it must not be Nothing. Boxed
+                                ' A Nothing value matches only a Nothing ParameterValue. Boxed
                                 ' values must also share a type: a Fk_Aluno of 5 against a
                                 ' ParameterValue of 5L counts as unequal, and the item is removed.
                                 If Not Object.Equals(val, colWhere.ParameterValue) Then

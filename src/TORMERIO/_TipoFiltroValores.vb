@@ -902,8 +902,8 @@ Namespace LorroTix.TORMERIO
                     Dim remove As Boolean = False
 
                     ' The where's column name is looked up as a public property name of the item.
-                    ' GetProperty without binding flags is case-sensitive, so the name must match
-                    ' the property's spelling exactly.
+                    ' GetProperty is called with IgnoreCase, so the name must match the
+                    ' property's spelling apart from case.
                     Dim pi As Reflection.PropertyInfo = (item.GetType()).GetProperty(whereItem.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
