@@ -103,14 +103,16 @@ Namespace LorroTix.DALENSINOBASICO
             Dim fkNivelEnsino As Integer = CInt(dtCurso.Rows(0).Item("FK_NivelEnsino"))
 
             'Matriz Curricular
-            sql = "IF NOT EXISTS (SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE (FK_Curso = " & idCurso & ") AND (FK_Disciplina = " & fkDisciplina & ") AND (CargaHorariaTotal = " & cargaHorariaTotal & ") AND (Categoria = '" & Replace(categoria, "'", "''") & "') AND (SubCategoria = '" & Replace(subCategoria, "'", "''") & "') GROUP BY PK_MatrizCurricular) " & _
+            ' The row is matched on these columns both here and when its id is read back below.
+            Dim filtroMatriz As String = "(FK_Curso = " & idCurso & ") AND (FK_Disciplina = " & fkDisciplina & ") AND (CargaHorariaTotal = " & cargaHorariaTotal & ") AND (Categoria = '" & Replace(categoria, "'", "''") & "') AND (SubCategoria = '" & Replace(subCategoria, "'", "''") & "')"
+            sql = "IF NOT EXISTS (SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE " & filtroMatriz & " GROUP BY PK_MatrizCurricular) " & _
                     "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal) " & _
                     "VALUES (" & idCurso & ", " & ordem & ", " & fkDisciplina & ", '" & Replace(categoria, "'", "''") & "', '" & Replace(subCategoria, "'", "''") & "', GETDATE(), '" & "INOVAR-MIRETEC" & "', GETDATE(), '" & "INOVAR-MIRETEC" & "', " & fkGrupoOpcaoDisciplinar & ", " & cargaHorariaTotal & ")"
 
             ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql, 0)
 
             'ID Matriz
-            sql = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular WHERE (FK_Curso = " & idCurso & ") AND (FK_Disciplina = " & fkDisciplina & ") AND (CargaHorariaTotal = " & cargaHorariaTotal & ") AND (Categoria = '" & Replace(categoria, "'", "''") & "') AND (SubCategoria = '" & Replace(subCategoria, "'", "''") & "')"
+            sql = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular WHERE " & filtroMatriz
             ' Takes the highest matrix id among the course's rows that match this discipline,
             ' load, category and subcategory.
             Dim idMatrizCurricular As Integer = CInt(GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql).Tables(0).Rows(0).Item(0))
