@@ -779,7 +779,8 @@ Partial Friend Class ActualizacaoService
                     ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
                     '____________________________________________________________________________________
                 Case "M_ProfessorUfcd"
-                    ' The foreign key to M_ModuloUfcdTurma is added in the S_Sumario case.
+                    ' The foreign key to M_ModuloUfcdTurma is added in the S_Sumario case, or here
+                    ' when S_Sumario already exists.
                     SQL = "CREATE TABLE [dbo].[M_ProfessorUfcd](" & _
                             "[Pk_ProfessorUfcd] [int] IDENTITY(1,1) NOT NULL, " & _
                             "[Fk_ModuloUfcdTurma] [int] NOT NULL, " & _
@@ -789,6 +790,14 @@ Partial Friend Class ActualizacaoService
                             "[Activo] [bit] NULL, " & _
                             "CONSTRAINT [PK_M_ProfessorUfcd] PRIMARY KEY CLUSTERED ([Pk_ProfessorUfcd] ASC) ON [PRIMARY]) ON [PRIMARY]"
                     ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+
+                    If VerificaExisteTabela("S_Sumario") Then
+                        SQL = "ALTER TABLE [dbo].[M_ProfessorUfcd]  WITH NOCHECK ADD  CONSTRAINT [FK_M_ProfessorUfcd_M_ModuloUfcdTurma] FOREIGN KEY([Fk_ModuloUfcdTurma]) " & _
+                                "REFERENCES [dbo].[M_ModuloUfcdTurma]([Pk_ModuloUfcdTurma]) "
+                        ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+                        SQL = "ALTER TABLE [dbo].[M_ProfessorUfcd] CHECK CONSTRAINT [FK_M_ProfessorUfcd_M_ModuloUfcdTurma]"
+                        ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+                    End If
                     '____________________________________________________________________________________
                 Case "S_Ausencia"
                     ' HorasAusencia is text, so summing absence hours needs a conversion. This
