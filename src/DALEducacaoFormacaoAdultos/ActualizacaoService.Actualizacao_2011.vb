@@ -318,10 +318,9 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
 
                 For Each dr As DataRow In dt.Rows
                     If dr("Fk_Escola") Is DBNull.Value Then
-                        ' This UPDATE has no WHERE, so once any turma read earlier has a null
-                        ' Fk_Escola, every turma is set to the first FK_EscolaSede. The statement
-                        ' repeats once per null row, with the same effect as running it once.
-                        sql += "UPDATE M_Turma SET Fk_Escola = " & fkescola & "; "
+                        ' Each turma read earlier with a null Fk_Escola is set to the first
+                        ' FK_EscolaSede. Turmas that already have a school keep it.
+                        sql += "UPDATE M_Turma SET Fk_Escola = " & fkescola & " WHERE Pk_Turma = " & CInt(dr("Pk_Turma")) & "; "
                     End If
                 Next
 
@@ -369,16 +368,20 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                     sql = ""
                     For Each ddr As Data.DataRow In dt1.Rows
                         Dim pkDisciplina As Integer = ddr(Modulo.Columns.Fk_Disciplina)
-                        ' CodigoInterno must be one of the keys 1 to 9 above. Any other value
-                        ' cannot be looked up in dicCodigosMisi.
+                        ' A discipline whose CodigoInterno is not one of the keys 1 to 9 above has
+                        ' no MISI code and gets no link row.
+                        If ddr(Disciplina.Columns.CodigoInterno) Is DBNull.Value Then Continue For
                         Dim codigoInterno As Integer = ddr(Disciplina.Columns.CodigoInterno)
+                        If Not dicCodigosMisi.ContainsKey(codigoInterno) Then Continue For
 
                         'Regista o codigo misy na turma para aquela disciplina
                         sql += "INSERT INTO C_LigacaoDisciplinaCodigoMisi(Fk_Turma, Fk_Disciplina, CodigoMisi) VALUES (" & pk & ", " & pkDisciplina & ", " & dicCodigosMisi(codigoInterno) & "); "
                     Next
 
 
-                    ExecuteSQL(SubsonicProviderHelpers.Efa, sql)
+                    If sql <> "" Then
+                        ExecuteSQL(SubsonicProviderHelpers.Efa, sql)
+                    End If
                 Next
             Catch ex As Exception
                 EscreveLogErro("Erro ao criar as tabelas C_LigacaoDisciplinaCodigoMISI e M_CargaHoriaProfessor.", ex.Message)
