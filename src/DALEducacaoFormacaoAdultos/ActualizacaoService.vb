@@ -305,7 +305,7 @@ Partial Friend Class ActualizacaoService
 
         ' This depends on FK_Turma and FK_Disciplina from the 2012-11-12 step, which has the
         ' preceding index. The discipline and class are taken from the summary's module.
-        Dim dt As DataTable = GetDataSet(ConnString.SubsonicProviderHelpers.Efa, "SELECT Pk_Turma, C_Modulo.Fk_Disciplina, Pk_sumario FROM M_Turma JOIN M_ModuloTurma ON Pk_Turma = Fk_Turma JOIN S_Sumario ON Pk_ModuloTurma = S_Sumario.Fk_Modulo JOIN C_Modulo ON M_ModuloTurma.Fk_Modulo = Pk_Modulo WHERE S_Sumario.FK_Disciplina IS NULL").Tables(0)
+        Dim dt As DataTable = GetDataSet(ConnString.SubsonicProviderHelpers.Efa, "SELECT Pk_Turma, C_Modulo.Fk_Disciplina, Pk_sumario FROM M_Turma JOIN M_ModuloTurma ON Pk_Turma = Fk_Turma JOIN S_Sumario ON Pk_ModuloTurma = S_Sumario.Fk_Modulo JOIN C_Modulo ON M_ModuloTurma.Fk_Modulo = Pk_Modulo WHERE S_Sumario.FK_Disciplina IS NULL AND S_Sumario.TipoModulo = 'Escolar'").Tables(0)
         Dim SQL As String = ""
         For Each dr As DataRow In dt.Rows
             ' Every row adds one statement to a single batch. A missing value is written as 0.
@@ -410,7 +410,7 @@ Partial Friend Class ActualizacaoService
                         If drsProfessores.Count = 0 Then
                             ExecuteSQL(ConnString.SubsonicProviderHelpers.Efa, "UPDATE S_Sumario SET NomeProfessor = 'Administrador' WHERE Pk_Sumario = " & idSumario)
                         Else
-                            Dim nomeReduzido As String = If(drsProfessores(0)("NomeReduzido") IsNot Nothing, CStr(drsProfessores(0)("NomeReduzido")), "")
+                            Dim nomeReduzido As String = If(Not IsDBNull(drsProfessores(0)("NomeReduzido")), CStr(drsProfessores(0)("NomeReduzido")), "")
                             ' An empty short name leaves NomeProfessor as NULL for that summary.
                             If nomeReduzido = "" Then
                                 Continue For
