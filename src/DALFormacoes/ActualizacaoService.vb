@@ -130,7 +130,7 @@ Namespace LorroTix.DALFormacoes
                 End If
 
             Catch ex As Exception
-
+                EscreveLogErro("Criar Tabela '_NomeBdFormModulares'", ex.Message)
             End Try
 
         End Sub
@@ -553,9 +553,13 @@ Namespace LorroTix.DALFormacoes
             ' transaction.
             Dim cn As New SqlConnection(connectionString)
             Dim cmd As New SqlCommand(query, cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-            cn.Close()
+            Try
+                cn.Open()
+                cmd.ExecuteNonQuery()
+            Finally
+                cmd.Dispose()
+                cn.Close()
+            End Try
         End Sub
 
 #End Region
