@@ -162,15 +162,16 @@ Friend Class ActualizacaoService
     ''' Runs a step at most once for school 1. The Versao row is checked first and written only
     ''' after the step returns without throwing. The steps up to 2010.023 are Functions that catch
     ''' their own errors and return a Boolean. The Action(Of String) conversion drops that Boolean,
-    ''' so those steps are recorded whether they return True or False. The 2013 steps are Subs with
+    ''' so a step is recorded only if it logged no error while running. The 2013 steps are Subs with
     ''' no Try, so their exceptions reach the Catch here. In that case nothing is recorded, and the
     ''' next call with the same date runs the step again.
     ''' </summary>
     Private Sub Actualiza(ByVal address As Action(Of String), ByVal versao As String)
         Try
             If VersionAlreadyExists(versao, 1) Then Return
+            Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
             address(versao)
-            GravaVersao(1, versao)
+            If ListaErrosActualizacaoWeb.Count = errosAntes Then GravaVersao(1, versao)
         Catch ex As Exception
             EscreveLogErro("Imagens - {0}".FormatWith(versao), ex.Message)
         End Try
