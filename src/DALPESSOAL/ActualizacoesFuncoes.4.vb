@@ -179,13 +179,13 @@ Partial Public Class ActualizacoesFuncoes
             Sql = "UPDATE Vencimentos SET TaxaEntidadeCGA = " & Replace(NovaTaxa, ",", ".") & " WHERE (Ano = " & AnoVencimento & ") AND (Mes = " & MesVencimento & ") AND (TaxaEntidadeCGA = " & Replace(TaxaAntiga, ",", ".") & ")"
             ExecuteSQL(SubsonicProviderHelpers.Pessoal, Sql)
 
-            ' Every nonzero employer amount in the month is recalculated from the new rate,
-            ' whatever rate it used before. For example, a remuneration of 1500 at 23.75 gives
+            ' Every nonzero employer amount in the month whose salary record now carries the new
+            ' rate is recalculated from it. For example, a remuneration of 1500 at 23.75 gives
             ' ROUND(1500 * 0.2375, 2) = 356.25.
             Sql = "UPDATE VencimentosDescontosCGA SET VencimentosDescontosCGA.EntidadePatronal = ROUND(VencimentosDescontosCGA.Remuneracao * (" & Replace(NovaTaxa / 100, ",", ".") & "),2) "
             Sql &= "FROM VencimentosDescontosCGA INNER JOIN Vencimentos ON VencimentosDescontosCGA.FK_Vencimento = Vencimentos.PK_Vencimento "
             ' Rows with a zero employer amount keep it at zero.
-            Sql &= "WHERE (Ano = " & AnoVencimento & ") AND (Mes = " & MesVencimento & ") AND (VencimentosDescontosCGA.EntidadePatronal <> 0) "
+            Sql &= "WHERE (Ano = " & AnoVencimento & ") AND (Mes = " & MesVencimento & ") AND (VencimentosDescontosCGA.EntidadePatronal <> 0) AND (Vencimentos.TaxaEntidadeCGA = " & Replace(NovaTaxa, ",", ".") & ") "
             ExecuteSQL(SubsonicProviderHelpers.Pessoal, Sql)
         End If
 
