@@ -98,7 +98,7 @@ Namespace LorroTix.DALPESSOAL
             str = Replace(str, "'", "' + char(39) + '")
             str = Replace(str, """", "' + char(34) + '")
             ' Only the CR LF pair is replaced; a lone CR or LF stays in the text as is.
-            str = Replace(str, Chr(13) + Chr(10), "' + char(10) + char(13) + '")
+            str = Replace(str, Chr(13) + Chr(10), "' + char(13) + char(10) + '")
             Return str
         End Function
 
