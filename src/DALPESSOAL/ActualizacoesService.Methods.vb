@@ -95,7 +95,7 @@ Namespace LorroTix.DALPESSOAL
 			iescaloes.Clear()
 
 			'CRIA - TÉCNICO DE INFORMÁTICA DE GRAU III, NÍVEL I
-			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 580, 1888.04, "", "", ""))
+			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 580, 1991.02, "", "", ""))
 			' These blocks pass 0 as the fourth argument, where the two maintenance categories
 			' above pass 3. When adding a block, copy that value from a block of the same kind
 			' rather than from the first one.
@@ -268,14 +268,14 @@ Namespace LorroTix.DALPESSOAL
 			'CRIA - TÉCNICO DE DIAGNÓSTICO E TERAPÊUTICA ESPECIALISTA 
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 175, 600.74, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "2", 0, 185, 635.07, "", "", ""))
-			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 195, 669.34, "", "", ""))
+			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 195, 669.4, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 205, 703.72, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "5", 0, 215, 738.05, "", "", ""))
 			CriaCategoriaProfissionalNaoDocente(317, "ME127", "TÉCNICO DE DIAGNÓSTICO E TERAPÊUTICA ESPECIALISTA", 127, 343.28, iescaloes)
 			iescaloes.Clear()
 
 			'CRIA - TÉCNICO DE DIAGNÓSTICO E TERAPÊUTICA ESPECIALISTA DE 1ª CLASSE 
-			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 195, 669.34, "", "", ""))
+			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 195, 669.4, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "2", 0, 205, 703.72, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 220, 755.216, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 235, 806.71, "", "", ""))
@@ -342,7 +342,7 @@ Namespace LorroTix.DALPESSOAL
 			iescaloes.Clear()
 
 			'CRIA - TÉCNICO DE INFORMÁTICA DE GRAU 1, NÍVEL 3 
-			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 420, 1441.76, "", "", ""))
+			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 420, 1441.78, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "2", 0, 440, 1510.43, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 470, 1613.42, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 500, 1716.4, "", "", ""))
@@ -361,7 +361,7 @@ Namespace LorroTix.DALPESSOAL
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 520, 1785.06, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "2", 0, 550, 1888.04, "", "", ""))
 			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 580, 1991.02, "", "", ""))
-			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 610, 2094.09, "", "", ""))
+			iescaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 610, 2094.01, "", "", ""))
 			CriaCategoriaProfissionalNaoDocente(328, "ME138", "TÉCNICO DE INFORMÁTICA DE GRAU 2, NÍVEL 2", 138, 343.28, iescaloes)
 			iescaloes.Clear()
 
