@@ -135,14 +135,21 @@ Partial Friend Class ActualizacaoService
 
     Private Sub Actualiza_2010_10_25()
         Dim query As String = ""
-        ' This one check also gates the date conversion below, so if the column was added but the
-        ' conversion failed, later runs skip the conversion.
+        ' This check gates only the new column. The date conversion below is gated on the type of
+        ' Fim, so if the conversion failed, a later run tries it again.
         If (Not VerificaExisteCampoTabela("M_Turma", "Fk_ProfessorDirectorTurma")) Then
             Try
 
                 query = "ALTER TABLE M_Turma ADD FK_ProfessorDirectorTurma INT NULL"
 
                 ExecuteSQL(SubsonicProviderHelpers.Efa, query)
+
+            Catch ex As Exception
+                EscreveLogErro("Adiciona Fk_ProfessorDirectorTurma e muda colunas para datetime.", ex.Message)
+            End Try
+        End If
+        If DaTipoColuna("M_Turma", "Fim") <> "DATETIME" Then
+            Try
 
                 ' Style 105 reads the text as dd-mm-yyyy, e.g. '25-10-2010' is 25 October 2010.
                 ' The rows are rewritten before the ALTER COLUMN below, and a value that does not
@@ -483,15 +490,17 @@ Partial Friend Class ActualizacaoService
     Private Sub ExecuteSQL(ByVal connectionString As String, ByVal query As String)
 
         'Create the connection object
-        Dim dbConn As New SqlClient.SqlConnection(connectionString)
-        'Create the command object
-        Dim dbComm As New SqlClient.SqlCommand(query, dbConn)
-        'Open the connection 
-        dbConn.Open()
-        'Execute the query 
-        dbComm.ExecuteNonQuery()
-        'Close the connection   
-        dbConn.Close()
+        Using dbConn As New SqlClient.SqlConnection(connectionString)
+            'Create the command object
+            Using dbComm As New SqlClient.SqlCommand(query, dbConn)
+                'Open the connection 
+                dbConn.Open()
+                'Execute the query 
+                dbComm.ExecuteNonQuery()
+                'Close the connection   
+                dbConn.Close()
+            End Using
+        End Using
     End Sub
 
     Private Sub EscreveLogErro(ByVal Tipo As String, ByVal Erro As String)
