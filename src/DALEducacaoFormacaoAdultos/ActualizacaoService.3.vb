@@ -767,7 +767,8 @@ Partial Friend Class ActualizacaoService
                 Case "M_ProfessorModulo"
                     ' The primary key constraint is named PK_M_LinhaProfessor, which is the name
                     ' needed to drop or rebuild it. Inicio and Fim are NOT NULL text without
-                    ' defaults. The foreign key to M_ModuloTurma is added in the S_Sumario case.
+                    ' defaults. The foreign key to M_ModuloTurma is added in the S_Sumario case, or
+                    ' here when S_Sumario already exists.
                     SQL = "CREATE TABLE [dbo].[M_ProfessorModulo](" & _
                             "[Pk_ProfessorModulo] [int] IDENTITY(1,1) NOT NULL, " & _
                             "[Fk_ModuloTurma] [int] NOT NULL, " & _
@@ -777,6 +778,14 @@ Partial Friend Class ActualizacaoService
                             "[Activo] [bit] NULL, " & _
                             "CONSTRAINT [PK_M_LinhaProfessor] PRIMARY KEY CLUSTERED ([Pk_ProfessorModulo] ASC) ON [PRIMARY]) ON [PRIMARY]"
                     ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+
+                    If VerificaExisteTabela("S_Sumario") Then
+                        SQL = "ALTER TABLE [dbo].[M_ProfessorModulo]  WITH NOCHECK ADD  CONSTRAINT [FK_M_ProfessorModulo_M_ModuloTurma] FOREIGN KEY([Fk_ModuloTurma]) " & _
+                                "REFERENCES [dbo].[M_ModuloTurma]([Pk_ModuloTurma]) "
+                        ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+                        SQL = "ALTER TABLE [dbo].[M_ProfessorModulo] CHECK CONSTRAINT [FK_M_ProfessorModulo_M_ModuloTurma]"
+                        ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, SQL)
+                    End If
                     '____________________________________________________________________________________
                 Case "M_ProfessorUfcd"
                     ' The foreign key to M_ModuloUfcdTurma is added in the S_Sumario case, or here
