@@ -15,11 +15,12 @@ Partial Class ActualizacaoService
                 Exit Sub
 
             End If
+            Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
             address.Invoke(versao)
 
-            ' Recorded only after the update succeeds, so a failed update stays unrecorded and
-            ' runs again.
-            GravaVersao(versao)
+            ' Recorded only after the update succeeds, so a failed update, or one that logged an
+            ' error it caught, stays unrecorded and runs again.
+            If ListaErrosActualizacaoWeb.Count = errosAntes Then GravaVersao(versao)
 
         Catch ex As Exception
             ' Logged, not rethrown, so the caller continues.

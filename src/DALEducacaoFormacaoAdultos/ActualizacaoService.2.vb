@@ -274,6 +274,8 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
         ''' Records a version string once per school. Repeated calls with the same string add nothing.
         ''' </summary>
         Private Sub GravaVersao(ByVal IDEscola As Integer, ByVal Versao As String)
+            ' A step that logged an error is not recorded, so a later run tries it again.
+            If ListaErrosActualizacaoWeb.Count > 0 Then Exit Sub
 
             ' Doubling single quotes keeps Versao inside the SQL literal. For example, 2010'A
             ' becomes '2010''A'.

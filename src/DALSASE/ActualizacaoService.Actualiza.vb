@@ -123,13 +123,15 @@ Namespace LorroTix.DALSASE
         End Function
 
         ''' <summary>
-        ''' Skips a version already recorded for the school; records it after the step returns.
+        ''' Skips a version already recorded for the school; records it after the step returns
+        ''' without logging an error.
         ''' </summary>
         Private Sub Actualiza(passo As Action, versao As String, pkEscola As Integer)
             Try
                 If VerificaVersaoWebExiste(versao, pkEscola) Then Return
+                Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
                 passo()
-                GravaVersao(pkEscola, versao)
+                If ListaErrosActualizacaoWeb.Count = errosAntes Then GravaVersao(pkEscola, versao)
             Catch ex As Exception
                 EscreveLogErro(versao, ex.Message)
             End Try

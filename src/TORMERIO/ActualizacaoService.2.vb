@@ -382,8 +382,8 @@ Namespace LorroTix.TORMERIO
         End Function
         ''' <summary>
         ''' Runs one step under three rules. It is skipped if its version is already recorded. The
-        ''' version is recorded only after the step returns normally. Any exception is caught and
-        ''' logged rather than rethrown.
+        ''' version is recorded only after the step returns normally and logs no error. Any exception is
+        ''' caught and logged rather than rethrown.
         ''' </summary>
         Private Sub Actualiza(ByVal address As Action(Of String), ByVal versao As String)
             Try
@@ -391,11 +391,12 @@ Namespace LorroTix.TORMERIO
                 ' version is never applied twice through this path.
                 If VerificaVersaoJaExiste(versao) Then Exit Sub
                 ' The step receives its own version label as its argument.
+                Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
                 address(versao)
 
-                ' Recording after the step means a step that throws leaves its version unrecorded,
-                ' so the next call with that date tries it again.
-                GravaVersao(versao)
+                ' Recording after the step means a step that throws, or logs an error it caught,
+                ' leaves its version unrecorded, so the next call with that date tries it again.
+                If ListaErrosActualizacaoWeb.Count = errosAntes Then GravaVersao(versao)
             Catch ex As Exception
                 ' The log entry is tagged with "Ident - " and the version, for example "Ident -
                 ' 2013.004". Only the exception message is passed, not the stack trace. Execution
