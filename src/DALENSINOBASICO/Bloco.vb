@@ -33,9 +33,10 @@ Namespace LorroTix.DALENSINOBASICO
 	
 	                Dim piInfo As System.Reflection.PropertyInfo
 	                ' ColumnName is looked up as a property of Bloco, not as a table column.
-	                ' BlocoX matches, but the column name Bloco does not, and a name with no
-	                ' matching property leaves piInfo as Nothing.
+	                ' BlocoX matches, and so does the column name Bloco through the X suffix below; a
+	                ' name with no matching property leaves piInfo as Nothing.
 	                piInfo = item.GetType().GetProperty(Col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+	                If piInfo Is Nothing Then piInfo = item.GetType().GetProperty(Col.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 	
 	                If piInfo IsNot Nothing AndAlso piInfo.CanRead Then
 	                    ' Values are read through the properties, so a null Bloco or Opcao column

@@ -29,6 +29,8 @@ Public Class VersaoCollection
                 ' The property is looked up by the where clause's column name, ignoring case,
                 ' and its current value is compared.
                 Dim p As PropertyInfo = item.GetType().GetProperty(col.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Versao, is the property VersaoX.
+                If p Is Nothing Then p = item.GetType().GetProperty(col.ColumnName & "X", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 
                 If p.CanRead Then
                     Dim c = p.GetValue(item, Nothing)

@@ -503,6 +503,8 @@ Namespace LorroTix.DALFormacoes
                 For Each col As Where In Me.wheres
                     Dim mismatch As Boolean = False
                     Dim prop As Reflection.PropertyInfo = Versao.GetType.GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+                    ' A column named like its class, such as Versao, is the property VersaoX.
+                    If prop Is Nothing Then prop = Versao.GetType.GetProperty(col.ColumnName & "X", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If prop.CanRead Then
                         Dim val As Object = prop.GetValue(Versao, Nothing)

@@ -470,6 +470,8 @@ Public Class SumarioCollection
                 ' The property is looked up by the condition's ColumnName, so that name has to
                 ' match a public property name of Sumario.
                 Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Sumario, is the property SumarioX.
+                If pi Is Nothing Then pi = item.GetType().GetProperty(where.ColumnName & "X", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals is acted on; a condition with any other comparison

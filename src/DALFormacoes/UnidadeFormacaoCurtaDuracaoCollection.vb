@@ -25,6 +25,9 @@ Public Class UnidadeFormacaoCurtaDuracaoCollection
                 Dim test As Boolean = False
                 ' The condition's ColumnName must match a property name on the item.
                 Dim compareTo as System.Reflection.PropertyInfo =  item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as UnidadeFormacaoCurtaDuracao, is the property
+                ' UnidadeFormacaoCurtaDuracaoX.
+                If compareTo Is Nothing Then compareTo = item.GetType().GetProperty(colWhere.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If compareTo.CanRead then
                     Dim val as Object= compareTo.GetValue(item,Nothing)
                     Select Case colWhere.Comparison

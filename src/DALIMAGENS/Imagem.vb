@@ -22,6 +22,8 @@ Public Class ImagemCollection
                 ' The lookup uses the property name and ignores case, so pass Fk_Aluno or
                 ' ImagemX. A clause whose name matches no readable property removes nothing.
                 Dim _prop = item.GetType().GetProperty(clause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Imagem, is the property ImagemX.
+                If _prop Is Nothing Then _prop = item.GetType().GetProperty(clause.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If _prop IsNot Nothing AndAlso _prop.CanRead Then
                     Dim val = _prop.GetValue(item, Nothing)
                     Select Case clause.Comparison

@@ -29,6 +29,8 @@ Public Class VersaoCollection
                 Dim isMatch As Boolean = False
 
                 Dim property1 As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Versao, is the property VersaoX.
+                If property1 Is Nothing Then property1 = item.GetType().GetProperty(whereItem.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If property1.CanRead Then
                     Dim val As Object = property1.GetValue(item, Nothing)
 

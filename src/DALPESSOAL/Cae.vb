@@ -31,9 +31,11 @@ Public Class CaeCollection
             ' A record must satisfy all wheres to remain in the list.
             For Each col As Where In wheres
                 Dim removeRec As Boolean = False
-                ' Property names, not database names, are expected: "Pk_Cae" resolves, "PK_CAE"
-                ' from Columns does not.
+                ' Property names are matched ignoring case: "Pk_Cae" and "PK_CAE" from Columns both
+                ' resolve.
                 Dim pi As Reflection.PropertyInfo = rec.GetType().GetProperty(col.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as CAE, is the property CaeX.
+                If pi Is Nothing Then pi = rec.GetType().GetProperty(col.ColumnName & "X", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(rec, Nothing)
                     ' Only Equals can remove a record; other comparisons leave it.

@@ -26,6 +26,8 @@ Public Class DescontoCollection
             For Each item As Where In Wheres
                 Dim isMatch As Boolean = False
                 Dim PropertyInfo As System.Reflection.PropertyInfo = obj.GetType.GetProperty(item.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Desconto, is the property DescontoX.
+                If PropertyInfo Is Nothing Then PropertyInfo = obj.GetType.GetProperty(item.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If (PropertyInfo.CanRead) Then
                     Dim val As Object = PropertyInfo.GetValue(obj, Nothing)
                     Select Case item.Comparison

@@ -32,6 +32,8 @@ Public Class AnoEconomicoCollection
                 ' name must therefore match a public property of this class apart from case, so
                 ' "Pk_AnoEconomico" and the column name "PK_AnoEconomico" both match.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as AnoEconomico, is the property AnoEconomicoX.
+                If pi Is Nothing Then pi = item.GetType().GetProperty(col.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     ' Only Comparison.Equals is applied. A where with any other comparison never

@@ -22,6 +22,8 @@ Namespace LorroTix.DALSASE
                     Dim shouldRemove As Boolean = False
                     ' The property is looked up by the condition's column name.
                     Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                    ' A column named like its class, such as AnoLectivo, is the property AnoLectivoX.
+                    If pi Is Nothing Then pi = item.[GetType]().GetProperty(condition.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)
                         ' Only Equals is evaluated; other comparisons never remove an item.

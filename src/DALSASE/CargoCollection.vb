@@ -29,6 +29,8 @@ Public Class CargoCollection
             For Each w As SubSonic.Where In Me.wheres
                 Dim remove As Boolean = False
                 Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                ' A column named like its class, such as Cargo, is the property CargoX.
+                If propInfo Is Nothing Then propInfo = item.GetType().GetProperty(w.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     Select Case w.Comparison

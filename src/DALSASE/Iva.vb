@@ -29,6 +29,8 @@ Namespace LorroTix.DALSASE
                     ' ColumnName is looked up as a property name on Iva, ignoring case, so a
                     ' condition only matches when it names an Iva property apart from case.
                     Dim val As System.Reflection.PropertyInfo = item.GetType().GetProperty(colWhere.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                    ' A column named like its class, such as IVA, is the property IvaX.
+                    If val Is Nothing Then val = item.GetType().GetProperty(colWhere.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
                         Dim propertyValue As Object = val.GetValue(item, Nothing)
                         ' Only Equals comparisons can mark an item; any other comparison leaves it

@@ -24,9 +24,10 @@ Public Class TrimestreCollection
       Dim item As Trimestre = Me(i)
       For Each wh As Where In wheres
         Dim removeItem As Boolean = False
-        ' The condition's ColumnName is looked up as a property name, e.g. "TrimestreX", not the
-        ' database name "Trimestre".
+        ' The condition's ColumnName is looked up as a property name, e.g. "TrimestreX", and the
+        ' database name "Trimestre" finds it through the X suffix below.
         Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+        If pi Is Nothing Then pi = item.GetType().GetProperty(wh.ColumnName & "X", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         If pi.CanRead Then
           Dim value As Object = pi.GetValue(item, Nothing)
           Select Case wh.Comparison

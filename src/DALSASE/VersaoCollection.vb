@@ -23,6 +23,8 @@ Public Class VersaoCollection
       For Each wh As Where In wheres
         Dim removeItem As Boolean = False
         Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+        ' A column named like its class, such as Versao, is the property VersaoX.
+        If pi Is Nothing Then pi = item.GetType().GetProperty(wh.ColumnName & "X", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         If pi.CanRead Then
           Dim value As Object = pi.GetValue(item, Nothing)
           Select Case wh.Comparison

@@ -32,6 +32,8 @@ Public Class CaeCollection
                 ' Id_Cae and Id_Dre are Short, so their conditions need a Short parameter. An
                 ' Integer never equals them and the record is dropped.
                 Dim colValue As PropertyInfo = Cae.GetType().GetProperty(Wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
+                ' A column named like its class, such as CAE, is the property CaeX.
+                If colValue Is Nothing Then colValue = Cae.GetType().GetProperty(Wh.ColumnName & "X", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim value As Object = colValue.GetValue(Cae, Nothing)
                     Select Case Wh.Comparison

@@ -23,6 +23,8 @@ Namespace LorroTix.TORMERIO
 		For Each w As Subsonic.Where In Me.wheres
 			Dim bRemove = False
 			Dim pi = versao.GetType.GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+			' A column named like its class, such as Versao, is the property VersaoX.
+			If pi Is Nothing Then pi = versao.GetType.GetProperty(w.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 			If pi.CanRead Then
 				Dim val = pi.GetValue(versao, nothing)
 				select case w.Comparison
