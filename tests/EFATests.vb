@@ -35,7 +35,7 @@ Namespace LorroTix.Tests
 
         ' The EFA and Formacoes old services as BDsUpdater.Run joins them: each date of both in order, EFA first, until
         ' a date gives errors. The server returns no rows, so the first step that reads back the rows it inserted
-        ' (2010-11-03) fails; the step logs it, its version is still recorded, and the run stops there.
+        ' (2010-11-03) fails; the step logs it, records no version, and the run stops there.
         <Fact>
         Public Sub OldServicesRunDateByDateUntilTheFirstError()
             Using server As New SqlServerStandIn()
@@ -52,7 +52,7 @@ Namespace LorroTix.Tests
 
                 Assert.Contains("EFA - Adiciona modulos Aprender com Autunomia", Assert.Single(erros))
                 Dim sent = server.Statements()
-                Assert.Equal({"2010.003", "2010.004", "2010.005", "2010.006", "2010.007"}, Versoes(sent, "EFA"))
+                Assert.Equal({"2010.003", "2010.004", "2010.005", "2010.006"}, Versoes(sent, "EFA"))
                 Assert.Equal({"2010.003"}, Versoes(sent, "FModulares"))
                 ' The first date creates the tables of both databases.
                 Assert.Contains(sent, Function(s) s.Database = "EFA" AndAlso s.Text.StartsWith("CREATE TABLE [dbo].[S_Sumario]"))

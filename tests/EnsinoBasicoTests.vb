@@ -68,6 +68,10 @@ Namespace LorroTix.Tests
                 Dim sent = server.Statements()
                 Assert.Contains(sent, Function(s) s.Text.StartsWith("UPDATE C_MatrizCurricular SET FK_Disciplina = 31, ModifiedBy = 'INOVAR+AZ 2010.189'"))
                 Assert.DoesNotContain(sent, Function(s) s.Text.StartsWith("INSERT INTO D_Versao (FK_Escola"))
+
+                ' The first step catches its own error (it reads rows the server does not have) and logs it.
+                Assert.Contains("2010.011", eb.Actualiza(7, eb.Datas(0)).Single())
+                Assert.DoesNotContain(server.Statements(), Function(s) s.Text.StartsWith("INSERT INTO D_Versao (FK_Escola"))
             End Using
         End Sub
 
