@@ -14,7 +14,7 @@ Namespace LorroTix.DALENSINOBASICO
 
         ''' <summary>
         ''' This works like the other collection filters. It walks backwards, applies only Equals
-        ''' wheres matched by exact property name, and removes non-matching items from this
+        ''' wheres matched by property name ignoring case, and removes non-matching items from this
         ''' collection itself.
         ''' </summary>
         Public Function Filter() As TipoApoioCollection

@@ -244,7 +244,7 @@ Namespace LorroTix.DALMISI
 				
 		''' <summary>
 		''' The key's column name is PK_EscolaAcores, but its property is Pk_EscolaAcores. Filter
-		''' looks up properties, so it needs the property spelling.
+		''' looks up properties by name, ignoring case.
 		''' </summary>
 		Public Shared Pk_EscolaAcores As String = "PK_EscolaAcores"
 		Public Shared Ilha As String = "Ilha"

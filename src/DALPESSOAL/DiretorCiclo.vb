@@ -573,7 +573,7 @@ Partial Public Class DiretorCiclo
 
         ''' <summary>
         ''' These are database column names. Their PK_ and FK_ casing differs from the property
-        ''' names Pk_ and Fk_, which matters for the property lookup in Filter.
+        ''' names Pk_ and Fk_, which the case-insensitive property lookup in Filter ignores.
         ''' </summary>
         Public Shared Pk_DiretorCiclo As String = "PK_DiretorCiclo"
 
