@@ -99,6 +99,11 @@ Namespace LorroTix.Tests
             Dim porChave As New DALENSINOBASICO.LinhasApoioCollection() From {aberta, semEstado}
             porChave.Where(DALENSINOBASICO.LinhasApoio.Columns.Pk_LinhasApoio, 2).Filter()
             Assert.Same(semEstado, Assert.Single(porChave))
+            ' The column Versao is the property VersaoX.
+            Dim v2013 As New DALENSINOBASICO.Versao() With {.VersaoX = "2013.004"}
+            Dim porVersao As New DALENSINOBASICO.VersaoCollection() From {New DALENSINOBASICO.Versao() With {.VersaoX = "2010.011"}, v2013}
+            porVersao.Where(DALENSINOBASICO.Versao.Columns.VersaoX, "2013.004").Filter()
+            Assert.Same(v2013, Assert.Single(porVersao))
         End Sub
 
         <Fact>
