@@ -551,15 +551,12 @@ Namespace LorroTix.DALFormacoes
         Private Sub ExecuteSQL(ByVal connectionString As String, ByVal query As String)
             ' Each call uses a new connection, so consecutive statements never share a
             ' transaction.
-            Dim cn As New SqlConnection(connectionString)
-            Dim cmd As New SqlCommand(query, cn)
-            Try
-                cn.Open()
-                cmd.ExecuteNonQuery()
-            Finally
-                cmd.Dispose()
-                cn.Close()
-            End Try
+            Using cn As New SqlConnection(connectionString)
+                Using cmd As New SqlCommand(query, cn)
+                    cn.Open()
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
         End Sub
 
 #End Region
