@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
                 For Each col As SubSonic.Where In Me.wheres
                     Dim shouldRemove As Boolean = False
                     ' The condition's column name is used as a property name on the record.
-                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+                    Dim p As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance)
                     If p.CanRead Then
                         Dim itemValue As Object = p.GetValue(item, Nothing)
                         
