@@ -411,10 +411,10 @@ Namespace LorroTix.DALSASE
                         ' The value is pasted into the SQL text, so a comma decimal separator from
                         ' the current culture is turned into a point: 12,50 becomes 12.50, which
                         ' SQL Server reads as one number instead of two values. A NULL column
-                        ' gives an empty string here and leaves a gap in the VALUES list.
-                        Dim quantidade = zRow("Quantidade").ToString.Replace(",", ".")
-                        Dim precoUnitario = zRow("PrecoUnitario").ToString.Replace(",", ".")
-                        Dim Total = zRow("Total").ToString.Replace(",", ".")
+                        ' is written as the SQL keyword NULL.
+                        Dim quantidade = If(IsDBNull(zRow("Quantidade")), "NULL", zRow("Quantidade").ToString.Replace(",", "."))
+                        Dim precoUnitario = If(IsDBNull(zRow("PrecoUnitario")), "NULL", zRow("PrecoUnitario").ToString.Replace(",", "."))
+                        Dim Total = If(IsDBNull(zRow("Total")), "NULL", zRow("Total").ToString.Replace(",", "."))
                         Dim FKExistenciaFinalProduto = zRow("PK_ExistenciaFinalProduto")
 
                         Dim CreatedBy As String = "Actualizacao 2009.067"
@@ -460,8 +460,9 @@ Namespace LorroTix.DALSASE
             ' Each user appears once in the list even with several type-zero rows.
             listaResultados.AddRange(dTable.Distinct("FK_Utilizador"))
 
-            Dim sqlIN As String = "SELECT FK_Utilizador FROM R_Requisitantes WHERE FK_Utilizador IN " + BuildIN(listaResultados, "")
+            Dim sqlIN As String = "SELECT FK_Utilizador FROM R_Requisitantes WHERE FK_Utilizador IN " + BuildIN(listaResultados, "") + " AND TipoRequisitante <> '0' "
             Dim d1 As DataTable = Core.SQL.Q(SubsonicProviderHelpers.Gallerex, sqlIN, Core.SQL.EmptyParam)
+            listaAMantes.AddRange(d1.Distinct("FK_Utilizador"))
 
             For Each zInt As Int32 In listaResultados
                 If listaAMantes.Contains(zInt) Then
