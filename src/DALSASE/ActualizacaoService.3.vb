@@ -97,12 +97,12 @@ Partial Friend Class ActualizacaoService
             SQL.X(ConnString.SubsonicProviderHelpers.Gallerex, QueryProdutoEntrada, SQL.EmptyParam)
 
             ' PK_ProdutoEntrada 
-            Dim PkProdutoEntrada As Integer = DataTables.FirstCell(Of Integer)(SQL.Q(ConnString.SubsonicProviderHelpers.Gallerex, "SELECT PK_ProdutoEntrada From P_ProdutoEntrada ORDER BY PK_ProdutoEntrada DESC ", SQL.EmptyParam), 0)
+            Dim PkProdutoEntrada As Integer = DataTables.FirstCell(Of Integer)(SQL.Q(ConnString.SubsonicProviderHelpers.Gallerex, "SELECT PK_ProdutoEntrada From P_ProdutoEntrada WHERE FK_EncargoProduto = @FK_EncargoProduto ORDER BY PK_ProdutoEntrada DESC ", SQL.Parameter("FK_EncargoProduto", PK_EncargoProduto)), 0)
 
             'InsereEntradaProdutoArmazem
             Dim QueryEntradaProdutoArmazem As String
-            ' Links to the highest PK_ProdutoEntrada read just before. That is the row inserted
-            ' above only if nothing else writes to P_ProdutoEntrada between the two statements.
+            ' Links to the highest PK_ProdutoEntrada of this charge line, read just before, which
+            ' is the row inserted above.
             ' The warehouse entry goes to the sector's base warehouse with the same quantity as
             ' the product entry.
             QueryEntradaProdutoArmazem = " INSERT INTO P_EntradaProdutoArmazem(FK_ProdutoEntrada ,FK_Armazem ,QuantidadeEntrada ,CreatedOn , CreatedBy)  VALUES( " & PkProdutoEntrada & ", " & GetArmazemBase(FK_Setor) & " , " & QuantidadeRequisitada & " ,  GETDATE() , '" & CodUtilizador & "' ) "
