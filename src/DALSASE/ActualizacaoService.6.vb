@@ -381,11 +381,11 @@ Namespace LorroTix.DALSASE
             Dim IDEscolaSede As Integer
 
             Dim strSQL As String = ""
-            strSQL = "SELECT PK_EscolaAgrupamento FROM D_EscolasAgrupamento WHERE (FK_EscolaSede <> 0) AND (Activa <> 0) GROUP BY PK_EscolaAgrupamento"
+            strSQL = "SELECT PK_EscolaAgrupamento FROM D_EscolasAgrupamento WHERE (FK_EscolaSede = @IDEscola) AND (Activa <> 0) GROUP BY PK_EscolaAgrupamento"
 
-            Dim ds As DataSet
+            Dim ds As New DataSet
 
-            ds = GetDataSet(IDENT, strSQL)
+            ds.Tables.Add(SQL.Q(IDENT, strSQL, SQL.Parameter(Of Integer)("IDEscola", IDEscola)))
 
             If ds.Tables(0).Rows.Count <> 0 Then
                 If ds.Tables(0).Rows(0)(0) IsNot DBNull.Value Then
