@@ -334,14 +334,14 @@ Partial Friend Class ActualizacaoService
             Dim DataSinistro As Date = CDateMinha(CStr(dr("DataHora")))
             Dim Anolectivo As Integer = 0
 
-            ' September to December keep the calendar year and every other month takes the next
-            ' one, so a date in October 2020 gives 2020 and one in March 2020 gives 2021.
+            ' September to December keep the calendar year and every other month takes the previous
+            ' one, so a date in October 2020 gives 2020 and one in March 2021 gives 2020.
             Select Case DataSinistro.Month
                 Case 9, 10, 11, 12
                     Anolectivo = DataSinistro.Year
 
                 Case Else
-                    Anolectivo = DataSinistro.Year + 1
+                    Anolectivo = DataSinistro.Year - 1
 
             End Select
 
