@@ -324,7 +324,7 @@ Partial Friend Class ActualizacaoService
         Dim DataPassadoAse As Date
 
         Try
-            DataPassadoAse = CDate("31-08-2009")
+            DataPassadoAse = New Date(2009, 8, 31)
             CDateMinha = CDate(Data)
         Catch ex As Exception
             'se não der para fazer cast de CDate normal, então é porque 
@@ -347,7 +347,7 @@ Partial Friend Class ActualizacaoService
                 ' Otherwise it is read as day-month-year.
                 If CInt(arrDatas(0)) > 100 Then
                     'o formato que usamos há uns tempos atras
-                    Dia = CInt(arrDatas(2))
+                    Dia = CInt(Split(Trim(arrDatas(2)), " ")(0))
                     Mes = CInt(arrDatas(1))
                     If Len(arrDatas(0)) > 4 Then Ano = CInt(Mid(arrDatas(0), 1, 4)) Else Ano = CInt(arrDatas(0))
                 Else
