@@ -22,7 +22,7 @@ Namespace LorroTix.DALENSINOBASICO
 				Dim item As ProfessorSumarioDiario = Me(i)
 				For Each where As SubSonic.Where In Me.wheres
 					Dim isMatch As Boolean = False
-					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+					Dim propertyInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propertyInfo.CanRead Then
 						Dim propertyValue As Object = propertyInfo.GetValue(item, Nothing)
 						Select Case where.Comparison

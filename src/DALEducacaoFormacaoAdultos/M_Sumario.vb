@@ -36,10 +36,12 @@ Partial Public Class SumarioCollection
                 Dim bMatch As Boolean = False
                 Select Case wt.ColumnName
                     Case Else
-                        ' ColumnName must be a public property of the runtime item type. The value
+                        ' ColumnName must be a public property of the runtime item type, apart from case. The value
                         ' read may be Nothing, which matches only a Nothing parameter value; the
                         ' text columns here may hold NULL.
-                        Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName)
+                        Dim propInfo As Reflection.PropertyInfo = item.GetType().GetProperty(wt.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+                        ' A column named like its class, such as Sumario, is the property SumarioX.
+                        If propInfo Is Nothing Then propInfo = item.GetType().GetProperty(wt.ColumnName & "X", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                         If propInfo.CanRead Then
                             Dim val As Object = propInfo.GetValue(item, Nothing)
                             ' Only Comparison.Equals can remove an item. Other comparisons leave

@@ -22,9 +22,9 @@ Public Class Cursos_UfcdCollection
             Dim obj As Cursos_Ufcd = Me(i)
             For Each whereClause As SubSonic.Where In Me.wheres
                 Dim removeItem As Boolean = False
-                ' Each where column name must match a public property of the item exactly, because
-                ' GetProperty is case-sensitive by default.
-                Dim pi As PropertyInfo = obj.GetType().GetProperty(whereClause.ColumnName)
+                ' Each where column name must match a public property of the item, apart from case, as
+                ' GetProperty ignores case here.
+                Dim pi As PropertyInfo = obj.GetType().GetProperty(whereClause.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(obj, Nothing)
 

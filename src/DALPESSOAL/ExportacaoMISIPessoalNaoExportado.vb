@@ -28,10 +28,10 @@ Namespace LorroTix.DALPESSOAL
 				' removed.
 				For Each w As SubSonic.Where In Me.wheres
 					Dim isMatch As Boolean = False
-					' w.ColumnName is looked up as a case-sensitive property name. It must match a
-					' property such as "Fk_Pessoal", not the column "FK_Pessoal"; an unknown name
+					' w.ColumnName is looked up as a property name, ignoring case, so the column
+					' "FK_Pessoal" finds the property "Fk_Pessoal"; an unknown name
 					' leaves prop as Nothing.
-					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+					Dim prop As PropertyInfo = item.GetType().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)
 						Select Case w.Comparison

@@ -22,7 +22,7 @@ Public Class JustificacoesWebCollection
             Dim item As JustificacoesWeb = Me(i)
             For Each where As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim pInfo As PropertyInfo = (item).GetType.GetProperty(where.ColumnName)
+                Dim pInfo As PropertyInfo = (item).GetType.GetProperty(where.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pInfo.CanRead Then
                     Dim val As Object = pInfo.GetValue(item, Nothing)
 

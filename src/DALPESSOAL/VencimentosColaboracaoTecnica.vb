@@ -13,7 +13,7 @@ Namespace LorroTix.DALPESSOAL
 				For Each where As SubSonic.Where In Wheres
 					Dim isMatch As Boolean = False
 					
-					' The property is looked up by the exact ColumnName text of the condition,
+					' The property is looked up by the ColumnName text of the condition, ignoring case,
 					' through reflection on the item's runtime type.
 					Dim propInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If propInfo.CanRead Then

@@ -1010,7 +1010,7 @@ Public Class VencimentosDescontosADSE
 
         ''' <summary>
         ''' The prefix is upper-case "PK_" here, while the property is spelled "Pk_". Code that
-        ''' matches names exactly, such as Filter's property lookup, sees them as different names.
+        ''' matches names exactly sees them as different names.
         ''' </summary>
         Public Shared Pk_VencimentoDescontoADSE As String = "PK_VencimentoDescontoADSE"
 

@@ -26,7 +26,7 @@ Public Class VencimentosOrgaosSociaiCollection
             For Each wc As Where In wheres
                 Dim found As Boolean = False
                 ' ColumnName must name a readable public property of the item.
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
 

@@ -463,9 +463,9 @@ Public Class TipoCantinaCollection
             Dim item As TipoCantina = Me(i)
             For Each w As Where In Me.wheres
                 Dim shouldRemove As Boolean = False
-                ' The lookup uses the property name and is case-sensitive, so ColumnName must be a
-                ' property such as "PkTipocantina", not "PK_TipoCantina".
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                ' The lookup uses the property name and ignores case, so ColumnName "PK_TipoCantina"
+                ' finds its property.
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim value As Object = prop.GetValue(item, Nothing)
                     Select Case w.Comparison

@@ -26,9 +26,9 @@ Partial Public Class TipoRefeicaoCollection
             Dim item As TipoRefeicao = Me(i)
             For Each Where As Where In wheres
                 Dim remove As Boolean = False
-                ' The condition's ColumnName is matched case-sensitively against property names,
-                ' so it must be spelled like the property.
-                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                ' The condition's ColumnName is matched against property names ignoring case, so a
+                ' column name such as PK_TipoRefeicao finds its property.
+                Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     ' The value goes through the getter, so a null Tipo compares as 0. Example:
                     ' Tipo = 0 keeps rows with a null Tipo.

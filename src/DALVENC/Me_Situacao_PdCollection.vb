@@ -24,7 +24,7 @@ Namespace LorroTix.DALVENC
                 For Each col As SubSonic.Where In wheres
                     Dim bDone As Boolean = False
 
-                    Dim val As System.Reflection.PropertyInfo = Me(i).GetType().GetProperty(col.ColumnName)
+                    Dim val As System.Reflection.PropertyInfo = Me(i).GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If val.CanRead Then
 
                         Dim thisValue = val.GetValue(Me(i), Nothing)
