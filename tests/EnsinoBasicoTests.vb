@@ -104,6 +104,11 @@ Namespace LorroTix.Tests
             Dim porVersao As New DALENSINOBASICO.VersaoCollection() From {New DALENSINOBASICO.Versao() With {.VersaoX = "2010.011"}, v2013}
             porVersao.Where(DALENSINOBASICO.Versao.Columns.VersaoX, "2013.004").Filter()
             Assert.Same(v2013, Assert.Single(porVersao))
+            ' A Pessoal key whose column PK_ is spelled Pk_ in its property.
+            Dim outra As New DALPESSOAL.OutrasEscolasEscolhida() With {.Pk_OutrasEscolasEscolhidas = 2}
+            Dim outras As New DALPESSOAL.OutrasEscolasEscolhidaCollection() From {New DALPESSOAL.OutrasEscolasEscolhida() With {.Pk_OutrasEscolasEscolhidas = 1}, outra}
+            outras.Where(DALPESSOAL.OutrasEscolasEscolhida.Columns.Pk_OutrasEscolasEscolhidas, 2).Filter()
+            Assert.Same(outra, Assert.Single(outras))
         End Sub
 
         <Fact>

@@ -62,6 +62,18 @@ Namespace LorroTix.Tests
             End Using
         End Sub
 
+        ' The accidents step reads its dates through CDateMinha, also on a server whose culture puts the month first.
+        <Fact>
+        Public Sub AYearFirstDateWithATimeIsReadUnderAMonthFirstCulture()
+            Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            Try
+                Assert.Equal(New Date(2009, 8, 31, 10, 0, 0), ActualizacaoService.CDateMinha("2009-08-31 10:00:00"))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
+        End Sub
+
         <Fact>
         Public Sub GallerexUpdatesRunOnTheGallerexDatabaseOnce()
             Using server As New SqlServerStandIn()
