@@ -106,7 +106,7 @@ Partial Public Class Sae
             colvarId.IsPrimaryKey = True
             colvarId.IsForeignKey = False
             colvarId.IsReadOnly = False
-            colvarId.DefaultSetting = "(newid(1))"
+            colvarId.DefaultSetting = ""
             tbl.Columns.Add(colvarId)
 
             Dim colvarNumMecan As TableSchema.TableColumn = New TableSchema.TableColumn(tbl)
