@@ -45,22 +45,24 @@ Public Class DL54_Atualizacao
             For ano = 2018 To 2019 'Ultimo ano letivo
                 Dim dicionario = DL54_Defaults.DefaultCategoriasEAcomodacoesOficiais(ano)
 
-                For Each keyvalue In dicionario
-                    Dim categoria = keyvalue.Key
-                    ' The category is saved first so that its Id exists before it is stamped onto
-                    ' its accommodations.
-                    OrmObjectsExtensions.Save(db, categoria, User)
-                    Dim WHERE_ID_CATEGORIA = categoria.Id
-                    keyvalue.Value.ForEach(Sub(x) x.IdCategoria = WHERE_ID_CATEGORIA)
-                    OrmObjectsExtensions.SaveAll(db, keyvalue.Value, User)
-                Next
-
-                'Medidas
                 Dim WHERE_ANO = ano
-                ' Defaults are inserted only when the year has no measures, so a rerun adds none,
-                ' and a year holding even one measure gets no defaults.
+                ' Defaults (categories, accommodations and measures) are inserted only when the
+                ' year has no measures, so a rerun adds none, and a year holding even one measure
+                ' gets no defaults.
                 Dim ExistemMedidasNesseAno = db.Count(Of DL54_Medida)(Function(x) x.AnoLetivo = WHERE_ANO)
+
                 If ExistemMedidasNesseAno = 0 Then
+                    For Each keyvalue In dicionario
+                        Dim categoria = keyvalue.Key
+                        ' The category is saved first so that its Id exists before it is stamped
+                        ' onto its accommodations.
+                        OrmObjectsExtensions.Save(db, categoria, User)
+                        Dim WHERE_ID_CATEGORIA = categoria.Id
+                        keyvalue.Value.ForEach(Sub(x) x.IdCategoria = WHERE_ID_CATEGORIA)
+                        OrmObjectsExtensions.SaveAll(db, keyvalue.Value, User)
+                    Next
+
+                    'Medidas
                     OrmObjectsExtensions.SaveAll(db, DL54_Defaults.DefaultMedidasOficiais(ano), User)
                 End If
             Next
