@@ -318,7 +318,7 @@ Namespace LorroTix.DataAcessFactorys
                 If aluno.Matricula.Fk_Situacao <> Enumerados.SituacaoMatricula.EmCurso Then Continue For
 
                 ' Justified absences keep their current module.
-                If aluno.Ausencia IsNot Nothing AndAlso aluno.Ausencia.Justificada Then
+                If aluno.Ausencia Is Nothing OrElse aluno.Ausencia.Justificada Then
                     Continue For
                 End If
 
