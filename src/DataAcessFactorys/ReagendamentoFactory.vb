@@ -116,7 +116,7 @@ Public Class ReagendamentoFactory
         Using db = IdentDataConnection.DBFactory.OpenDbConnection
             p.DeletedOn = Date.Now
             p.DeletedBy = user
-            db.Delete(p)
+            db.Save(p)
         End Using
     End Sub
 
