@@ -344,7 +344,7 @@ join EFA_TurmaModulo m on p.pkTurmaOriginal = m.pkTurmaOriginal and p.pkTurmaMod
 from EFA_Matricula m
 join EFA_Turma t on m.pkTurmaOriginal = t.pkTurmaOriginal", InovarMais.Core.SQL.EmptyParam)
 
-                InovarMais.Core.SQL.X(BdItem.Cof, "update EFA_MatriculaModulo set IdMatricula = m.Id
+                InovarMais.Core.SQL.X(BdItem.Cof, "update EFA_MatriculaModulo set IdMatricula = m.Id, IdTurma = m.IdTurma
 from EFA_MatriculaModulo mm
 join EFA_Matricula m on mm.pkMatriculaOriginal = m.pkMatriculaOriginal", InovarMais.Core.SQL.EmptyParam)
 
@@ -502,8 +502,8 @@ where m2.id is null")
         For Each row As DataRow In sel.Rows
             Dim Pk_sumario = InovarMais.Core.Extensions.Data.DataRows.Try(row, "Pk_sumario", 0)
             Dim Tipo = InovarMais.Core.Extensions.Data.DataRows.Try(row, "TipoModulo")
-            ' If TipoModulo is neither value, no summary is inserted and the absences below get
-            ' IdSumario 0.
+            ' If TipoModulo is neither value, no summary is inserted and the absences below are
+            ' not copied.
             Dim newSumario = 0
             If Tipo = "Profissional" Then
                 ' No IDENTITY_INSERT is used here, so the new Id comes from the database and the
@@ -536,11 +536,13 @@ Join EFA_TurmaModulo tm on tm.IdTurma = s.FK_Turma and tm.IdModuloEscolar = m.Fk
 where s.Pk_sumario = {Pk_sumario}", Nothing)
             End If
 
-            InovarMais.Core.SQL.X(BdItem.Cof, $"INSERT [dbo].[EFA_SumarioAusencia] (
+            If newSumario <> 0 Then
+                InovarMais.Core.SQL.X(BdItem.Cof, $"INSERT [dbo].[EFA_SumarioAusencia] (
 [IdAluno], [IdSumario], [IdModulo], [HorasAusencia], [Justificada], [Recuperada], [CreatedOn], [ModifiedOn])
 select FK_Aluno, {newSumario}, 0, HorasAusencia, isnull(Justificada, 0), Recuperada,  GETDATE(), GETDATE()
     From S_Ausencia 
     Where HorasAusencia <> '00:00' and fk_sumario = {Pk_sumario}", InovarMais.Core.SQL.EmptyParam)
+            End If
         Next
     End Sub
 
