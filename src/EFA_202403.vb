@@ -49,10 +49,11 @@ Friend Class EFA_202403
             AlterarTamanhoCampoNaTabela("EFA_Sumario", "Sumario", "VARCHAR(MAX)")
 
             ' MigraEFA.Run gets no reference to Db, so closing the connection at End Using does
-            ' not affect it. ChildRun does not wait, so the step can finish before the migration
+            ' not affect it. ChildRun waits for it, so the step finishes only after the migration
             ' does.
             Dim tsk = New Task(AddressOf MigraEFA.Run)
             tsk.Start()
+            tsk.Wait()
         End Using
 
     End Sub
