@@ -27,10 +27,12 @@ Class EFA_202501
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
         Using Db = EFADataConnection.DBFactory.OpenDbConnection
-            ' Unlike the table and column steps below, this insert has no existence check, so each
-            ' run adds another 'CET' row to C_Curso.
-            Db.ExecuteSql("INSERT INTO C_Curso (Designacao, Niveis, Profissional, Opcoes, NomeDisciplinaExtra, CargaHorariaDisciplinaExtra)
+            ' Like the table and column steps below, this insert is skipped when C_Curso already
+            ' holds a 'CET' row.
+            If Db.SqlScalar(Of Integer)("SELECT COUNT(*) FROM C_Curso WHERE Designacao = @Designacao", New With {.Designacao = "CET"}) = 0 Then
+                Db.ExecuteSql("INSERT INTO C_Curso (Designacao, Niveis, Profissional, Opcoes, NomeDisciplinaExtra, CargaHorariaDisciplinaExtra)
 VALUES ('CET', '', 0, 0, '', 0)")
+            End If
             ' CreateTableIfNotExists skips tables that are already present.
             Db.CreateTableIfNotExists(Of EFAOrmModel.CursoProprio)
             Db.CreateTableIfNotExists(Of EFAOrmModel.CursoProprioArea)
