@@ -23,7 +23,7 @@ Friend Class Gallerex_2009141
             For Each dr As DataRow In tb.Rows
                 Dim IdEscola As Integer = dr.Try("FK_EscolaAgrupamento", 0%)
                 Dim IDManual As Integer = dr.Try("FK_ManualEscolar", 0%)
-                LstListagemManual.Add(New ManEscola(IDManual, IdEscola))
+                If Not LstListagemManual.Exists(Function(x) x.IDManual = IDManual AndAlso x.IDEscola = IdEscola) Then LstListagemManual.Add(New ManEscola(IDManual, IdEscola))
             Next
         Catch ex As Exception
             Exit Sub
