@@ -60,7 +60,7 @@ Friend Class Gallerex_2009144
             ' are looked up in the regular class map.
             If MatGalmelioProfissional And DicTurmasEscolasProf.Count > 0 Then
                 ' Recebe Id Escola
-                DicTurmasEscolasProf.TryGetValue(IdTurma, IdEscolaAgrup) ' Recebe Id Escola Agrupamento
+                If Not DicTurmasEscolasProf.TryGetValue(IdTurma, IdEscolaAgrup) Then IdEscolaAgrup = -1 ' Recebe Id Escola Agrupamento
                 If IdEscola > 0 And IdEscolaAgrup >= 0 Then
                     ' The key must match the format built in CriaDicionarioManualEscolasAnoLetivo,
                     ' or every student misses the cache.
@@ -70,7 +70,7 @@ Friend Class Gallerex_2009144
             Else
                 If DicTurmasEscolas.Count = 0 Then Continue For
                 ' Recebe Id Escola e Id Escola Agrupamento
-                DicTurmasEscolas.TryGetValue(IdTurma, IdEscolaAgrup)
+                If Not DicTurmasEscolas.TryGetValue(IdTurma, IdEscolaAgrup) Then IdEscolaAgrup = -1
                 If IdEscola > 0 And IdEscolaAgrup >= 0 Then
                     Dim KeyDic As String = IdEscola & "#" & IdEscolaAgrup
                     AtualizarColuna(DicManuais, KeyDic, PkManEscAluno, AnoLetivo, IdEscola, IdEscolaAgrup, False)
