@@ -64,9 +64,9 @@ Friend Class Gallerex_2009146
                 For Each secto In sect
                     Dim PreAdicao = dt3.Select("abv = '" & secto & "' and deb <> 0")
                     Dim PreSub = dt3.Select("abv = '" & secto & "' and not deb <> 0")
-                    ' A sector with no debit lines is skipped entirely, even if it has credit
-                    ' lines. For example, debits of 100 and 50 with a credit of 30 add 120.
-                    If PreAdicao.Count = 0 Then
+                    ' A sector with neither debit nor credit lines is skipped. For example,
+                    ' debits of 100 and 50 with a credit of 30 add 120.
+                    If PreAdicao.Count = 0 AndAlso PreSub.Count = 0 Then
                         Continue For
                     End If
                     NovaGerenciaDeposito += PreAdicao.Sum(Function(x) x.Try(Of Double)("valor", 0)) - PreSub.Sum(Function(x) x.Try(Of Double)("valor", 0))
