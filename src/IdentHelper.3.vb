@@ -17,10 +17,11 @@ Namespace LorroTix
         ''' </summary>
         Private Shared _pkEscola As Integer
         ''' <summary>
-        ''' Cache of recorded versions. GetVersoes loads it on first use and GravaVersao adds to it,
-        ''' so the table is not read again.
+        ''' Cache of recorded versions. GetVersoes loads it on first use for a school and GravaVersao
+        ''' adds to it, so the table is not read again for that school.
         ''' </summary>
         Private Shared Versoes As HashSet(Of String)
+        Private Shared _versoesEscola As Integer
 
         Overridable Overloads Sub ChildRun(pkEscola As Integer)
         End Sub
@@ -84,12 +85,13 @@ Namespace LorroTix
         End Sub
 
         Private Shared Function GetVersoes() As HashSet(Of String)
-            If Versoes IsNot Nothing Then Return Versoes
+            If Versoes IsNot Nothing AndAlso _versoesEscola = _pkEscola Then Return Versoes
 
             Dim dt As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Ident, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
 
             ' With no rows the set is empty, so every version counts as not yet applied.
             Versoes = New HashSet(Of String)
+            _versoesEscola = _pkEscola
             For Each row As DataRow In dt.Rows
                 Versoes.Add(row(0))
             Next
