@@ -282,7 +282,7 @@ Friend Class Ident_2018016
             ' below.
             ConfigTurmaAvaliacaoSemestres.UsaProposta = ConfigTurmaDS.UsaProposta
 
-            For Each Per As OrganizacaoPeriodo In StructBase.Periodos
+            For Each Per As OrganizacaoPeriodo In ConfigTurmaAvaliacaoSemestres.Periodos
 
                 ' Intercalar periods are skipped here and handled only through the classic period
                 ' they point to via IdOrganizacaoPeriodoBase. Of an intercalar period only Fim is
