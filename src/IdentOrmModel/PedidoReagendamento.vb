@@ -156,7 +156,7 @@ Namespace LorroTix.IdentOrmModel
 
             End If
 
-            Dim Detalhes As List(Of String) = New String() {MessagemDisciplina, MessagemAtivdade, Origem.First.Sala}.ToList()
+            Dim Detalhes As List(Of String) = New String() {MessagemDisciplina, MessagemAtivdade, Destino.First.Sala}.ToList()
             Detalhes.RemoveAll(Function(x) String.IsNullOrEmpty(x))
             Return String.Join(" - ", Detalhes)
         End Function
