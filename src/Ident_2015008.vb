@@ -198,6 +198,7 @@ Class Ident_2015012
         Dim query As String = "SELECT MA.PK_ManualEscolarAnoLetivo,ME.ISBN,ME.PK_ManualEscolar,ME.FK_AnoEscolar, ME.ISBN +'#' + CAST(ME.FK_AnoEscolar AS VARCHAR(50)) AS Chave "
         query += " FROM ME_ManualEscolar AS ME INNER JOIN ME_ManualEscolarAnoLetivo AS MA "
         query += " ON ME.PK_ManualEscolar=MA.FK_ManualEscolar "
+        query += " WHERE ME.ISBN IS NOT NULL AND ME.FK_AnoEscolar IS NOT NULL "
         query += " ORDER BY Chave"
         ' Maps each key to the distinct PK_ManualEscolar values found for it.
         Dim dictRel As New Dictionary(Of String, List(Of Int32))
