@@ -29,7 +29,7 @@ Partial Friend Class Ident_2016002
 
     Public Overrides Sub ChildRun(ByVal pkEscola As Integer)
 
-        If VerificaExisteTabela("D_RenovacaoMatriculaVocPro", "") = True Then
+        If VerificaExisteTabela("D_RenovacaoMatriculaVocPro", "") = False Then
 
             Dim d As New Dictionary(Of String, BDs.DataType)
 
