@@ -29,7 +29,7 @@ Friend Class Ident_2017015
         Dim comando As String = "update yy  set peso = xx.novoPeso, ComOutros = xx.ComOutros  from D_SumarioPlanificacao yy        inner Join  (  " &
                              "select FK_Sumario, cast(cast(1 as float)/count(FK_PlanificacaoConteudos)  as float) 'novoPeso', count(FK_PlanificacaoConteudos)-1 'ComOutros'  " &
                              "from D_SumarioPlanificacao  group by FK_Sumario  " &
-                             "having sum(peso) <> 1/count(fk_sumario) ) as XX on XX.fk_sumario = yy.fk_sumario "
+                             "having sum(peso) <> cast(1 as float)/count(fk_sumario) ) as XX on XX.fk_sumario = yy.fk_sumario "
         SQL.X(InovarMais.Core.Shared.BdItem.Escola, comando, SQL.EmptyParam)
 
 
