@@ -133,12 +133,15 @@ Friend Class Ident_2018015
         ' row not derived from D_AnoLectivo is lost.
         SQL.X(BdItem.Ident, "truncate table D_Organizacao;")
         SQL.X(BdItem.Ident, "truncate table D_OrganizacaoPeriodo;")
+        If Not jatinha Then
+            SQL.X(BdItem.Ident, "DBCC CHECKIDENT ('D_OrganizacaoPeriodo', reseed,100)")
+        End If
 
 
         For Each row As DataRow In dp.Rows
-            ' A missing Ano reads as 0. Only negative years are skipped.
+            ' A missing Ano reads as 0. Zero and negative years are skipped.
             Dim ano As Integer = row.Try("Ano", 0)
-            If ano < 0 Then
+            If ano <= 0 Then
                 Continue For
             End If
 
@@ -190,23 +193,22 @@ Friend Class Ident_2018015
             OrganizacaoFactory.SavePeriodo(cp3)
 
             ' Each intercalar period is a single day, the end date of its base period. It is
-            ' cloned from the regular template, so it keeps its Designacao and PeriodoClassico,
-            ' and this first one keeps Ativo = True.
-            Dim civp = ClassicoP1.DeepClone
+            ' cloned from the intercalar template, so it has PeriodoClassico 0 and is not Ativo.
+            Dim civp = ClassicoIP1.DeepClone
             civp.Inicio = p1Fin
             civp.Fim = p1Fin
             civp.IdOrganizacao = cOrg.Id
             civp.IdOrganizacaoPeriodoBase = cp1.Id
             civp.Intercalar = True
 
-            Dim civp2 = ClassicoP2.DeepClone
+            Dim civp2 = ClassicoIP2.DeepClone
             civp2.Inicio = p2Fin
             civp2.Fim = p2Fin
             civp2.IdOrganizacao = cOrg.Id
             civp2.IdOrganizacaoPeriodoBase = cp2.Id
             civp2.Intercalar = True
 
-            Dim civp3 = ClassicoP3.DeepClone
+            Dim civp3 = ClassicoIP3.DeepClone
             civp3.Inicio = p3Fin
             civp3.Fim = p3Fin
             civp3.IdOrganizacao = cOrg.Id
