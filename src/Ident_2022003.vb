@@ -82,7 +82,7 @@ Friend Class Ident_2022003
 
 
         '2. Participantes
-        Dim participantes As List(Of Integer) = If(estrutura.ParticipantesIdsUtilizadores Is Nothing, New List(Of Integer), estrutura.ParticipantesIdsUtilizadores)
+        Dim participantes As List(Of Integer) = If(estrutura.ParticipantesIdsUtilizadores Is Nothing, New List(Of Integer), New List(Of Integer)(estrutura.ParticipantesIdsUtilizadores))
         If estrutura.IdUtilizadorPresidente > 0 Then
           participantes.Add(estrutura.IdUtilizadorPresidente)
         End If
@@ -94,7 +94,7 @@ Friend Class Ident_2022003
         For anoLetivo As Integer = anoInicio To anoFim
           ' Year 2020 covers 2020-09-01 to 2021-08-31.
           Dim startSchoolYear As Date = New Date(anoLetivo, 9, 1)
-          Dim endSchoolYear As Date = New Date(anoLetivo + 1, 8, 31)
+          Dim endSchoolYear As Date = New Date(anoLetivo + 1, 9, 1).AddTicks(-1)
 
           ' juntar atas
           Dim atasAnoLetivo As List(Of AtasOutras_Ata) = atas.FindAll(Function(x) x.Data.IsBetween(startSchoolYear, endSchoolYear))
