@@ -181,9 +181,10 @@ Namespace LorroTix
             If dt.Rows.Count = 0 Then Exit Sub
             ' These dates bound the query below to [earliest day, day after the latest). For
             ' example, dates of 2026-10-05 14:00 and 2026-10-09 09:00 give @inicio 2026-10-05 and
-            ' @fim 2026-10-10. A row without Data counts as Date.MinValue and stretches @inicio
-            ' back to that date.
-            Dim datas = (From r As DataRow In dt.Rows Select DataRows.Try(Of Date)(r, "Data", Date.MinValue).Date).ToList
+            ' @fim 2026-10-10. A row without Data counts as Date.MinValue and is left out of
+            ' these bounds.
+            Dim datas = (From r As DataRow In dt.Rows Select DataRows.Try(Of Date)(r, "Data", Date.MinValue).Date).Where(Function(x) x > Date.MinValue).ToList
+            If datas.Count = 0 Then Exit Sub
             ' Apenas aulas únicas (professor, dia, hora início, turma, disciplina) numa OT,
             ' para o turno ser determinado.
             Dim dtOH = SQL.Q(BdProf, "SELECT hp.FK_Professor, hd.Data, hd.HoraInicio, hd.FK_Turma, mc.FK_Disciplina, MIN(ot.Numero) AS Turno " _
