@@ -22,6 +22,7 @@ Friend MustInherit Class ImagensHelper
     Public Sub MotherRun(ByVal pkEscola As Integer)
         ' Set before the version check because GetVersoes and GravaVersao read the school key from
         ' this shared field.
+        If pkEscola <> _pkEscola Then Versoes = Nothing
         _pkEscola = pkEscola
 
         If VerificaVersaoJaExiste(Version()) Then Return
@@ -60,7 +61,7 @@ Friend MustInherit Class ImagensHelper
     Private Shared Versoes As HashSet(Of String)
     Private Shared Function GetVersoes() As HashSet(Of String)
 
-        ' The versions are loaded from the database once and then served from the shared cache.
+        ' The versions are loaded from the database once per school and then served from the shared cache.
         If Versoes IsNot Nothing Then Return Versoes
 
         Dim dataTable = SQL.Q(BdItem.Imagens, "SELECT Versao FROM Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)
