@@ -283,7 +283,7 @@ Namespace LorroTix.DalProfij
         End Function
         ''' <summary>
         ''' Records a version for the current school. Returns False and inserts nothing when the
-        ''' lookup finds a row with this Versao, and True after inserting.
+        ''' lookup finds a row with this Versao for this school, and True after inserting.
         ''' </summary>
         Private Function GravaVersao(ByVal Versao As String) As Boolean
 
@@ -334,9 +334,9 @@ Namespace LorroTix.DalProfij
         Private Sub Actualiza06_08_2011_09_10_00()
 
             Dim Versao = "2011.01"
-            ' Stops this first step when its version is already found, on top of the per-school
-            ' check made in Actualiza.
-            If ExistsVersion(Versao) Then Exit Sub
+            ' Stops this first step when its version is already found for this school, on top of
+            ' the per-school check made in Actualiza.
+            If VerificaVersaoJaExiste(Versao) Then Exit Sub
 
             CriaTabela("C_MatrizModular")
             CriaTabela("C_DistribuicaoModular")
@@ -1625,7 +1625,7 @@ Namespace LorroTix.DalProfij
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 4, 15, "Sociocultural", "Línguas, Cultura e Comunicação", 21, 45, 20)
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 5, 16, "Sociocultural", "Línguas, Cultura e Comunicação", 21, 45, 20)
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 6, 71, "Sociocultural", "Línguas, Cultura e Comunicação", 0, 21, 20)
-                CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 7, 72, "Sociocultural", "Cidadania e Sociedade", 0, 2, 20)
+                CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 7, 72, "Sociocultural", "Cidadania e Sociedade", 0, 21, 20)
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 8, 73, "Sociocultural", "Cidadania e Sociedade", 0, 30, 20)
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 9, 20, "Sociocultural", "Cidadania e Sociedade", 0, 75, 20)
                 CriaMatrizEDistribuicaoCurricular(codigoCorreto_1, 10, 65, "Cientifica", "Ciências Aplicadas", 0, 45, 20)
@@ -1799,7 +1799,7 @@ Namespace LorroTix.DalProfij
                 query = "INSERT INTO D_AvaliacaoQualitativaNivelEnsino (FK_NivelEnsino, FK_TabelaAvaliacaoQuantitativaQualitativa, CreatedOn, CreatedBy)" &
                         " SELECT " & n & ", PK_TabelaAvaliacaoQuantitativaQualitativa, GETDATE(), 'INOVAR-TRUNCATURA'" &
                         " FROM D_TabelaAvaliacaoQuantitativaQualitativa" &
-                        " LEFT JOIN D_AvaliacaoQualitativaNivelEnsino ON PK_TabelaAvaliacaoQuantitativaQualitativa = FK_TabelaAvaliacaoQuantitativaQualitativa" &
+                        " LEFT JOIN D_AvaliacaoQualitativaNivelEnsino ON PK_TabelaAvaliacaoQuantitativaQualitativa = FK_TabelaAvaliacaoQuantitativaQualitativa AND D_AvaliacaoQualitativaNivelEnsino.FK_NivelEnsino = " & n &
                         " WHERE FK_TipoAvaliacao = 2"
                 ExecuteSQL(Basico, query)
 
