@@ -23,6 +23,7 @@ Namespace LorroTix
         ''' Runs ChildRun once per version; the version is recorded only after ChildRun returns.
         ''' </summary>
         Sub MotherRun(pkEscola As Integer)
+            If pkEscola <> _pkEscola Then Versoes = Nothing
             _pkEscola = pkEscola
             If VerificaVersaoJaExiste(Version()) Then Exit Sub
             ChildRun(pkEscola)

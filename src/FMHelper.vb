@@ -19,6 +19,7 @@ Namespace LorroTix
         End Sub
 
         Sub MotherRun(pkEscola As Integer)
+            If pkEscola <> _pkEscola Then Versoes = Nothing
             _pkEscola = pkEscola
             If VerificaVersaoJaExiste(Version()) Then Exit Sub
             ChildRun(pkEscola)

@@ -14,8 +14,8 @@ Namespace LorroTix
 		Protected Const BD_GALLEREX As BdItem = BdItem.Gallerex
 		Protected Const BD_SAS As BdItem = BdItem.Gallerex
 		''' <summary>
-		''' The cache is shared by every subclass. It is filled once, on the first version lookup,
-		''' for the school key current at that moment, and is never reloaded.
+		''' The cache is shared by every subclass. It is filled on the first version lookup for the
+		''' school key current at that moment, and MotherRun drops it when the school changes.
 		''' </summary>
 		Private Shared Versoes As HashSet(Of String)
 
@@ -28,6 +28,7 @@ Namespace LorroTix
 		''' again next time and must tolerate a partial earlier run.
 		''' </summary>
 		Public Sub MotherRun(ByVal pkEscola As Integer)
+			If pkEscola <> _pkEscola Then Versoes = Nothing
 			_pkEscola = pkEscola
 			If VerificaVersaoJaExiste(Version) Then Return
 			ChildRun(pkEscola)

@@ -34,6 +34,7 @@ Namespace LorroTix
 
         Public Sub MotherRun(pkEscola As Integer)
             ' Set before the version check, because GetVersoes and GravaVersao read it.
+            If pkEscola <> _pkEscola Then Versoes = Nothing
             _pkEscola = pkEscola
             If VerificaVersaoJaExiste(Version()) Then Return
             ChildRun(pkEscola)

@@ -21,6 +21,7 @@ Friend MustInherit Class ProfijHelper
     ''' migration runs again on the next call.
     ''' </summary>
     Public Sub MotherRun(pkEscola As Integer)
+        If pkEscola <> _pkEscola Then Versoes = Nothing
         _pkEscola = pkEscola
         If VerificaVersaoJaExiste(Version()) Then Return
 
@@ -184,8 +185,8 @@ Friend MustInherit Class ProfijHelper
     End Sub
 
     ''' <summary>
-    ''' Loaded once, on first use, for the school held in _pkEscola at that moment. Later lookups
-    ''' reuse this set without reading D_VersaoProfij again.
+    ''' Loaded on first use for the school held in _pkEscola at that moment. Later lookups for that
+    ''' school reuse this set, and MotherRun drops it when the school changes.
     ''' </summary>
     Private Shared Versoes As HashSet(Of String)
 
