@@ -85,6 +85,11 @@ Namespace LorroTix.Tests
                 Assert.Equal({"2013.003", "2026.004"}, {gravadas.First(), gravadas.Last()})
                 Assert.Contains(sent, Function(s) s.Text.StartsWith("ALTER TABLE M_Matricula ADD TrabEstudante BIT NULL"))
                 Assert.Contains(sent, Function(s) s.Text.Contains("[D_Log]"))
+
+                ' Another school reads its own versions and gets the first step.
+                passos(0).Run(8)
+                Assert.Equal("8", server.Statements()(sent.Count).Params("@FK_Escola"))
+                Assert.Equal("2013.003", Versoes(server.Statements(), "EFA").Last())
             End Using
         End Sub
 

@@ -141,6 +141,8 @@ Namespace LorroTix.Tests
         Public Sub UpdateClassThatFailsRecordsNoVersion()
             Using server As New SqlServerStandIn()
                 UseEnsinoBasico(server)
+                ' School 7's recorded versions: none.
+                GetType(CadernetaHelper).GetField("_pkEscola", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, 7)
                 GetType(CadernetaHelper).GetField("Versoes", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, New HashSet(Of String))
                 ' The step cannot reach its database.
                 SQL.SetConnectionString(BdItem.EnsinoBasico, "Data Source=127.0.0.1,1;Initial Catalog=EnsinoBasico;User ID=u;Password=p;Connect Timeout=2")

@@ -32,6 +32,11 @@ Namespace LorroTix.Tests
                 ' The version is now recorded: a second run sends nothing.
                 up.Run(7)
                 Assert.Equal(sent.Count, server.Statements().Count)
+
+                ' Another school reads its own versions and gets the step.
+                up.Run(8)
+                Assert.Equal("SELECT Versao FROM D_Versao WHERE FK_Escola = 8", server.Statements()(sent.Count).Text)
+                Assert.StartsWith("INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (8, @Versao", server.Statements().Last().Text)
             End Using
         End Sub
 

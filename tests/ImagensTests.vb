@@ -87,6 +87,11 @@ Namespace LorroTix.Tests
                 ' A recorded version is not run again.
                 updates(0).Run(7)
                 Assert.Equal(sent.Count, server.Statements().Count)
+
+                ' Another school reads its own versions and gets the update.
+                updates(0).Run(8)
+                Assert.Equal("SELECT Versao FROM Versao WHERE FK_Escola = 8", server.Statements()(sent.Count).Text)
+                Assert.Equal(versions(0), server.Statements().Last().Params("@versao"))
             End Using
         End Sub
 
