@@ -2267,19 +2267,6 @@ Namespace LorroTix.DalProfij
             Return True
         End Function
         ''' <summary>
-        ''' Looks for the version in any school's rows. Quotes are doubled because the value goes
-        ''' into a SQL literal.
-        ''' </summary>
-        Private Function ExistsVersion(ByVal versao As String) As Boolean
-
-            versao = Replace(versao, "'", "''")
-            Dim query = " SELECT * FROM D_VersaoProfij  WHERE Versao = '" & versao & "'"
-            Dim ds As DataSet = GetDataSet(Basico, query)
-
-            Return ds.Tables(0).Rows.Count > 0
-
-        End Function
-        ''' <summary>
         ''' Returns True only when it inserted a new official course, and False when a matching one
         ''' exists. Callers add matrix rows, and in places new disciplines, only on True, so a rerun
         ''' for an existing course changes nothing.
