@@ -1,4 +1,3 @@
-Imports System.Threading.Tasks
 Imports LorroTix.EFAOrmModel
 Imports InovarMais.Core
 Imports InovarMais.Core.Extensions.Data
@@ -48,12 +47,9 @@ Friend Class EFA_202403
             ' that type.
             AlterarTamanhoCampoNaTabela("EFA_Sumario", "Sumario", "VARCHAR(MAX)")
 
-            ' MigraEFA.Run gets no reference to Db, so closing the connection at End Using does
-            ' not affect it. ChildRun waits for it, so the step finishes only after the migration
-            ' does.
-            Dim tsk = New Task(AddressOf MigraEFA.Run)
-            tsk.Start()
-            tsk.Wait()
+            ' MigraEFA.Run opens its own connections and gets no reference to Db. It runs here,
+            ' so the step finishes only after the migration does.
+            MigraEFA.Run()
         End Using
 
     End Sub

@@ -72,11 +72,7 @@ Namespace LorroTix.Tests
                 For Each p In passos
                     p.Run(7)
                 Next
-                ' 2024.003 starts MigraEFA.Run on its own; with no old classes it ends by logging into D_Log.
-                Dim limite = Now.AddSeconds(30)
-                While Not server.Statements().Any(Function(s) s.Text.Contains("[D_Log]")) AndAlso Now < limite
-                    Threading.Thread.Sleep(100)
-                End While
+                ' 2024.003 runs MigraEFA.Run; with no old classes it ends by logging into D_Log.
 
                 Dim sent = server.Statements()
                 Assert.Equal("SELECT Versao FROM D_Versao WHERE FK_Escola = @FK_Escola", sent(0).Text)
