@@ -61,7 +61,8 @@ Friend MustInherit Class ImagensHelper
     Private Shared Versoes As HashSet(Of String)
     Private Shared Function GetVersoes() As HashSet(Of String)
 
-        ' The versions are loaded from the database once per school and then served from the shared cache.
+        ' The versions are loaded from the database once per school and then served from the
+        ' shared cache.
         If Versoes IsNot Nothing Then Return Versoes
 
         Dim dataTable = SQL.Q(BdItem.Imagens, "SELECT Versao FROM Versao WHERE FK_Escola = " & _pkEscola & "", SQL.EmptyParam)

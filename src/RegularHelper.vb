@@ -18,7 +18,9 @@ Friend MustInherit Class RegularHelper : Inherits DBHelper
     Private Const BdRegular As BdItem = BdItem.Regular
     ''' <summary>Set by MotherRun; the school of D_Versao and of most rows these helpers write.</summary>
     Private Shared _pkEscola As Integer
-    ''' <summary>Recorded versions, read once per school from D_Versao and kept in step by GravaVersao.</summary>
+    ''' <summary>
+    ''' Recorded versions, read once per school from D_Versao and kept in step by GravaVersao.
+    ''' </summary>
     Private Shared Versoes As HashSet(Of String)
 
     MustOverride Sub ChildRun(pkEscola As Integer)
