@@ -39,7 +39,7 @@ Friend Class Imagens_2026002
         Dim query As String = "INSERT INTO Pessoal_AvaliacaoDesempenho (FK_AvaliacaoDesempenho_Unused, NomeFicheiro, Ficheiro, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_PessoalAvalDesempMobilizaEsc) "
         query &= "SELECT 0 AS FK_AvaliacaoDesempenho_Unused, NomeFicheiro, Ficheiro, GETDATE() AS CreatedOn, 'Imagens_2026002' AS CreatedBy, GETDATE() AS ModifiedOn, 'Imagens_2026002' AS ModifiedBy, FK_PessoalAvalDesempMobilizaEsc "
         query &= "FROM Pessoal_AvaliacaoDesempenho "
-        query &= "WHERE (FK_PessoalAvalDesempMobilizaEsc <> 0) And (DeletedOn Is NULL) "
+        query &= "WHERE (FK_PessoalAvalDesempMobilizaEsc <> 0) And (FK_AvaliacaoDesempenho_Unused <> 0) And (DeletedOn Is NULL) "
         SQL.X([Shared].BdItem.Imagens, query, SQL.EmptyParam)
 
         ' Must follow the INSERT. Originals lose the mobility link while the copies keep it, so in
