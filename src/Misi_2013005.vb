@@ -46,8 +46,8 @@ Class Misi_2013005
         ' by, so the two stay in step.
         Dim l As New List(Of String) From {"CodigoUFCD", "CodigoArea", "CodigoReferencia", "Nivel"}
 
-        ' Only rows whose CreatedOn year is at least 2013 and month at least 9 are grouped.
-        Using dt As DataTable = SQL.Q(Core.Shared.BdItem.Planeamento, "select {0} from Cursos_UFCD where YEAR (CreatedOn) > = 2013 and MONTH(CreatedOn) > = 9 group by {0} having count(*) > 1".FormatWith(String.Join(", ", l)), SQL.EmptyParam)
+        ' Only rows whose CreatedOn is on or after September 2013 are grouped.
+        Using dt As DataTable = SQL.Q(Core.Shared.BdItem.Planeamento, "select {0} from Cursos_UFCD where (YEAR (CreatedOn) > 2013 or (YEAR (CreatedOn) = 2013 and MONTH(CreatedOn) > = 9)) group by {0} having count(*) > 1".FormatWith(String.Join(", ", l)), SQL.EmptyParam)
             dt.TableName = "ModulosRepetidos"
             ' The duplicate list is serialised into D_Log before any row changes, recording the
             ' state before the merge.
