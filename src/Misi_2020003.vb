@@ -39,7 +39,7 @@ Class Misi_2020003
             Dim lastCod As String = CStr(linha.Item(0)) & "00"
             ' Nothing here checks for an existing placeholder, so a second run inserts it again
             ' unless the table rejects the row.
-            SQL.X(InovarMais.Core.Shared.BdItem.Inovar, "insert into freguesias_misi (codfreg, freguesia, freguesiaascii, observacoes) values (" & lastCod & ", '<Por preencher>', '<Por preencher>', 'para quem não escolheu')", SQL.EmptyParam)
+            SQL.X(InovarMais.Core.Shared.BdItem.Inovar, "insert into freguesias_misi (codfreg, freguesia, freguesiaascii, observacoes) values ('" & lastCod & "', '<Por preencher>', '<Por preencher>', 'para quem não escolheu')", SQL.EmptyParam)
         Next
     End Sub
 End Class
