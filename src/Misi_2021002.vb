@@ -80,7 +80,7 @@ Friend Class Misi_2021002
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica de Polvoreira, Guimarães' where Cod_Escola = 249993", EmptyParam)
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica Conde de Arnoso, Vila Nova de Famalicão' where Cod_Escola = 	330000", EmptyParam)
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica Guerra Junqueiro, Freixo de Espada à Cinta' where Cod_Escola = 345404", EmptyParam)
-        X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica e Secundária Vale dâ€™Este, Viatodos, Barcelos' where Cod_Escola = 343687", EmptyParam)
+        X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica e Secundária Vale d’Este, Viatodos, Barcelos' where Cod_Escola = 343687", EmptyParam)
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica e Secundária Domingos Capela, Silvalde, Espinho' where Cod_Escola =341009", EmptyParam)
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica de Guetim, Espinho' where Cod_Escola =	601159", EmptyParam)
         X(MISIBD, "update Escolas_MISI set nome = 'Escola Básica e Secundária de Paredes' where Cod_Escola = 	342518", EmptyParam)
