@@ -76,7 +76,7 @@ Class Misi_2026002
         CriaUFCD("UC00595", "Aconselhar vinhos e orientar o cliente na escolha", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
         CriaUFCD("UC00069", "Implementar as normas do setor da hotelaria e restauração", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
         CriaUFCD("UC00068", "Aplicar a expressão dramática em contexto profissional", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
-        CriaUFCD("UC03585", "onservar matérias-primas alimentares", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
+        CriaUFCD("UC03585", "Conservar matérias-primas alimentares", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
         CriaUFCD("UC03586", "Preparar e confecionar iguarias da cozinha e doçaria tradicional portuguesa", 50, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
         CriaUFCD("UC03587", "Preparar e confecionar pastelaria de sobremesa", 25, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
         CriaUFCD("UC03588", "Preparar e confecionar iguarias da gastronomia do Mundo", 50, "811RA144", "811", "Hotelaria e Restauração", "Técnico/a de Cozinha e Restauração", 4)
