@@ -48,24 +48,24 @@ Class Misi_2026004
 
         'criar novas udfc
 
-        CriaUFCD("0822", "Gestão e organização da informação", 25, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0822", "Gestão e organização da informação", 25, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
         ' Each call below differs only in code, name and hours.
-        CriaUFCD("7846", "Informática - noções básicas", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0832", "Equipamentos passivos de redes", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0833", "Equipamentos ativos de redes", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0834", "Windows server - instalação e configuração de rede", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0835", "Windows server - instalação e configuração de serviços", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0836", "Linux - instalação e configuração", 25, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0837", "Linux - kernel e componentes do sistema", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0838", "Linux - administração", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0839", "Linux - serviços de redes", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0840", "Servidores web", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0841", "Servidores web e acesso à Internet", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0842", "Servidores de e-mail - samba", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0843", "Servidores de e-mail - postfix e data/hora", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0844", "Segurança de redes", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0845", "Segurança de redes - firewall", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
-        CriaUFCD("0846", "Instalação e gestão de redes - projeto", 50, "481041 ", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("7846", "Informática - noções básicas", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0832", "Equipamentos passivos de redes", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0833", "Equipamentos ativos de redes", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0834", "Windows server - instalação e configuração de rede", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0835", "Windows server - instalação e configuração de serviços", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0836", "Linux - instalação e configuração", 25, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0837", "Linux - kernel e componentes do sistema", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0838", "Linux - administração", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0839", "Linux - serviços de redes", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0840", "Servidores web", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0841", "Servidores web e acesso à Internet", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0842", "Servidores de e-mail - samba", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0843", "Servidores de e-mail - postfix e data/hora", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0844", "Segurança de redes", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0845", "Segurança de redes - firewall", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
+        CriaUFCD("0846", "Instalação e gestão de redes - projeto", 50, "481041", "481", "Ciências Informáticas", "Técnico/a de Informática - Instalação e Gestão de Redes", 4)
 
     End Sub
 
