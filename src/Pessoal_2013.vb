@@ -534,7 +534,7 @@ Class Pessoal_2013083
         LorroTix.DALPESSOAL.ActualizacoesFuncoes.CriaNovaRubricaVencimento("D720", True, "010303 C0A9", "Bolsa de Estudo - Anos Anteriores", "Bolsa (AA)",
                                                                             1, False, 12, False, False, 0, 0, 0, "Atualizacao 2013.083")
         LorroTix.DALPESSOAL.ActualizacoesFuncoes.CriaNovaRubricaVencimento("ND780", False, "010303 C0B0", "Bolsa de Estudo", "Bolsa",
-                                                                            False, False, 12, False, False, 0, 0, 0, "")
+                                                                            False, False, 12, False, False, 0, 0, 0, "Atualizacao 2013.083")
         LorroTix.DALPESSOAL.ActualizacoesFuncoes.CriaNovaRubricaVencimento("ND790", False, "010303 C0B9", "Bolsa de Estudo - Anos Anteriores", "Bolsa (AA)",
                                                                             1, False, 12, False, False, 0, 0, 0, "Atualizacao 2013.083")
     End Sub
