@@ -43,7 +43,7 @@ Friend Class Pessoal_2013166 : Inherits PessoalHelper : Implements IUpdateBD
         DALPESSOAL.ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("3", 2019, 5898.49, 8847.72, 97.31, 32.44, 28, Me._LogVersao)
         DALPESSOAL.ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("4", 2019, 8847.73, 14746.2, 58.39, 19.46, 0, Me._LogVersao)
         ' All three amounts in band 5 are 0, so incomes in that band receive no allowance.
-        DALPESSOAL.ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("5", 2019, 14746.3, 999999.99, 0, 0, 0, Me._LogVersao)
+        DALPESSOAL.ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("5", 2019, 14746.21, 999999.99, 0, 0, 0, Me._LogVersao)
 
         ' Age limits are inclusive whole years: 0–13, 14–17 and 18–23. A child aged 14 falls in
         ' the second row, even though the first label reads "Até aos 14 anos".
