@@ -56,7 +56,7 @@ Class Pessoal_2013175 : Inherits PessoalHelper : Implements IUpdateBD
             ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("2", AnoCivil, 3002.31, 6004.6, 123.69, 41.23, 30.93, _LogVersao)
             ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("3", AnoCivil, 6004.61, 9006.9, 97.31, 32.44, 28.0, _LogVersao)
             ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("4", AnoCivil, 9006.91, 15001.5, 58.39, 19.46, 0.0, _LogVersao)
-            ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("5", AnoCivil, 15001.51, 999999.99, 0.0, 0.0, _LogVersao)
+            ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("5", AnoCivil, 15001.51, 25591.99, 0.0, 0.0, _LogVersao)
             ActualizacoesFuncoes.CorrigeValorTabelaSubsidioFamiliar("6", AnoCivil, 25592.0, 99999999, 0.0, 0.0, _LogVersao)
         Next
     End Sub
