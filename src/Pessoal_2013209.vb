@@ -48,10 +48,11 @@ Friend Class Pessoal_2013209
         '' TabelaSubsidioFamiliar 2021 - atualizar os limites inferior e superior dos escalões 1 a 5
         ' só para o ano de 2021
         sqlText = "SELECT AnoCivil FROM TabelaDadosGeraisVencimentos " &
-              "WHERE (AnoCivil >= 2021)"
+              "WHERE (AnoCivil = 2021) " &
+              "GROUP BY AnoCivil"
 
-        ' Every year from 2021 on is selected, not only 2021. There is no GROUP BY, so a repeated
-        ' year is corrected more than once.
+        ' Only 2021 is selected. The GROUP BY returns the year once, so it is corrected a
+        ' single time.
         dt = SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sqlText, SQL.EmptyParam)
 
         For Each rdr As DataRow In dt.Rows
