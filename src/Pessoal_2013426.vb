@@ -182,7 +182,7 @@ Friend Class Pessoal_2013426
         lescaloes.Add(Tuple.Create(6, "G6", 0, 1183.47))
         lescaloes.Add(Tuple.Create(7, "G7", 0, 1013.52))
         lescaloes.Add(Tuple.Create(8, "G8", 0, 845.63))
-        CriaCategoriaProfissional(1, "PROFESSOR BTE1 G", "BTE1G", "Professor Nível G", 634.54, lescaloes, -10 * 937)
+        CriaCategoriaProfissional(1, "PROFESSOR BTE1 G", "BTE1G", "Professor Nível G", 845.63, lescaloes, -10 * 937)
 
         'Docentes geral    PROFESSOR BTE1 H    H   Professor Nível H
         lescaloes.Clear()
