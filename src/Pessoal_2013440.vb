@@ -290,6 +290,10 @@ Friend Class Pessoal_2013440 : Inherits PessoalHelper : Implements IUpdateBD
         VB.Add(299, 3046.74)
         VB.Add(340, 3464.52)
         VB.Add(370, 3770.19)
+        VB.Add(151, 1621.97)
+        VB.Add(126, 1389.59)
+        VB.Add(112, 1259.46)
+        VB.Add(89, 1045.68)
 
         StrSql = "SELECT PK_PessoalProgressaoCarreira, FK_Escola, FK_Pessoal, IndiceAtual, VencimentoBaseAtual, DataEscalaoAtual, IndiceNovo, VencimentoBaseNovo, DataEscalaoNovo, "
         StrSql += "ValorJaneiro, ValorSetembro, ValorMaio, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, DeletedOn, DeletedBy, ValorDezembro, AtivoParaVencimento "
