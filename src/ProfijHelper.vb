@@ -47,9 +47,9 @@ Friend MustInherit Class ProfijHelper
         query =
             "IF NOT EXISTS (SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE (FK_Curso = " & fkCurso & ") AND (FK_Disciplina = " & fkDisciplina & ") AND (CargaHorariaTotal = " & cargaHorariaTotal & ") AND (Categoria = @categoria) AND (SubCategoria = @subCategoria) GROUP BY PK_MatrizCurricular) " & _
             "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal,DisciplinaActiva) VALUES (" & fkCurso & ", " & ordem & ", " & fkDisciplina & ", @categoria, @subCategoria, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA', " & fkGrupoOpcaoDisciplinar & ", " & cargaHorariaTotal & ",1)"
-        ' ExecuteNonQuery returns 0 when the IF NOT EXISTS guard found a matching matrix row. In
-        ' that case no distribution rows are added for it.
-        If ExecuteNonQuery(ConnString.SubsonicProviderHelpers.Basico, query, 0, {SQL.Parameter("categoria", If(categoria, "")), SQL.Parameter("subCategoria", If(subCategoria, ""))}) = 0 Then Return
+        ' ExecuteNonQuery returns no positive row count when the IF NOT EXISTS guard found a matching
+        ' matrix row. In that case no distribution rows are added for it.
+        If ExecuteNonQuery(ConnString.SubsonicProviderHelpers.Basico, query, 0, {SQL.Parameter("categoria", If(categoria, "")), SQL.Parameter("subCategoria", If(subCategoria, ""))}) <= 0 Then Return
 
         'Foi Criada a MC
         query = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular WHERE FK_Curso = " & fkCurso
@@ -296,16 +296,16 @@ Friend MustInherit Class ProfijHelper
 
     Private Function CriaCurriculosProfij(nomeCurso As String, saidaPro As String, fkCEFAreaFormacao As Integer, codigoInterno As Integer, idnivelEnsino As Integer, codigoMISI As Integer, decretoLei As String, Optional curriculoDosAcores As Integer = 0) As Boolean
 
-        ' Throws when an official course already uses this internal code, so each code can be
-        ' seeded only once.
-        Aux_CodigoInternoCurso(codigoInterno)
-
         '## Ver se já foi feito
         Dim query = "SELECT PK_Curso FROM C_Curso WHERE Nome = @nomeCurso AND DecretoLei = @decretoLei AND SaidaProfissional = @saidaPro AND FK_NivelEnsino = " & idnivelEnsino & " AND CursoOficial <> 0 AND FK_TipoAvaliacao = 1 AND Codigo_Interno = " & codigoInterno & " GROUP BY PK_Curso"
         ' Returns False when a matching course is already present and True after inserting one.
         If SQL.Q(Bd.Service, query, SQL.Parameter("nomeCurso", nomeCurso), SQL.Parameter("decretoLei", decretoLei), SQL.Parameter("saidaPro", saidaPro)).Rows.Count > 0 Then
             Return False
         End If
+
+        ' Throws when an official course already uses this internal code, so each code can be
+        ' seeded only once.
+        Aux_CodigoInternoCurso(codigoInterno)
 
         '## Criar o curso
         query = 
