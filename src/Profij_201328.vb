@@ -52,7 +52,7 @@ Namespace LorroTix
                 ' 535 replaces 65, the subject used for this entry by the type 19 and 20 steps.
                 CriaMatrizEDistribuicaoCurricular(codigoInterno, 10, 535, "Cientifica", "Ciências Básicas", 0, 200, pkTipoCurso)
                 CriaMatrizEDistribuicaoCurricular(codigoInterno, 11, 70, "Cientifica", "Ciências Básicas", 0, 100, pkTipoCurso)
-                CriaMatrizEDistribuicaoCurricular(codigoInterno, 11, 431, "Cientifica", "Ciências Básicas", 0, 100, pkTipoCurso)
+                CriaMatrizEDistribuicaoCurricular(codigoInterno, 12, 431, "Cientifica", "Ciências Básicas", 0, 100, pkTipoCurso)
             End If
 
         End Sub
