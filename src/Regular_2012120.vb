@@ -17,7 +17,7 @@ Namespace LorroTix
         Public Overrides Sub ChildRun(pkEscola As Integer)
             ' The left join leaves PK_LinhaCompCurricular null for lines that have no component
             ' line; read with a default of 0, those are the rows the loop inserts for.
-            Dim dt As DataTable = SQL.Q(BdItem.BD_2, "select c.Fk_Turma, PK_LinhaMatricula, PK_LinhaCompCurricular from M_LinhaMatricula left join M_LinhaCompCurricular on PK_LinhaCompCurricular = FK_LinhaMatricula join M_OfertaTurno on FK_OfertaTurno = PK_OfertaTurno join M_OfertaCurricular c on FK_OfertaCurricular = PK_OfertaCurricular where FK_SituacaoMatricula = 100", SQL.EmptyParam)
+            Dim dt As DataTable = SQL.Q(BdItem.BD_2, "select c.Fk_Turma, M_LinhaMatricula.PK_LinhaMatricula, PK_LinhaCompCurricular from M_LinhaMatricula left join M_LinhaCompCurricular on M_LinhaCompCurricular.FK_LinhaMatricula = M_LinhaMatricula.PK_LinhaMatricula join M_OfertaTurno on FK_OfertaTurno = PK_OfertaTurno join M_OfertaCurricular c on FK_OfertaCurricular = PK_OfertaCurricular where FK_SituacaoMatricula = 100", SQL.EmptyParam)
             Dim ids As List(Of Integer) = dt.Distinct("PK_LinhaMatricula")
 
             Dim script As String = ""
