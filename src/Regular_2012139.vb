@@ -10,12 +10,12 @@ Class Regular_2012139
             Try
                 ' This first attempt keeps the extra columns out of the key and lists them as
                 ' INCLUDE columns.
-                InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "CREATE NONCLUSTERED INDEX idx_matriculafalta_linhamatricula ON dbo.M_MatriculaFalta (FK_TipoFalta) INCLUDE (FK_LinhaMatricula)", InovarMais.Core.SQL.EmptyParam)
+                InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "IF NOT EXISTS (SELECT * FROM sys.indexes WHERE name = 'idx_matriculafalta_linhamatricula' AND object_id = OBJECT_ID('dbo.M_MatriculaFalta')) CREATE NONCLUSTERED INDEX idx_matriculafalta_linhamatricula ON dbo.M_MatriculaFalta (FK_TipoFalta) INCLUDE (FK_LinhaMatricula)", InovarMais.Core.SQL.EmptyParam)
                 InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "CREATE NONCLUSTERED INDEX idx_linhamatricula_matricula_linhamatricula_ofertaturno ON dbo.M_LinhaMatricula (FK_Matricula) INCLUDE (PK_LinhaMatricula, FK_OfertaTurno)", InovarMais.Core.SQL.EmptyParam)
             Catch ex2 As Exception ' pode ser que estejamos em sqlserver2008, sem F8
                 ' The fallback reuses the same two index names but moves the included columns into
                 ' the key, ascending, so each index still covers the same columns.
-                InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "CREATE NONCLUSTERED INDEX idx_matriculafalta_linhamatricula ON dbo.M_MatriculaFalta (FK_TipoFalta ASC, FK_LinhaMatricula ASC)", InovarMais.Core.SQL.EmptyParam)
+                InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "IF NOT EXISTS (SELECT * FROM sys.indexes WHERE name = 'idx_matriculafalta_linhamatricula' AND object_id = OBJECT_ID('dbo.M_MatriculaFalta')) CREATE NONCLUSTERED INDEX idx_matriculafalta_linhamatricula ON dbo.M_MatriculaFalta (FK_TipoFalta ASC, FK_LinhaMatricula ASC)", InovarMais.Core.SQL.EmptyParam)
                 InovarMais.Core.SQL.X(InovarMais.Core.Shared.BdItem.BD_Escola, "CREATE NONCLUSTERED INDEX idx_linhamatricula_matricula_linhamatricula_ofertaturno ON dbo.M_LinhaMatricula (FK_Matricula ASC, PK_LinhaMatricula ASC, FK_OfertaTurno ASC)", InovarMais.Core.SQL.EmptyParam)
             End Try
         Catch ex As Exception
