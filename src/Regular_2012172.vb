@@ -84,7 +84,7 @@ Friend Class Regular_2012172
           "OT.FK_OfertaCurricular join M_LinhaMatricula LM on OT.PK_OfertaTurno = LM.FK_OfertaTurno and " &
           "LMMC.FK_LinhaMatricula = LM.PK_LinhaMatricula join M_Matricula M on LM.FK_Matricula = M.PK_Matricula " &
           "join M_Turma T on M.FK_Turma = T.PK_Turma and OC.FK_Turma = T.PK_Turma join M_OfertaProfessor OP on " &
-          "OT.PK_OfertaTurno = OP.FK_OfertaTurno where OP.Activo <> 0 and ISNULL(LMMC.Nota, '') <> '' and " &
+          "OT.PK_OfertaTurno = OP.FK_OfertaTurno where OP.Activo <> 0 and OP.Inicio <= LMMC.DataNota and OP.Fim >= LMMC.DataNota and ISNULL(LMMC.Nota, '') <> '' and " &
           "OP.FK_Professor = (select min(OPP.FK_Professor) from M_OfertaProfessor OPP where OPP.Inicio <= LMMC.DataNota and " &
           "OPP.Fim >= LMMC.DataNota and OPP.FK_OfertaTurno = OT.PK_OfertaTurno)", 1000, New List(Of SqlClient.SqlParameter) From {New SqlClient.SqlParameter("@by", By())})
 
