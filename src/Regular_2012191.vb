@@ -192,7 +192,7 @@ Friend Class Regular_2012191
 
             'Componentes especificas
             Dim pkMatriz14 = Me.CriaMatrizSecundario(pkCurso, 208, 13, "Específica", 9, 0) 'Filosofia A (10-11-12)
-            Call Me.CriaDistribuicaoSec(pkMatriz14, False, 4, 3, 3, 3)
+            Call Me.CriaDistribuicaoSec(pkMatriz14, False, 3, 3, 3, 3)
 
             Dim pkMatriz15 = Me.CriaMatrizSecundario(pkCurso, 211, 14, "Específica", 6, 0) 'Psicologia A (10-11-12)
             Dim pkMatriz16 = Me.CriaMatrizSecundario(pkCurso, 205, 15, "Específica", 6, 0) 'Economia A (10-11-12)
