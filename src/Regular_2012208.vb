@@ -113,8 +113,8 @@ Class Regular_2012208
             Dim PercentagemMaxB100 As Double
             ' Example: note 14 on base 20 gives 70; note 150 on base 200 gives 75. Minimum and
             ' maximum come from the same note and base.
-            PercentagemMinB100 = ConversorBaseCem(If(IsNumeric(Nota), CInt(Nota), 0), GetBase(FK_Ano, FK_TipoAvaliacao))
-            PercentagemMaxB100 = ConversorBaseCem(If(IsNumeric(Nota), CInt(Nota), 0), GetBase(FK_Ano, FK_TipoAvaliacao))
+            PercentagemMinB100 = ConversorBaseCem(If(IsNumeric(Nota), CDbl(Nota), 0), GetBase(FK_Ano, FK_TipoAvaliacao))
+            PercentagemMaxB100 = ConversorBaseCem(If(IsNumeric(Nota), CDbl(Nota), 0), GetBase(FK_Ano, FK_TipoAvaliacao))
 
             ' só estaria a perder tempo e não quero
             If FK_TipoAvaliacao = 5 Then
