@@ -207,13 +207,15 @@ Class Regular_2012211
     End Sub
 
     ''' <summary>
-    ''' This insert has no existence check, so each run adds a new matrix row. The key is read back
+    ''' The insert is skipped when a row with this course, order, discipline and category exists,
+    ''' so a rerun adds no new matrix row. The key is read back
     ''' by course, order, discipline and category. Order values are distinct within each course
     ''' list, so within one run this lookup matches that entry alone.
     ''' </summary>
     Private Function CriaMatriz(idCurso As Integer, ordem As Integer, idDisc As Integer, comp As String, carga As Integer) As Integer
         Dim query As String
-        query = "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal, DisciplinaActiva, MostraDisciplinaNaPauta) " _
+        query = "IF NOT EXISTS (SELECT * FROM C_MatrizCurricular WHERE FK_Curso = " & idCurso & " AND Ordem = " & ordem & " AND Fk_Disciplina = " & idDisc & " AND Categoria = @comp) " _
+            & "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal, DisciplinaActiva, MostraDisciplinaNaPauta) " _
             & "VALUES (" & idCurso & ", " & ordem & ", " & idDisc & ", @comp, '', GETDATE(), @By, GETDATE(), @By, 0, " & carga & ", 1, 1)"
         SQL.X(SubsonicProviderHelpers.Basico, query, SQL.Parameter("comp", comp), SQL.Parameter("By", By()))
 
@@ -226,7 +228,8 @@ Class Regular_2012211
     ''' </summary>
     Private Sub CriaDistribuicaoCurricularSecundario(FK_MatrizCurricular As Integer, Ordem As Integer, CargaHoraria As Double, Fk_Ano As Integer)
         Dim query As String
-        query = "INSERT INTO C_DistribuicaoCurricular (FK_MatrizCurricular, FK_Escola, FK_Ano, Ordem, FK_TipoAvaliacao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, CargaHoraria) " _
+        query = "IF NOT EXISTS (SELECT * FROM C_DistribuicaoCurricular WHERE FK_MatrizCurricular = " & FK_MatrizCurricular & " AND FK_Ano = " & Fk_Ano & " AND Ordem = " & Ordem & ") " _
+            & "INSERT INTO C_DistribuicaoCurricular (FK_MatrizCurricular, FK_Escola, FK_Ano, Ordem, FK_TipoAvaliacao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, CargaHoraria) " _
             & "VALUES (" & FK_MatrizCurricular & ", 1, " & Fk_Ano & ", " & Ordem & ", 2, GETDATE(), @By, GETDATE(), @By, " & Replace(CargaHoraria, ",", ".") & ")"
         SQL.X(SubsonicProviderHelpers.Basico, query, SQL.Parameter("By", By()))
     End Sub
