@@ -79,8 +79,8 @@ Class Regular_2012221
             ' This runs last, after D_Log holds a copy of each model. Keys have the form
             ' prefix::turmaId, so the LIKE removes the entries of every class for the two prefixes
             ' read in AddAvaliacoes and AddSumario.
-            SQL.X(BdItem.Chamada, "delete _NewModelPersistence where Pk_NewModelPersistence like '%EC8F2B17-793C-4475-AE46-67CC4CBEE4B3%'", SQL.EmptyParam)
-            SQL.X(BdItem.Chamada, "delete _NewModelPersistence where Pk_NewModelPersistence like '%E4F3658D-97A5-4E85-AB8F-DCB2137BC708%'", SQL.EmptyParam)
+            If temNMPa Then SQL.X(BdItem.Chamada, "delete _NewModelPersistence where Pk_NewModelPersistence like '%EC8F2B17-793C-4475-AE46-67CC4CBEE4B3%'", SQL.EmptyParam)
+            If temNMPd Then SQL.X(BdItem.Chamada, "delete _NewModelPersistence where Pk_NewModelPersistence like '%E4F3658D-97A5-4E85-AB8F-DCB2137BC708%'", SQL.EmptyParam)
         End If
     End Sub
 
