@@ -50,7 +50,7 @@ Class Regular_2012255
         End If
 
         'PCA B
-        If CriaCurriculosCEF("Operador/a de Logística", "", 4, pkPcaB, 17, 341026, 1, 0, True, "Despacho Conjunto Nº 453/2004") Then
+        If CriaCurriculosCEF("Operador/a de Logística", "Comércio", 4, pkPcaB, 17, 341026, 1, 0, True, "Despacho Conjunto Nº 453/2004") Then
             ' This is a new list for B, so nothing added during curriculum A carries over.
             Dim disciplinaPredecessora As New List(Of Double)
             CriaMatrizEDistribuicaoCurricular(pkPcaB, 4, 0, "Sociocultural", "Línguas, Cultura e Comunicação", 45, disciplinaPredecessora, 0)
