@@ -23,7 +23,7 @@ Class Regular_2012259
         CriaDisciplina(984, "Equipamentos de Frio Doméstico e Desumidificadores", "Equip. Frio Dom. Desum.", "E.F.D.D.", 1, True)
         CriaDisciplina(985, "Instalações de Frio Comercial", "Inst. Frio Com.", "I.F.C.", 1, True)
         CriaDisciplina(986, "Quadros Elétricos de Instalações de Frio", "Qua. Ele. Inst. Frio", "Q.E.I.F.", 1, True)
-        CriaDisciplina(987, "Equipamentos de Ar Condicionado e Climatização", "Equip. Frio Dom. Desum.", "E.A.C.C.", 1, True)
+        CriaDisciplina(987, "Equipamentos de Ar Condicionado e Climatização", "Equip. Ar Cond. Clim.", "E.A.C.C.", 1, True)
 
         'PCA A 
         If CriaCurriculosCEF("Eletromecânico/a de Refrigeração e Climatização - Sistemas Domésticos e Comerciais", "Eletricidade e Energia", 12, pkPcaA, 16, 522062, 1, 0, True, "Despacho Conjunto Nº 453/2004") Then
