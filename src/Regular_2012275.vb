@@ -732,7 +732,6 @@ Friend Class Regular_2012275
       Dim pkMatrizOBO = CriaMatrizSecundario(pkCurso, 201, 45, "Específica", 6, 0)
       Dim pkMatrizEFS = CriaMatrizSecundario(pkCurso, 12, 46, "Específica", 6, 0)
       Dim pkMatrizOR = CriaMatrizSecundario(pkCurso, 1006, 47, "Específica", 3, 0)
-      Dim pkMatrizExp = CriaMatrizSecundario(pkCurso, 1006, 47, "Específica", 3, 0)
 
       CriaDistribuicaoSec(pkMatrizGeral1, True, pkTipoDisciplinaGO, 4, 4, 5)
       CriaDistribuicaoSec(pkMatrizGeral2, True, pkTipoDisciplinaGO, 4, 4, 5)
@@ -806,7 +805,7 @@ Friend Class Regular_2012275
 
       Dim sql3 As String = "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaGO & ", 0, 3, 3, 3, 3, 2, 2, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
       sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaLE & ", 0, 1, 1, 1, 1, 0, 0, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
-      sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaEO & ", 3, 3, 3, 3, 3, 3, 3, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
+      sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaEO & ", 0, 1, 1, 1, 1, 1, 1, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
       sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaEB & ", 0, 2, 2, 2, 2, 0, 0, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
       sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaEC & ", " & pkTipoDisciplinaED & ", 0, 0, 0, 0, 1, 2, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
       sql3 = sql3 & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES (" & pkCurso & ", " & pkTipoDisciplinaED & ", " & pkTipoDisciplinaEC & ", 0, 0, 0, 0, 0, 1, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
