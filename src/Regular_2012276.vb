@@ -123,7 +123,7 @@ Friend Class Regular_2012276
 
             ' With DataFalta as the key and the other four columns included, queries that filter
             ' absences by date can read those columns from the index alone.
-            Core.SQL.X(Core.Shared.BdItem.Inovar, "GO CREATE NONCLUSTERED INDEX [IndxMatriculaFalta] ON [dbo].[M_MatriculaFalta] ([DataFalta]) INCLUDE ([FK_TipoFalta],[FK_LinhaMatricula],[HoraInicio],[HoraTermo]) GO", Core.SQL.EmptyParam)
+            Core.SQL.X(Core.Shared.BdItem.Inovar, "CREATE NONCLUSTERED INDEX [IndxMatriculaFalta] ON [dbo].[M_MatriculaFalta] ([DataFalta]) INCLUDE ([FK_TipoFalta],[FK_LinhaMatricula],[HoraInicio],[HoraTermo])", Core.SQL.EmptyParam)
 
         Catch ex As Exception
 
