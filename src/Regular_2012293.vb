@@ -75,7 +75,7 @@ Friend Class Regular_2012293
                 Dim fkNivel As Integer = p.Try("FK_NivelEnsino", 0)
                 Dim anos = ppdAnosEscolares.Select("FK_NivelEnsino = " & fkNivel)
                 For Each ano In anos
-                    querypda.Add("insert into C_ParametroSecundarioAnoEscolar (fk_parametro, fk_anoescolar, disponivel) values (" & pkParam & ", " & ano.Try("PK_NomeAnoEscolar", 0) & ", 1)")
+                    querypda.Add("insert into C_ParametroCurriculoDisciplinaAnoEscolar (fk_parametro, fk_anoescolar, disponivel) values (" & pkParam & ", " & ano.Try("PK_NomeAnoEscolar", 0) & ", 1)")
                 Next
             Next
             If querypda.Any() Then
