@@ -60,7 +60,7 @@ Friend Class Regular_2012294
             Dim fkNivel As Integer = ca.Try("FK_NivelEnsino", 0)
             Dim anosEsc = anosEscolares.Select("FK_NivelEnsino = " & fkNivel)
             For Each ano In anosEsc
-                query.Add("insert into C_ParametroSecundarioAnoEscolar (fk_parametro, fk_anoescolar, disponivel) values (" & pkPPD & ", " & ano.Try("PK_NomeAnoEscolar", 0) & ", 1)")
+                query.Add("insert into C_ParametroCurriculoDisciplinaAnoEscolar (fk_parametro, fk_anoescolar, disponivel) values (" & pkPPD & ", " & ano.Try("PK_NomeAnoEscolar", 0) & ", 1)")
             Next
         Next
         If query.Any() Then
