@@ -67,7 +67,7 @@ Namespace LorroTix
             CriaMatriz(idCurso, 449, 0, "Tecnológica", 6, 27, {3, 3, 0}, 11)
             CriaMatriz(idCurso, 589, 0, "Tecnológica", 2, 28, {0, 0, 2}, 11)
             CriaMatriz(idCurso, 380, 0, "Tecnológica", 2, 29, {2, 0, 0}, 11)
-            CriaMatriz(idCurso, 591, 0, "Tecnológica", 12, 30, {0, 0, 2}, 11)
+            CriaMatriz(idCurso, 591, 0, "Tecnológica", 2, 30, {0, 0, 2}, 11)
             CriaMatriz(idCurso, 235, 0, "Tecnológica", 6, 31, {0, 0, 6}, 11)
             CriaMatriz(idCurso, 227, 0, "Tecnológica", 1, 32, {0, 0, 1}, 13)
             CriaMatriz(idCurso, 502, 0, "Tecnológica", 1, 33, {0, 0, 1}, 14)
