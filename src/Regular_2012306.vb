@@ -41,7 +41,6 @@ Namespace LorroTix
                     DALENSINOBASICO.Curso.Columns.Pk_Curso,
                     DALENSINOBASICO.MatrizCurricular.Columns.Pk_MatrizCurricular,
                     DALENSINOBASICO.DistribuicaoCurricular.Columns.Pk_DistribuicaoCurricular
-                                                           ).From(DALENSINOBASICO.Curso.Columns.Pk_Curso
                                                            ).From(DALENSINOBASICO.Curso.Schema
                                                            ).InnerJoin(DALENSINOBASICO.MatrizCurricular.Fk_CursoColumn, DALENSINOBASICO.Curso.Pk_CursoColumn
                                                            ).InnerJoin(DALENSINOBASICO.DistribuicaoCurricular.Fk_MatrizCurricularColumn, DALENSINOBASICO.MatrizCurricular.Pk_MatrizCurricularColumn

@@ -59,12 +59,6 @@ Namespace SubSonic
             Return Me
         End Function
 
-        ''' <summary>Adds the table registered under this name; a name that is no table adds nothing.</summary>
-        Public Function From(tableName As String) As SqlQuery
-            Dim table = DataService.GetSchema(tableName, _provider.Name)
-            Return If(table Is Nothing, Me, From(table))
-        End Function
-
         Public Function InnerJoin(fromColumn As TableSchema.TableColumn, toColumn As TableSchema.TableColumn) As SqlQuery
             _joined.Add(fromColumn.Table)
             _joins.Add(" INNER JOIN " & fromColumn.Table.QualifiedName & " ON " & fromColumn.QualifiedName & " = " & toColumn.QualifiedName)
