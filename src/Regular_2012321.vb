@@ -225,8 +225,8 @@ Friend Class Regular_2012321
 			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Frances = CriaMatrizSecundario(pkCursoCienciasTecnologias, 13, 43, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraII)
 			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Espanhol = CriaMatrizSecundario(pkCursoCienciasTecnologias, 14, 44, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraII)
 			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Alemao = CriaMatrizSecundario(pkCursoCienciasTecnologias, 15, 45, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraII)
-			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Italiano = CriaMatrizSecundario(pkCursoCienciasTecnologias, 16, 46, "Específica", 5, pkGrupoOpcaoLinguaEstrangeiraII)
-			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Russo = CriaMatrizSecundario(pkCursoCienciasTecnologias, 857, 47, "Específica", 5, pkGrupoOpcaoLinguaEstrangeiraII)
+			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Italiano = CriaMatrizSecundario(pkCursoCienciasTecnologias, 16, 46, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraII)
+			Dim pkMatrizCienciasTecnologias_EDNMatematicaII_Russo = CriaMatrizSecundario(pkCursoCienciasTecnologias, 857, 47, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraII)
 
 			Dim pkMatrizCienciasTecnologias_EDNMatematicaIII_Frances = CriaMatrizSecundario(pkCursoCienciasTecnologias, 13, 48, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraIII)
 			Dim pkMatrizCienciasTecnologias_EDNMatematicaIII_Espanhol = CriaMatrizSecundario(pkCursoCienciasTecnologias, 14, 49, "Específica", 6, pkGrupoOpcaoLinguaEstrangeiraIII)
@@ -880,7 +880,7 @@ Friend Class Regular_2012321
 				"VALUES (" & pkCursoArtes & ", " & pkTipoDisciplinaGeralLinguaEstrangeira & ", 0, 1, 1, 1, 1, 0, 0, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
 
 			sql = sql & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) " +
-				"VALUES (" & pkCursoArtes & ", " & pkTipoDisciplinaEspecificaObrigatoria & ", 3, 3, 3, 3, 3, 3, 3, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
+				"VALUES (" & pkCursoArtes & ", " & pkTipoDisciplinaEspecificaObrigatoria & ", 0, 1, 1, 1, 1, 1, 1, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
 
 			sql = sql & "INSERT INTO C_OpcaoDisciplinasPorCurso (Fk_Curso, Fk_TipoDisciplina, Fk_TipoDisciplinaConjunto, Minimo10Ano, Maximo10Ano, Minimo11Ano, Maximo11Ano, Minimo12Ano, Maximo12Ano, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) " +
 				"VALUES (" & pkCursoArtes & ", " & pkTipoDisciplinaEspecificaB & ", 0, 2, 2, 2, 2, 0, 0, GETDATE(), 'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA'); "
