@@ -55,9 +55,9 @@ Friend Class Regular_2012401
             For Each row As DataRow In tbCursos.Rows
                 Dim pkCurso = row.Try("PK_Curso", 0)
                 Dim ordem = row.Try("Ordem", 0)
-                ' @id1 is looked up by course and subject 1053 within the same batch as the
+                ' @id1 is looked up by course and subject 1055 within the same batch as the
                 ' insert.
-                SQL.X(BdItem.Regular, "insert into C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, CargaHorariaTotal, fk_grupoopcaodisciplinar) values (" & pkCurso & ", " & ordem & ", 1053, 'Específica', 4, 0); declare @id1 int; select @id1 = pk_matrizcurricular from C_MatrizCurricular where FK_Curso = " & pkCurso & " and FK_Disciplina = 1053; insert into C_DistribuicaoCurricular (FK_MatrizCurricular, FK_Escola, FK_Ano, Ordem, FK_TipoAvaliacao, CargaHoraria) values (@id1, 1, 16, 1, 2, 4); insert into C_CorrespondenciaTipoDisciplinasSecundario (Fk_MatrizCurricular, Fk_TipoDisciplina) values (@id1, 6);", SQL.EmptyParam)
+                SQL.X(BdItem.Regular, "insert into C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, CargaHorariaTotal, fk_grupoopcaodisciplinar) values (" & pkCurso & ", " & ordem & ", 1055, 'Específica', 4, 0); declare @id1 int; select @id1 = pk_matrizcurricular from C_MatrizCurricular where FK_Curso = " & pkCurso & " and FK_Disciplina = 1055; insert into C_DistribuicaoCurricular (FK_MatrizCurricular, FK_Escola, FK_Ano, Ordem, FK_TipoAvaliacao, CargaHoraria) values (@id1, 1, 16, 1, 2, 4); insert into C_CorrespondenciaTipoDisciplinasSecundario (Fk_MatrizCurricular, Fk_TipoDisciplina) values (@id1, 6);", SQL.EmptyParam)
             Next
         End If
     End Sub
