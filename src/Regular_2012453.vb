@@ -81,7 +81,7 @@ Friend Class Regular_2012453
 		curriculoId = 702
 
 		'Disciplnas
-		CriaDisciplina(1344, "História e Geografia de Portugal e Macau", "HGPM", "E.G.P.M.", 1, False)
+		CriaDisciplina(1344, "História e Geografia de Portugal e Macau", "HGPM", "H.G.P.M.", 1, False)
 		CriaDisciplina(1345, "Pesquisa Científica", "PC", "P.C.", 1, False)
 		CriaDisciplina(1346, "Português Mais", "PM", "P.M.", 1, False)
 		CriaDisciplina(1347, "Música e Movimento", "MM", "M.M.", 1, False)
