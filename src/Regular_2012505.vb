@@ -65,27 +65,38 @@ Namespace LorroTix
         Public Overrides Sub ChildRun(pkEscola As Integer)
             ' Disciplinas das turmas MISI no ano lectivo 2026.
             Try
+                ' Class and matrix ids are read from the Inovar database and inlined as literal
+                ' lists, since the updates run on Apps.
+                Dim turmasAno As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
+                        "SELECT PK_Turma FROM M_Turma WHERE AnoLectivo = " & AnoLetivo, SQL.EmptyParam).
+                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_Turma", 0)).Where(Function(id) id > 0).ToList()
+                Dim turmasCef As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
+                        "SELECT PK_Turma FROM M_Turma WHERE AnoLectivo = " & AnoLetivo &
+                        " AND FK_Ano IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 47)", SQL.EmptyParam).
+                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_Turma", 0)).Where(Function(id) id > 0).ToList()
+                Dim matrizesTec As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
+                        "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE Categoria LIKE 'Tecnol%gica'", SQL.EmptyParam).
+                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_MatrizCurricular", 0)).Where(Function(id) id > 0).ToList()
+
                 ' Must run before the "{}" update below. That update takes every row still at
                 ' "--", so reversing the order would leave no CEF rows to fill.
-                SQL.X(InovarMais.Core.Shared.BdItem.Apps,
-                      "UPDATE d SET d.Igefe = @Igefe " &
-                      "FROM D_DisciplinaTurmaMISI d " &
-                      "JOIN M_Turma t ON t.PK_Turma = d.FK_Turma " &
-                      "JOIN C_MatrizCurricular mc ON mc.PK_MatrizCurricular = d.FK_MatrizCurricular " &
-                      "WHERE d.AppItem = 2 AND t.AnoLectivo = " & AnoLetivo &
-                      " AND t.FK_Ano IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 47)" &
-                      " AND mc.Categoria LIKE 'Tecnol%gica'" &
-                      " AND " & CondicaoDisciplinaPorUfcd("d."),
-                      SQL.Parameter("Igefe", JsonCEF))
+                If turmasCef.Count > 0 AndAlso matrizesTec.Count > 0 Then
+                    SQL.X(InovarMais.Core.Shared.BdItem.Apps,
+                          "UPDATE D_DisciplinaTurmaMISI SET Igefe = @Igefe " &
+                          "WHERE AppItem = 2 AND FK_Turma IN (" & String.Join(",", turmasCef) & ")" &
+                          " AND FK_MatrizCurricular IN (" & String.Join(",", matrizesTec) & ")" &
+                          " AND " & CondicaoDisciplinaPorUfcd(""),
+                          SQL.Parameter("Igefe", JsonCEF))
+                End If
 
                 ' Catches every MISI row of the year that the CEF update left at "--".
-                SQL.X(InovarMais.Core.Shared.BdItem.Apps,
-                      "UPDATE d SET d.Igefe = @Igefe " &
-                      "FROM D_DisciplinaTurmaMISI d " &
-                      "JOIN M_Turma t ON t.PK_Turma = d.FK_Turma " &
-                      "WHERE d.AppItem = 2 AND t.AnoLectivo = " & AnoLetivo &
-                      " AND " & CondicaoDisciplinaPorUfcd("d."),
-                      SQL.Parameter("Igefe", SemCorrespondencia))
+                If turmasAno.Count > 0 Then
+                    SQL.X(InovarMais.Core.Shared.BdItem.Apps,
+                          "UPDATE D_DisciplinaTurmaMISI SET Igefe = @Igefe " &
+                          "WHERE AppItem = 2 AND FK_Turma IN (" & String.Join(",", turmasAno) & ")" &
+                          " AND " & CondicaoDisciplinaPorUfcd(""),
+                          SQL.Parameter("Igefe", SemCorrespondencia))
+                End If
             Catch
             End Try
 
