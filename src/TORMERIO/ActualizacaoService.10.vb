@@ -232,16 +232,18 @@ Partial Friend Class ActualizacaoService
     ''' </summary>
     Private Sub CriaAnoEscolarAntesVersao2010006(IDAnoEscolar As Integer, Descricao As String, OrdemNoNivel As Integer, IDNivelEnsino As Integer)
         Dim strSql As String = ""
-        ' The GROUP BY on the key returns at most one row. IDAnoEscolar is used only for this
-        ' existence test, because the INSERT leaves the key to the table.
+        ' The GROUP BY on the key returns at most one row. IDAnoEscolar is used both for this
+        ' existence test and as the key of the inserted row.
         strSql = "SELECT PK_NomeAnoEscolar FROM D_NomeAnoEscolar WHERE (PK_NomeAnoEscolar = " & IDAnoEscolar & ") GROUP BY PK_NomeAnoEscolar"
         If GetDataSet(SubsonicProviderHelpers.Ident, strSql).Tables(0).Rows.Count = 0 Then
             Dim sql2 As String
             sql2 = ""
-            sql2 &= "INSERT INTO D_NomeAnoEscolar (Designacao, OrdemNoNivel, FK_NivelEnsino) "
+            sql2 &= "SET IDENTITY_INSERT D_NomeAnoEscolar ON; "
+            sql2 &= "INSERT INTO D_NomeAnoEscolar (PK_NomeAnoEscolar, Designacao, OrdemNoNivel, FK_NivelEnsino) "
             ' Descricao goes in as a parameter, so quotes in the text cannot break the statement.
-            ' The two integers are concatenated directly.
-            sql2 &= "VALUES (@Descricao, " & OrdemNoNivel & ", " & IDNivelEnsino & ")"
+            ' The integers are concatenated directly.
+            sql2 &= "VALUES (" & IDAnoEscolar & ", @Descricao, " & OrdemNoNivel & ", " & IDNivelEnsino & "); "
+            sql2 &= "SET IDENTITY_INSERT D_NomeAnoEscolar OFF"
             SQL.X(SubsonicProviderHelpers.Ident, sql2, SQL.Parameter("Descricao", Descricao))
         End If
     End Sub
