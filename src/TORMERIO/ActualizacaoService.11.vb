@@ -50,12 +50,12 @@ Partial Friend Class ActualizacaoService
                             ' Agrupamento PAI
                             '---------------------------------
                             Dim sqlAux As String = ""
-                            sql2 = "SELECT PK_EscolasAgrupamentoNivelEnsino FROM D_EscolasAgrupamentoNivelEnsino"
+                            sql2 = "SELECT PK_EscolasAgrupamentoNivelEnsino, FK_EscolaAgrupamento FROM D_EscolasAgrupamentoNivelEnsino"
                             For Each dtDados As DataRow In GetDataSet(SubsonicProviderHelpers.Ident, sql2).Tables(0).Rows
 
-                                ' Slots already tied to this key are copied. When there are none,
+                                ' Slots already tied to this level's group are copied. When there are none,
                                 ' the global slots (FK_EscolaAgrupamento = 0) are copied instead.
-                                Dim sqlTemp As String = "SELECT * FROM D_AnoLectivoTempoLectivo WHERE FK_EscolaAgrupamento = " & CInt(dtDados.Item("PK_EscolasAgrupamentoNivelEnsino"))
+                                Dim sqlTemp As String = "SELECT * FROM D_AnoLectivoTempoLectivo WHERE FK_EscolaAgrupamento = " & CInt(dtDados.Item("FK_EscolaAgrupamento"))
                                 Dim dtTempoExiste As System.Data.DataTable = SQL.Q(BdItem.Ident, sqlTemp, SQL.EmptyParam)
                                 If dtTempoExiste.Rows.Count = 0 Then
                                     sqlTemp = "SELECT * FROM D_AnoLectivoTempoLectivo WHERE FK_EscolaAgrupamento = 0"
@@ -270,6 +270,10 @@ Partial Friend Class ActualizacaoService
 
         For Each dtDadosAno As DataRow In dsAnosLectivos.Tables(0).Rows
             Dim idAnoLetivo As Integer = CInt(dtDadosAno.Item("PK_AnoLectivo"))
+            idEscola = CInt(dtDadosAno.Item("FK_Escola"))
+            Dim dsPai As DataSet = GetDataSet(SubsonicProviderHelpers.Ident, "SELECT PK_EscolaAgrupamento FROM D_EscolasAgrupamento WHERE (FK_EscolaSede = " & idEscola & ")")
+            If dsPai.Tables(0).Rows.Count = 0 Then Continue For
+            idAgrupamentoPai = CInt(dsPai.Tables(0).Rows(0).Item(0))
 
             ' For each group with no seat school (FK_EscolaSede = 0), the tagged slots of each
             ' year are copied.
