@@ -297,13 +297,13 @@ Namespace LorroTix.TORMERIO
 
         Private Function Actualiza_2011_09_01_18_45_00() As Boolean
             Try
-                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearNotas1P") Then
+                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearPropostas1P") Then
                     CriaCampo("BloquearPropostas1P", "D_AnoLectivo", "BIT")
                 End If
-                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearNotas2P") Then
+                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearPropostas2P") Then
                     CriaCampo("BloquearPropostas2P", "D_AnoLectivo", "BIT")
                 End If
-                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearNotas3P") Then
+                If Not VerificaExisteCampoTabela("D_AnoLectivo", "BloquearPropostas3P") Then
                     CriaCampo("BloquearPropostas3P", "D_AnoLectivo", "BIT")
                 End If
             Catch ex As Exception
