@@ -286,12 +286,14 @@ Namespace LorroTix.TORMERIO
 
                     For Each col As DataColumn In dt.Columns
                         Dim val = row(col)
-                        ' A DBNull value matches none of these types and adds no condition, so
-                        ' that column does not narrow the search for the group's rows.
-                        If TypeOf (val) Is Integer Then
-                            parts.Add("ISNULL({0}, 0) = {1}".FormatWith(col.ColumnName, CType(val, String)))
+                        ' A DBNull value matches only rows where that column is NULL, as in the
+                        ' GROUP BY above.
+                        If val Is DBNull.Value Then
+                            parts.Add("{0} IS NULL".FormatWith(col.ColumnName))
+                        ElseIf TypeOf (val) Is Integer Then
+                            parts.Add("{0} = {1}".FormatWith(col.ColumnName, CType(val, String)))
                         ElseIf TypeOf (val) Is String Then
-                            parts.Add("ISNULL({0}, '') = '{1}'".FormatWith(col.ColumnName, Replace(CType(val, String), "'", "''")))
+                            parts.Add("{0} = '{1}'".FormatWith(col.ColumnName, Replace(CType(val, String), "'", "''")))
                         ElseIf TypeOf (val) Is Date Then
                             ' Dates are written as yyyyMMdd literals, so only the day part of Dia
                             ' goes into the condition.
