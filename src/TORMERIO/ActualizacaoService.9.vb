@@ -532,7 +532,7 @@ Namespace LorroTix.TORMERIO
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 6, '12:35', '13:20');"
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 7, '13:25', '14:10');"
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 8, '14:10', '14:55');"
-                    TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 9, '15:05', '15:55');"
+                    TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 9, '15:05', '15:50');"
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 10, '15:50', '16:35');"
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 11, '16:50', '17:35');"
                     TextoComando += "INSERT INTO " & NomeTabela & " (FK_AnoLectivo, Tempo, HoraInicio, HoraTermo) VALUES (1, 12, '17:35', '18:20');"
