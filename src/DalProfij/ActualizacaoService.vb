@@ -2322,9 +2322,9 @@ Namespace LorroTix.DalProfij
                         "(FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal,DisciplinaActiva) " & _
                         "VALUES (" & fkcurso & ", " & ordem & ", " & fkDisciplina & ", '" & categoria & "', '" & subCategoria & "', GETDATE(), " & _
                         "'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA', " & fkGrupoOpcaoDisciplinar & ", " & cargaHorariaTotal & ",1)"
-                ' The yearly rows are built only when this call reports a non-zero count for the
-                ' guarded insert.
-                If ExecuteNonQuery(Basico, query) = 0 Then Continue For
+                ' The yearly rows are built only when this call reports a positive count for the
+                ' guarded insert. A skipped insert gives -1.
+                If ExecuteNonQuery(Basico, query) <= 0 Then Continue For
 
                 'Vai buscar o id da matriz curricular criada
                 query = "SELECT MAX(PK_MatrizCurricular) FROM C_MatrizCurricular"
@@ -2393,7 +2393,7 @@ Namespace LorroTix.DalProfij
                     "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal,DisciplinaActiva) " & _
                     "VALUES (" & fkcurso & ", " & ordem & ", " & fkDisciplina & ", '" & categoria & "', '" & subCategoria & "', GETDATE(), " & _
                     "'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA', " & fkGrupoOpcaoDisciplinar & ", " & cargaHorariaTotal & ",1)"
-            If ExecuteNonQuery(Basico, query) = 0 Then Exit Sub
+            If ExecuteNonQuery(Basico, query) <= 0 Then Exit Sub
             ' The new row's key is taken as the highest PK_MatrizCurricular of this course. This
             ' names the row just inserted only while no other row for the same course is added in
             ' between.
@@ -2460,7 +2460,7 @@ Namespace LorroTix.DalProfij
                     "INSERT INTO C_MatrizCurricular (FK_Curso, Ordem, FK_Disciplina, Categoria, SubCategoria, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy, FK_GrupoOpcaoDisciplinar, CargaHorariaTotal,DisciplinaActiva) " & _
                     "VALUES (" & fkcurso & ", " & ordem & ", " & fkDisciplina & ", '" & categoria & "', '" & subCategoria & "', GETDATE(), " & _
                     "'INOVAR-TRUNCATURA', GETDATE(), 'INOVAR-TRUNCATURA', " & fkGrupoOpcaoDisciplinar & ", " & cargaHorariaTotal & ",1)"
-            If ExecuteNonQuery(Basico, query) = 0 Then Exit Sub
+            If ExecuteNonQuery(Basico, query) <= 0 Then Exit Sub
             ' As in the non-official variant, this reads the highest key of the whole table. It
             ' relies on no other insert into C_MatrizCurricular happening between the insert and
             ' this read.
