@@ -31,7 +31,7 @@ Public Class Habilitacao1CicloSecundarioDisciplinaCollection
             For Each where As Where In Me.wheres
                 Dim remove As Boolean = False
                 ' The property is looked up by the where's ColumnName, so that name has to match a
-                ' property name of this class, including its capitalization.
+                ' property name of this class, ignoring its capitalization.
                 Dim pi As System.Reflection.PropertyInfo = item.GetType.GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(item, Nothing)

@@ -35,8 +35,8 @@ Public Partial Class Habilitacoes3CicloNotaCollection
                 Dim zApagar As Boolean = False
                 'Get a propertyinfo with the right name.
                 Dim pi As System.Reflection.PropertyInfo = Item.GetType.GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
-                ' ColumnName must be a public property name with exact case. Fk_Disciplina is
-                ' found, while the column spelling FK_Disciplina finds no property.
+                ' ColumnName must be a public property name, in any case, so the column spelling
+                ' FK_Disciplina also finds Fk_Disciplina.
                 If pi.CanRead Then
                     Dim Val As Object = pi.GetValue(Item, Nothing)
 

@@ -11,7 +11,7 @@ Namespace LorroTix.TORMERIO
         ''' <summary>
         ''' Works like the TransferenciaAlunoCollection filter. It walks backwards, applies only
         ''' Equals conditions, and each where's ColumnName must name a readable property of
-        ''' Utilizador with matching case.
+        ''' Utilizador, in any case.
         ''' </summary>
         Public Function Filter() As UtilizadorCollection
             For i As Integer = Me.Count - 1 To 0 Step -1
