@@ -27,6 +27,12 @@ Namespace LorroTix.Tests
                 Dim before = server.Statements().Count
                 Assert.Empty(service.Actualiza(7, New Date(2013, 7, 19)))
                 Assert.DoesNotContain(server.Statements().Skip(before), Function(s) s.Text.Contains("D_SAE") OrElse s.Text.Contains("INSERT INTO D_Versao"))
+
+                ' The first step adds the missing school years under the keys that later steps use.
+                before = server.Statements().Count
+                Assert.Empty(service.Actualiza(7, service.Datas(0)))
+                Dim ano = server.Statements().Skip(before).Single(Function(s) s.Text.Contains("INSERT INTO D_NomeAnoEscolar") AndAlso s.Params.ContainsValue("Sem Ano"))
+                Assert.Equal("SET IDENTITY_INSERT D_NomeAnoEscolar ON; INSERT INTO D_NomeAnoEscolar (PK_NomeAnoEscolar, Designacao, OrdemNoNivel, FK_NivelEnsino) VALUES (17, @Descricao, 1, 7); SET IDENTITY_INSERT D_NomeAnoEscolar OFF", ano.Text)
             End Using
         End Sub
 

@@ -77,6 +77,20 @@ Namespace LorroTix.Tests
         End Sub
 
         <Fact>
+        Public Sub MisiSubjectsOfTheYearAreReadFromInovarAndUpdatedOnApps()
+            Using server As New SqlServerStandIn()
+                UseRegular(server, BdItem.Apps, BdItem.Inovar)
+                Dim up As IUpdateBD = New Regular_2012505()
+                up.Run(7)
+                Dim sent = server.Statements()
+                ' Classes live in Inovar; Apps holds only D_DisciplinaTurmaMISI, so no Apps statement joins them.
+                Assert.Contains(sent, Function(s) s.Database = "Inovar" AndAlso s.Text.StartsWith("SELECT PK_Turma FROM M_Turma WHERE AnoLectivo = 2026"))
+                Assert.DoesNotContain(sent, Function(s) s.Database = "Apps" AndAlso s.Text.Contains("M_Turma"))
+                Assert.Equal("2012.505", sent.Last().Params("@versao"))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub SecondaryCourseGetsItsMatrixAndYearlyDistribution()
             Using server As New SqlServerStandIn()
                 UseRegular(server, BdItem.Inovar, BdItem.Escola)
