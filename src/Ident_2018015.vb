@@ -49,10 +49,6 @@ Friend Class Ident_2018015
             jatinha = dbConn.TableExists("D_OrganizacaoPeriodo")
 
             dbConn.CreateTableIfNotExists(Of OrganizacaoPeriodo)() ' Apenas para o caso de estar a ser criada pela primeira vez
-            If Not jatinha Then
-                ' Runs only when the table was created by this step.
-                dbConn.ExecuteSql("DBCC CHECKIDENT ('D_OrganizacaoPeriodo', reseed,100)")
-            End If
         End Using
 
         ' Templates keep Id = 0 and are DeepCloned per year, so saving a clone never alters them.
@@ -133,6 +129,8 @@ Friend Class Ident_2018015
         ' row not derived from D_AnoLectivo is lost.
         SQL.X(BdItem.Ident, "truncate table D_Organizacao;")
         SQL.X(BdItem.Ident, "truncate table D_OrganizacaoPeriodo;")
+        ' TRUNCATE restarts the identity at its seed, so a table created by this step is reseeded
+        ' only after it.
         If Not jatinha Then
             SQL.X(BdItem.Ident, "DBCC CHECKIDENT ('D_OrganizacaoPeriodo', reseed,100)")
         End If
