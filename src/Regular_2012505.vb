@@ -67,16 +67,12 @@ Namespace LorroTix
             Try
                 ' Class and matrix ids are read from the Inovar database and inlined as literal
                 ' lists, since the updates run on Apps.
-                Dim turmasAno As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
-                        "SELECT PK_Turma FROM M_Turma WHERE AnoLectivo = " & AnoLetivo, SQL.EmptyParam).
-                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_Turma", 0)).Where(Function(id) id > 0).ToList()
-                Dim turmasCef As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
-                        "SELECT PK_Turma FROM M_Turma WHERE AnoLectivo = " & AnoLetivo &
-                        " AND FK_Ano IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 47)", SQL.EmptyParam).
-                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_Turma", 0)).Where(Function(id) id > 0).ToList()
+                Dim turmas As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
+                        "SELECT PK_Turma, FK_Ano FROM M_Turma WHERE AnoLectivo = " & AnoLetivo, SQL.EmptyParam)
+                Dim turmasAno As List(Of Integer) = turmas.Distinct("PK_Turma")
+                Dim turmasCef As List(Of Integer) = turmas.Select("FK_Ano IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 47)").Distinct("PK_Turma")
                 Dim matrizesTec As List(Of Integer) = SQL.Q(InovarMais.Core.Shared.BdItem.Inovar,
-                        "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE Categoria LIKE 'Tecnol%gica'", SQL.EmptyParam).
-                        Rows.Cast(Of DataRow)().Select(Function(r) r.Try("PK_MatrizCurricular", 0)).Where(Function(id) id > 0).ToList()
+                        "SELECT PK_MatrizCurricular FROM C_MatrizCurricular WHERE Categoria LIKE 'Tecnol%gica'", SQL.EmptyParam).Distinct("PK_MatrizCurricular")
 
                 ' Must run before the "{}" update below. That update takes every row still at
                 ' "--", so reversing the order would leave no CEF rows to fill.
