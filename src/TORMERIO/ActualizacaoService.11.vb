@@ -245,6 +245,8 @@ Partial Friend Class ActualizacaoService
         Dim sql As String = ""
         Dim idEscola As Integer = 0
         Dim idAgrupamentoPai As Integer = 0
+        ' The group found for each year here is the one whose slots the second loop copies.
+        Dim agrupamentoPaiDoAno As New Dictionary(Of Integer, Integer)
 
         '---------------------------------
         ' Criar Tempos Lectivos em PAI
@@ -262,6 +264,7 @@ Partial Friend Class ActualizacaoService
 
             If Not dsAgrupamento.Tables(0).Rows.Count = 0 Then
                 idAgrupamentoPai = CInt(dsAgrupamento.Tables(0).Rows(0).Item(0))
+                agrupamentoPaiDoAno(idAnoLetivo) = idAgrupamentoPai
 
                 Dim sql3 As String = "UPDATE D_AnoLectivoTempoLectivo SET FK_EscolaAgrupamento = " & idAgrupamentoPai & " WHERE (FK_AnoLectivo = " & idAnoLetivo & ")"
                 ExecuteSQL(SubsonicProviderHelpers.Ident, sql3, 0)
@@ -271,9 +274,7 @@ Partial Friend Class ActualizacaoService
         For Each dtDadosAno As DataRow In dsAnosLectivos.Tables(0).Rows
             Dim idAnoLetivo As Integer = CInt(dtDadosAno.Item("PK_AnoLectivo"))
             idEscola = CInt(dtDadosAno.Item("FK_Escola"))
-            Dim dsPai As DataSet = GetDataSet(SubsonicProviderHelpers.Ident, "SELECT PK_EscolaAgrupamento FROM D_EscolasAgrupamento WHERE (FK_EscolaSede = " & idEscola & ")")
-            If dsPai.Tables(0).Rows.Count = 0 Then Continue For
-            idAgrupamentoPai = CInt(dsPai.Tables(0).Rows(0).Item(0))
+            If Not agrupamentoPaiDoAno.TryGetValue(idAnoLetivo, idAgrupamentoPai) Then Continue For
 
             ' For each group with no seat school (FK_EscolaSede = 0), the tagged slots of each
             ' year are copied.
