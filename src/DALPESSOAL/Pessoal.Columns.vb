@@ -1,7 +1,7 @@
 Namespace LorroTix.DALPESSOAL
     Partial Public Class Pessoal
         ''' <summary>
-        ''' The column names of the Pessoal table, in the order of its schema (Pessoal.2.vb).
+        ''' The column names of the Pessoal table, in the order of its schema (Pessoal.GetTableSchema.vb).
         ''' </summary>
         Partial Public Structure Columns
             Public Shared Pk_Pessoal As String = "PK_Pessoal"
