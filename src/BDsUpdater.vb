@@ -89,7 +89,7 @@ Public Class BDsUpdater
     ''' </summary>
     Private Function RunOldUpdates(versaoBD As Integer, forcar As Boolean) As Boolean
         Dim epo_erros As New List(Of String)
-        Dim epo_new As New List(Of Date)
+        Dim epo_datas As New List(Of Date)
 
         Dim epo_act_EB As DalEnsinoBasico.ActualizacaoService = Nothing
         Dim epo_act_Ident As TormeRio.ActualizacaoService = Nothing
@@ -107,13 +107,13 @@ Public Class BDsUpdater
             epo_act_caderneta = New DalCaderneta.ActualizacaoService
             epo_act_profij = New DalProfij.ActualizacaoService
 
-            epo_new.AddRange(epo_act_EB.Datas)
-            epo_new.AddRange(epo_act_caderneta.Datas)
-            epo_new.AddRange(epo_act_profij.Datas)
+            epo_datas.AddRange(epo_act_EB.Datas)
+            epo_datas.AddRange(epo_act_caderneta.Datas)
+            epo_datas.AddRange(epo_act_profij.Datas)
 
             ' The three EnsinoBasico services are counted together. Exceeding any limit fails the
             ' run before a single old update is applied.
-            If epo_new.Count > 315 Then
+            If epo_datas.Count > 315 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.EnsinoBasico)
                 Return False
             End If
@@ -121,8 +121,8 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.Identidade) Then
             epo_act_Ident = New TormeRio.ActualizacaoService
-            epo_new.AddRange(epo_act_Ident.Datas)
-            ' This checks the service's own list, because epo_new already holds the dates of other
+            epo_datas.AddRange(epo_act_Ident.Datas)
+            ' This checks the service's own list, because epo_datas already holds the dates of other
             ' databases.
             If epo_act_Ident.Datas.Count > 106 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.Identidade)
@@ -132,7 +132,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.Imagens) Then
             epo_act_imagens = New DalImagens.ActualizacaoService
-            epo_new.AddRange(epo_act_imagens.Datas)
+            epo_datas.AddRange(epo_act_imagens.Datas)
             If epo_act_imagens.Datas.Count > 27 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.Imagens)
                 Return False
@@ -141,7 +141,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.MISI) Then
             epo_act_emis = New DALMISI.ActualizacaoService
-            epo_new.AddRange(epo_act_emis.Datas)
+            epo_datas.AddRange(epo_act_emis.Datas)
             If epo_act_emis.Datas.Count > 46 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.MISI)
                 Return False
@@ -150,7 +150,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.EducacaoAdultos) Then
             epo_act_eda = New DalEducacaoFormacaoAdultos.ActualizacaoService
-            epo_new.AddRange(epo_act_eda.Datas)
+            epo_datas.AddRange(epo_act_eda.Datas)
             If epo_act_eda.Datas.Count > 57 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.EducacaoAdultos)
                 Return False
@@ -159,7 +159,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.Formacoes) Then
             epo_act_formacao = New DalFormacoes.ActualizacaoService
-            epo_new.AddRange(epo_act_formacao.Datas)
+            epo_datas.AddRange(epo_act_formacao.Datas)
             If epo_act_formacao.Datas.Count > 5 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.Formacoes)
                 Return False
@@ -168,7 +168,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.Pessoal) Then
             epo_act_pessoal = New DalPessoal.ActualizacoesService(forcar)
-            epo_new.AddRange(epo_act_pessoal.Datas)
+            epo_datas.AddRange(epo_act_pessoal.Datas)
             If epo_act_pessoal.Datas.Count > 116 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.Pessoal)
                 Return False
@@ -177,7 +177,7 @@ Public Class BDsUpdater
 
         If _myBds.Contains(Core.Shared.BdItem.GALLEREX) Then
             epo_act_se = New DALSASE.ActualizacaoService
-            epo_new.AddRange(epo_act_se.Datas)
+            epo_datas.AddRange(epo_act_se.Datas)
             If epo_act_se.Datas.Count > 102 Then
                 Aux_VersaoAdicionadaNumFicheiroAntigo(Core.Shared.BdItem.GALLEREX)
                 Return False
@@ -186,7 +186,7 @@ Public Class BDsUpdater
 
         ' Distinct merges a date shared by several services. Each date is run on every listed
         ' database before the next date starts.
-        For Each epo_data As Date In epo_new.Distinct.OrderBy(Function(x) x)
+        For Each epo_data As Date In epo_datas.Distinct.OrderBy(Function(x) x)
             '-> Identidade
             If _myBds.Contains(Core.Shared.BdItem.Identidade) Then epo_erros.AddRange(epo_act_Ident.Actualiza(_pkEscola, epo_data))
             ' Checks run between databases, so an error stops the remaining databases for that
