@@ -214,7 +214,7 @@ Public Class DBHelper
 
         Dim strShrinckDatabase = "SELECT TYPE_DESC, name , cast(size/128.0 as int) AS CurrentSizeMB, cast(size/128.0 - CAST(FILEPROPERTY(name, 'SpaceUsed') AS INT)/128.0 as int) AS FreeSpaceMB FROM sys.database_files;"
         Dim dtSizeDatabase = Core.SQL.Q(bdItem, strShrinckDatabase)
-        Dim percentString = 0.888
+        Dim shrinkFactor = 0.888
         Const minTargetValue = 10
         Dim targetSizeMBData = 0
         For Each row As DataRow In dtSizeDatabase.Rows
@@ -229,7 +229,7 @@ Public Class DBHelper
             ' Files of 10 MB or less are not shrunk.
             While currentTotalSizeMB > minTargetValue
                 ' Each pass aims at 88.8% of the last size, e.g. 2000 gives 1776, then 1577.
-                currentTotalSizeMB = currentTotalSizeMB * percentString
+                currentTotalSizeMB = currentTotalSizeMB * shrinkFactor
                 If currentTotalSizeMB < targetSpace Then Exit While 'If the target is smaller than the current space used, quit
                 Try
                     SQL.X_NoTrans(bdItem, "DBCC SHRINKFILE (@name, @targetSize);", 0, New List(Of SqlClient.SqlParameter) From {Core.SQL.Parameter("name", name), Core.SQL.Parameter("targetSize", currentTotalSizeMB)})
