@@ -30,7 +30,7 @@ Public Class UniaoFreguesiasMisi
             Return Nothing
         End If
         Dim Cod_Freguesia As String = ""
-        Dim cwg As String = ""
+        Dim NomeFreguesia As String = ""
         Dim DesignacaoSimplificada As String = ""
         Dim Observacoes As String = ""
         Try
@@ -38,7 +38,7 @@ Public Class UniaoFreguesiasMisi
                 Cod_Freguesia = Trim(Replace(Replace(Campos(0), vbLf, ""), vbCr, ""))
             End If
             If Campos.Length >= 2 Then
-                cwg = Trim(Replace(Replace(Campos(1), vbLf, ""), vbCr, ""))
+                NomeFreguesia = Trim(Replace(Replace(Campos(1), vbLf, ""), vbCr, ""))
             End If
             If Campos.Length >= 3 Then
                 DesignacaoSimplificada = Trim(Replace(Replace(Campos(2), vbLf, ""), vbCr, ""))
@@ -57,7 +57,7 @@ Public Class UniaoFreguesiasMisi
         End Try
         Dim F As New UniaoDeFreguesiasUpdate.Freguesia With {
                 .Cod_Freguesia = Cod_Freguesia,
-                .cwg = cwg,
+                .cwg = NomeFreguesia,
                 .DesignacaoSimplificada = DesignacaoSimplificada,
                 .Observacoes = Observacoes
                 }
