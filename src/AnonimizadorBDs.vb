@@ -97,8 +97,8 @@ Public Class AnonimizadorBDs
     Private Function CriaActualizaSPs(bd As [Shared].BdItem) As Boolean
         Dim ok As Boolean = True
         Try
-            Dim fucoesUtilidades = EmbededResourceLoader.LoadEmbeddedText("anon_funcoes.sql", System.Text.Encoding.ASCII)
-            ok = CriaFuncoesSQL(bd, fucoesUtilidades)
+            Dim funcoesUtilidades = EmbededResourceLoader.LoadEmbeddedText("anon_funcoes.sql", System.Text.Encoding.ASCII)
+            ok = CriaFuncoesSQL(bd, funcoesUtilidades)
             If Not ok Then
                 _Erro &= DaErroFormatado(bd, "Não foi possível criar as funções de auxílio à anonimização")
                 Return ok
