@@ -18,11 +18,11 @@ Namespace LorroTix
         Friend Shared Function LoadEmbeddedText(resourceName As String, resourceEncoding As System.Text.Encoding) As String
             ' Manifest names carry this prefix. For example, "Escolas20112012.csv" is looked up as
             ' "LorroTix.Escolas20112012.csv".
-            Dim str As String = "LorroTix."
+            Dim prefix As String = "LorroTix."
             ' Resources are read from the immediate caller's assembly. Through the one-argument
             ' overload, that is this assembly.
             Dim _assembly As Reflection.Assembly = Reflection.Assembly.GetCallingAssembly()
-            Using stream As IO.Stream = _assembly.GetManifestResourceStream(str & resourceName)
+            Using stream As IO.Stream = _assembly.GetManifestResourceStream(prefix & resourceName)
                 ' A missing resource returns "" instead of throwing.
                 If stream Is Nothing Then
                     Return ""
