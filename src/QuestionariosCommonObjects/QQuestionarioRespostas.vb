@@ -114,11 +114,11 @@ Public Class QQuestionarioRespostas
 
     Private Sub AddToHistorico(idPergunta As String, pergunta As String, accao As QHistoricoAccao)
         ' One history entry per question; later actions are appended to it.
-        Dim pergunt = Historico.FirstOrDefault(Function(x) x.IDPergunta = idPergunta)
-        If pergunt Is Nothing Then
+        Dim historicoPergunta = Historico.FirstOrDefault(Function(x) x.IDPergunta = idPergunta)
+        If historicoPergunta Is Nothing Then
             Historico.Add(New QHistoricoPergunta(idPergunta, pergunta, accao))
         Else
-            pergunt.Accoes.Add(accao)
+            historicoPergunta.Accoes.Add(accao)
         End If
     End Sub
 

@@ -29,10 +29,10 @@ Namespace LorroTix.QuestionariosCommonObjects
             End If
 
             'Get new seccao or add new seccao on current questionario
-            Dim seccaoErrorCorrected = Me.Seccoes.FirstOrDefault(Function(x) x.Nome = seccaoPergunta.Nome)
-            If seccaoErrorCorrected Is Nothing Then seccaoErrorCorrected = Me.AddSeccao(pergunta.Seccao, seccaoPergunta.Ordem)
-            seccaoErrorCorrected.Ordem = seccaoPergunta.Ordem
-            seccaoErrorCorrected.AddPergunta(pergunta, updateOrdem)
+            Dim seccaoDestino = Me.Seccoes.FirstOrDefault(Function(x) x.Nome = seccaoPergunta.Nome)
+            If seccaoDestino Is Nothing Then seccaoDestino = Me.AddSeccao(pergunta.Seccao, seccaoPergunta.Ordem)
+            seccaoDestino.Ordem = seccaoPergunta.Ordem
+            seccaoDestino.AddPergunta(pergunta, updateOrdem)
             Return True
         End Function
 
