@@ -174,10 +174,9 @@ Namespace LorroTix.QuestionariosCommonObjects
         End Function
 
         Public Function GetPerguntas() As List(Of QPergunta)
-            Dim list = (From s In Me.Seccoes.OrderBy(Function(x) x.Ordem)
+            Return (From s In Me.Seccoes.OrderBy(Function(x) x.Ordem)
                         From p In s.Perguntas.OrderBy(Function(x) x.Ordem)
                         Select p).ToList
-            Return list
         End Function
 
 
