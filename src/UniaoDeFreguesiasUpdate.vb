@@ -10,7 +10,7 @@ Public Class UniaoDeFreguesiasUpdate
     Public Class Freguesia
         Property Cod_Freguesia As String
         ''' <summary>The name as written (Freguesia column).</summary>
-        Property cwg As String
+        Property NomeFreguesia As String
         ''' <summary>The name without accents (FreguesiaAscii column).</summary>
         Property DesignacaoSimplificada As String
         Property Observacoes As String
@@ -27,7 +27,7 @@ Public Class UniaoDeFreguesiasUpdate
             SQL.X(BDItem, "IF EXISTS (SELECT 1 FROM Freguesias_MISI WHERE CodFreg = @CodFreg) " &
                   "UPDATE Freguesias_MISI SET Freguesia = @Freguesia, FreguesiaAscii = @FreguesiaAscii, Observacoes = @Observacoes WHERE CodFreg = @CodFreg " &
                   "ELSE INSERT INTO Freguesias_MISI (CodFreg, Freguesia, FreguesiaAscii, Observacoes) VALUES (@CodFreg, @Freguesia, @FreguesiaAscii, @Observacoes)",
-                  SQL.Parameter("CodFreg", f.Cod_Freguesia), SQL.Parameter("Freguesia", f.cwg), SQL.Parameter("FreguesiaAscii", f.DesignacaoSimplificada), SQL.Parameter("Observacoes", f.Observacoes))
+                  SQL.Parameter("CodFreg", f.Cod_Freguesia), SQL.Parameter("Freguesia", f.NomeFreguesia), SQL.Parameter("FreguesiaAscii", f.DesignacaoSimplificada), SQL.Parameter("Observacoes", f.Observacoes))
         Next
     End Sub
 End Class

@@ -57,7 +57,7 @@ Public Class UniaoFreguesiasMisi
         End Try
         Dim F As New UniaoDeFreguesiasUpdate.Freguesia With {
                 .Cod_Freguesia = Cod_Freguesia,
-                .cwg = NomeFreguesia,
+                .NomeFreguesia = NomeFreguesia,
                 .DesignacaoSimplificada = DesignacaoSimplificada,
                 .Observacoes = Observacoes
                 }
