@@ -335,7 +335,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.Fk_PessoalNovoRegisto, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_PessoalNovoRegisto, 0)
                 End If
             End If
         End Set
@@ -364,7 +364,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.Fk_PessoalAtualizado, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_PessoalAtualizado, 0)
                 End If
             End If
         End Set
@@ -425,7 +425,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.PedidoSucesso, DirectCast(False, Boolean))
+                    SetColumnValue(Columns.PedidoSucesso, False)
                 End If
             End If
         End Set
@@ -489,7 +489,7 @@ Public Class D_TransferenciaDocenteIGEFE
                 ' date that is already set is kept.
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.CreatedOn, DirectCast(New Date(1900, 1, 1), Date))
+                    SetColumnValue(Columns.CreatedOn, New Date(1900, 1, 1))
                 End If
             End If
         End Set
@@ -528,7 +528,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.ModifiedOn, DirectCast(New Date(1900, 1, 1), Date))
+                    SetColumnValue(Columns.ModifiedOn, New Date(1900, 1, 1))
                 End If
             End If
         End Set
@@ -567,7 +567,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.DeletedOn, DirectCast(New Date(1900, 1, 1), Date))
+                    SetColumnValue(Columns.DeletedOn, New Date(1900, 1, 1))
                 End If
             End If
         End Set
@@ -606,7 +606,7 @@ Public Class D_TransferenciaDocenteIGEFE
             Else
                 If value And Not current.HasValue Then
                     'Provide some default by type
-                    SetColumnValue(Columns.Fk_PessoalNovoExtra, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_PessoalNovoExtra, 0)
                 End If
             End If
         End Set

@@ -796,7 +796,7 @@ Public Class FicheiroADMValoresLog
                 ' is given 0.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Fk_Escola, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_Escola, 0)
                 End If
             End If
         End Set
@@ -838,7 +838,7 @@ Public Class FicheiroADMValoresLog
                 ' Only a NULL Ano is changed, to 0; an existing value stays as it is.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Ano, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Ano, 0)
                 End If
             End If
         End Set
@@ -880,7 +880,7 @@ Public Class FicheiroADMValoresLog
                 ' did while NULL.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Mes, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Mes, 0)
                 End If
             End If
         End Set
@@ -921,7 +921,7 @@ Public Class FicheiroADMValoresLog
                 ' Only a NULL column is set to 0; an existing reference value is kept.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Fk_FicheiroADM, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_FicheiroADM, 0)
                 End If
             End If
         End Set
@@ -962,7 +962,7 @@ Public Class FicheiroADMValoresLog
                 ' Only a NULL column is set to 0; an existing value is kept.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Fk_FicheiroADMValores, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_FicheiroADMValores, 0)
                 End If
             End If
         End Set
@@ -1002,7 +1002,7 @@ Public Class FicheiroADMValoresLog
                 
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Fk_Vencimento, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_Vencimento, 0)
                 End If
             End If
         End Set
@@ -1042,7 +1042,7 @@ Public Class FicheiroADMValoresLog
                 
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.Fk_Pessoal, DirectCast(0, Integer))
+                    SetColumnValue(Columns.Fk_Pessoal, 0)
                 End If
             End If
         End Set
@@ -1092,7 +1092,7 @@ Public Class FicheiroADMValoresLog
                 
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.NumeroProcesso, DirectCast(0, Integer))
+                    SetColumnValue(Columns.NumeroProcesso, 0)
                 End If
             End If
         End Set
@@ -1183,7 +1183,7 @@ Public Class FicheiroADMValoresLog
                 ' Only a NULL column becomes 0; an existing type code is kept.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.TipoMovimentoInicial, DirectCast(0, Integer))
+                    SetColumnValue(Columns.TipoMovimentoInicial, 0)
                 End If
             End If
         End Set
@@ -1232,7 +1232,7 @@ Public Class FicheiroADMValoresLog
                 
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.TipoTransferenciaInicial, DirectCast(0, Integer))
+                    SetColumnValue(Columns.TipoTransferenciaInicial, 0)
                 End If
             End If
         End Set
@@ -1652,7 +1652,7 @@ Public Class FicheiroADMValoresLog
                 ' Only a NULL TipoMovimento becomes 0; an existing value is kept.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.TipoMovimento, DirectCast(0, Integer))
+                    SetColumnValue(Columns.TipoMovimento, 0)
                 End If
             End If
         End Set
@@ -1701,7 +1701,7 @@ Public Class FicheiroADMValoresLog
                 
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.TipoTransferencia, DirectCast(0, Integer))
+                    SetColumnValue(Columns.TipoTransferencia, 0)
                 End If
             End If
         End Set
@@ -2112,7 +2112,7 @@ Public Class FicheiroADMValoresLog
                 ' before, but CreatedOnHasValue becomes True.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.CreatedOn, DirectCast(new DateTime(1900, 1, 1), DateTime))
+                    SetColumnValue(Columns.CreatedOn, new DateTime(1900, 1, 1))
                 End If
             End If
         End Set
@@ -2164,7 +2164,7 @@ Public Class FicheiroADMValoresLog
                 ' for NULL.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.ModifiedOn, DirectCast(new DateTime(1900, 1, 1), DateTime))
+                    SetColumnValue(Columns.ModifiedOn, new DateTime(1900, 1, 1))
                 End If
             End If
         End Set
@@ -2217,7 +2217,7 @@ Public Class FicheiroADMValoresLog
                 ' column is no longer NULL.
                 If value And original Is Nothing Then
                     'if it was null, now it has a value
-                    SetColumnValue(Columns.DeletedOn, DirectCast(new DateTime(1900, 1, 1), DateTime))
+                    SetColumnValue(Columns.DeletedOn, new DateTime(1900, 1, 1))
                 End If
             End If
         End Set

@@ -854,7 +854,7 @@ Public Class Habilitacoes3Ciclo
                 ' Turning this on for a NULL column stores the same 1900-01-01 the getter already
                 ' returns for NULL. DataDiploma reads identically before and after, even though
                 ' the row now holds a real value.
-                SetColumnValue(Columns.DataDiploma, DirectCast(New DateTime(1900, 1, 1), DateTime))
+                SetColumnValue(Columns.DataDiploma, New DateTime(1900, 1, 1))
             End If
         End Set
     End Property
@@ -883,7 +883,7 @@ Public Class Habilitacoes3Ciclo
             If (Not value) Then
                 SetColumnValue(Columns.CreatedOn, Nothing)
             ElseIf value And Not exisitingVal.HasValue Then
-                SetColumnValue(Columns.CreatedOn, DirectCast(New DateTime(1900, 1, 1), DateTime))
+                SetColumnValue(Columns.CreatedOn, New DateTime(1900, 1, 1))
             End If
         End Set
     End Property
@@ -922,7 +922,7 @@ Public Class Habilitacoes3Ciclo
             If (Not value) Then
                 SetColumnValue(Columns.ModifiedOn, Nothing)
             ElseIf value And Not exisitingVal.HasValue Then
-                SetColumnValue(Columns.ModifiedOn, DirectCast(New DateTime(1900, 1, 1), DateTime))
+                SetColumnValue(Columns.ModifiedOn, New DateTime(1900, 1, 1))
             End If
         End Set
     End Property
