@@ -385,14 +385,14 @@ Namespace LorroTix.TORMERIO
         ''' version is recorded only after the step returns normally and logs no error. Any exception is
         ''' caught and logged rather than rethrown.
         ''' </summary>
-        Private Sub Actualiza(ByVal address As Action(Of String), ByVal versao As String)
+        Private Sub Actualiza(ByVal passo As Action(Of String), ByVal versao As String)
             Try
                 ' Checking first makes repeated calls with the same date harmless. A recorded
                 ' version is never applied twice through this path.
                 If VerificaVersaoJaExiste(versao) Then Exit Sub
                 ' The step receives its own version label as its argument.
                 Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
-                address(versao)
+                passo(versao)
 
                 ' Recording after the step means a step that throws, or logs an error it caught,
                 ' leaves its version unrecorded, so the next call with that date tries it again.
