@@ -303,15 +303,15 @@ Namespace LorroTix.DataAcessFactorys
             Dim cfgDiversos As New ConfiguracaoDiversos(1)
 
             For Each aluno In fullList
-                Dim tk As Boolean = False
+                Dim isento As Boolean = False
                 If cfgDiversos.SumariosPorArea Then
-                    tk = aluno.Terminou
+                    isento = aluno.Terminou
                 Else
-                    tk = aluno.Terminou OrElse aluno.Avaliacao.Cerificado
+                    isento = aluno.Terminou OrElse aluno.Avaliacao.Cerificado
                 End If
 
                 'SE JÁ TERMINOU NÃO FAZ NADA
-                If tk Then Continue For
+                If isento Then Continue For
 
                 ' Only enrolments in progress are updated. Suspended or cancelled students keep
                 ' their absence unchanged.

@@ -44,14 +44,14 @@ Public Class LogAvaliacoesSecundarioFactory
     End Sub
 
     Public Shared Sub Save(ByVal user As String, ByVal log As String, ByVal tipo As String)
-        Dim country As New LogAvaliacoesSecundario
-        country.CreatedBy = user
-        country.TipoLog = tipo
+        Dim logAvaliacao As New LogAvaliacoesSecundario
+        logAvaliacao.CreatedBy = user
+        logAvaliacao.TipoLog = tipo
         ' Uses local server time.
-        country.CreatedOn = Now()
-        country.LogValue = log
+        logAvaliacao.CreatedOn = Now()
+        logAvaliacao.LogValue = log
 
-        Save(country)
+        Save(logAvaliacao)
 
     End Sub
 

@@ -32,9 +32,9 @@ Partial Public Class OrganizacaoFactory
 
     Public Shared Function GetTotalAulasFaltasPorPeriodo(ByVal IdOrg As Integer) As Boolean
         Using db As IDbConnection = DBFactory.OpenDbConnection()
-            Dim review As Boolean = db.GetScalar(Of Organizacao, Boolean)(Function(x) x.PDAPorAno, Function(f) f.Id = IdOrg)
+            Dim pdaPorAno As Boolean = db.GetScalar(Of Organizacao, Boolean)(Function(x) x.PDAPorAno, Function(f) f.Id = IdOrg)
             ' The result is the negation of PDAPorAno.
-            Return Not review
+            Return Not pdaPorAno
         End Using
     End Function
 
