@@ -109,7 +109,7 @@ Friend Class Ident_2016016
                 ' match.
                 If processado.Contains(aluno) Then Continue For
 
-                Dim drss As DataRow() = dtEncarregados.Select(TORMERIO.EncarregadoEducacao.Columns.Pk_EncarregadoEducacao & " = " & encarregado)
+                Dim drsEncarregado As DataRow() = dtEncarregados.Select(TORMERIO.EncarregadoEducacao.Columns.Pk_EncarregadoEducacao & " = " & encarregado)
 
                 Dim residencia As String = ""
                 Dim codigopostal4 As String = ""
@@ -118,25 +118,25 @@ Friend Class Ident_2016016
 
                 ' Only a found guardian marks the student as done. If the guardian is missing, an
                 ' older enrolment with another guardian can still be tried.
-                If drss.Length > 0 Then
+                If drsEncarregado.Length > 0 Then
 
                     processado.Add(aluno)
 
-                    residencia = drss.First().Try(TORMERIO.EncarregadoEducacao.Columns.Residencia)
+                    residencia = drsEncarregado.First().Try(TORMERIO.EncarregadoEducacao.Columns.Residencia)
 
-                    Dim codigoPostal As Integer = drss.First().Try(TORMERIO.EncarregadoEducacao.Columns.Fk_CodigoPostal, 0)
+                    Dim codigoPostal As Integer = drsEncarregado.First().Try(TORMERIO.EncarregadoEducacao.Columns.Fk_CodigoPostal, 0)
 
-                    Dim zzz As DataRow() = dtCodigosPostais.Select(DALMISI.T_Codigos_Postai.Columns.Id & " = " & codigoPostal)
+                    Dim drsCodigoPostal As DataRow() = dtCodigosPostais.Select(DALMISI.T_Codigos_Postai.Columns.Id & " = " & codigoPostal)
 
-                    If zzz.Length > 0 Then
-                        codigopostal4 = zzz.First().Try(DALMISI.T_Codigos_Postai.Columns.Codigo)
-                        codigopostal3 = zzz.First().Try(DALMISI.T_Codigos_Postai.Columns.CP3)
-                        localidade = zzz.First().Try(DALMISI.T_Codigos_Postai.Columns.Localidade)
+                    If drsCodigoPostal.Length > 0 Then
+                        codigopostal4 = drsCodigoPostal.First().Try(DALMISI.T_Codigos_Postai.Columns.Codigo)
+                        codigopostal3 = drsCodigoPostal.First().Try(DALMISI.T_Codigos_Postai.Columns.CP3)
+                        localidade = drsCodigoPostal.First().Try(DALMISI.T_Codigos_Postai.Columns.Localidade)
                     End If
 
                     ' Tipo 1 fills the father fields and 2 the mother fields. Any other value adds
                     ' nothing, yet the student still counts as handled.
-                    Dim tipo As Integer = drss.First().Try(TORMERIO.EncarregadoEducacao.Columns.Tipo, 0)
+                    Dim tipo As Integer = drsEncarregado.First().Try(TORMERIO.EncarregadoEducacao.Columns.Tipo, 0)
 
                     Dim drs As DataRow() = dtAlunos.Select(TORMERIO.IdentAluno.Columns.Pk_IdentAluno & " = " & aluno)
 

@@ -37,11 +37,11 @@ Partial Friend Class Ident_2016025
         ' Three new flags are copied from the older columns, PodeJustificarFaltas, PodeConsultar
         ' and RecebeMenssagens, on every row. RecebeMenssagens is spelled as the stored column.
         ' MesmaInfoEEConsulta and MesmaInfoEEApp get no value here.
-        Dim job = "update U_RelacaoUtilizadorExternoAluno set JustificaFaltasConsulta = PodeJustificarFaltas; " &
+        Dim comando = "update U_RelacaoUtilizadorExternoAluno set JustificaFaltasConsulta = PodeJustificarFaltas; " &
             "update U_RelacaoUtilizadorExternoAluno set PodeConsultarConsulta = PodeConsultar; " &
             "update U_RelacaoUtilizadorExternoAluno set RecebeMensagensConsulta = RecebeMenssagens;"
 
-        SQL.X(bd, job, SQL.EmptyParam)
+        SQL.X(bd, comando, SQL.EmptyParam)
     End Sub
 
     Public Overrides Function Version() As String

@@ -29,15 +29,15 @@ Friend Class Ident_2017009
 
     Public Overrides Sub ChildRun(pkEscola As Integer)
 
-        Dim z As String = "SELECT distinct FK_Curso, FK_Disciplina, FK_TipoDisciplina FROM D_PlanificacaoConteudos WHERE FK_Ano >= 14 and FK_TipoDisciplina= 0"
-        Dim x As DataTable
-        x = SQL.Q(InovarMais.Core.Shared.BdItem.Escola, z, SQL.EmptyParam)
+        Dim sqlPlanificacao As String = "SELECT distinct FK_Curso, FK_Disciplina, FK_TipoDisciplina FROM D_PlanificacaoConteudos WHERE FK_Ano >= 14 and FK_TipoDisciplina= 0"
+        Dim dtPlanificacao As DataTable
+        dtPlanificacao = SQL.Q(InovarMais.Core.Shared.BdItem.Escola, sqlPlanificacao, SQL.EmptyParam)
         ' With nothing to fix, this also keeps BuildIN from receiving an empty course list.
-        If x.Rows.Count = 0 Then Exit Sub
+        If dtPlanificacao.Rows.Count = 0 Then Exit Sub
 
-        Dim listaDeCursos As List(Of Integer) = InovarMais.Core.Extensions.Data.DataTables.Distinct(x, "FK_Curso")
+        Dim listaDeCursos As List(Of Integer) = InovarMais.Core.Extensions.Data.DataTables.Distinct(dtPlanificacao, "FK_Curso")
 
-        Dim k As String = "select distinct Fk_TipoDisciplina, FK_Curso, FK_Disciplina " &
+        Dim sqlCorrespondencias As String = "select distinct Fk_TipoDisciplina, FK_Curso, FK_Disciplina " &
                           " from C_CorrespondenciaTipoDisciplinasSecundario " &
                           " inner join C_MatrizCurricular on Fk_MatrizCurricular = PK_MatrizCurricular " &
                           " where fk_curso in " & (BuildIN(listaDeCursos, ""))
@@ -45,34 +45,34 @@ Friend Class Ident_2017009
 
         ' The lookup runs against the Administrativa database, not Escola, and is filtered in
         ' memory below.
-        Dim yy As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Administrativa, k, SQL.EmptyParam)
+        Dim dtCorrespondencias As DataTable = SQL.Q(InovarMais.Core.Shared.BdItem.Administrativa, sqlCorrespondencias, SQL.EmptyParam)
 
         ' All updates collect into one batch sent by a single call.
-        Dim y As New Text.StringBuilder
+        Dim sbUpdates As New Text.StringBuilder
         ' The WHERE repeats FK_TipoDisciplina = 0 and Fk_ano >= 14, so rows already set are not
         ' overwritten. Course 5, subject 12 and type 3 give "set FK_TipoDisciplina=3 where
         ' Fk_curso = 5 and FK_Disciplina=12".
-        Dim Q As String = "Update D_PlanificacaoConteudos set FK_TipoDisciplina={0} where Fk_curso = {1} and FK_Disciplina={2} and Fk_ano >= 14  and FK_TipoDisciplina= 0;"
-        For Each ROW As DataRow In x.Rows
+        Dim modeloUpdate As String = "Update D_PlanificacaoConteudos set FK_TipoDisciplina={0} where Fk_curso = {1} and FK_Disciplina={2} and Fk_ano >= 14  and FK_TipoDisciplina= 0;"
+        For Each ROW As DataRow In dtPlanificacao.Rows
             Dim FkCurso As Integer
             Dim Fk_TipoDisciplina As Integer
             With ROW
                 FkCurso = .Try("Fk_curso", 0)
                 Dim FkDisciplia As Integer = .Try("Fk_Disciplina", 0)
 
-                Dim d As String = "Fk_curso = {0} and FK_Disciplina = {1}".FormatWith(FkCurso, FkDisciplia)
-                Dim vals() As DataRow = yy.Select(d)
+                Dim filtro As String = "Fk_curso = {0} and FK_Disciplina = {1}".FormatWith(FkCurso, FkDisciplia)
+                Dim vals() As DataRow = dtCorrespondencias.Select(filtro)
                 ' With no match, the plan rows stay at 0.
                 If vals.Length = 0 Then Continue For
 
                 ' When a course and subject map to several types, the first row returned wins.
                 Fk_TipoDisciplina = vals(0).Try("Fk_TipoDisciplina", 0)
-                y.AppendLine(Q.FormatWith(Fk_TipoDisciplina, FkCurso, FkDisciplia))
+                sbUpdates.AppendLine(modeloUpdate.FormatWith(Fk_TipoDisciplina, FkCurso, FkDisciplia))
             End With
         Next
 
         Dim SQLX As String
-        SQLX = y.ToString()
+        SQLX = sbUpdates.ToString()
 
         SQL.X(InovarMais.Core.Shared.BdItem.Escola, SQLX, SQL.EmptyParam)
     End Sub

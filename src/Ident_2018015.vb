@@ -41,12 +41,12 @@ Friend Class Ident_2018015
 
         Dim ormDbFactory = IdentDataConnection.DBFactory
 
-        Dim jatinha As Boolean
+        Dim tabelaPeriodosJaExistia As Boolean
 
         Using dbConn = ormDbFactory.OpenDbConnection
             dbConn.CreateTableIfNotExists(Of Organizacao)() ' Apenas para o caso de estar a ser criada pela primeira vez
             ' Checked before the create below, since afterwards the table always exists.
-            jatinha = dbConn.TableExists("D_OrganizacaoPeriodo")
+            tabelaPeriodosJaExistia = dbConn.TableExists("D_OrganizacaoPeriodo")
 
             dbConn.CreateTableIfNotExists(Of OrganizacaoPeriodo)() ' Apenas para o caso de estar a ser criada pela primeira vez
         End Using
@@ -131,7 +131,7 @@ Friend Class Ident_2018015
         SQL.X(BdItem.Ident, "truncate table D_OrganizacaoPeriodo;")
         ' TRUNCATE restarts the identity at its seed, so a table created by this step is reseeded
         ' only after it.
-        If Not jatinha Then
+        If Not tabelaPeriodosJaExistia Then
             SQL.X(BdItem.Ident, "DBCC CHECKIDENT ('D_OrganizacaoPeriodo', reseed,100)")
         End If
 
@@ -248,14 +248,14 @@ Friend Class Ident_2018015
 
             OrganizacaoFactory.SavePeriodo(sivp1)
 
-            Dim sivp4 = SemestreIP2.DeepClone
-            sivp4.Inicio = Sp1.Inicio
-            sivp4.Fim = New Date(ano, 12, 14)
-            sivp4.IdOrganizacao = sOrg.Id
-            sivp4.IdOrganizacaoPeriodoBase = Sp1.Id
-            sivp4.Intercalar = True
+            Dim sivp2 = SemestreIP2.DeepClone
+            sivp2.Inicio = Sp1.Inicio
+            sivp2.Fim = New Date(ano, 12, 14)
+            sivp2.IdOrganizacao = sOrg.Id
+            sivp2.IdOrganizacaoPeriodoBase = Sp1.Id
+            sivp2.Intercalar = True
 
-            OrganizacaoFactory.SavePeriodo(sivp4)
+            OrganizacaoFactory.SavePeriodo(sivp2)
 
             Dim sivp3 = SemestreIP3.DeepClone
             sivp3.Inicio = Sp2.Inicio
@@ -266,14 +266,14 @@ Friend Class Ident_2018015
 
             OrganizacaoFactory.SavePeriodo(sivp3)
 
-            Dim sivp2 = SemestreIP4.DeepClone
-            sivp2.Inicio = Sp2.Inicio
-            sivp2.Fim = New Date(ano + 1, 5, 10)
-            sivp2.IdOrganizacao = sOrg.Id
-            sivp2.IdOrganizacaoPeriodoBase = Sp2.Id
-            sivp2.Intercalar = True
+            Dim sivp4 = SemestreIP4.DeepClone
+            sivp4.Inicio = Sp2.Inicio
+            sivp4.Fim = New Date(ano + 1, 5, 10)
+            sivp4.IdOrganizacao = sOrg.Id
+            sivp4.IdOrganizacaoPeriodoBase = Sp2.Id
+            sivp4.Intercalar = True
 
-            OrganizacaoFactory.SavePeriodo(sivp2)
+            OrganizacaoFactory.SavePeriodo(sivp4)
 
             'ORGANIZAÇÃO TRIMESTRE
 
