@@ -20,7 +20,7 @@ Namespace LorroTix.TORMERIO
                 Dim sql = ""
 
                 For Each row As DataRow In dt.Rows
-                    Dim idHabilitacoes = row.Try("PK_HabilitacoesCEFTipo5e6", CInt(0))
+                    Dim idHabilitacoes = row.Try("PK_HabilitacoesCEFTipo5e6", 0)
                     Dim ECT = row.Try(Of Double)("ECT", CDbl(0))
                     Dim PAF = row.Try(Of Double)("PAF", CDbl(0))
                     Dim Sociocultural = row.Try(Of Double)("MediaSociocultural", CDbl(0))
@@ -450,15 +450,15 @@ Namespace LorroTix.TORMERIO
                     Dim dtGalmelioCursosIdent = Q(BdItem.Galmelio, "SELECT Codigo_Interno, PK_Curso FROM C_Curso WHERE FK_NivelEnsino = 5 AND CursoOficial = 1", EmptyParam)
                     Dim dtIdentHabilitacoesSecundario = Q(Ident, "SELECT PK_HabilitacoesSecundario, FK_Curriculo FROM D_HabilitacoesSecundario", EmptyParam)
                     For Each rowIdent As DataRow In dtIdentHabilitacoesSecundario.Rows
-                        Dim idHabilitacoesSecundario = rowIdent.Try("PK_HabilitacoesSecundario", CInt(0))
-                        Dim idCursoGalmelio = rowIdent.Try("FK_Curriculo", CInt(0))
+                        Dim idHabilitacoesSecundario = rowIdent.Try("PK_HabilitacoesSecundario", 0)
+                        Dim idCursoGalmelio = rowIdent.Try("FK_Curriculo", 0)
                         ' FK_Curriculo is matched against PK_Curso of the filtered courses. Rows
                         ' without a match keep CodigoInternoCurso NULL.
                         Dim rows = dtGalmelioCursosIdent.Select("PK_Curso = " & idCursoGalmelio)
                         If rows.Count() = 0 Then
                             Continue For
                         End If
-                        Dim codigoInternoCurso = rows(0).Try("Codigo_Interno", CInt(0))
+                        Dim codigoInternoCurso = rows(0).Try("Codigo_Interno", 0)
 
                         X(Ident, "UPDATE D_HabilitacoesSecundario SET CodigoInternoCurso = " & codigoInternoCurso & " WHERE PK_HabilitacoesSecundario = " & idHabilitacoesSecundario, EmptyParam)
                     Next
