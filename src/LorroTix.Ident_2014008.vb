@@ -101,8 +101,7 @@ Friend Class Ident_2014008
     Private Function IDAnoByDistribuicao(idDistribuicao As Integer) As Integer
         Dim parms = {"FK_Ano", "PK_DistribuicaoCurricular", idDistribuicao.ToString()}
         Dim query As String = " select {0} from C_DistribuicaoCurricular where {1} = {2} ".FormatWith(parms)
-        Dim idAno = SQL.Q(BdItem.QXP, query, SQL.EmptyParam).FirstCell(Of Integer)(0)
-        Return idAno
+        Return SQL.Q(BdItem.QXP, query, SQL.EmptyParam).FirstCell(Of Integer)(0)
     End Function
 
     ''' <summary>
@@ -114,8 +113,7 @@ Friend Class Ident_2014008
             & "join c_matrizcurricular on fk_matrizcurricular = pk_matrizcurricular  " _
             & "join c_disciplina on fk_disciplina = pk_disciplina  " _
             & "where pk_distribuicaocurricular = {0} "
-        Dim disciplina = SQL.Q(BdItem.QXP, query.FormatWith(idDistribuicao), SQL.EmptyParam).FirstCell(Of String)("")
-        Return disciplina
+        Return SQL.Q(BdItem.QXP, query.FormatWith(idDistribuicao), SQL.EmptyParam).FirstCell(Of String)("")
     End Function
 
     Private Sub DoGallerexWork()

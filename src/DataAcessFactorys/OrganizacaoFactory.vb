@@ -41,16 +41,14 @@ Partial Public Class OrganizacaoFactory
     Public Shared Function GetPeriodoClassicoAtivo(ByVal IdOrg As Integer) As Int32
         Using db As IDbConnection = DBFactory.OpenDbConnection()
             ' Only active, non-intermediate periods count. If none matches, the result is 0.
-            Dim IdPeriodo As Integer = db.GetScalar(Of OrganizacaoPeriodo, Int32)(Function(x) x.PeriodoClassico, Function(f) f.IdOrganizacao = IdOrg AndAlso f.Ativo AndAlso f.Intercalar = False)
-            Return IdPeriodo
+            Return db.GetScalar(Of OrganizacaoPeriodo, Int32)(Function(x) x.PeriodoClassico, Function(f) f.IdOrganizacao = IdOrg AndAlso f.Ativo AndAlso f.Intercalar = False)
         End Using
     End Function
 
     Public Shared Function GetIdPeriodoAtivo(ByVal IdOrg As Integer) As Int32
         Using db As IDbConnection = DBFactory.OpenDbConnection()
             ' Returns 0 when the organisation has no active non-intermediate period.
-            Dim IdPeriodo As Integer = db.GetScalar(Of OrganizacaoPeriodo, Int32)(Function(x) x.Id, Function(f) f.IdOrganizacao = IdOrg AndAlso f.Ativo AndAlso f.Intercalar = False)
-            Return IdPeriodo
+            Return db.GetScalar(Of OrganizacaoPeriodo, Int32)(Function(x) x.Id, Function(f) f.IdOrganizacao = IdOrg AndAlso f.Ativo AndAlso f.Intercalar = False)
         End Using
     End Function
 
@@ -63,15 +61,13 @@ Partial Public Class OrganizacaoFactory
 
     Public Shared Function GetById(Id As Integer) As Organizacao
         Using db As IDbConnection = DBFactory.OpenDbConnection()
-            Dim org As Organizacao = db.Select(Of Organizacao)(Function(x) x.Id = Id).FirstOrDefault()
-            Return org
+            Return db.Select(Of Organizacao)(Function(x) x.Id = Id).FirstOrDefault()
         End Using
     End Function
 
     Public Shared Function GetPeriodoById(Id As Integer) As OrganizacaoPeriodo
         Using db As IDbConnection = DBFactory.OpenDbConnection()
-            Dim org As OrganizacaoPeriodo = db.Select(Of OrganizacaoPeriodo)(Function(x) x.Id = Id).FirstOrDefault()
-            Return org
+            Return db.Select(Of OrganizacaoPeriodo)(Function(x) x.Id = Id).FirstOrDefault()
         End Using
     End Function
 

@@ -5,8 +5,7 @@ Namespace LorroTix.DataAcessFactorys
 Public Class TemplatePlanoTurmaFactory
 	Public Shared Function [Get]() As List(Of TemplatePlanoTurma)
 		Using db = IdentDataConnection.DBFactory.OpenDbConnection()
-			Dim temp = db.Select(Of TemplatePlanoTurma).ToList()
-			Return temp
+			Return db.Select(Of TemplatePlanoTurma).ToList()
 		End Using
 	End Function
 

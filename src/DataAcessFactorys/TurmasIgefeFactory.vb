@@ -32,15 +32,13 @@ Public Class TurmasIgefeFactory
 
 	Public Shared Function GetDGEstE(ByVal anoLetivo As Integer) As List(Of TurmasDGEstE)
 		Using db As IDbConnection = AlunosDataConnection.DBFactory.OpenDbConnection()
-			Dim q = db.Where(Of TurmasDGEstE)(Function(x) x.AnoLetivo = anoLetivo).ToList()
-			Return q
+			Return db.Where(Of TurmasDGEstE)(Function(x) x.AnoLetivo = anoLetivo).ToList()
 		End Using
 	End Function
 
 	Public Shared Function GetIgefe(anoLetivo As Integer) As List(Of TurmasIgefe)
 		Using db As IDbConnection = AlunosDataConnection.DBFactory.OpenDbConnection()
-			Dim q = db.Where(Of TurmasIgefe)(Function(x) x.AnoLetivo = anoLetivo).ToList()
-			Return q
+			Return db.Where(Of TurmasIgefe)(Function(x) x.AnoLetivo = anoLetivo).ToList()
 		End Using
 	End Function
 

@@ -165,8 +165,7 @@ Namespace LorroTix.IdentOrmModel
                 Dim valorBase As Decimal = Me.SomaPesoPorPeriodoComResto(periodo)
                 ' The comparison is strict, so a sum equal to or above the tolerance counts as
                 ' reaching 100%, and so does any sum over 100.
-                Dim resultado As Boolean = CDbl(valorBase) < Me.Get100PercentComTolerancia()
-                Return resultado
+                Return CDbl(valorBase) < Me.Get100PercentComTolerancia()
             End Function
 
             ''' <summary>

@@ -28,8 +28,7 @@ Namespace LorroTix.IdentOrmModel
         Public Function GetPeriodosLetivosTXT() As String
             ' Keeps list order; each period becomes "Designacao (start a end)", joined with "; ".
             Dim Periodos = From l In Me.Periodos Select $"{l.Designacao} ({l.Inicio.To_ddmmyyyy_ZeroPadded} a {l.Fim.To_ddmmyyyy_ZeroPadded})"
-            Dim ListaPeriodos As String = String.Join("; ", Periodos)
-            Return ListaPeriodos
+            Return String.Join("; ", Periodos)
         End Function
 
         Public Enum TipoOrganizacao
