@@ -76,7 +76,7 @@ Partial Friend Class ActualizacaoService
                         ' The text form is the year, a slash and the last two digits of the next
                         ' year. For example, 2010 gives "2010/11". A value not four characters
                         ' long gets "/0".
-                        strSQL = strSQL & "AnoLect10Ano = " & CDouble(ano11) & ", AnoLect10AnoTexto = '" & ano11 & "/" & If(ano11.ToString.Length = 4, Mid(CInt(ano11) + 1, 3, 2), 0) & "' "
+                        strSQL = strSQL & "AnoLect10Ano = " & CDouble(ano11) & ", AnoLect10AnoTexto = '" & ano11 & "/" & If(ano11.Length = 4, Mid(CInt(ano11) + 1, 3, 2), 0) & "' "
                     End If
                     If ano12 <> "" Then
                         If ano11 <> "" Then
@@ -84,13 +84,13 @@ Partial Friend Class ActualizacaoService
                             ' SET list stays valid.
                             strSQL = strSQL & ", "
                         End If
-                        strSQL = strSQL & "AnoLect11Ano = " & CDouble(ano12) & ", AnoLect11AnoTexto = '" & ano12 & "/" & If(ano12.ToString.Length = 4, Mid(CInt(ano12) + 1, 3, 2), 0) & "' "
+                        strSQL = strSQL & "AnoLect11Ano = " & CDouble(ano12) & ", AnoLect11AnoTexto = '" & ano12 & "/" & If(ano12.Length = 4, Mid(CInt(ano12) + 1, 3, 2), 0) & "' "
                     End If
                     If ano13 <> "" Then
                         If ano11 <> "" Or ano12 <> "" Then
                             strSQL = strSQL & ", "
                         End If
-                        strSQL = strSQL & "AnoLect12Ano = " & CDouble(ano13) & ", AnoLect12AnoTexto = '" & ano13 & "/" & If(ano13.ToString.Length = 4, Mid(CInt(ano13) + 1, 3, 2), 0) & "' "
+                        strSQL = strSQL & "AnoLect12Ano = " & CDouble(ano13) & ", AnoLect12AnoTexto = '" & ano13 & "/" & If(ano13.Length = 4, Mid(CInt(ano13) + 1, 3, 2), 0) & "' "
                     End If
 
                     strSQL = strSQL & "WHERE Fk_Aluno = " & PK_IdentAluno
