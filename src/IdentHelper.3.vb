@@ -152,13 +152,13 @@ Namespace LorroTix
                 Dim sqlTest As String = " select * from ME_ManualEscolarAnoLetivo where AnoLectivo = {0} and FK_ManualEscolar = {1} and FK_EscolaAgrupamento = {2}  "
                 Dim existeManual As Boolean = SQL.Q(InovarMais.Core.Shared.BdItem.Ident,
                 sqlTest.FormatWith(anoLetivo.ToString, pkManualEscolar.ToString, fk_ee), SQL.EmptyParam).Rows.Count <> 0
-                Dim mealInsert As String
+                Dim insertManualAnoLetivo As String
 
                 ' Skips the ME_ManualEscolarAnoLetivo insert when a row already exists for the
                 ' same year, textbook and school.
                 If existeManual Then Continue For
 
-                mealInsert = " insert into {0} ({1}) values ({2}) ".FormatWith("ME_ManualEscolarAnoLetivo",
+                insertManualAnoLetivo = " insert into {0} ({1}) values ({2}) ".FormatWith("ME_ManualEscolarAnoLetivo",
                                                                               String.Join(",", { _
                                                                                           "AnoLectivo",
                                                                                           "FK_ManualEscolar",
@@ -179,7 +179,7 @@ Namespace LorroTix
                                                                                             0 '  Recorrente - false
                                                                                            }))
 
-                sbsToInsert.Append(mealInsert)
+                sbsToInsert.Append(insertManualAnoLetivo)
 
             Next
 

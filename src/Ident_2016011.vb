@@ -40,17 +40,17 @@ Friend Class Ident_2016011
 
         ' Rows with subject 0 are the ones to repair. The query above returned only subjects 0 and
         ' 189.
-        Dim uiiasTodas As DataRow() = dt.Select("Fk_Disciplina = 0")
+        Dim notasSemDisciplina As DataRow() = dt.Select("Fk_Disciplina = 0")
 
-        For Each dr As DataRow In uiiasTodas
+        For Each dr As DataRow In notasSemDisciplina
 
             Dim fkHabSec As Integer = dr.Try("FK_HabilitacoesSecundario", 0)
 
             ' Because dt holds only subjects 0 and 189, any non-zero match here means this record
             ' already has a subject-189 row.
-            Dim uiias As DataRow() = dt.Select("Fk_Disciplina <> 0 AND FK_HabilitacoesSecundario = " & fkHabSec)
+            Dim notasDisciplina189 As DataRow() = dt.Select("Fk_Disciplina <> 0 AND FK_HabilitacoesSecundario = " & fkHabSec)
 
-            If uiias.Length > 0 Then
+            If notasDisciplina189.Length > 0 Then
                 ' Deleting instead of converting avoids a second subject-189 row on the same
                 ' record.
                 SQL.X(BdItem.Ident, "delete from D_HabilitacoesSecundarioNotas where PK_HabilitacoesSecundarioNotas = " & dr.Try("PK_HabilitacoesSecundarioNotas", 0), SQL.EmptyParam)

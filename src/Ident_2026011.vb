@@ -454,12 +454,12 @@ Friend Class Ident_2026011
             ' partly or wholly absent.
             Try
                 ' Reads every discipline's PK and full name from the school database.
-                Dim ep = InovarMais.Core.SQL.Q(BdItem.Escola, "select PK_Disciplina, NomeExtenso from C_Disciplina")
+                Dim dtDisciplinas = InovarMais.Core.SQL.Q(BdItem.Escola, "select PK_Disciplina, NomeExtenso from C_Disciplina")
                 ' Keys are compared ordinally, ignoring case only. Accents, spacing and
                 ' punctuation must match exactly. For example, "inglês" finds the mapping for
                 ' "Inglês", but "Ingles" does not.
                 Dim NomeExtensoDisciplinas_Ids As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
-                For Each disciplina As DataRow In ep.Rows
+                For Each disciplina As DataRow In dtDisciplinas.Rows
                     ' A row whose name comes back empty is skipped by the check below.
                     Dim nome As String = disciplina.Try("NomeExtenso", "")
                     ' Empty names are skipped. When two disciplines share a name (ignoring case),

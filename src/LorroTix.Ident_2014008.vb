@@ -61,7 +61,7 @@ Friend Class Ident_2014008
 
     Private Function TemAse() As Boolean
         Try
-            Dim sw = SQL.Q(BdItem.ASE, " select * from ME_ManualEscolar ", SQL.EmptyParam)
+            Dim dtManuaisAse = SQL.Q(BdItem.ASE, " select * from ME_ManualEscolar ", SQL.EmptyParam)
             Return True
         Catch ex As Exception
             Return False
