@@ -104,11 +104,11 @@ Namespace LorroTix.IdentOrmModel
             ''' gives 25 * 40 / 100 = 10. A zero converter returns 0 before dividing. The Decimal
             ''' passes through Double, so digits beyond Double precision are lost.
             ''' </summary>
-            Private Function ConversorBase(ByVal unknownBaseValue As Decimal, ByVal unknownConverter As Double) As Decimal
-                If (unknownConverter = 0) Then
-                    Return New Decimal(unknownConverter)
+            Private Function ConversorBase(ByVal valorOriginal As Decimal, ByVal pesoDominio As Double) As Decimal
+                If (pesoDominio = 0) Then
+                    Return New Decimal(pesoDominio)
                 End If
-                Return New Decimal(unknownConverter * Convert.ToDouble(unknownBaseValue) / 100)
+                Return New Decimal(pesoDominio * Convert.ToDouble(valorOriginal) / 100)
             End Function
 
             Public Function RemaningPesoPorPeriodo(ByVal periodo As Integer) As Double
