@@ -769,7 +769,7 @@ Partial Public Class EFAFactory
             m.IdEncarregadoEduc = ee.Pk_EncarregadoEducacao
             m.TipoContratoME = 6
             m.ExportarMISI = True
-            m.Fk_Situacao = 1
+            m.Fk_Situacao = Enumerados.SituacaoMatricula.EmCurso
             m.DataMatricula = Date.Now
             m.IdTipologia = c.Pk_Curso
             m.CodReferencial = t.CodReferencial
