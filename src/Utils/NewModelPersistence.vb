@@ -26,7 +26,7 @@ Public Class NewModelPersistence
     ''' <summary>
     ''' Strictly later than the given date.
     ''' </summary>
-    Private Const tooOldQuery As String = "select 1 from {0} where {1} = @pKey and ModifiedOn > @pDate"
+    Private Const fresherThanQuery As String = "select 1 from {0} where {1} = @pKey and ModifiedOn > @pDate"
     Private Const loadQuery As String = "select Model from {0} where {1} = @pKey"
     Private Const deleteQuery As String = "DELETE FROM {0} WHERE {1} = @pKey"
     Private Shared DataStoreCreated As Boolean = False
@@ -103,7 +103,7 @@ Public Class NewModelPersistence
     End Function
 
     Private Shared Function IsFresherThan(key As String, validity As DateTime) As Boolean
-        Return SQL.Q(BdItem.Ident, tooOldQuery.FormatWith(DataStoreName, PkField), SQL.Parameter(Of String)("pKey", key), SQL.Parameter(Of DateTime)("pDate", validity.Date)).FirstCell(Of Integer)(0) > 0
+        Return SQL.Q(BdItem.Ident, fresherThanQuery.FormatWith(DataStoreName, PkField), SQL.Parameter(Of String)("pKey", key), SQL.Parameter(Of DateTime)("pDate", validity.Date)).FirstCell(Of Integer)(0) > 0
     End Function
 
     Private Shared Function Load(key As String) As String
