@@ -73,8 +73,7 @@ Partial Public Class OrganizacaoFactory
 
     Public Shared Function GetPeriodoByIdOrganizacao(Id As Integer) As List(Of OrganizacaoPeriodo)
         Using db As IDbConnection = DBFactory.OpenDbConnection()
-            Dim org As List(Of OrganizacaoPeriodo) = db.Select(Of OrganizacaoPeriodo)(Function(x) x.IdOrganizacao = Id)
-            Return org
+            Return db.Select(Of OrganizacaoPeriodo)(Function(x) x.IdOrganizacao = Id)
         End Using
     End Function
 
