@@ -166,11 +166,11 @@ Friend Class ActualizacaoService
     ''' no Try, so their exceptions reach the Catch here. In that case nothing is recorded, and the
     ''' next call with the same date runs the step again.
     ''' </summary>
-    Private Sub Actualiza(ByVal address As Action(Of String), ByVal versao As String)
+    Private Sub Actualiza(ByVal passo As Action(Of String), ByVal versao As String)
         Try
             If VersionAlreadyExists(versao, 1) Then Return
             Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
-            address(versao)
+            passo(versao)
             If ListaErrosActualizacaoWeb.Count = errosAntes Then GravaVersao(1, versao)
         Catch ex As Exception
             EscreveLogErro("Imagens - {0}".FormatWith(versao), ex.Message)
