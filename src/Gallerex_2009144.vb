@@ -48,7 +48,7 @@ Friend Class Gallerex_2009144
             Dim PkManEscAluno As Integer = dr.Try("PK_ManualEscolarAluno", 0%)
             ' This value is the textbook id. It forms the first half of the dictionary key and is
             ' passed on as IdManual.
-            Dim IdEscola As Integer = dr.Try("FK_ManualEscolar", 0%)
+            Dim IdManual As Integer = dr.Try("FK_ManualEscolar", 0%)
             Dim IdTurma As Integer = dr.Try("FK_Turma", 0%)
 
             Dim MatGalmelioProfissional As Boolean = dr.Try(Of Boolean)("MatriculaGalmelioProfissional", False)
@@ -61,19 +61,19 @@ Friend Class Gallerex_2009144
             If MatGalmelioProfissional And DicTurmasEscolasProf.Count > 0 Then
                 ' Recebe Id Escola
                 If Not DicTurmasEscolasProf.TryGetValue(IdTurma, IdEscolaAgrup) Then IdEscolaAgrup = -1 ' Recebe Id Escola Agrupamento
-                If IdEscola > 0 And IdEscolaAgrup >= 0 Then
+                If IdManual > 0 And IdEscolaAgrup >= 0 Then
                     ' The key must match the format built in CriaDicionarioManualEscolasAnoLetivo,
                     ' or every student misses the cache.
-                    Dim KeyDic As String = IdEscola & "#" & IdEscolaAgrup
-                    AtualizarColuna(DicManuais, KeyDic, PkManEscAluno, AnoLetivo, IdEscola, IdEscolaAgrup, True)
+                    Dim KeyDic As String = IdManual & "#" & IdEscolaAgrup
+                    AtualizarColuna(DicManuais, KeyDic, PkManEscAluno, AnoLetivo, IdManual, IdEscolaAgrup, True)
                 End If
             Else
                 If DicTurmasEscolas.Count = 0 Then Continue For
                 ' Recebe Id Escola e Id Escola Agrupamento
                 If Not DicTurmasEscolas.TryGetValue(IdTurma, IdEscolaAgrup) Then IdEscolaAgrup = -1
-                If IdEscola > 0 And IdEscolaAgrup >= 0 Then
-                    Dim KeyDic As String = IdEscola & "#" & IdEscolaAgrup
-                    AtualizarColuna(DicManuais, KeyDic, PkManEscAluno, AnoLetivo, IdEscola, IdEscolaAgrup, False)
+                If IdManual > 0 And IdEscolaAgrup >= 0 Then
+                    Dim KeyDic As String = IdManual & "#" & IdEscolaAgrup
+                    AtualizarColuna(DicManuais, KeyDic, PkManEscAluno, AnoLetivo, IdManual, IdEscolaAgrup, False)
                 End If
             End If
         Next
