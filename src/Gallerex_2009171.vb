@@ -24,8 +24,7 @@ Friend Class Gallerex_2009171
     End Property
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2016, 12, 9, 9, 5, 0)
-            Return _d
+            Return New Date(2016, 12, 9, 9, 5, 0)
         End Get
     End Property
     Public Sub Run(pkEscola As Integer) Implements IUpdateBD.Run

@@ -33,8 +33,7 @@ Friend Class Gallerex_2009174
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2017, 2, 13, 18, 40, 0)
-            Return _d
+            Return New Date(2017, 2, 13, 18, 40, 0)
         End Get
     End Property
 

@@ -30,8 +30,7 @@ Friend Class Gallerex_2009175
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2017, 3, 8, 17, 45, 0)
-            Return _d
+            Return New Date(2017, 3, 8, 17, 45, 0)
         End Get
     End Property
 

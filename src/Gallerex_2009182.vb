@@ -124,8 +124,7 @@ Friend Class Gallerex_2009182
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2017, 8, 24, 10, 10, 0)
-            Return _d
+            Return New Date(2017, 8, 24, 10, 10, 0)
         End Get
     End Property
 

@@ -111,8 +111,7 @@ Friend Class Gallerex_2009184
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2017, 11, 16, 19, 40, 0)
-            Return _d
+            Return New Date(2017, 11, 16, 19, 40, 0)
         End Get
     End Property
 

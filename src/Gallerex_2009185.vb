@@ -29,8 +29,7 @@ Friend Class Gallerex_2009185
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim _d = New Date(2017, 12, 20, 10, 30, 0)
-            Return _d
+            Return New Date(2017, 12, 20, 10, 30, 0)
         End Get
     End Property
 

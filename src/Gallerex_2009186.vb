@@ -388,8 +388,7 @@ Friend Class Gallerex_2009186
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
             ' Fixed value identifying when this step was written. It does not change between runs.
-            Dim _d = New Date(2018, 2, 15, 14, 5, 0)
-            Return _d
+            Return New Date(2018, 2, 15, 14, 5, 0)
         End Get
     End Property
 
