@@ -76,9 +76,7 @@ Friend MustInherit Class ImagensHelper
 
     Public Shared Function VerificaVersaoJaExiste(ByVal version As String) As Boolean
 
-        Dim result = GetVersoes().Contains(version)
-
-        Return result
+        Return GetVersoes().Contains(version)
     End Function
 End Class
 End Namespace
