@@ -968,12 +968,12 @@ Friend Class ActualizacaoService
     ''' That list is created by Actualiza, so this must only run after Actualiza has started.
     ''' </summary>
     Private Sub EscreveLogErro(ByVal Tipo As String, ByVal Erro As String)
-        Dim Quando As String = ""
-        Dim QuandoEventLog As String = ""
-        Quando = DateTime.Now & " // " & Tipo & " // " & Erro
-        QuandoEventLog = DateTime.Now & " » IMAGENS - " & Tipo & vbCrLf & vbCrLf & Erro
-        WriteToEventLog(Quando, "Imagens", EventLogEntryType.Error)
-        ListaErrosActualizacaoWeb.Add(QuandoEventLog)
+        Dim MensagemEventLog As String = ""
+        Dim MensagemLista As String = ""
+        MensagemEventLog = DateTime.Now & " // " & Tipo & " // " & Erro
+        MensagemLista = DateTime.Now & " » IMAGENS - " & Tipo & vbCrLf & vbCrLf & Erro
+        WriteToEventLog(MensagemEventLog, "Imagens", EventLogEntryType.Error)
+        ListaErrosActualizacaoWeb.Add(MensagemLista)
     End Sub
 
     ''' <summary>
