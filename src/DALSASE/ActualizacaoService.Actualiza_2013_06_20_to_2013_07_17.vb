@@ -35,8 +35,8 @@ Namespace LorroTix.DALSASE
             strSql = " SELECT PK_Sector " & " FROM E_Sector " & " WHERE TipoSector = 'SV'"
             ' The new sector's key is read back by TipoSector 'SV' so that the 2013 availability
             ' row points at it.
-            Dim Casa As Integer = SQL.Q(SubsonicProviderHelpers.Gallerex, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0)
-            strSql = "INSERT INTO E_DisponibilidadeSectorAnoEconomico (FK_Sector, AnoEconomico, Disponivel, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy)" & " VALUES (" & Casa & ", 2013, 1, GETDATE(), 'GALMELIO-TRUNCATURA', GETDATE(), 'GALMELIO-TRUNCATURA'); "
+            Dim PkSector As Integer = SQL.Q(SubsonicProviderHelpers.Gallerex, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0)
+            strSql = "INSERT INTO E_DisponibilidadeSectorAnoEconomico (FK_Sector, AnoEconomico, Disponivel, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy)" & " VALUES (" & PkSector & ", 2013, 1, GETDATE(), 'GALMELIO-TRUNCATURA', GETDATE(), 'GALMELIO-TRUNCATURA'); "
             SQL.X(SubsonicProviderHelpers.Gallerex, strSql, SQL.EmptyParam)
         End Sub
         Private Sub Actualiza_2013_07_17()
