@@ -135,10 +135,10 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                     Dim dtc = GetDataSet(SubsonicProviderHelpers.Efa, "select * FROM C_Curso WHERE Designacao in ('B2 (Profissional)', 'B1+2 (Profissional)')").Tables(0)
 
                     sql = ""
-                    ' pk and jp record whether the first row of each name has already been seen
-                    ' and kept.
-                    Dim pk As Boolean = False
-                    Dim jp As Boolean = False
+                    ' jaVistoB2 and jaVistoB12 record whether the first row of each name has already been
+                    ' seen and kept.
+                    Dim jaVistoB2 As Boolean = False
+                    Dim jaVistoB12 As Boolean = False
 
 
                     For Each dr As DataRow In dtc.Rows
@@ -146,18 +146,18 @@ Namespace LorroTix.DALEducacaoFormacaoAdultos
                         Dim pkC As Integer = dr("Pk_Curso")
 
                         If d = "B2 (Profissional)" Then
-                            If pk Then
+                            If jaVistoB2 Then
                                 'Apagar
                                 sql += "DELETE FROM C_Curso WHERE Pk_Curso = " & pkC & "; "
                             Else
-                                pk = True
+                                jaVistoB2 = True
                             End If
                         ElseIf d = "B1+2 (Profissional)" Then
-                            If jp Then
+                            If jaVistoB12 Then
                                 'Apagar
                                 sql += "DELETE FROM C_Curso WHERE Pk_Curso = " & pkC & "; "
                             Else
-                                jp = True
+                                jaVistoB12 = True
                             End If
                         End If
 
