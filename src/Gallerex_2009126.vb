@@ -67,10 +67,10 @@ Friend Class Gallerex_2009126
         query = "select distinct PK_Escalao "
         query &= "from S_Escaloes "
         query &= $"Where AnoLectivo = {anolectivo} and Continente <> 0  and EscalaoParaDeficientes <> 0 and Abreviatura = 'NEEA'"
-        Dim idescalao = SQL.Q(Providers.Gallerex, query, SQL.EmptyParam).Rows.Count > 0 ' obtem id do escalao NEEA do ano e da escola continente
+        Dim existeNEEA = SQL.Q(Providers.Gallerex, query, SQL.EmptyParam).Rows.Count > 0 ' obtem id do escalao NEEA do ano e da escola continente
         ' If NEEA already exists the rename is skipped, so running this step again changes
         ' nothing.
-        If idescalao Then Exit Sub
+        If existeNEEA Then Exit Sub
 
         query = "UPDATE S_Escaloes SET Abreviatura = 'NEEA' , Descricao = 'Escalão NEEA' " &
               $"Where AnoLectivo = {anolectivo} and Continente <> 0  and EscalaoParaDeficientes <> 0 and Abreviatura = 'NEE'"
