@@ -109,15 +109,15 @@ Friend MustInherit Class UtilizadorHelper
             Dim prefix As String = Split(tabela, "_")(0) & "_"
             identityName = "PK_" & Replace(tabela, prefix, "")
         End If
-        Dim T = "CREATE TABLE [dbo].[" & tabela & "] (" & identityName & " INT IDENTITY PRIMARY KEY"
+        Dim query = "CREATE TABLE [dbo].[" & tabela & "] (" & identityName & " INT IDENTITY PRIMARY KEY"
 
         For Each k As KeyValuePair(Of String, String) In schema
-             T &= ", " & k.Key & " " & k.Value
+             query &= ", " & k.Key & " " & k.Value
         Next
         ' Every table created here also gets the audit columns.
-        T &= ", CreatedOn DATETIME NULL, CreatedBy VARCHAR(250) NULL, ModifiedOn DATETIME NULL, ModifiedBy VARCHAR(250) NULL, DeletedOn DATETIME NULL, DeletedBy VARCHAR(250) NULL)"
+        query &= ", CreatedOn DATETIME NULL, CreatedBy VARCHAR(250) NULL, ModifiedOn DATETIME NULL, ModifiedBy VARCHAR(250) NULL, DeletedOn DATETIME NULL, DeletedBy VARCHAR(250) NULL)"
 
-        SQL.X(BdItem.Utilizador, T, SQL.EmptyParam)
+        SQL.X(BdItem.Utilizador, query, SQL.EmptyParam)
 
         Return True
     End Function
