@@ -81,8 +81,8 @@ Partial Class Gallerex_2009148
         strSQL = "SELECT FK_DRE FROM D_Escola"
         ' Only the first row of D_Escola is read. With no rows FK_DRE counts as 0, which is not 6
         ' or 7, so the brackets are still created.
-        Dim I As DataTable = SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, strSQL, SQL.EmptyParam)
-        Dim fk_dre As Integer = If(I.Rows.Count > 0, I.Rows(0).Try("FK_DRE", 0), 0)
+        Dim dtEscola As DataTable = SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, strSQL, SQL.EmptyParam)
+        Dim fk_dre As Integer = If(dtEscola.Rows.Count > 0, dtEscola.Rows(0).Try("FK_DRE", 0), 0)
         Dim IsDT1ouDT2 As Boolean = {6, 7}.Contains(fk_dre) = False
 
         Dim L As List(Of Escalao)
