@@ -101,11 +101,11 @@ Partial Class ActualizacaoService
     ''' without a transaction, so each statement must tolerate having been applied already; the
     ''' existence checks in the helpers provide that.
     ''' </summary>
-    Private Sub Actualiza(address As Action, versao As String)
+    Private Sub Actualiza(passo As Action, versao As String)
 
         Try
             If VerificaVersaoJaExiste(versao) Then Return
-            address.Invoke()
+            passo.Invoke()
             GravaVersao(versao)
 
         Catch ex As Exception
