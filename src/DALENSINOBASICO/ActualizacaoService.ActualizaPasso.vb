@@ -8,7 +8,7 @@ Namespace LorroTix.DALENSINOBASICO
 Partial Class ActualizacaoService
 
 
- Private Sub Actualiza(address As Action(Of String), versao As String)
+ Private Sub Actualiza(passo As Action(Of String), versao As String)
         Try
 
             If VerificaVersaoJaExiste(versao) Then
@@ -16,7 +16,7 @@ Partial Class ActualizacaoService
 
             End If
             Dim errosAntes As Integer = ListaErrosActualizacaoWeb.Count
-            address.Invoke(versao)
+            passo.Invoke(versao)
 
             ' Recorded only after the update succeeds, so a failed update, or one that logged an
             ' error it caught, stays unrecorded and runs again.
