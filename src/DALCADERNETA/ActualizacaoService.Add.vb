@@ -271,8 +271,7 @@ Partial Class ActualizacaoService
         Using connection As New SqlConnection(_Cnn)
             Using cmd As New SqlCommand(query, connection)
                 connection.Open()
-                Dim result As Integer = cmd.ExecuteScalar()
-                Return result
+                Return cmd.ExecuteScalar()
             End Using
         End Using
 
