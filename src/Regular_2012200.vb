@@ -630,9 +630,7 @@ Friend Class Regular_2012200
         ' The key is read back by Codigo_Interno rather than taken from the insert. This way the
         ' existing course's key is returned when the insert was skipped. Codigo_Interno must
         ' therefore be unique in C_Curso, or the first matching row is used.
-        Dim idCurso As Integer = SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, "SELECT " & DALENSINOBASICO.Curso.Columns.Pk_Curso & " FROM " & DALENSINOBASICO.Tables.Curso & " WHERE " & DALENSINOBASICO.Curso.Columns.Codigo_Interno & " = '" & codInterno & "'", SQL.EmptyParam).FirstCell(Of Integer)(0)
-
-        Return idCurso
+        Return SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, "SELECT " & DALENSINOBASICO.Curso.Columns.Pk_Curso & " FROM " & DALENSINOBASICO.Tables.Curso & " WHERE " & DALENSINOBASICO.Curso.Columns.Codigo_Interno & " = '" & codInterno & "'", SQL.EmptyParam).FirstCell(Of Integer)(0)
 
     End Function
 
