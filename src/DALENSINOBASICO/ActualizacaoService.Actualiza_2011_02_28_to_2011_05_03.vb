@@ -357,7 +357,7 @@ Partial Public Class ActualizacaoService
                             End If
 
                             ' The loop starts at 1 so that dados(0) is kept.
-                            For x As Integer = 1 To CInt(dados.Length) - 1
+                            For x As Integer = 1 To dados.Length - 1
                                 sql &= String.Format(sqlDelete, dados(x)("PK_EquipaPedagogicaSinteses"))
                                 dtDados.Rows.Remove(dados(x))
                             Next
