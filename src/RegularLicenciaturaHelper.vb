@@ -130,7 +130,7 @@ Friend Class RegularLicenciaturaHelper
                 sigla &= word
             Else
                 If word.Length <= 2 Then Continue For
-                sigla &= (word.First() & ".").ToUpper.ToString()
+                sigla &= (word.First() & ".").ToUpper
             End If
         Next
         Return sigla
