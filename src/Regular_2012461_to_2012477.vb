@@ -506,12 +506,12 @@ Class Regular_2012477
 
         ' Insert: Química A => Física e Química
         '--------------------------------------
-        Dim pkChimie As Integer = CriaLigacaoDisciplinaEnesAndGetId("N186", 168, 0, 21)
+        Dim pkQuimica As Integer = CriaLigacaoDisciplinaEnesAndGetId("N186", 168, 0, 21)
         ' Exam codes are passed as strings. Each call links one exam to the ENES row returned just
         ' above.
-        CriaLigacaoExameDisciplinaENES(pkChimie, "139")
-        CriaLigacaoExameDisciplinaENES(pkChimie, "527")
-        CriaLigacaoExameDisciplinaENES(pkChimie, "639")
+        CriaLigacaoExameDisciplinaENES(pkQuimica, "139")
+        CriaLigacaoExameDisciplinaENES(pkQuimica, "527")
+        CriaLigacaoExameDisciplinaENES(pkQuimica, "639")
 
         ' Insert: Física => Física e Química
         '--------------------------------------
