@@ -41,12 +41,12 @@ Friend Class Regular_2012198
                 Dim anoLetivo As Integer = dt.Rows(i).Try("AnoLectivoAreaParametro", 0)
                 Dim fkNivelEnsino As Integer = dt.Rows(i).Try("FK_NivelEnsino", 0)
                 ' The key joins year and level, for example "2014#28".
-                Dim cle As String = String.Join("#", anoLetivo, fkNivelEnsino)
+                Dim chave As String = String.Join("#", anoLetivo, fkNivelEnsino)
                 ' Each key counts from 1. Three unnumbered rows under "2014#28" get 1, 2 and 3,
                 ' even if that group already holds numbered rows.
-                Dim c As Integer = cs.Try(cle, 0) + 1
+                Dim c As Integer = cs.Try(chave, 0) + 1
                 sqls.Add("update C_AreaParametroCurriculoDisciplina set OrdemArea = {0}, ModifiedBy = '{1}', ModifiedOn = getdate() where PK_AreaParametroCurriculoDisciplina = {2}".FormatWith(c, By(), pk))
-                cs(cle) = c
+                cs(chave) = c
             Next
             ' When no row lacks OrdemArea, nothing is sent.
             If sqls.Count > 0 Then
