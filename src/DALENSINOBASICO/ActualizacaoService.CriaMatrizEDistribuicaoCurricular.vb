@@ -69,11 +69,11 @@ Partial Public Class ActualizacaoService
     End Function
 
     Private Sub PreencheDisciplinasENEB(pkNivelEnsino As Integer, anoLectivo As Integer, disciplinas As Dictionary(Of Integer, String), versao As String)
-        Dim trinta = anoLectivo <= 2011 ' Isto por que os planos de curso eram criados no XLS sempre no ano anterior ao ano para o qual estavam a ser criados e depois foram criado na nova UI, sempre para o ano atual
+        Dim incluiAnosAnteriores = anoLectivo <= 2011 ' Isto por que os planos de curso eram criados no XLS sempre no ano anterior ao ano para o qual estavam a ser criados e depois foram criado na nova UI, sempre para o ano atual
 
         ' The LEFT JOIN with IS NULL keeps only curriculum entries that have no exam code yet, so
         ' running this again adds no duplicates.
-        Using tblMatrizes = SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular, FK_Disciplina, FK_GrupoOpcaoDisciplinar FROM C_Curso JOIN C_MatrizCurricular ON PK_Curso = FK_Curso LEFT JOIN D_DisciplinasENEB ON PK_MatrizCurricular = FK_MatrizCurricular WHERE FK_NivelEnsino = {0} AND CursoOficial = 0 AND AnoLectivoInicio {1} {2} AND PK_DisciplinasENEB IS NULL".FormatWith(pkNivelEnsino, If(trinta, "<=", "="), anoLectivo), SQL.EmptyParam)
+        Using tblMatrizes = SQL.Q(ConnString.SubsonicProviderHelpers.Basico, "SELECT PK_MatrizCurricular, FK_Disciplina, FK_GrupoOpcaoDisciplinar FROM C_Curso JOIN C_MatrizCurricular ON PK_Curso = FK_Curso LEFT JOIN D_DisciplinasENEB ON PK_MatrizCurricular = FK_MatrizCurricular WHERE FK_NivelEnsino = {0} AND CursoOficial = 0 AND AnoLectivoInicio {1} {2} AND PK_DisciplinasENEB IS NULL".FormatWith(pkNivelEnsino, If(incluiAnosAnteriores, "<=", "="), anoLectivo), SQL.EmptyParam)
             For Each dr As DataRow In tblMatrizes.Rows
 
                 ' A null column becomes 0.
