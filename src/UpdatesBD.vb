@@ -332,8 +332,8 @@ Namespace LorroTix
         End Sub
 
         Public Overrides Sub ChildRun(pkEscola As Integer)
-            Dim dtAn0 As DataTable = SQL.Q(BdItem.D, "select * from d_anolectivo", SQL.EmptyParam)
-            Dim anos As List(Of Integer) = dtAn0.Distinct("Ano")
+            Dim dtAnosLectivos As DataTable = SQL.Q(BdItem.D, "select * from d_anolectivo", SQL.EmptyParam)
+            Dim anos As List(Of Integer) = dtAnosLectivos.Distinct("Ano")
             ' An empty year list would produce "in ()", which SQL Server rejects, so the step
             ' stops first.
             If Not anos.Any() Then Exit Sub
@@ -342,7 +342,7 @@ Namespace LorroTix
 
             Dim pTurma As Integer
             Dim dadosExtra As String
-            For Each rAno As DataRow In dtAn0.Rows
+            For Each rAno As DataRow In dtAnosLectivos.Rows
                 Dim ano As Integer = rAno.Try(Of Integer)("Ano", Nothing)
                 Dim bloq1P As Boolean = rAno.Try(Of Boolean)("BloquearSinteses1P", False)
                 Dim bloq2P As Boolean = rAno.Try(Of Boolean)("BloquearSinteses2P", False)
@@ -508,8 +508,8 @@ Namespace LorroTix
         End Sub
 
         Public Overrides Sub ChildRun(pkEscola As Integer)
-            Dim dtAn0 As DataTable = SQL.Q(BdItem.D, "select * from d_anolectivo", SQL.EmptyParam)
-            Dim anos As List(Of Integer) = dtAn0.Distinct("Ano")
+            Dim dtAnosLectivos As DataTable = SQL.Q(BdItem.D, "select * from d_anolectivo", SQL.EmptyParam)
+            Dim anos As List(Of Integer) = dtAnosLectivos.Distinct("Ano")
             ' An empty year list would produce "in ()", which SQL Server rejects, so the step
             ' stops first.
             If Not anos.Any() Then Exit Sub
@@ -518,7 +518,7 @@ Namespace LorroTix
 
             Dim pTurma As Integer
             Dim dadosExtra As String
-            For Each rAno As DataRow In dtAn0.Rows
+            For Each rAno As DataRow In dtAnosLectivos.Rows
                 Dim ano As Integer = rAno.Try(Of Integer)("Ano", Nothing)
                 Dim periodoActivo As Integer = rAno.Try(Of Integer)(TORMERIO.AnoLectivo.Columns.PeriodoActivo, 0)
                 ' The second argument of Try is the value used when the column gives none.
