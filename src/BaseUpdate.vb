@@ -221,8 +221,8 @@ Namespace LorroTix
             For Each pair In dConfig
                 ' An exception thrown here is not caught in this function; it reaches the
                 ' per-class Try in UpdateDadosExtra.
-                Dim db As Object = JsonSerializer.DeserializeFromString(cfSemChave, pair.Key)
-                If db Is Nothing Then Continue For
+                Dim configLida As Object = JsonSerializer.DeserializeFromString(cfSemChave, pair.Key)
+                If configLida Is Nothing Then Continue For
 
                 'Encontrámo-lo, agora updatamos.
                 config(pair.Value) = cfSemChave
