@@ -51,7 +51,7 @@ Namespace LorroTix
 
             ' The keys are joined into an IN list, for example {12, 40} becomes "12,40". The empty
             ' case exits above, so the IN list is never empty.
-            Dim alunas As String = String.Join(",", listaAlunosTotais)
+            Dim idsAlunos As String = String.Join(",", listaAlunosTotais)
 
             Dim user = "39B7428C-A455-4873-97CC-FBBE8F52CA6E"
             Dim sqlUpdate As String
@@ -59,7 +59,7 @@ Namespace LorroTix
             ' Only records with both phase grades at -2 are moved; a record with any other grade
             ' in either phase stays on Alemão. The fixed user goes into ModifiedBy.
             sqlUpdate = $"update D_RegistoExames set FK_Disciplina = {PKDisciplinaEM_Sbango}, ModifiedBy='{user}', ModifiedOn=GetDate() " &
-                   $" where AnoLectivo = {anoLetivo} AND FK_Aluno in ({alunas}) AND FK_Disciplina = {PKDisciplinaEM_Alemao} AND (notaexame1fase = -2 and notaexame2fase = -2); "
+                   $" where AnoLectivo = {anoLetivo} AND FK_Aluno in ({idsAlunos}) AND FK_Disciplina = {PKDisciplinaEM_Alemao} AND (notaexame1fase = -2 and notaexame2fase = -2); "
 
             X(BdItem.Galmelio, sqlUpdate, SQL.EmptyParam)
 
