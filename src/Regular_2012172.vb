@@ -108,17 +108,17 @@ Friend Class Regular_2012172
                 End If
 
                 'Calcular matriz - [70 no ultimo, 0 nos restantes]
-                Dim theMatrix As New List(Of Double)
+                Dim cargas As New List(Of Double)
                 Using rNumeroAnosNivel = Q(BdItem.Docentes, "select count(*) from D_NomeAnoEscolar where FK_NivelEnsino = " & rCurso.Try("FK_NivelEnsino", 0), EmptyParam)
                     Dim totalAnosNoNivel = rNumeroAnosNivel.FirstCell(Of Integer)(1)
                     ' There is one entry per year of the level, with 70 on the last: three years
                     ' give {0, 0, 70}. A count of zero leaves the list empty.
                     For i As Integer = 1 To totalAnosNoNivel
-                        theMatrix.Add(If(i = totalAnosNoNivel, 70, 0))
+                        cargas.Add(If(i = totalAnosNoNivel, 70, 0))
                     Next
                 End Using
 
-                Me.CriaMatrizEDistribuicaoCurricular(rCurso.Try("Codigo_Interno", 0), DisciplinaPS, 0, "Vocacional", "Vocacional", 210, theMatrix, 0)
+                Me.CriaMatrizEDistribuicaoCurricular(rCurso.Try("Codigo_Interno", 0), DisciplinaPS, 0, "Vocacional", "Vocacional", 210, cargas, 0)
             Next
         End Using
 
