@@ -21,7 +21,7 @@ Partial Public Class ActualizacaoService
         CriaNovasDisciplinas(381, "Apoio ao Estudo", "A. Estudo", "AE", 1)
 
         ' novos curriculos
-        If CriaCurriculoOficial("1º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", 2, 5, 275, False, 1) Then
+        If CriaCurriculoOficial("1º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", CInt(TipoLectivoEnum.EnsinoBasico1Ciclo), 5, 275, False, 1) Then
             CriaMatrizEDistribuicaoCurricular(275, 168, 0, "", "", 0, New List(Of Double) From {9, 9, 9, 9})  ' port
             CriaMatrizEDistribuicaoCurricular(275, 5, 0, "", "", 0, New List(Of Double) From {9, 9, 9, 9})   ' mat
             CriaMatrizEDistribuicaoCurricular(275, 6, 0, "", "", 0, New List(Of Double) From {5, 5, 5, 5})  ' est
@@ -37,7 +37,7 @@ Partial Public Class ActualizacaoService
             ExecuteSQL(SubsonicProviderHelpers.Basico, "UPDATE C_DistribuicaoCurricular SET FK_TipoAvaliacao = 1, ModifiedOn = GETDATE(), ModifiedBy = 'INOVAR+AZ' FROM C_Curso JOIN C_MatrizCurricular ON PK_Curso = FK_Curso JOIN C_DistribuicaoCurricular ON PK_MatrizCurricular = FK_MatrizCurricular WHERE Codigo_Interno = 275 AND CursoOficial = 1 AND FK_Disciplina IN (168, 5)", 0)
         End If
 
-        If CriaCurriculoOficial("2º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", 3, 1, 276, False, 1) Then
+        If CriaCurriculoOficial("2º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", CInt(TipoLectivoEnum.EnsinoBasico2Ciclo), 1, 276, False, 1) Then
             CriaMatrizEDistribuicaoCurricular(276, 168, 0, "", "", 0, New List(Of Double) From {6, 6}) ' port
             CriaMatrizEDistribuicaoCurricular(276, 13, 22, "", "", 0, New List(Of Double) From {3, 3}) ' ELP
             CriaMatrizEDistribuicaoCurricular(276, 14, 22, "", "", 0, New List(Of Double) From {0, 0})  ' EHG
@@ -55,7 +55,7 @@ Partial Public Class ActualizacaoService
             CriaMatrizEDistribuicaoCurricular(276, 381, 0, "", "", 0, New List(Of Double) From {5, 5})
         End If
 
-        If CriaCurriculoOficial("3º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", 4, 1, 277, False, 1) Then
+        If CriaCurriculoOficial("3º Ciclo Ensino Básico", "Decreto Lei Nº 139/2012", CInt(TipoLectivoEnum.EnsinoBasico3Ciclo), 1, 277, False, 1) Then
 
             CriaMatrizEDistribuicaoCurricular(277, 168, 0, "", "", 0, New List(Of Double) From {5, 5, 5}) ' port
             ' Subjects 13 to 16 appear twice, once under 22 and once under 24, with different

@@ -325,7 +325,7 @@ Partial Public Class ActualizacaoService
 
         ' The rows are written only when this returns True. Unlike the CEF blocks, no list is
         ' declared here; each row builds its own array.
-        If CriaCurriculoOficial("1º Ciclo Ensino Básico", "Decreto Lei Nº 91/2013", 2, 5, 367, False, 1) Then
+        If CriaCurriculoOficial("1º Ciclo Ensino Básico", "Decreto Lei Nº 91/2013", CInt(TipoLectivoEnum.EnsinoBasico1Ciclo), 5, 367, False, 1) Then
             ' Primary-school rows pass empty area names and 0 as the total, and carry their hours
             ' in the array instead. Each of the four positions sums to 7 + 7 + 3 + 3 + 1.5 + 1 + 1
             ' = 23.5.
