@@ -28,10 +28,10 @@ Namespace LorroTix
 
         Public Overrides Sub ChildRun(pkEscola As Integer)
             'Trazer os valores que já existem na configuração
-            Dim X As Long = 0
+            Dim numeroMaximoMinutos As Long = 0
 
             ' Carries the global summary limit from D_Configuracao into the new per-class column.
-            ' Only the first row is read, and with no rows X stays 0.
+            ' Only the first row is read, and with no rows numeroMaximoMinutos stays 0.
             Using dt = SQL.Q(BdItem.BD_2, "SELECT NumeroMaximoDiasParaFazerSumario Dias, NumeroMaximoMinutosParaFazerSumario Minutos FROM D_Configuracao", SQL.EmptyParam)
                 If dt.Rows.Count > 0 Then
                     Dim dataMin As New DateTime(1900, 1, 1, 0, 0, 0)
@@ -41,12 +41,12 @@ Namespace LorroTix
                     Dim dataTermino As Date = dataMin.AddDays(dt.Rows(0).Try("Dias", 0)).AddMinutes(dt.Rows(0).Try("Minutos", 0))
 
                     'Este valor vai ser em minutos, provavelmente.
-                    X = DateDiff(DateInterval.Minute, dataMin, dataTermino)
+                    numeroMaximoMinutos = DateDiff(DateInterval.Minute, dataMin, dataTermino)
                 End If
             End Using
 
             'Criar campo da configuração
-            CriaCampo("NumeroMaximoMinutosParaFazerSumario", "C_ConfiguracaoSumarioTurma", BDs.DataType.INT, X)
+            CriaCampo("NumeroMaximoMinutosParaFazerSumario", "C_ConfiguracaoSumarioTurma", BDs.DataType.INT, numeroMaximoMinutos)
 
             'Criar o campo do número de minutos para sumários antecipados
             CriaCampo("NumeroMaximoMinutosParaRealizacaoSumarioAntecipada", "C_ConfiguracaoSumarioTurma", BDs.DataType.INT, "0")
