@@ -37,10 +37,10 @@ Namespace LorroTix
             strSql = "update C_Curso set Codigo_Interno = 385 where Codigo_Interno = 367 and FK_NivelEnsino = 21"
             SQL.X([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam)
 
-            Dim B As Boolean
+            Dim existeDisciplina As Boolean
             strSql = "select count(*) from C_Disciplina where NomeExtenso = 'Matemática e Realidade' and PK_Disciplina = 522 and Oficial = 1 "
-            B = SQL.Q([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0) > 0
-            If B Then
+            existeDisciplina = SQL.Q([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0) > 0
+            If existeDisciplina Then
                 strSql = "delete from C_Disciplina where NomeExtenso = 'Matemática e Realidade' and PK_Disciplina = 522 and Oficial = 1"
                 SQL.X([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam)
                 ' Same name as the deleted row, now under key 535. Later steps (2013.28) reference
@@ -54,8 +54,8 @@ Namespace LorroTix
             End If
 
             strSql = "select count(*) from C_Disciplina where NomeExtenso = 'Mundo Atual' and PK_Disciplina = 521 and Oficial = 1 "
-            B = SQL.Q([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0) > 0
-            If B Then
+            existeDisciplina = SQL.Q([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam).FirstCell(Of Integer)(0) > 0
+            If existeDisciplina Then
                 strSql = "delete from C_Disciplina where NomeExtenso = 'Mundo Atual' and PK_Disciplina = 521 and Oficial = 1 "
                 SQL.X([Shared].BdItem.InovarDb, strSql, SQL.EmptyParam)
                 CriaDisciplina(534, "Mundo Atual", "M.A.", "MA", 1)
