@@ -121,12 +121,12 @@ Class Regular_2012447
     ''' </summary>
     Private Function CheckUpdated() As Boolean
 
-        Dim tv = SQL.Q(BdItem.Aluno, "select top (5) * from avaliacao order by Id desc", SQL.EmptyParam)
-        If tv.Rows.Count = 0 Then
+        Dim ultimasAvaliacoes = SQL.Q(BdItem.Aluno, "select top (5) * from avaliacao order by Id desc", SQL.EmptyParam)
+        If ultimasAvaliacoes.Rows.Count = 0 Then
             Return True
         End If
 
-        For Each dr As DataRow In tv.Rows
+        For Each dr As DataRow In ultimasAvaliacoes.Rows
             Dim result = DataRows.Try(dr, "Aluno2") = DataRows.Try(dr, "Aluno") AndAlso DataRows.Try(dr, "Turma2") = DataRows.Try(dr, "Turma") AndAlso DataRows.Try(dr, "Professor2") = DataRows.Try(dr, "Professor") AndAlso DataRows.Try(dr, "Disciplina2") = DataRows.Try(dr, "Disciplina") AndAlso DataRows.Try(dr, "Momento2") = DataRows.Try(dr, "Momento") AndAlso DataRows.Try(dr, "Actividade2") = DataRows.Try(dr, "Actividade") AndAlso DataRows.Try(dr, "Ano2") = DataRows.Try(dr, "Ano")
             If Not result Then
                 Return False
