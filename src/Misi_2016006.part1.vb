@@ -5,8 +5,7 @@ Partial Friend Class Misi_2016006
 
     Public ReadOnly Property Bd() As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            ' Target database is chosen by raw enum value 10, not by a named member.
-            Return CType(10, InovarMais.Core.Shared.BdItem)
+            Return InovarMais.Core.Shared.BdItem.MISI
         End Get
     End Property
 
