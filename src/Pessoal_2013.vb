@@ -10,7 +10,7 @@ Class Pessoal_2013073
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -56,7 +56,7 @@ Class Pessoal_2013074
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -93,7 +93,7 @@ Class Pessoal_2013075
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -130,7 +130,7 @@ Class Pessoal_2013076
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -167,7 +167,7 @@ Class Pessoal_2013077
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -227,7 +227,7 @@ Class Pessoal_2013078
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -270,7 +270,7 @@ Class Pessoal_2013079
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -312,7 +312,7 @@ Class Pessoal_2013080
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -351,7 +351,7 @@ Class Pessoal_2013081
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -439,7 +439,7 @@ Class Pessoal_2013082
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -475,7 +475,7 @@ Class Pessoal_2013083
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -552,7 +552,7 @@ Class Pessoal_2013084
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -598,7 +598,7 @@ Class Pessoal_2013085
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -657,7 +657,7 @@ Class Pessoal_2013086
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
@@ -694,7 +694,7 @@ Class Pessoal_2013088
 
     ReadOnly Property Bd As Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 3
+            Return Core.Shared.BdItem.Pessoal
         End Get
     End Property
 
