@@ -42,13 +42,13 @@ Friend Class Pessoal_2013343
 
         ' Each tuple is code, QZP and description. The code is matched against CodQZPNovo as an
         ' integer.
-        Dim americanos = New List(Of Tuple(Of Integer, String, String)) From {
+        Dim qzpRegioesAutonomas = New List(Of Tuple(Of Integer, String, String)) From {
             Tuple.Create(-99, "QZPRAM", "QZP da Região Autónoma da Madeira"),
             Tuple.Create(-999, "QZPRAA", "QZP da Região Autónoma dos Açores")
         }
 
         'Processamento das alterações
-        For Each op In americanos
+        For Each op In qzpRegioesAutonomas
 
             ' Checked per code, so a second pass inserts nothing even if the version check lets
             ' this step run again.
