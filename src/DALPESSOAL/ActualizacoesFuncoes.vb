@@ -17,8 +17,8 @@ Namespace LorroTix.DALPESSOAL
             ' The adapter opens and closes the connection itself during Fill. If the query returns
             ' several result sets, each becomes its own table in the DataSet (Table, Table1, and
             ' so on).
-            Dim number As New SqlDataAdapter(query, connectionString)
-            number.Fill(ds)
+            Dim adaptador As New SqlDataAdapter(query, connectionString)
+            adaptador.Fill(ds)
             Return ds
         End Function
 
