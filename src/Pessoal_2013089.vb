@@ -50,10 +50,10 @@ Friend Class Pessoal_2013089 : Inherits PessoalHelper : Implements IUpdateBD
         ' declares cannot drift apart. GROUP BY only collapses repeated rows for the same key; the
         ' check below needs only whether any row came back.
         sql = "SELECT PK_Versao FROM Versao WHERE (Ver = '" & Version() & "') GROUP BY PK_Versao"
-        Dim server As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
+        Dim dtVersao As DataTable = InovarMais.Core.SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.Pessoal, sql, InovarMais.Core.SQL.EmptyParam)
         ' Any matching Versao row ends the run before a column is added or a value is overwritten.
         ' Rerunning this step against an already upgraded database therefore changes nothing here.
-        If server.Rows.Count > 0 Then Exit Sub
+        If dtVersao.Rows.Count > 0 Then Exit Sub
 
         ' The four new columns are VARCHAR(50) and nullable, and the last argument passes an empty
         ' string literal. Every account code written below is at most 13 characters, well inside
