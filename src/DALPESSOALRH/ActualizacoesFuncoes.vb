@@ -327,11 +327,11 @@ Namespace LorroTix.DALPESSOALRH
             Dim sSql As String = ""
             ' A holiday is identified by AnoCivil plus date. Ano is stored as given and is not
             ' derived from dia.
-            sSql = "SELECT id FROM TabFeriados WHERE (AnoCivil = " & Ano & ") AND (DataFeriado = '" & CDate(dia).ToSqlDate & "') GROUP BY id"
+            sSql = "SELECT id FROM TabFeriados WHERE (AnoCivil = " & Ano & ") AND (DataFeriado = '" & dia.ToSqlDate & "') GROUP BY id"
             Dim dt_Aux = SQL.Q(SubSonicHelper.ConnString.SubsonicProviderHelpers.VencimentosP, sSql, SQL.EmptyParam)
             If dt_Aux.Rows.Count <= 0 Then
                 sSql = "INSERT INTO TabFeriados (DataFeriado, Descricao, AnulaSab, AnulaDom, AnoCivil, FeriadoNacional, FeriadoMunicipal, FeriadoFixo, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) "
-                sSql = sSql & "VALUES ('" & CDate(dia).ToSqlDate & "', '" & TextoSql(Descricao) & "', " & AnulaSab & ", " & AnulDom & ", " & Ano & ", " & FeriadoNacional & ", " & FeriadoMunicipal & ", " & FeriadoFixo & ", GETDATE() , '" & TextoSql(LogVersao) & "', GETDATE() , '" & TextoSql(LogVersao) & "') "
+                sSql = sSql & "VALUES ('" & dia.ToSqlDate & "', '" & TextoSql(Descricao) & "', " & AnulaSab & ", " & AnulDom & ", " & Ano & ", " & FeriadoNacional & ", " & FeriadoMunicipal & ", " & FeriadoFixo & ", GETDATE() , '" & TextoSql(LogVersao) & "', GETDATE() , '" & TextoSql(LogVersao) & "') "
                 SQL.X(SubSonicHelper.ConnString.SubsonicProviderHelpers.VencimentosP, sSql, SQL.EmptyParam)
             End If
 
