@@ -2,11 +2,11 @@ Namespace LorroTix
 Friend Class DisciplinasMisi
     Public l As List(Of DisciplinasUpdate.Disciplina)
     Public Sub LoadDisciplinas()
-        Dim xmlDisciplinas As String = EmbededResourceLoader.LoadEmbeddedText("Disciplinas.csv")
+        Dim csvDisciplinas As String = EmbededResourceLoader.LoadEmbeddedText("Disciplinas.csv")
 
         ' Splits on CR only, so with CRLF endings each later line starts with an LF; the field
         ' cleanup below strips it.
-        Dim lines As String() = xmlDisciplinas.Split(ControlChars.Cr)
+        Dim lines As String() = csvDisciplinas.Split(ControlChars.Cr)
 
         Dim line As String
         For Each line In lines
