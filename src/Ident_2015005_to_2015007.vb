@@ -11,7 +11,7 @@ Class Ident_2015005
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -50,7 +50,7 @@ Class Ident_2015006
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -172,7 +172,7 @@ Class Ident_2015007
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 

@@ -10,7 +10,7 @@ Class Ident_2015008
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -58,7 +58,7 @@ Class Ident_2015009
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -92,7 +92,7 @@ Class Ident_2015011
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -148,7 +148,7 @@ Class Ident_2015012
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -280,7 +280,7 @@ Class Ident_2015013
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -316,7 +316,7 @@ Class Ident_2015014
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -357,7 +357,7 @@ Class Ident_2015015
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -417,7 +417,7 @@ Class Ident_2015016
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -464,7 +464,7 @@ Class Ident_2015017
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -500,7 +500,7 @@ Class Ident_2015018
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 
@@ -536,7 +536,7 @@ Class Ident_2015019
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 

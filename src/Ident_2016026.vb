@@ -6,7 +6,7 @@ Class Ident_2016026
 
     Public ReadOnly Property Bd As InovarMais.Core.Shared.BdItem Implements IUpdateBD.Bd
         Get
-            Return 9
+            Return InovarMais.Core.Shared.BdItem.Ident
         End Get
     End Property
 

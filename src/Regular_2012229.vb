@@ -14,7 +14,7 @@ Class Regular_2012229
 
     Public ReadOnly Property Bd As BdItem Implements IUpdateBD.Bd
         Get
-            Return 2
+            Return BdItem.Regular
         End Get
     End Property
 
