@@ -6,12 +6,12 @@ Imports System.ComponentModel
 Namespace InovarMais.Core
     Public MustInherit Class [Shared]
         ''' <summary>A database: each member's connection string is the configured one of the same name
-        ''' (see SQL.GetConnectionString). Callers use the numbers 2, 3 and 9 for Regular, Pessoal and Ident.</summary>
+        ''' (see SQL.GetConnectionString). Callers pass the numbers 2 and 9 for Regular and Ident.</summary>
         Public Enum BdItem
             <Description("Regular")> Regular = 2
             <Description("Pessoal")> Pessoal = 3
             <Description("Ident")> Ident = 9
-            <Description("MISI")> MISI ' 10: Misi_2016006 names its database by that value
+            <Description("MISI")> MISI
             <Description("9_AlfaBetaTango")> _9_AlfaBetaTango
             <Description("Ehcoll")> _Ehcoll
             <Description("Administrativa")> Administrativa
