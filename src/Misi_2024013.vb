@@ -15,8 +15,7 @@ Partial Friend Class Misi_2024013
 
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim dt As New Date(2024, 12, 13, 10, 30, 0)
-            Return dt
+            Return New Date(2024, 12, 13, 10, 30, 0)
         End Get
     End Property
 

@@ -35,8 +35,7 @@ Friend Class Misi_2026020
     ''' </summary>
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim d As New Date(2026, 9, 19, 10, 0, 0)
-            Return d
+            Return New Date(2026, 9, 19, 10, 0, 0)
         End Get
     End Property
 

@@ -28,8 +28,7 @@ Friend Class Misi_2026021
     ''' </summary>
     Public ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
         Get
-            Dim d As New Date(2026, 10, 1, 15, 21, 0)
-            Return d
+            Return New Date(2026, 10, 1, 15, 21, 0)
         End Get
     End Property
 

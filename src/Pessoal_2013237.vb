@@ -25,8 +25,7 @@ Friend Class Pessoal_2013237
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim data As New DateTime(2021, 10, 20, 12, 10, 0)
-            Return data
+            Return New DateTime(2021, 10, 20, 12, 10, 0)
         End Get
     End Property
 

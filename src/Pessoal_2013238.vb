@@ -27,8 +27,7 @@ Friend Class Pessoal_2013238
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim data As New DateTime(2021, 11, 2, 10, 10, 0)
-            Return data
+            Return New DateTime(2021, 11, 2, 10, 10, 0)
         End Get
     End Property
 

@@ -24,8 +24,7 @@ Friend Class Pessoal_2013240
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim data As New DateTime(2021, 11, 11, 17, 20, 0)
-            Return data
+            Return New DateTime(2021, 11, 11, 17, 20, 0)
         End Get
     End Property
 

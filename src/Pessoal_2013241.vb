@@ -22,8 +22,7 @@ Friend Class Pessoal_2013241
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim data As New DateTime(2021, 11, 16, 12, 0, 0)
-            Return data
+            Return New DateTime(2021, 11, 16, 12, 0, 0)
         End Get
     End Property
 

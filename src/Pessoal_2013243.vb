@@ -22,8 +22,7 @@ Friend Class Pessoal_2013243
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim data As New DateTime(2021, 11, 24, 11, 30, 0)
-            Return data
+            Return New DateTime(2021, 11, 24, 11, 30, 0)
         End Get
     End Property
 

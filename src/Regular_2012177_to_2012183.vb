@@ -39,8 +39,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 8, 26, 16, 16, 0)
-                Return oD
+                Return New Date(2014, 8, 26, 16, 16, 0)
             End Get
         End Property
         ''' <summary>
@@ -177,8 +176,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 8, 29, 11, 31, 0)
-                Return oD
+                Return New Date(2014, 8, 29, 11, 31, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
@@ -315,8 +313,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 9, 8, 11, 31, 0)
-                Return oD
+                Return New Date(2014, 9, 8, 11, 31, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
@@ -343,8 +340,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 9, 10, 17, 30, 0)
-                Return oD
+                Return New Date(2014, 9, 10, 17, 30, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
@@ -381,8 +377,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 9, 24, 10, 0, 0)
-                Return oD
+                Return New Date(2014, 9, 24, 10, 0, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
@@ -417,8 +412,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 9, 25, 15, 47, 0)
-                Return oD
+                Return New Date(2014, 9, 25, 15, 47, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run
@@ -463,8 +457,7 @@ Namespace LorroTix
         End Property
         Public Shadows ReadOnly Property CreatedOn As Date Implements IUpdateBD.CreatedOn
             Get
-                Dim oD As New Date(2014, 9, 26, 15, 47, 0)
-                Return oD
+                Return New Date(2014, 9, 26, 15, 47, 0)
             End Get
         End Property
         Public Shadows Sub Run(pkEscola As Integer) Implements IUpdateBD.Run

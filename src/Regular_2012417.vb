@@ -19,8 +19,7 @@ Friend Class Regular_2012417
 
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim c As New DateTime(2021, 10, 1, 11, 44, 0)
-            Return c
+            Return New DateTime(2021, 10, 1, 11, 44, 0)
         End Get
     End Property
 

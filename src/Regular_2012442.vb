@@ -26,8 +26,7 @@ Friend Class Regular_2012442
     ''' </summary>
     Public ReadOnly Property CreatedOn As DateTime Implements IUpdateBD.CreatedOn
         Get
-            Dim dt As New DateTime(2023, 10, 12, 11, 11, 0)
-            Return dt
+            Return New DateTime(2023, 10, 12, 11, 11, 0)
         End Get
     End Property
 
