@@ -109,6 +109,15 @@ Namespace LorroTix.Tests
             Dim outras As New DALPESSOAL.OutrasEscolasEscolhidaCollection() From {New DALPESSOAL.OutrasEscolasEscolhida() With {.Pk_OutrasEscolasEscolhidas = 1}, outra}
             outras.Where(DALPESSOAL.OutrasEscolasEscolhida.Columns.Pk_OutrasEscolasEscolhidas, 2).Filter()
             Assert.Same(outra, Assert.Single(outras))
+            ' The same key spelling in the database column name, and DALVENC's list of Pessoal discounts.
+            Dim docente As New DALPESSOAL.DiretorCicloDocente() With {.Pk_DiretorCicloDocente = 2}
+            Dim docentes As New DALPESSOAL.DiretorCicloDocenteCollection() From {New DALPESSOAL.DiretorCicloDocente(), docente}
+            docentes.Where("PK_DiretorCicloDocente", 2).Filter()
+            Assert.Same(docente, Assert.Single(docentes))
+            Dim ade As New DALPESSOAL.Desconto() With {.DescontoX = "ADSE"}
+            Dim descontos As New DALVENC.DescontoCollection() From {New DALPESSOAL.Desconto() With {.DescontoX = "CGA"}, ade}
+            descontos.Where(DALPESSOAL.Desconto.Columns.DescontoX, "ADSE").Filter()
+            Assert.Same(ade, Assert.Single(descontos))
         End Sub
 
         <Fact>

@@ -801,14 +801,14 @@ Public Class PessoalPenhoraCollection
 
     ''' <summary>
     ''' Same in-place rules as the filter above: only Equals clauses are evaluated, lookup is by
-    ''' case-sensitive property name, and the first failing clause removes the row.
+    ''' property name ignoring case, and the first failing clause removes the row.
     ''' </summary>
     Public Function Filter() As PessoalPenhoraCollection
         For i As Integer = Me.Count - 1 To 0 Step -1
             Dim pessoalPenhora As PessoalPenhora = Me(i)
             For Each wc As Where In Me.wheres
                 Dim found As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = pessoalPenhora.GetType().GetProperty(wc.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = pessoalPenhora.GetType().GetProperty(wc.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim value As Object = pi.GetValue(pessoalPenhora, Nothing)
                     Select Case wc.Comparison

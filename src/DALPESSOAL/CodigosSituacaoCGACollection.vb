@@ -23,7 +23,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As CodigosSituacaoCGA = Me(i)
                 For Each where As Where In Me.wheres
                     Dim remove As Boolean = False
-                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                    Dim pi As Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
                     If pi.CanRead Then
                         Dim value As Object = pi.GetValue(item, Nothing)

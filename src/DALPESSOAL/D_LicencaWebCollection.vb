@@ -30,7 +30,7 @@ Public Class D_LicencaWebCollection
             For Each where As Where In wheres
                 Dim found As Boolean = False
 
-                Dim prop = item.GetType().GetProperty(where.ColumnName)
+                Dim prop = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
                 If prop.CanRead() Then
 

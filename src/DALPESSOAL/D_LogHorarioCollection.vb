@@ -25,7 +25,7 @@ Namespace LorroTix.DALPESSOAL
                 Dim item As D_LogHorario = Me(i)
                 For Each _where As [Where] In Me.wheres
                     Dim removeItem As Boolean = False
-                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName)
+                    Dim property_Renamed As Reflection.PropertyInfo = item.GetType().GetProperty(_where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                     If property_Renamed.CanRead Then
                         Dim val As Object = property_Renamed.GetValue(item, Nothing)
                         Select Case _where.Comparison

@@ -27,9 +27,8 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As D_LogVersao = Me(i)
 				For Each whereClause As Where In wheres
 					Dim removeItem As Boolean = False
-					' Looks up the property named after the clause's column name, using the name
-					' exactly as given.
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName)
+					' Looks up the property named after the clause's column name, ignoring case.
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					If pi.CanRead Then
 						Dim value As Object = pi.GetValue(item, Nothing)
 						' Only Equals comparisons remove items. A clause with any other comparison

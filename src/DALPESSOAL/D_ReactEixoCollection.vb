@@ -30,7 +30,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim entry As D_ReactEixo = Me(i)
 				For Each whereItem As Where In wheres
 					Dim shouldRemove As Boolean = False
-					Dim prop As PropertyInfo = entry.GetType().GetProperty(whereItem.ColumnName)
+					Dim prop As PropertyInfo = entry.GetType().GetProperty(whereItem.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(entry, Nothing)
 						Select Case whereItem.Comparison

@@ -15,7 +15,7 @@ Public Class D_UtilizadorAutorizaFaltumCollection
             Dim item As D_UtilizadorAutorizaFaltum = Me(i)
             For Each w As Where In Me.wheres
                 Dim remove As Boolean = False
-                Dim columnValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+                Dim columnValue As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If columnValue.CanRead Then
                     Dim val As Object = columnValue.GetValue(item, Nothing)
                     Select Case w.Comparison

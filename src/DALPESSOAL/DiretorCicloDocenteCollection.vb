@@ -22,13 +22,13 @@ Partial Public Class DiretorCicloDocenteCollection
     ''' <returns>DiretorCicloDocenteCollection</returns>
     Public Function Filter() As DiretorCicloDocenteCollection
         ' Same in-place filter as DiretorCicloCollection.Filter. It walks backwards so removals
-        ' skip nothing, applies only Equals criteria, and matches ColumnName case-sensitively
-        ' against property names.
+        ' skip nothing, applies only Equals criteria, and matches ColumnName against property
+        ' names ignoring case.
         For i As Integer = Me.Count - 1 To 0 Step -1
             Dim item As DiretorCicloDocente = Me(i)
             For Each whereItem As Where In Me.wheres
                 Dim removeItem As Boolean = False
-                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName)
+                Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(whereItem.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim propValue As Object = pi.GetValue(item, Nothing)
                     Select Case whereItem.Comparison

@@ -25,7 +25,7 @@ Public Class E_EmailApagadoCollection
             For Each whereClause As Where In wheres
                 'Using reflection get the property of the object and compare to the value in the where
                 Dim isMatch As Boolean = False
-                Dim propertyInfo As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(whereClause.ColumnName)
+                Dim propertyInfo As System.Reflection.PropertyInfo = obj.[GetType]().GetProperty(whereClause.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If propertyInfo.CanRead Then
                     Dim val As Object = propertyInfo.GetValue(obj, Nothing)
                     Select Case whereClause.Comparison

@@ -26,7 +26,7 @@ Public Class E_EmailEnviadoCollection
             row = Me(i)
             For Each whereClause As Where In wheres
                 Dim shouldRemove As Boolean = False
-                Dim prop As Reflection.PropertyInfo = row.GetType.GetProperty(whereClause.ColumnName)
+                Dim prop As Reflection.PropertyInfo = row.GetType.GetProperty(whereClause.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 If prop.CanRead Then
                     Dim val As Object = prop.GetValue(row, Nothing)
                     ' Only Equals conditions can remove a row; any other comparison keeps it.

@@ -33,7 +33,7 @@ Namespace LorroTix.DALPESSOAL
 				For Each Where As SubSonic.Where In Me.wheres
 
 					Dim remove As Boolean = False
-					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					If pi.CanRead Then
 

@@ -754,8 +754,8 @@ Namespace LorroTix.DALPESSOAL
 			For i As Integer = Me.Count - 1 To 0 Step -1
 				Dim item As TabelaIRSVersao = Me(i)
 				For Each colvalue As Where In Me.wheres
-					If item.GetType().GetProperty(colvalue.ColumnName).CanRead Then
-						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName).GetValue(item, Nothing)
+					If item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).CanRead Then
+						Dim compareTo As Object = item.GetType().GetProperty(colvalue.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(item, Nothing)
 						Select Case colvalue.Comparison
 							Case Comparison.Equals
 								If Not Object.Equals(compareTo, colvalue.ParameterValue) Then

@@ -22,7 +22,7 @@ Namespace LorroTix.DALPESSOAL
 				
 				For Each col As SubSonic.Where In wheres
 					Dim removeItem As Boolean = False
-					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName)
+					Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(col.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If prop.CanRead Then
 						Dim val As Object = prop.GetValue(item, Nothing)

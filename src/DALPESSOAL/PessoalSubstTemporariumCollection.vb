@@ -21,7 +21,7 @@ Namespace LorroTix.DALPESSOAL
 			Dim item As PessoalSubstTemporarium = Me(i)
 			For Each w As Where In wheres
 				Dim removeItem as Boolean = False
-				Dim prop as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim prop as System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If prop.CanRead Then
 				Dim val As Object = prop.GetValue(item, Nothing)
 				Select Case w.Comparison

@@ -18,7 +18,7 @@ Public Class PessoalTempoServicoFaltaCollection
             Dim item = Me(index)
             For Each column In wheres
                 Dim remove As Boolean = False
-                Dim propInfo As PropertyInfo = item.GetType.GetProperty(column.ColumnName)
+                Dim propInfo As PropertyInfo = item.GetType.GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If propInfo.CanRead Then
                     Dim val As Object = propInfo.GetValue(item, Nothing)
                     ' Only equality conditions can drop a row; other comparisons keep it.

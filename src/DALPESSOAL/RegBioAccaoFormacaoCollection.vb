@@ -17,7 +17,7 @@ Public Class RegBioAccaoFormacaoCollection
                 Dim item As RegBioAccaoFormacao = Me(i)
                 For Each Where As SubSonic.Where In Wheres
                     Dim remove As Boolean = False
-                    Dim pInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName)
+                    Dim pInfo As Reflection.PropertyInfo = item.GetType().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                         If (pInfo.CanRead) Then
                         Dim val = pInfo.GetValue(item, Nothing)
                      Select Case Where.Comparison

@@ -17,7 +17,7 @@ Namespace LorroTix.DALPESSOAL
 				Dim item As VencimentosBase = Me(i)
 				For Each w As SubSonic.Where In Me.wheres
 					Dim match As Boolean = False
-					Dim _propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName)
+					Dim _propertyInfo As System.Reflection.PropertyInfo = item.[GetType]().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 
 					' get the value that you want to compare
 					If _propertyInfo.CanRead Then

@@ -24,6 +24,8 @@ Namespace LorroTix.DALVENC
                 For Each w As Where In wheres
                     Dim removeItem As Boolean = False
                     Dim prop As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
+                    ' A column named like its class, such as Desconto, is the property DescontoX.
+                    If prop Is Nothing Then prop = item.GetType().GetProperty(w.ColumnName & "X", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If prop.CanRead Then
                         Dim compareTo As Object = prop.GetValue(item, Nothing)
                         Select Case w.Comparison

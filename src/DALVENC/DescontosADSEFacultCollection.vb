@@ -26,7 +26,7 @@ Namespace LorroTix.DALVENC
                 Dim fcItem As DescontosADSEFacult = Me(i)
                 For Each w As Where In Wheres
                     Dim remove As Boolean = False
-                    Dim propertyValue As PropertyInfo = fcItem.[GetType]().GetProperty(w.ColumnName)
+                    Dim propertyValue As PropertyInfo = fcItem.[GetType]().GetProperty(w.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                     If propertyValue.CanRead Then
                         Dim valueOfItem As Object = propertyValue.GetValue(fcItem, Nothing)
                         Select Case w.Comparison

@@ -21,7 +21,7 @@ Partial Public Class DreCollection
 			Dim item As Dre = Me(i)
 			For Each w As SubSonic.Where In wheres
 				Dim shouldRemove As Boolean = False
-				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName)
+				Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If pi.CanRead Then
 					Dim val As Object = pi.GetValue(item, Nothing)
 					Select Case w.Comparison

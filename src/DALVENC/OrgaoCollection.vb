@@ -28,7 +28,7 @@ Namespace LorroTix.DALVENC
                 ' is removed.
                 For Each condition As Where In Me.wheres
                     Dim shouldRemove As Boolean = False
-                    Dim pi As System.Reflection.PropertyInfo = record.[GetType]().GetProperty(condition.ColumnName)
+                    Dim pi As System.Reflection.PropertyInfo = record.[GetType]().GetProperty(condition.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                     If pi.CanRead Then
                         Dim testValue As Object = pi.GetValue(record, Nothing)
                         'only the AND operator is supported: if one test fails, the item fails

@@ -20,7 +20,7 @@ Public Class RegBioAccaoFormacaoCollection
             Dim item As RegBioAccaoFormacao = Me(i)
             For Each wh As Where In wheres
                 Dim remove As Boolean = False
-                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName)
+                Dim pi As PropertyInfo = item.GetType().GetProperty(wh.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
                 If pi.CanRead Then
                     Dim val As Object = pi.GetValue(item, Nothing)
                     Select Case wh.Comparison

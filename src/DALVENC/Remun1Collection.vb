@@ -15,7 +15,7 @@ Public Class Remun1Collection
             Dim r As Where
             For Each r In wheres
                 remove = False
-                Dim colValue As System.Reflection.PropertyInfo = item.GetType.GetProperty(r.ColumnName)
+                Dim colValue As System.Reflection.PropertyInfo = item.GetType.GetProperty(r.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If colValue.CanRead Then
                     Dim valueOfColumn As Object = colValue.GetValue(item, Nothing)
                     ' Only Equals conditions can drop an item; other comparisons keep it.

@@ -32,7 +32,7 @@ Namespace LorroTix.DALVENC
 				For Each wheres As Where In Me.wheres
 					Dim removeItem As Boolean = False
 					
-					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wheres.ColumnName)
+					Dim pi As System.Reflection.PropertyInfo = item.GetType().GetProperty(wheres.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 					
 					If pi.CanRead Then
 						Dim val As Object = pi.GetValue(item, Nothing)

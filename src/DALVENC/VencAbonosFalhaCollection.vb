@@ -21,7 +21,7 @@ Public Class VencAbonosFalhaCollection
 			For Each column As Where In wheres
 				Dim remove As Boolean = False
 				' The condition's column name is looked up as a property name on the item.
-				Dim p As PropertyInfo = item.GetType().GetProperty(column.ColumnName)
+				Dim p As PropertyInfo = item.GetType().GetProperty(column.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
 				If p.CanRead Then
 					Dim propVal As Object = p.GetValue(item, Nothing)
 					Select Case column.Comparison

@@ -26,7 +26,7 @@ Namespace LorroTix.DALVENC
 			Dim item As VencimentosAdenda = Me(i)
 			For Each w As SubSonic.Where In Me.wheres
 				Dim removeItem As Boolean = False
-				Dim compare As System.Reflection.PropertyInfo = GetType(VencimentosAdenda).GetProperty(w.ColumnName)
+				Dim compare As System.Reflection.PropertyInfo = GetType(VencimentosAdenda).GetProperty(w.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
 				If compare.CanRead Then
 					Dim val As Object = compare.GetValue(item, Nothing)
 					' Only Equals conditions remove items; other comparisons are ignored.

@@ -25,7 +25,7 @@ Public Class VencimentosRetroativoCollection
             For Each where As Where In Me.wheres
                 Dim bRemove As Boolean = False
                 ' ColumnName is looked up as a property name of VencimentosRetroativo.
-                Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName)
+                Dim pInfo As System.Reflection.PropertyInfo = item.GetType().GetProperty(where.ColumnName, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.IgnoreCase)
                 If pInfo.CanRead Then
                     Dim val As Object = pInfo.GetValue(item, Nothing)
                     ' Only Equals conditions remove items.
