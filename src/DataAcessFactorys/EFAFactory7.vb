@@ -89,8 +89,8 @@ Partial Public Class EFAFactory
     End Function
 
     ''' <summary>
-    ''' Zero CodReferencial values are dropped first; the rest are matched against CodigoUFCD at the
-    ''' given level.
+    ''' Zero CodReferencial values are dropped first; the rest are matched against CodigoReferencia at
+    ''' the given level.
     ''' </summary>
     Public Shared Function GetCursosDasMatriculas(idTurma As Integer, idNivel As Integer) As List(Of Tuple(Of Integer, String))
         Using db = EFADataConnection.DBFactory.OpenDbConnection
@@ -104,7 +104,7 @@ Partial Public Class EFAFactory
                 tuples.Add(Tuple.Create(0, "<Escolar>"))
                 Return tuples
             End If
-            Dim dt = InovarMais.Core.SQL.Q(BdItem.SIIE, "SELECT DISTINCT CodigoReferencia, Referencial FROM Cursos_UFCD WHERE CodigoUFCD IN (" & lUc.ToCsv & ") AND Nivel = " & idNivel, InovarMais.Core.SQL.EmptyParam)
+            Dim dt = InovarMais.Core.SQL.Q(BdItem.SIIE, "SELECT DISTINCT CodigoReferencia, Referencial FROM Cursos_UFCD WHERE CodigoReferencia IN (" & lUc.ToCsv & ") AND Nivel = " & idNivel, InovarMais.Core.SQL.EmptyParam)
             For Each r As DataRow In dt.Rows
                 tuples.Add(Tuple.Create(r.Try("CodigoReferencia", 0), r.Try("Referencial")))
             Next
