@@ -94,6 +94,10 @@ Namespace LorroTix.Tests
             q.RemoveAndAddPergunta(q.GetPergunta("p2"), q.GetSeccao("Morada"), True)
             Assert.Equal({"p1", "p3", "p2"}, q.GetPerguntas().Select(Function(p) p.ID))
             Assert.Equal({"Sim", "Não"}, q.GetPergunta("p1").OpcoesDeResposta.Select(Function(o) o.Valor))
+            ' Set again under its ID, a question takes the stored one's place.
+            Dim p1 As New QPergunta("p1", 1, "Qual agora?", "Saude")
+            Assert.True(q.SetPergunta(p1, False))
+            Assert.Same(p1, q.GetPergunta("p1"))
 
             Dim respostas As New QQuestionarioRespostas With {.IDQuestionario = q.ID}
             Dim ana As New QUtilizador(5, "Ana")

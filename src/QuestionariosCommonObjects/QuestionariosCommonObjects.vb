@@ -43,8 +43,9 @@ Namespace LorroTix.QuestionariosCommonObjects
             If current IsNot Nothing Then
                 Dim found = Seccoes.Any(Function(x) x.Nome = current.Seccao.Trim AndAlso x.Perguntas.Any(Function(z) z.ID = current.ID))
                 If found Then
-                    current = pergunta
-                    Exit Function
+                    Dim perguntas = Seccoes.First(Function(x) x.Perguntas.Contains(current)).Perguntas
+                    perguntas(perguntas.IndexOf(current)) = pergunta
+                    Return True
                 Else
                     RemovePergunta(current, True)
                 End If
