@@ -307,7 +307,7 @@ Partial Friend Class ActualizacoesService
         ' 450.00 rather than the 449.70 the formula gives.
         Escaloes.Add(New DTOEscaloesPessoal(0, 0, "1", 0, 131, 450.0, "", "", "1"))
         Escaloes.Add(New DTOEscaloesPessoal(0, 0, "2", 0, 155, 532.08, "", "", "2"))
-        Escaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 171, 583.58, "", "", "3"))
+        Escaloes.Add(New DTOEscaloesPessoal(0, 0, "3", 0, 170, 583.58, "", "", "3"))
         Escaloes.Add(New DTOEscaloesPessoal(0, 0, "4", 0, 185, 635.07, "", "", "4"))
         Escaloes.Add(New DTOEscaloesPessoal(0, 0, "5", 0, 199, 683.18, "", "", "5"))
         Escaloes.Add(New DTOEscaloesPessoal(0, 0, "6", 0, 215, 738.05, "", "", "6"))
