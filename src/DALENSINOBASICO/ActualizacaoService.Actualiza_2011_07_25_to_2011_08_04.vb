@@ -121,6 +121,10 @@ Partial Public Class ActualizacaoService
         ' Only period ids actually referenced by the tables above are fetched, so unused settings
         ' are never remapped.
         Dim dtTemposUsados As DataTable = GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, "SELECT PK_AnoLectivoTempoLectivo, FK_EscolaAgrupamento, FK_NivelEnsino, Tempo, FK_AnoLectivo FROM D_AnoLectivoTempoLectivo JOIN D_EscolasAgrupamentoNivelEnsino ON FK_EscolaAgrupamentoNivelEnsino = PK_EscolasAgrupamentoNivelEnsino WHERE PK_AnoLectivoTempoLectivo IN " & BuildIN(InovarMais.Core.Extensions.Data.DataTables.Distinct(Of Integer)(dtUsados, "FK_TempoLectivo"), "")).Tables(0)
+        ' The new keys are written shifted above every key these columns hold, so that no old-key
+        ' guard below matches a row that an earlier statement already remapped. The shift is taken
+        ' off once every key is remapped.
+        Dim deslocamento As Integer = InovarMais.Core.Extensions.Data.DataTables.Distinct(Of Integer)(dtUsados, "FK_TempoLectivo").DefaultIfEmpty().Max() + 1
 
         For Each rowAno As DataRow In dtAnos.Rows
             For Each rowTempo As DataRow In dtTemposUsados.Select("FK_AnoLectivo = " & rowAno("PK_AnoLectivo"))
@@ -130,21 +134,25 @@ Partial Public Class ActualizacaoService
                 ' still holding this old period key are remapped.
                 Dim condicao As Object = " JOIN C_MatrizCurricular ON FK_MatrizCurricular = PK_MatrizCurricular JOIN C_Curso ON FK_Curso = PK_Curso WHERE T.AnoLectivo = " & rowAno("Ano") & " AND T.FK_Escola = " & rowTempo("FK_EscolaAgrupamento") & " AND FK_NivelEnsino = " & rowTempo("FK_NivelEnsino") & " AND Tempo = " & rowTempo("Tempo") & " AND {1} = " & rowTempo("PK_AnoLectivoTempoLectivo") & "; "
                 ' Template for tables that carry FK_Turma directly.
-                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma FROM {0} O JOIN D_TempoLectivoTurma TL ON O.FK_Turma = TL.FK_Turma JOIN M_Turma T ON O.FK_Turma = PK_Turma JOIN M_OfertaCurricular OC ON PK_Turma = OC.FK_Turma" & condicao
+                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma + " & deslocamento & " FROM {0} O JOIN D_TempoLectivoTurma TL ON O.FK_Turma = TL.FK_Turma JOIN M_Turma T ON O.FK_Turma = PK_Turma JOIN M_OfertaCurricular OC ON PK_Turma = OC.FK_Turma" & condicao
                 sql &= String.Format(sqlModelo, "P_ProfessorAgenda", "FK_AnoLectivoTempoLectivo")
                 sql &= String.Format(sqlModelo, "P_ProfessorSumario", "FK_TempoLectivo")
                 sql &= String.Format(sqlModelo, "P_SumarioApagado", "FK_TempoLectivo")
                 sql &= String.Format(sqlModelo, "P_SumariosNaoIntegrados", "FK_TempoLectivo")
                 ' Template for tables linked to the class only through the enrolment in
                 ' M_Matricula.
-                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma FROM {0} O JOIN M_Matricula M ON O.FK_Matricula = PK_Matricula JOIN D_TempoLectivoTurma TL ON M.FK_Turma = TL.FK_Turma JOIN M_Turma T ON M.FK_Turma = PK_Turma JOIN M_OfertaCurricular OC ON PK_Turma = OC.FK_Turma" & condicao
+                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma + " & deslocamento & " FROM {0} O JOIN M_Matricula M ON O.FK_Matricula = PK_Matricula JOIN D_TempoLectivoTurma TL ON M.FK_Turma = TL.FK_Turma JOIN M_Turma T ON M.FK_Turma = PK_Turma JOIN M_OfertaCurricular OC ON PK_Turma = OC.FK_Turma" & condicao
                 sql &= String.Format(sqlModelo, "M_MatriculaComportamentoAluno", "FK_TempoLectivo")
                 sql &= String.Format(sqlModelo, "M_MatriculaFalta", "FK_TempoLectivo")
                 ' M_Turma is updated from its own key.
-                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma FROM {0} T JOIN D_TempoLectivoTurma TL ON PK_Turma = TL.FK_Turma JOIN M_OfertaCurricular OC ON TL.FK_Turma = OC.FK_Turma" & condicao
+                sqlModelo = "UPDATE {0} SET {1} = PK_TempoLectivoTurma + " & deslocamento & " FROM {0} T JOIN D_TempoLectivoTurma TL ON PK_Turma = TL.FK_Turma JOIN M_OfertaCurricular OC ON TL.FK_Turma = OC.FK_Turma" & condicao
                 sql &= String.Format(sqlModelo, "M_Turma", "FK_TempoLectivoDTTempoAtende")
                 ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql, 6000)
             Next
+        Next
+
+        For Each campo As KeyValuePair(Of String, String) In camposTempo
+            ExecuteSQL(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, "UPDATE " & campo.Key & " SET " & campo.Value & " = " & campo.Value & " - " & deslocamento & " WHERE " & campo.Value & " >= " & deslocamento, 6000)
         Next
 
         ' The renames must follow the UPDATEs, because those statements still use the old column
