@@ -118,13 +118,14 @@ Partial Public Class ActualizacaoService
         ' Each piece starts with " UNION ". Substring(6) removes the leading " UNION" and leaves "
         ' SELECT ...".
         Dim dtUsados As DataTable = GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, sql.Substring(6)).Tables(0)
+        Dim usados As List(Of Integer) = InovarMais.Core.Extensions.Data.DataTables.Distinct(Of Integer)(dtUsados, "FK_TempoLectivo")
         ' Only period ids actually referenced by the tables above are fetched, so unused settings
         ' are never remapped.
-        Dim dtTemposUsados As DataTable = GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, "SELECT PK_AnoLectivoTempoLectivo, FK_EscolaAgrupamento, FK_NivelEnsino, Tempo, FK_AnoLectivo FROM D_AnoLectivoTempoLectivo JOIN D_EscolasAgrupamentoNivelEnsino ON FK_EscolaAgrupamentoNivelEnsino = PK_EscolasAgrupamentoNivelEnsino WHERE PK_AnoLectivoTempoLectivo IN " & BuildIN(InovarMais.Core.Extensions.Data.DataTables.Distinct(Of Integer)(dtUsados, "FK_TempoLectivo"), "")).Tables(0)
+        Dim dtTemposUsados As DataTable = GetDataSet(SubSonicHelper.ConnString.SubsonicProviderHelpers.Ident, "SELECT PK_AnoLectivoTempoLectivo, FK_EscolaAgrupamento, FK_NivelEnsino, Tempo, FK_AnoLectivo FROM D_AnoLectivoTempoLectivo JOIN D_EscolasAgrupamentoNivelEnsino ON FK_EscolaAgrupamentoNivelEnsino = PK_EscolasAgrupamentoNivelEnsino WHERE PK_AnoLectivoTempoLectivo IN " & BuildIN(usados, "")).Tables(0)
         ' The new keys are written shifted above every key these columns hold, so that no old-key
         ' guard below matches a row that an earlier statement already remapped. The shift is taken
         ' off once every key is remapped.
-        Dim deslocamento As Integer = InovarMais.Core.Extensions.Data.DataTables.Distinct(Of Integer)(dtUsados, "FK_TempoLectivo").DefaultIfEmpty().Max() + 1
+        Dim deslocamento As Integer = usados.DefaultIfEmpty().Max() + 1
 
         For Each rowAno As DataRow In dtAnos.Rows
             For Each rowTempo As DataRow In dtTemposUsados.Select("FK_AnoLectivo = " & rowAno("PK_AnoLectivo"))
