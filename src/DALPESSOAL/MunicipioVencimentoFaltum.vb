@@ -779,7 +779,8 @@ Namespace LorroTix.DALPESSOAL
 					Dim isMatch As Boolean = False
 
 					' The Where column name is looked up as a property name on the item, so it has
-					' to match the property's spelling apart from case, which need not be the database column's.
+					' to match the property's spelling apart from case, which need not be the
+					' database column's.
 					Dim prop As Reflection.PropertyInfo = item.[GetType]().GetProperty(Where.ColumnName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
 
 					If prop.CanRead Then
