@@ -157,12 +157,13 @@ Public Class EFADataConnection
 
     ''' <summary>
     ''' All saves share one connection and one transaction. Any exception rolls back every save and
-    ''' returns False without rethrowing, so callers learn of a failure only from the result. An
-    ''' empty list commits nothing and returns True.
+    ''' returns False without rethrowing, so callers learn of a failure only from the result, and
+    ''' new items get Id 0 back. An empty list commits nothing and returns True.
     ''' </summary>
     Public Shared Function SaveAllWithTransaction(obj As IEnumerable(Of OrmBaseWithStatus), user As String) As Boolean
         Using bdi As IDbConnection = DBFactory.OpenDbConnection
             Using trans As IDbTransaction = bdi.OpenTransaction
+                Dim novos = obj.Where(Function(o) o.Id = 0).ToList()
                 Try
                     For Each o As OrmBaseWithStatus In obj
                         bdi.Save(o, user)
@@ -172,6 +173,7 @@ Public Class EFADataConnection
                     Return True
                 Catch
                     trans.Rollback()
+                    novos.ForEach(Sub(o) o.Id = 0)
                     Return False
                 End Try
             End Using

@@ -163,6 +163,8 @@ Public Class IdentDataConnection
     Public Shared Function SaveAllWithTransaction(obj As IEnumerable(Of OrmBaseWithStatus), user As String) As Boolean
         ' The transaction is opened on db, so each Save in the loop runs inside it.
         Using db = DBFactory.OpenDbConnection(), tran = db.OpenTransaction()
+            ' On a rollback, items that were new get Id 0 back, so a retry inserts them again.
+            Dim novos = obj.Where(Function(o) o.Id = 0).ToList()
             Try
                 For Each itm In obj
                     db.Save(itm, user)
@@ -171,6 +173,7 @@ Public Class IdentDataConnection
                 Return True
             Catch ex As Exception
                 tran.Rollback()
+                novos.ForEach(Sub(o) o.Id = 0)
                 Return False
             End Try
         End Using

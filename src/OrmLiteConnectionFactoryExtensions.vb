@@ -180,6 +180,8 @@ Public Module OrmLiteConnectionFactoryExtensions
         ' Items are saved one by one over this connection, all inside a single transaction.
         Using db As IDbConnection = conn.OpenDbConnection
             Using transaction As IDbTransaction = db.OpenTransaction
+                ' On a rollback, items that were new get Id 0 back, so a retry inserts them again.
+                Dim novos = obj.Where(Function(o) o.Id = 0).ToList()
                 Try
                     For Each item As OrmBaseWithStatus In obj
                         db.Save(item, user)
@@ -189,6 +191,7 @@ Public Module OrmLiteConnectionFactoryExtensions
                     Return True
                 Catch
                     transaction.Rollback()
+                    novos.ForEach(Sub(o) o.Id = 0)
                     Return False
                 End Try
             End Using
