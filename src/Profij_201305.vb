@@ -51,7 +51,7 @@ Namespace LorroTix
 
 
                 'CriaMatrizEDistribuicaoCurricularByIdCurso(int PkCurso, byte sequencia, int pkDisciplina, string areaDisciplinencia, string categoria, byte horasNaoPresenciais, short horasPresenciais, short duracao)
-                Call CriaMatrizEDistribuicaoCurricularByIdCurso(pkCurso, 2, 15, "Sociocultural", "Línguas, Cultura e Comunicação", 2, 200, 21)
+                Call CriaMatrizEDistribuicaoCurricularByIdCurso(pkCurso, 2, 15, "Sociocultural", "Línguas, Cultura e Comunicação", 21, 200, 21)
 
             Next
 
