@@ -98,6 +98,9 @@ Namespace LorroTix.Tests
             Dim p1 As New QPergunta("p1", 1, "Qual agora?", "Saude")
             Assert.True(q.SetPergunta(p1, False))
             Assert.Same(p1, q.GetPergunta("p1"))
+            ' Moved to a section it does not hold yet, a question goes to a new section of that name.
+            q.RemoveAndAddPergunta(q.GetPergunta("p3"), New QSeccao With {.Nome = "Contacto", .Ordem = 3}, True)
+            Assert.Equal("p3", q.GetSeccao("Contacto").Perguntas.Single().ID)
 
             Dim respostas As New QQuestionarioRespostas With {.IDQuestionario = q.ID}
             Dim ana As New QUtilizador(5, "Ana")

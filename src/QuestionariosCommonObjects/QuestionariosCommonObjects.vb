@@ -30,7 +30,7 @@ Namespace LorroTix.QuestionariosCommonObjects
 
             'Get new seccao or add new seccao on current questionario
             Dim seccaoDestino = Me.Seccoes.FirstOrDefault(Function(x) x.Nome = seccaoPergunta.Nome)
-            If seccaoDestino Is Nothing Then seccaoDestino = Me.AddSeccao(pergunta.Seccao, seccaoPergunta.Ordem)
+            If seccaoDestino Is Nothing Then seccaoDestino = Me.AddSeccao(seccaoPergunta.Nome, seccaoPergunta.Ordem)
             seccaoDestino.Ordem = seccaoPergunta.Ordem
             seccaoDestino.AddPergunta(pergunta, updateOrdem)
             Return True
